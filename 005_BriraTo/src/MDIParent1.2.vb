@@ -1,0 +1,138 @@
+Imports BriraTo.CommonAccessFunctions
+Imports BriraTo.ModuleLinkLibrary
+Partial Public Class MDIParent1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Each handler only opens a screen and does no work of its own. Any state a screen needs must
+    ''' be set up by that screen or its helper.
+    ''' </summary>
+    Private Sub NominalRollToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NominalRollToolStripMenuItem.Click
+        ' Screens opened through a Show... helper are not shown directly here. The 1 is passed on
+        ' unchanged and only the helper reads it.
+        ShowNominalRoll(1)
+    End Sub
+
+    Private Sub TransferLockerAmountToBankToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferLockerAmountToBankToolStripMenuItem.Click
+        ' Show() on the form's default instance opens it modeless, and nothing here sets
+        ' MdiParent. The window is therefore not made a child of this parent by this code.
+        ' Clicking while the form is still open does not create a second copy. After the form is
+        ' closed, the next click creates a new instance.
+        frmTransferLockerAmtToBank.Show()
+    End Sub
+
+   
+    Private Sub mnNominalRollEmprovment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnNominalRollEmprovment.Click
+        frmNominalRollEmprove.Show()
+    End Sub
+
+    Private Sub MistakeCorrectionPanelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MistakeCorrectionPanelToolStripMenuItem.Click
+        ' This helper takes no argument, and neither do the mark-sheet printing, fee distribution
+        ' register and summary fee register helpers. Only the other Show... helpers are passed 1.
+        ShowMistakeCorrectionForm()
+    End Sub
+
+    Private Sub MNViewLayoutSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNViewLayoutSetting.Click
+        frmViewLayoutSetting.Show()
+    End Sub
+
+    Private Sub MNDailyAttendanceEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNDailyAttendanceEntry.Click
+        frmDailyAttendanceSheet.Show()
+    End Sub
+
+    Private Sub MNAttendanceRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAttendanceRegister.Click
+        frmAttendanceRegister.Show()
+    End Sub
+
+    Private Sub MNAdmitCardPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAdmitCardPrinting.Click
+        frmAdmitCardPrinting.Show()
+    End Sub
+
+    Private Sub MNRollNumberFeeding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNRollNumberFeeding.Click
+        frmRollNumberFeeding.Show()
+    End Sub
+
+    Private Sub MNModuleSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNModuleSetting.Click
+        frmModuleSetupDialog.Show()
+    End Sub
+
+    Private Sub MNVerificationSheetPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNVerificationSheetPrinting.Click
+        frmVerificationSheetPrinting.Show()
+    End Sub
+
+    Private Sub MNAttendanceReportMonthly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAttendanceReportMonthly.Click
+        frmAttendanceReportMonthly.Show()
+    End Sub
+
+    Private Sub MNPapersInSubject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNPapersInSubject.Click
+        ShowPapersInSubjectForm(1)
+    End Sub
+
+    Private Sub mnMarksEntryForMarksSheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnMarksEntryForMarksSheet.Click
+        ShowMarksEntryForMarksSheet(1)
+    End Sub
+
+    Private Sub MNMarksSheetPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNMarksSheetPrinting.Click
+        ShowMarksSheetPrinting()
+    End Sub
+
+    Private Sub MNInteranceTestMarksEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNInteranceTestMarksEntry.Click
+        ShowInteranceTestMarksEntry(1)
+    End Sub
+
+    Private Sub MNSheetLimits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSheetLimits.Click
+        ShowSeetLimitsForm(1)
+    End Sub
+
+    Private Sub MNAdmissionMeritList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAdmissionMeritList.Click
+        ShowAdmissionMeritList(1)
+    End Sub
+
+    Private Sub MNLedgerQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNLedgerQuery.Click
+        frmLedgerQuery.Show()
+    End Sub
+
+    Private Sub StudentSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StudentSummaryToolStripMenuItem.Click
+        frmSummary.Show()
+    End Sub
+
+    Private Sub MNFeeDifferenceList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeDifferenceList.Click
+        frmFeeCompWithCat.Show()
+    End Sub
+
+    Private Sub MNFeeDistributionSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeDistributionSetting.Click
+        ShowFeeDistributionSetting(1)
+    End Sub
+
+    Private Sub MNFeeDistributionRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeDistributionRegister.Click
+        ShowFeeDistributionRegister()
+    End Sub
+
+    Private Sub MNSetVoucherForCourse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSetVoucherForCourse.Click
+        ShowCourseVoucherSetting(1)
+    End Sub
+
+    Private Sub MNFeeTally_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeTally.Click
+        frmFeeTally.Show()
+    End Sub
+
+    Private Sub MNSummaryFeeRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSummaryFeeRegister.Click
+        ShowSummaryFeeRegister()
+    End Sub
+
+    Private Sub MnScholarRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnScholarRegister.Click
+        frmScholarRegister.Show()
+    End Sub
+
+    Private Sub ShowChalanDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowChalanDetailsToolStripMenuItem.Click
+        frmShowChalanDetails.Show()
+    End Sub
+
+    Private Sub MNSubjectSelectionSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSubjectSelectionSetting.Click
+        ShowSubjectSelectionSetForm(1)
+    End Sub
+
+    Private Sub MNSubjectsOptedList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSubjectsOptedList.Click
+        frmSubjectOpted.Show()
+    End Sub
+End Class

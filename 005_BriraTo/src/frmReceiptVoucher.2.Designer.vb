@@ -1,0 +1,67 @@
+Partial Class frmReceiptVoucher
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Friend WithEvents Panel3 As System.Windows.Forms.Panel
+	Friend WithEvents grpOparation As System.Windows.Forms.GroupBox
+	Friend WithEvents txtOperation As System.Windows.Forms.Label
+	Friend WithEvents Label1 As System.Windows.Forms.Label
+	Friend WithEvents Panel1 As System.Windows.Forms.Panel
+	Friend WithEvents Label5 As System.Windows.Forms.Label
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents lblSession As System.Windows.Forms.Label
+	Friend WithEvents Label9 As System.Windows.Forms.Label
+	Friend WithEvents txtReceiptNumber As System.Windows.Forms.TextBox
+	Friend WithEvents txtName As System.Windows.Forms.TextBox
+	Friend WithEvents txtFatherName As System.Windows.Forms.TextBox
+	Friend WithEvents dtVoucherDate As System.Windows.Forms.DateTimePicker
+	Friend WithEvents PP As System.Windows.Forms.PrintPreviewDialog
+	Friend WithEvents PD As System.Drawing.Printing.PrintDocument
+	Friend WithEvents txtUser As System.Windows.Forms.Label
+	Friend WithEvents txtInWord As System.Windows.Forms.Label
+	Friend WithEvents Label13 As System.Windows.Forms.Label
+	Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmdPrint As System.Windows.Forms.Button
+	Friend WithEvents txtRegNumber As System.Windows.Forms.TextBox
+	Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Grid As AxMSFlexGridLib.AxMSFlexGrid
+    Friend WithEvents TxtTemp As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GridFind As AxMSFlexGridLib.AxMSFlexGrid
+    Friend WithEvents txtGrandTot As System.Windows.Forms.TextBox
+    Friend WithEvents lblCancelVoucher As System.Windows.Forms.Label
+    Friend WithEvents txtNarration As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtVSrNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtBookNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents grpTransMode As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbBankName As System.Windows.Forms.ComboBox
+    Friend WithEvents dtDated As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtCheqNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblCheqNo As System.Windows.Forms.Label
+    Friend WithEvents lblBank As System.Windows.Forms.Label
+    Friend WithEvents lblDated As System.Windows.Forms.Label
+    Friend WithEvents rdbDD As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbCash As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbCheque As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbFavorof As System.Windows.Forms.ComboBox
+    Friend WithEvents lblInFavor As System.Windows.Forms.Label
+    Friend WithEvents cmbPart As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCourseCode As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtCourseDescription As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtAdditionalInfo As System.Windows.Forms.TextBox
+    Friend WithEvents cmbEnrollmentType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ChkGenChalan As System.Windows.Forms.CheckBox
+    Friend WithEvents txtChallanNo As System.Windows.Forms.TextBox
+    Friend WithEvents cmdPrintChallan As System.Windows.Forms.Button
+    Friend WithEvents rdbOnline As System.Windows.Forms.RadioButton
+#End Region
+End Class

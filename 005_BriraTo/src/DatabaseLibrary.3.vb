@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.Data.OleDb
 
 
-Module DatabaseLibrary
+Partial Module DatabaseLibrary
 
     ''' <summary>
     ''' Every routine here opens its own connection from this string, so it must be set before any

@@ -3,13 +3,12 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports ADODB
 Imports System.Data.OleDb
-Module DatabaseLibrary
+Partial Module DatabaseLibrary
     ''' <summary>
     ''' Must hold an OLE DB connection string before any function here is called. Each call opens
     ''' and closes its own connection with it. A failure to open sits outside the Try blocks, so it
     ''' reaches the caller.
     ''' </summary>
-    Public ConString As String
     ''' <summary>
     ''' Returns DocCodeSeq for the course and document description. No match makes ExecuteScalar
     ''' return Nothing, which becomes 0. Any query or conversion error also returns 0, so the caller

@@ -7,7 +7,6 @@ bash db/setup.sh
 dotnet build tests/BriraTo.Tests/BriraTo.Tests.vbproj -c Release -nologo -v q
 OUT=tests/BriraTo.Tests/bin/Release/net48
 if [ -n "${BRIRATO_OUT:-}" ]; then OUT="$BRIRATO_OUT/bin/BriraTo.Tests/Release/net48"; fi
-RUNNER="$HOME/.nuget/packages/nunit.consoleRunner/3.16.3/tools/nunit3-console.exe"
-[ -f "$RUNNER" ] || RUNNER="$HOME/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
+RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
 cd "$OUT"
 MONO_IOMAP=all xvfb-run -a mono "$RUNNER" BriraTo.Tests.dll --noresult --labels=Before "$@"

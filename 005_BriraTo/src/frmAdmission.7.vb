@@ -19,7 +19,7 @@ Partial Public Class frmAdmission
 
         ' The connection is opened before the Try, so a failure to connect is not caught here and
         ' reaches the caller.
-        cnDSSInsert.ConnectionString = BriraTo.DatabaseLibrary.ConString()
+        cnDSSInsert.ConnectionString = BriraTo.DatabaseLibrary.ConString
         cnDSSInsert.Open()
 
         'Initialise transaction object
@@ -171,7 +171,7 @@ Partial Public Class frmAdmission
         Dim cmdPrint As OleDbCommand
         Dim drnPrint As OleDbDataReader
 
-        cnPrint.ConnectionString = BriraTo.DatabaseLibrary.ConString()
+        cnPrint.ConnectionString = BriraTo.DatabaseLibrary.ConString
         cnPrint.Open()
 
         If byteOperation <> 1 Then

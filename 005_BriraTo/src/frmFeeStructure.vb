@@ -204,8 +204,8 @@ Public Class frmFeeStructure
         Dim Tmp As String, Part, Inst, VType As Byte
         Dim TmpVar3 As Long, S_Session As Byte
         ' Each array has 51 slots; index i is the i-th active category. The mi/fi pair is printed
-        ' as the receipt total, mr/fr as the installment total and m/f as the part's total fee.
-        Dim miTotal(50), fiTotal(50), mrTotal(50), frTotal(50), mTotal(50), fTotal(50) As Double
+        ' as the receipt total, mr/fr as the installment total and m/fp as the part's total fee.
+        Dim miTotal(50), fiTotal(50), mrTotal(50), frTotal(50), mTotal(50), fpTotal(50) As Double
         Dim strCategory(50) As String
         Cn = New OleDbConnection
         Cn.ConnectionString = ConString
@@ -357,7 +357,7 @@ Public Class frmFeeStructure
                     Do While i <= j - 1
                         xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(mTotal(i), 2) : mTotal(i) = 0
                         X = X + 1
-                        xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(fTotal(i), 2) : fTotal(i) = 0
+                        xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(fpTotal(i), 2) : fpTotal(i) = 0
                         X = X + 1 : i = i + 1
                     Loop
                     xlApp.Cells.Range("F" & Trim(TmpVar3) & ":" & Trim(Chr(70 + j * 2)) & Trim(TmpVar3)).Font.Size = 12
@@ -405,7 +405,7 @@ Public Class frmFeeStructure
 
                     FTotal = GetFixedAmountOfCourse(Me.cmbSessionCode.Text, rst1.GetByte(2), rst1.GetString(0), rst1.GetByte(1), rst1.GetByte(3), rst.GetString(1), "Female", strCategory(i), Me.cmbEnrollmentType.Text)
                     xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(FTotal, 2)
-                    fiTotal(i) = fiTotal(i) + FTotal : frTotal(i) = frTotal(i) + FTotal : fTotal(i) = fTotal(i) + FTotal
+                    fiTotal(i) = fiTotal(i) + FTotal : frTotal(i) = frTotal(i) + FTotal : fpTotal(i) = fpTotal(i) + FTotal
                     X = X + 1 : i = i + 1
                 Loop
                 TmpVar3 = TmpVar3 + 1
@@ -454,7 +454,7 @@ Public Class frmFeeStructure
             Do While i <= j - 1
                 xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(mTotal(i), 2) : mTotal(i) = 0
                 X = X + 1
-                xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(fTotal(i), 2) : fTotal(i) = 0
+                xlApp.Cells.Range(Trim(Chr(X)) & Trim(TmpVar3)).value = FormatNum(fpTotal(i), 2) : fpTotal(i) = 0
                 X = X + 1 : i = i + 1
             Loop
             xlApp.Cells.Range("F" & Trim(TmpVar3) & ":" & Trim(Chr(70 + j * 2)) & Trim(TmpVar3)).Font.Size = 12

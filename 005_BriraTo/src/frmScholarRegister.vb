@@ -539,7 +539,7 @@ Public Class frmScholarRegister
 
         ' Day and year go through NumWordInt, and the month stays as its three-letter abbreviation
         ' from "MMM".
-        DtStr = NumWordInt(Day(dtDate))
+        DtStr = NumWordInt(dtDate.Day)
         DtStr = Trim(DtStr) & " " & Trim(Format(dtDate, "MMM"))
         DtStr = Trim(DtStr) & " " & Trim(NumWordInt(Year(dtDate)))
         getStrDate = DtStr

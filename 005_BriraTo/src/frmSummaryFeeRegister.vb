@@ -2,7 +2,6 @@ Option Explicit On
 Imports ADODB
 Imports System.DateTime
 Imports System.Data.OleDb
-Imports System.String
 Imports System.Math
 Imports CommonLibrary
 Imports IntactPrinting

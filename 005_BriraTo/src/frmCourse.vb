@@ -1,4 +1,4 @@
-Imports IntactTools.CommonLibrary
+Imports BriraTo.CommonLibrary
 Imports System.Data.OleDb
 Imports DatabaseLibrary
 Imports ModuleLinkLibrary

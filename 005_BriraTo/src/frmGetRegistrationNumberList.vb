@@ -6,7 +6,7 @@ Public Class frmGetRegistrationNumberList
         Dim objReader As OleDb.OleDbDataReader
         Dim con As New OleDb.OleDbConnection
         With con
-            .ConnectionString = IntactTools.DatabaseLibrary.ConString
+            .ConnectionString = DatabaseLibrary.ConString
             .Open()
         End With
         GridFind.Clear()

@@ -66,8 +66,8 @@ Public Class frmJumpToSession
         ' CByte throws when no code is selected, because the text is then empty.
         G__CUR_SESSIONCODE = CByte(Trim(cmbSessionCode.Text))
         G__CUR_SESSIONDESC = Trim(txtSessionDescription.Text)
-        DatabaseLibrary.SelreTia.AddCoockieEncripted("G__CUR_SESSIONCODE", Trim(cmbSessionCode.Text))
-        DatabaseLibrary.SelreTia.AddCoockieEncripted("G__CUR_SESSIONDESC", Trim(txtSessionDescription.Text))
+        DatabaseLibrary.IntactTool.AddCoockieEncripted("G__CUR_SESSIONCODE", Trim(cmbSessionCode.Text))
+        DatabaseLibrary.IntactTool.AddCoockieEncripted("G__CUR_SESSIONDESC", Trim(txtSessionDescription.Text))
         ' With description Spring and code 3 this reads "Academic Session : Spring (3)".
         My.Forms.frmMenu.lblSession.Text = "Academic Session : " & Trim(G__CUR_SESSIONDESC) & " (" & G__CUR_SESSIONCODE & ")"
 

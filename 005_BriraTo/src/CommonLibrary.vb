@@ -22,6 +22,16 @@ Module CommonLibrary
 
     Public Const ESCAPE As Short = 2
 
+    ' VB6's key codes, which are the same numbers as the Keys values.
+    Public Const vbKeyReturn As Integer = Keys.Return, vbKeyEscape As Integer = Keys.Escape, vbKeyPageUp As Integer = Keys.PageUp, vbKeyPageDown As Integer = Keys.PageDown
+    Public Const vbKeyLeft As Integer = Keys.Left, vbKeyUp As Integer = Keys.Up, vbKeyRight As Integer = Keys.Right, vbKeyDown As Integer = Keys.Down
+    Public Const vbKey1 As Integer = Keys.D1, vbKeyD As Integer = Keys.D, vbKeyF As Integer = Keys.F, vbKeyS As Integer = Keys.S
+
+    ''' <summary>Service numbers (ServiceNo of P_ServiceAuthentication) named in code.</summary>
+    Public Enum CCCID As Short
+        __SETTING = 460
+    End Enum
+
     Public Const NOOFMENUITEM As Short = 15
     Public Const FIXEDACCOUNTGROUP As Short = 31
 
@@ -407,6 +417,11 @@ Module CommonLibrary
             End With
         End If
     End Sub
+
+    ''' <summary>A grid column width in twips for the given number of characters (140 twips each).</summary>
+    Public Function SetColWidth(ByVal Chars As Integer) As Integer
+        Return Chars * 140
+    End Function
 
     Public Function TrimAll(ByRef St As String) As String
         Dim Ind As Short
@@ -1073,6 +1088,8 @@ L0:
     End Sub
 
     Public Class PrintReport
+        ' Alignment codes of PrintField: 1 near, 2 centre, any other far.
+        Public Const LeftAline As Byte = 1, RightAline As Byte = 3
         Private sf As StringFormat = StringFormat.GenericTypographic
         Public CurLine As Single
         Private CurCol, StartCol, ColGap, LineGap, CurLineWidth As Single

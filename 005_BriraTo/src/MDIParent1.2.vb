@@ -124,7 +124,7 @@ Partial Public Class MDIParent1
         frmScholarRegister.Show()
     End Sub
 
-    Private Sub ShowChalanDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowChalanDetailsToolStripMenuItem.Click
+    Private Sub ShowChalanDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowChalanDetailsToolStripMenuItem.Click, MNShowChalanDetails.Click
         frmShowChalanDetails.Show()
     End Sub
 

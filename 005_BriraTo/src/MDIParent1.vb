@@ -8,6 +8,8 @@ Partial Public Class MDIParent1
     Private Sub MDIParent1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' frmMenu is shown as soon as the main window loads, before any other form is opened.
         frmMenu.Show()
+        ' Double-clicking the session that frmMenu shows opens frmJumpToSession, which changes it.
+        AddHandler frmMenu.lblSession.DoubleClick, Sub() frmJumpToSession.ShowDialog()
     End Sub
 
     Private Sub MDIParent1_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate

@@ -16,6 +16,18 @@ Module ModuleLinkLibrary
     Public Const GC__DELETE As Short = 3
     Public Const GC__QUIT As Short = 4
     Public Const GC__DISPLAY As Short = 5
+    ''' <summary>
+    ''' The same codes by name. VB names ignore case, so 001's Add/Modify/Delete are these; its
+    ''' Show and 005's BROWSE are both the display mode.
+    ''' </summary>
+    Public Enum Operation As Byte
+        ADD = GC__ADDNEW
+        MODIFY = GC__MODIFY
+        DELETE = GC__DELETE
+        BROWSE = GC__DISPLAY
+        Show = GC__DISPLAY
+    End Enum
+    Public Const ADDNEW As Byte = GC__ADDNEW, MODIFY As Byte = GC__MODIFY, DELETEREC As Byte = GC__DELETE
     Public G_LASTREGNO As String
     Public G_LINK_FEEVOUCHER As Boolean
 

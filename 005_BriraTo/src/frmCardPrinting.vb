@@ -5,7 +5,7 @@ Imports System.Drawing
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' Lists students by the chosen filters and prints the ticked ones as bus cards (CardType 1) or
+''' Lists students by the chosen filters and prints the ticked ones as bus cards (CardType 1), library cards (2) or
 ''' identity cards (CardType 3). A card's fields are drawn where its ViewLayout entry places them.
 ''' </summary>
 Public Class frmCardPrinting
@@ -222,12 +222,12 @@ Public Class frmCardPrinting
     End Sub
 
     ''' <summary>
-    ''' Card types other than 1 and 3 draw nothing.
+    ''' Library cards (2) are drawn like identity cards (3), from their own layout.
     ''' </summary>
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
         If CardType = 1 Then
             Call PD_PrintBC(sender, e)
-        ElseIf CardType = 3 Then
+        ElseIf CardType = 3 Or CardType = 2 Then
             Call PD_PrintIC(sender, e)
         End If
     End Sub
@@ -364,12 +364,13 @@ Public Class frmCardPrinting
     ''' </summary>
     Private Sub PD_PrintIC(ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
         Dim Cn As Object, Cn_Img As Object
-        Dim vl_Bus As New ViewLayoutSetting.ViewLayout("Identity Card", "Registration No."), vl_SName As New ViewLayoutSetting.ViewLayout("Identity Card", "Student Name")
-        Dim vl_FName As New ViewLayoutSetting.ViewLayout("Identity Card", "Father Name"), vl_CCode As New ViewLayoutSetting.ViewLayout("Identity Card", "Course Code")
-        Dim vl_CName As New ViewLayoutSetting.ViewLayout("Identity Card", "Course Name"), vl_CPart As New ViewLayoutSetting.ViewLayout("Identity Card", "Course Part")
-        Dim vl_ContactNo As New ViewLayoutSetting.ViewLayout("Identity Card", "Contact Numbers"), vl_Address As New ViewLayoutSetting.ViewLayout("Identity Card", "Address")
-        Dim vl_DOB As New ViewLayoutSetting.ViewLayout("Identity Card", "Date of Birth"), vl_Bus_Stop As New ViewLayoutSetting.ViewLayout("Identity Card", "Transport")
-        Dim vl_SPhoto As New ViewLayoutSetting.ViewLayout("Identity Card", "Student Photo"), vl_Session As New ViewLayoutSetting.ViewLayout("Identity Card", "Session")
+        Dim View As String = IIf(CardType = 2, "Library Card", "Identity Card")
+        Dim vl_Bus As New ViewLayoutSetting.ViewLayout(View, "Registration No."), vl_SName As New ViewLayoutSetting.ViewLayout(View, "Student Name")
+        Dim vl_FName As New ViewLayoutSetting.ViewLayout(View, "Father Name"), vl_CCode As New ViewLayoutSetting.ViewLayout(View, "Course Code")
+        Dim vl_CName As New ViewLayoutSetting.ViewLayout(View, "Course Name"), vl_CPart As New ViewLayoutSetting.ViewLayout(View, "Course Part")
+        Dim vl_ContactNo As New ViewLayoutSetting.ViewLayout(View, "Contact Numbers"), vl_Address As New ViewLayoutSetting.ViewLayout(View, "Address")
+        Dim vl_DOB As New ViewLayoutSetting.ViewLayout(View, "Date of Birth"), vl_Bus_Stop As New ViewLayoutSetting.ViewLayout(View, "Transport")
+        Dim vl_SPhoto As New ViewLayoutSetting.ViewLayout(View, "Student Photo"), vl_Session As New ViewLayoutSetting.ViewLayout(View, "Session")
 
         Cn = New OleDb.OleDbConnection : Cn.ConnectionString = ConString : Cn.Open()
         Cn_Img = New OleDb.OleDbConnection : Cn_Img.ConnectionString = OfficeSysImageConString : Cn_Img.Open()
@@ -529,7 +530,7 @@ Public Class frmCardPrinting
             ' set where the next card starts.
             Wdth = 315 : Hight = 190 : Gap = 20
             iRw = 0 : iRow = 1 : iCol = 1 : Page = 1
-        ElseIf CardType = 3 Then
+        ElseIf CardType = 3 Or CardType = 2 Then
             PD.DefaultPageSettings.Margins.Left = 80
             PD.DefaultPageSettings.Margins.Top = 10
             PD.DefaultPageSettings.Margins.Bottom = 10
@@ -559,6 +560,10 @@ Public Class frmCardPrinting
 
     Private Sub cmdIdentityCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIdentityCard.Click
         CardType = 3 : Call PrintReport()
+    End Sub
+
+    Private Sub cmLibraryCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmLibraryCard.Click
+        CardType = 2 : Call PrintReport()
     End Sub
 
 End Class

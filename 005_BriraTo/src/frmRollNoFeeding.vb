@@ -22,6 +22,24 @@ Public Class frmRollNoFeeding
         AddHandler Me.Load, AddressOf frmRollNoFeeding_Load
     End Sub
 
+    Private Sub frmRollNoFeeding_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Cmd As OleDbCommand
+        Dim Dr As OleDbDataReader
+        Dim Cn As New OleDbConnection
+        Cn.ConnectionString = ConString
+        Cn.Open()
+        Me.MdiParent = MDIParent1
+        PartSeqNo = 0
+        Cmd = New OleDbCommand("Select CourseCode From P_Course Where Active='Y'", Cn)
+        Dr = Cmd.ExecuteReader
+        Do While Dr.Read
+            cmbCourseCode.Items.Add(Trim(Dr.GetString(0)))
+        Loop
+        Cmd = Nothing : Dr = Nothing
+        Cn.Close()
+        FillGrid()
+    End Sub
+
     Private Sub frmRollNoFeeding_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
 

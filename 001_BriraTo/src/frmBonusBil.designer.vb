@@ -130,6 +130,13 @@ Partial Class frmBonusBil
         Me.Grid.Location = New System.Drawing.Point(2, 275)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        ' The fixed rows and columns were kept in the lost OcxState.
+        Me.Grid.Rows = 10
+        Me.Grid.Cols = 10
+        Me.Grid.FixedRows = 10
+        Me.Grid.FixedCols = 10
+        Me.Grid.FixedRows = 10
+        Me.Grid.FixedCols = 10
         Me.Grid.Size = New System.Drawing.Size(988, 200)
         Me.Grid.TabIndex = 75
         '

@@ -137,6 +137,13 @@ Partial Class frmDeductionSetting
         Me.Grid.Location = New System.Drawing.Point(12, 222)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        ' The fixed rows and columns were kept in the lost OcxState.
+        Me.Grid.Rows = 16
+        Me.Grid.Cols = 6
+        Me.Grid.FixedRows = 3
+        Me.Grid.FixedCols = 6
+        Me.Grid.FixedRows = 3
+        Me.Grid.FixedCols = 6
         Me.Grid.Size = New System.Drawing.Size(713, 321)
         Me.Grid.TabIndex = 75
         '

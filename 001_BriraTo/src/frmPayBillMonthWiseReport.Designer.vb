@@ -96,6 +96,13 @@ Partial Class frmPayBillMonthWiseReport
         Me.Grid.Location = New System.Drawing.Point(16, 118)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        ' The fixed rows and columns were kept in the lost OcxState.
+        Me.Grid.Rows = 6
+        Me.Grid.Cols = 6
+        Me.Grid.FixedRows = 6
+        Me.Grid.FixedCols = 6
+        Me.Grid.FixedRows = 6
+        Me.Grid.FixedCols = 6
         Me.Grid.Size = New System.Drawing.Size(62, 48)
         Me.Grid.TabIndex = 75
         '

@@ -63,6 +63,8 @@ Partial Class frmAdmissionList
         Me.Grid.Location = New System.Drawing.Point(7, 173)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
+        Me.Grid.FixedCols = 9
         Me.Grid.Size = New System.Drawing.Size(831, 397)
         Me.Grid.TabIndex = 15
         '

@@ -108,6 +108,7 @@ Partial Class frmAttendanceRegister
         Me.Grid.Location = New System.Drawing.Point(18, 175)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 6
         Me.Grid.Size = New System.Drawing.Size(52, 49)
         Me.Grid.TabIndex = 102
         Me.Grid.Visible = False

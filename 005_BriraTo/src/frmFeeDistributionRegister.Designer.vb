@@ -98,6 +98,7 @@ Partial Class frmFeeDistributionRegister
         Me.Grid.Location = New System.Drawing.Point(18, 103)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 8
         Me.Grid.Size = New System.Drawing.Size(68, 33)
         Me.Grid.TabIndex = 102
         Me.Grid.Visible = False

@@ -78,6 +78,8 @@ Partial Class frmMarksOnMarksSheet
         Me.Grid.Location = New System.Drawing.Point(7, 237)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
+        Me.Grid.FixedCols = 9
         Me.Grid.Size = New System.Drawing.Size(886, 304)
         Me.Grid.TabIndex = 15
         '

@@ -855,6 +855,7 @@ Partial Class frmNominalRole
         Me.GridSubject.Location = New System.Drawing.Point(895, 53)
         Me.GridSubject.Name = "GridSubject"
         Me.GridSubject.OcxState = CType(resources.GetObject("GridSubject.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GridSubject.FixedRows = 5
         Me.GridSubject.Size = New System.Drawing.Size(26, 16)
         Me.GridSubject.TabIndex = 189
         Me.GridSubject.Visible = False
@@ -864,6 +865,7 @@ Partial Class frmNominalRole
         Me.GridCat.Location = New System.Drawing.Point(678, 53)
         Me.GridCat.Name = "GridCat"
         Me.GridCat.OcxState = CType(resources.GetObject("GridCat.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GridCat.FixedRows = 5
         Me.GridCat.Size = New System.Drawing.Size(26, 16)
         Me.GridCat.TabIndex = 188
         Me.GridCat.Visible = False
@@ -873,6 +875,7 @@ Partial Class frmNominalRole
         Me.Grid.Location = New System.Drawing.Point(892, 75)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
         Me.Grid.Size = New System.Drawing.Size(29, 19)
         Me.Grid.TabIndex = 15
         Me.Grid.Visible = False

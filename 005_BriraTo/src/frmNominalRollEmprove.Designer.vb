@@ -90,6 +90,7 @@ Partial Class frmNominalRollEmprove
         Me.Grid.Location = New System.Drawing.Point(647, 116)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
         Me.Grid.Size = New System.Drawing.Size(30, 24)
         Me.Grid.TabIndex = 15
         Me.Grid.Visible = False
@@ -308,6 +309,7 @@ Partial Class frmNominalRollEmprove
         Me.GridCat.Location = New System.Drawing.Point(535, 111)
         Me.GridCat.Name = "GridCat"
         Me.GridCat.OcxState = CType(resources.GetObject("GridCat.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GridCat.FixedRows = 5
         Me.GridCat.Size = New System.Drawing.Size(32, 24)
         Me.GridCat.TabIndex = 188
         Me.GridCat.Visible = False
@@ -317,6 +319,7 @@ Partial Class frmNominalRollEmprove
         Me.GridSubject.Location = New System.Drawing.Point(598, 112)
         Me.GridSubject.Name = "GridSubject"
         Me.GridSubject.OcxState = CType(resources.GetObject("GridSubject.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GridSubject.FixedRows = 5
         Me.GridSubject.Size = New System.Drawing.Size(32, 24)
         Me.GridSubject.TabIndex = 189
         Me.GridSubject.Visible = False

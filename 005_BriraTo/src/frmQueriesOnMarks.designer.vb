@@ -277,6 +277,8 @@ Partial Class frmQueriesOnMarks
         Me.Grid.Location = New System.Drawing.Point(209, 42)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
+        Me.Grid.FixedCols = 5
         Me.Grid.Size = New System.Drawing.Size(85, 41)
         Me.Grid.TabIndex = 30
         Me.Grid.Visible = False

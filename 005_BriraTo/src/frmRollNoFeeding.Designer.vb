@@ -59,6 +59,8 @@ Partial Class frmRollNoFeeding
         Me.Grid.Location = New System.Drawing.Point(7, 150)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
+        Me.Grid.FixedCols = 5
         Me.Grid.Size = New System.Drawing.Size(902, 391)
         Me.Grid.TabIndex = 15
         '

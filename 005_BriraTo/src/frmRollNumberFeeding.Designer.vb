@@ -301,6 +301,8 @@ Partial Class frmRollNumberFeeding
         Me.Grid.Location = New System.Drawing.Point(5, 197)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
+        Me.Grid.FixedCols = 5
         Me.Grid.Size = New System.Drawing.Size(727, 362)
         Me.Grid.TabIndex = 57
         '

@@ -172,6 +172,8 @@ Partial Class frmRollNumberFeedingOnNominalRoll
         Me.Grid.Location = New System.Drawing.Point(5, 164)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 5
+        Me.Grid.FixedCols = 5
         Me.Grid.Size = New System.Drawing.Size(727, 407)
         Me.Grid.TabIndex = 57
         '

@@ -111,6 +111,7 @@ Partial Class frmShowLedgers
         Me.Grid.Location = New System.Drawing.Point(19, 146)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 6
         Me.Grid.Size = New System.Drawing.Size(64, 61)
         Me.Grid.TabIndex = 102
         Me.Grid.Visible = False
@@ -208,6 +209,7 @@ Partial Class frmShowLedgers
         Me.Grid2.Location = New System.Drawing.Point(19, 226)
         Me.Grid2.Name = "Grid2"
         Me.Grid2.OcxState = CType(resources.GetObject("Grid2.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid2.FixedRows = 6
         Me.Grid2.Size = New System.Drawing.Size(64, 37)
         Me.Grid2.TabIndex = 174
         Me.Grid2.Visible = False

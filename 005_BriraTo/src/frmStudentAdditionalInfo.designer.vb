@@ -766,6 +766,7 @@ Partial Class frmStudentAdditionalInfo
         Me.Grid.Location = New System.Drawing.Point(1, 72)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 0
         Me.Grid.Size = New System.Drawing.Size(909, 108)
         Me.Grid.TabIndex = 64
         '

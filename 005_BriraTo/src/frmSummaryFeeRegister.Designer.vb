@@ -103,6 +103,7 @@ Partial Class frmSummaryFeeRegister
         Me.Grid.Location = New System.Drawing.Point(19, 223)
         Me.Grid.Name = "Grid"
         Me.Grid.OcxState = CType(resources.GetObject("Grid.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Grid.FixedRows = 6
         Me.Grid.Size = New System.Drawing.Size(109, 39)
         Me.Grid.TabIndex = 102
         Me.Grid.Visible = False

@@ -4,7 +4,8 @@
 ' current cell, moves it with the arrow keys and the mouse, scrolls, and raises KeyPressEvent,
 ' EnterCell, LeaveCell, DblClick and Scroll. Sizes are in twips (15 to a pixel). OcxState is accepted
 ' and ignored; as the designers' saved state is lost with it, writing to a column past Cols adds the
-' column instead of failing.
+' column instead of failing, and FixedRows/FixedCols past Rows/Cols add rows/columns (the designers
+' set the fixed counts that their forms rely on).
 
 Namespace Global.MSFlexGridLib
     Public Enum AlignmentSettings
@@ -173,7 +174,8 @@ Namespace Global.AxMSFlexGridLib
                 Return mFixedRows
             End Get
             Set(ByVal value As Integer)
-                If value < 0 OrElse value > Rows Then Throw New ArgumentException("Invalid FixedRows value")
+                If value < 0 Then Throw New ArgumentException("Invalid FixedRows value")
+                If value > Rows Then Rows = value
                 mFixedRows = value
                 Reclamp()
             End Set
@@ -184,7 +186,8 @@ Namespace Global.AxMSFlexGridLib
                 Return mFixedCols
             End Get
             Set(ByVal value As Integer)
-                If value < 0 OrElse value > Cols Then Throw New ArgumentException("Invalid FixedCols value")
+                If value < 0 Then Throw New ArgumentException("Invalid FixedCols value")
+                If value > Cols Then Cols = value
                 mFixedCols = value
                 Reclamp()
             End Set

@@ -49,9 +49,9 @@ namespace Microsoft.Office.Interop.Excel
             {
                 w.WriteStartDocument();
                 w.WriteProcessingInstruction("mso-application", "progid=\"Excel.Sheet\"");
-                w.WriteStartElement("Workbook", Ns);
+                w.WriteStartElement("", "Workbook", Ns);
                 w.WriteAttributeString("xmlns", "ss", null, Ns);
-                w.WriteStartElement("Styles", Ns);
+                w.WriteStartElement("", "Styles", Ns);
                 foreach (KeyValuePair<string, string> style in styles)
                     WriteStyle(w, style.Key, style.Value);
                 w.WriteEndElement();
@@ -64,14 +64,14 @@ namespace Microsoft.Office.Interop.Excel
 
         private static void WriteSheet(XmlWriter w, Worksheet sheet, Dictionary<string, string> styles)
         {
-            w.WriteStartElement("Worksheet", Ns);
-            w.WriteAttributeString("Name", Ns, sheet.Name);
-            w.WriteStartElement("Table", Ns);
+            w.WriteStartElement("", "Worksheet", Ns);
+            w.WriteAttributeString("ss", "Name", Ns, sheet.Name);
+            w.WriteStartElement("", "Table", Ns);
             foreach (KeyValuePair<int, double> width in sheet.ColumnWidths)
             {
-                w.WriteStartElement("Column", Ns);
-                w.WriteAttributeString("Index", Ns, Num(width.Key));
-                w.WriteAttributeString("Width", Ns, Num(Math.Round((width.Value * 7 + 5) * 0.75, 2)));
+                w.WriteStartElement("", "Column", Ns);
+                w.WriteAttributeString("ss", "Index", Ns, Num(width.Key));
+                w.WriteAttributeString("ss", "Width", Ns, Num(Math.Round((width.Value * 7 + 5) * 0.75, 2)));
                 w.WriteEndElement();
             }
 
@@ -96,22 +96,22 @@ namespace Microsoft.Office.Interop.Excel
                 {
                     if (openRow != 0)
                         w.WriteEndElement();
-                    w.WriteStartElement("Row", Ns);
-                    w.WriteAttributeString("Index", Ns, Num(r));
+                    w.WriteStartElement("", "Row", Ns);
+                    w.WriteAttributeString("ss", "Index", Ns, Num(r));
                     openRow = r;
                 }
                 Cell cell = pair.Value;
-                w.WriteStartElement("Cell", Ns);
-                w.WriteAttributeString("Index", Ns, Num(c));
+                w.WriteStartElement("", "Cell", Ns);
+                w.WriteAttributeString("ss", "Index", Ns, Num(c));
                 string key = StyleKey(cell);
                 if (key != "")
-                    w.WriteAttributeString("StyleID", Ns, styles[key]);
+                    w.WriteAttributeString("ss", "StyleID", Ns, styles[key]);
                 if (merge != null)
                 {
                     if (merge[3] > merge[1])
-                        w.WriteAttributeString("MergeAcross", Ns, Num(merge[3] - merge[1]));
+                        w.WriteAttributeString("ss", "MergeAcross", Ns, Num(merge[3] - merge[1]));
                     if (merge[2] > merge[0])
-                        w.WriteAttributeString("MergeDown", Ns, Num(merge[2] - merge[0]));
+                        w.WriteAttributeString("ss", "MergeDown", Ns, Num(merge[2] - merge[0]));
                 }
                 if (cell.Value != null)
                     WriteData(w, cell.Value);
@@ -146,8 +146,8 @@ namespace Microsoft.Office.Interop.Excel
                 type = "String";
                 text = new string(CellRange.Text(value).Where(ch => ch >= ' ' || ch == '\t' || ch == '\n' || ch == '\r').ToArray());
             }
-            w.WriteStartElement("Data", Ns);
-            w.WriteAttributeString("Type", Ns, type);
+            w.WriteStartElement("", "Data", Ns);
+            w.WriteAttributeString("ss", "Type", Ns, type);
             w.WriteString(text);
             w.WriteEndElement();
         }
@@ -182,41 +182,41 @@ namespace Microsoft.Office.Interop.Excel
         {
             Dictionary<string, string> p = key.Split(new[] { '\n' }, StringSplitOptions.RemoveEmptyEntries)
                 .ToDictionary(s => s.Split('=')[0], s => s.Contains("=") ? s.Substring(s.IndexOf('=') + 1) : "1");
-            w.WriteStartElement("Style", Ns);
-            w.WriteAttributeString("ID", Ns, id);
+            w.WriteStartElement("", "Style", Ns);
+            w.WriteAttributeString("ss", "ID", Ns, id);
             if (p.ContainsKey("Horizontal") || p.ContainsKey("Rotate"))
             {
-                w.WriteStartElement("Alignment", Ns);
-                if (p.ContainsKey("Horizontal")) w.WriteAttributeString("Horizontal", Ns, p["Horizontal"]);
-                if (p.ContainsKey("Rotate")) w.WriteAttributeString("Rotate", Ns, p["Rotate"]);
+                w.WriteStartElement("", "Alignment", Ns);
+                if (p.ContainsKey("Horizontal")) w.WriteAttributeString("ss", "Horizontal", Ns, p["Horizontal"]);
+                if (p.ContainsKey("Rotate")) w.WriteAttributeString("ss", "Rotate", Ns, p["Rotate"]);
                 w.WriteEndElement();
             }
             if (p.ContainsKey("Borders"))
             {
-                w.WriteStartElement("Borders", Ns);
+                w.WriteStartElement("", "Borders", Ns);
                 foreach (string position in new[] { "Left", "Top", "Right", "Bottom" })
                 {
-                    w.WriteStartElement("Border", Ns);
-                    w.WriteAttributeString("Position", Ns, position);
-                    w.WriteAttributeString("LineStyle", Ns, "Continuous");
-                    w.WriteAttributeString("Weight", Ns, "1");
+                    w.WriteStartElement("", "Border", Ns);
+                    w.WriteAttributeString("ss", "Position", Ns, position);
+                    w.WriteAttributeString("ss", "LineStyle", Ns, "Continuous");
+                    w.WriteAttributeString("ss", "Weight", Ns, "1");
                     w.WriteEndElement();
                 }
                 w.WriteEndElement();
             }
             if (p.ContainsKey("Bold") || p.ContainsKey("StrikeThrough") || p.ContainsKey("Size") || p.ContainsKey("Color"))
             {
-                w.WriteStartElement("Font", Ns);
-                if (p.ContainsKey("Bold")) w.WriteAttributeString("Bold", Ns, "1");
-                if (p.ContainsKey("StrikeThrough")) w.WriteAttributeString("StrikeThrough", Ns, "1");
-                if (p.ContainsKey("Size")) w.WriteAttributeString("Size", Ns, p["Size"]);
-                if (p.ContainsKey("Color")) w.WriteAttributeString("Color", Ns, p["Color"]);
+                w.WriteStartElement("", "Font", Ns);
+                if (p.ContainsKey("Bold")) w.WriteAttributeString("ss", "Bold", Ns, "1");
+                if (p.ContainsKey("StrikeThrough")) w.WriteAttributeString("ss", "StrikeThrough", Ns, "1");
+                if (p.ContainsKey("Size")) w.WriteAttributeString("ss", "Size", Ns, p["Size"]);
+                if (p.ContainsKey("Color")) w.WriteAttributeString("ss", "Color", Ns, p["Color"]);
                 w.WriteEndElement();
             }
             if (p.ContainsKey("Format"))
             {
-                w.WriteStartElement("NumberFormat", Ns);
-                w.WriteAttributeString("Format", Ns, p["Format"]);
+                w.WriteStartElement("", "NumberFormat", Ns);
+                w.WriteAttributeString("ss", "Format", Ns, p["Format"]);
                 w.WriteEndElement();
             }
             w.WriteEndElement();

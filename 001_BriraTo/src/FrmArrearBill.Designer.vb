@@ -145,8 +145,6 @@ Partial Class frmArrearBill
         Me.Grid.Cols = 10
         Me.Grid.FixedRows = 10
         Me.Grid.FixedCols = 10
-        Me.Grid.FixedRows = 10
-        Me.Grid.FixedCols = 10
         Me.Grid.Size = New System.Drawing.Size(988, 178)
         Me.Grid.TabIndex = 75
         '

@@ -137,7 +137,7 @@ Partial Public Class frmArrearBill
             Grid.set_TextMatrix(iRw, iColCash, FormatNum(chkTotAmtFrSpHead, 2))
         Else
             ' For any other head, this steps back to the first column of the run sharing this head
-            ' ID, then sums rightward.
+            ' ID, then sums its month columns rightward into the head's total column.
             iLCol = iCol
             chkValue = Grid.get_TextMatrix(0, iCol)
             While Trim(Grid.get_TextMatrix(0, iLCol)) = Trim(chkValue)
@@ -145,7 +145,7 @@ Partial Public Class frmArrearBill
             End While
             iLCol += 1
             chkTotAmtFrSpHead = 0
-            While Trim(Grid.get_TextMatrix(0, iLCol)) = Trim(chkValue)
+            While Trim(Grid.get_TextMatrix(0, iLCol)) = Trim(chkValue) And Trim(Grid.get_TextMatrix(6, iLCol)) = "M"
                 chkTotAmtFrSpHead = chkTotAmtFrSpHead + DeformatNum(Grid.get_TextMatrix(iRw, iLCol))
                 iLCol += 1
                 If iLCol = Grid.Cols - 1 Then Exit While

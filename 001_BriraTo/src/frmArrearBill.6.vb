@@ -214,8 +214,8 @@ Partial Public Class frmArrearBill
                     ' Each grid row from FixedRows on is one employee. Column 4 holds the employee
                     ' ID and column 9 the sequence number. Rows 0 and 5 to 9 carry column data
                     ' (distribution head, due/drawn, total mark, month, year, head description).
-                    ' The loop assumes FixedRows is past them.
-                    For r = Grid.FixedRows To (Grid.Rows - 1)
+                    ' The loop assumes FixedRows is past them. The last row, the totals, is not saved.
+                    For r = Grid.FixedRows To (Grid.Rows - 2)
                         For i = Grid.FixedCols To Grid.Cols - 1
                             ' Columns headed "S__" or "SB_" and columns marked "T" in row 6 are
                             ' not stored as details. Every other column gives one detail row per
@@ -230,7 +230,7 @@ Partial Public Class frmArrearBill
                                         dbcmd.Parameters.Add(New OleDbParameter("@SeqNo", Trim(Grid.TextMatrix(r, 9))))
                                         dbcmd.Parameters.Add(New OleDbParameter("@P_Year", Trim(Grid.TextMatrix(8, i))))
                                         dbcmd.Parameters.Add(New OleDbParameter("@P_Mon", Trim(Grid.TextMatrix(7, i))))
-                                        dbcmd.Parameters.Add(New OleDbParameter("@PayHead", Trim(Grid.TextMatrix(HDRROW, i))))
+                                        dbcmd.Parameters.Add(New OleDbParameter("@PayHead", Trim(Grid.TextMatrix(0, i))))
                                         dbcmd.Parameters.Add(New OleDbParameter("@PayAmt", MSNum(Grid.TextMatrix(r, i))))
                                         dbcmd.Parameters.Add(New OleDbParameter("@Due_Drawn", Trim(Grid.TextMatrix(5, i))))
                                         dbcmd.Transaction = trans

@@ -135,8 +135,6 @@ Partial Class frmBonusBil
         Me.Grid.Cols = 10
         Me.Grid.FixedRows = 10
         Me.Grid.FixedCols = 10
-        Me.Grid.FixedRows = 10
-        Me.Grid.FixedCols = 10
         Me.Grid.Size = New System.Drawing.Size(988, 200)
         Me.Grid.TabIndex = 75
         '

@@ -142,8 +142,6 @@ Partial Class frmDeductionSetting
         Me.Grid.Cols = 6
         Me.Grid.FixedRows = 3
         Me.Grid.FixedCols = 6
-        Me.Grid.FixedRows = 3
-        Me.Grid.FixedCols = 6
         Me.Grid.Size = New System.Drawing.Size(713, 321)
         Me.Grid.TabIndex = 75
         '

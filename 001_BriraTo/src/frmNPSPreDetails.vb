@@ -124,7 +124,7 @@ Public Class frmNPSPreDetails
             ' The reader getters must match the column types: EmpId as Int64, pay and DA as
             ' Double, month and year as Int16, bill id as String; any other stored type throws
             ' here.
-            Grid.Col = 6 : Grid.Row = I : Grid.Text = Trim(GetEmployeeNameToID(G__REPORTER.GetInt64(0))) & "(" & G__REPORTER.GetInt64(0) & ")"
+            Grid.Col = 6 : Grid.Row = I : Grid.Text = Trim(GetEmpNameToEmpID(G__REPORTER.GetInt64(0))) & "(" & G__REPORTER.GetInt64(0) & ")"
             Grid.Col = 7 : Grid.Row = I : Grid.Text = G__REPORTER.GetDouble(1)
             Grid.Col = 8 : Grid.Row = I : Grid.Text = G__REPORTER.GetDouble(2)
             Grid.Col = 9 : Grid.Row = I : Grid.Text = GetMonthName(G__REPORTER.GetInt16(3)) & "-" & G__REPORTER.GetInt16(4)

@@ -101,8 +101,6 @@ Partial Class frmPayBillMonthWiseDetailReport
         Me.Grid.Cols = 6
         Me.Grid.FixedRows = 6
         Me.Grid.FixedCols = 6
-        Me.Grid.FixedRows = 6
-        Me.Grid.FixedCols = 6
         Me.Grid.Size = New System.Drawing.Size(93, 45)
         Me.Grid.TabIndex = 75
         '

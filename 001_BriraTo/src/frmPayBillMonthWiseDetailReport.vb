@@ -478,7 +478,7 @@ Public Class frmPayBillMonthWiseDetailReport
                 Loop
                 prnObj.NewLine(5)
 
-                YCo_ordinate = prnObj.CurLine()
+                YCo_ordinate = prnObj.CurLine
                 e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
@@ -499,7 +499,7 @@ Public Class frmPayBillMonthWiseDetailReport
                 e.Graphics.DrawLine(Pens.Black, VLine_XL, VLine_Y1, VLine_XL, VLine_Y2)
                 VLine_Y1 = VLine_Y2
 
-                YCo_ordinate = prnObj.CurLine()
+                YCo_ordinate = prnObj.CurLine
 
                 '*** Check if the next line can be accorodated in the current page
                 If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom Then
@@ -601,7 +601,7 @@ Public Class frmPayBillMonthWiseDetailReport
                     e.Graphics.DrawLine(Pens.Black, VLine_XL, VLine_Y1, VLine_XL, VLine_Y2)
                     VLine_Y1 = VLine_Y2
 
-                    YCo_ordinate = prnObj.CurLine()
+                    YCo_ordinate = prnObj.CurLine
                     '   *** Check if the next line can be accorodated in the current page
                     If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom Then
                         IsPageHeader = True
@@ -628,7 +628,7 @@ Public Class frmPayBillMonthWiseDetailReport
             prnObj.NewLine(5)
             MyTempFont = Nothing
 
-            YCo_ordinate = prnObj.CurLine()
+            YCo_ordinate = prnObj.CurLine
 
             IsReportHeader = True
             IsPageHeader = True

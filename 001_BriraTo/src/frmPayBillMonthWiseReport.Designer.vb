@@ -101,8 +101,6 @@ Partial Class frmPayBillMonthWiseReport
         Me.Grid.Cols = 6
         Me.Grid.FixedRows = 6
         Me.Grid.FixedCols = 6
-        Me.Grid.FixedRows = 6
-        Me.Grid.FixedCols = 6
         Me.Grid.Size = New System.Drawing.Size(62, 48)
         Me.Grid.TabIndex = 75
         '

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports PayRollHeadsLib
 Imports DatabaseLibrary
 Imports CommonLibrary
-Imports MidetecPrinting
+Imports IntactPrinting
 Imports Excel
 
 Public Class frmPayBillMonthWiseReport
@@ -590,7 +590,7 @@ Public Class frmPayBillMonthWiseReport
     End Sub
 
     Private Sub cmdPageSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPageSetting.Click
-        Dim ptPrintSetup As MidetecPrinterSetup = New MidetecPrinterSetup("Pay Bill Month Wise Report", PD)
+        Dim ptPrintSetup As IntactPrinterSetup = New IntactPrinterSetup("Pay Bill Month Wise Report", PD)
         ptPrintSetup.ShowPageSetupDialog()
     End Sub
 
@@ -606,7 +606,7 @@ Public Class frmPayBillMonthWiseReport
 
         PrintReport()
 
-        Dim ptPrintSetup As MidetecPrinterSetup = New MidetecPrinterSetup("Pay Bill Month Wise Report", PD)
+        Dim ptPrintSetup As IntactPrinterSetup = New IntactPrinterSetup("Pay Bill Month Wise Report", PD)
         ptPrintSetup.ShowPrintDialog()
     End Sub
 
@@ -621,7 +621,7 @@ Public Class frmPayBillMonthWiseReport
         CalculateColumnTotal()
         PrintReport()
 
-        Dim ptPrintSetup As MidetecPrinterSetup = New MidetecPrinterSetup("Pay Bill Month Wise Report", PD)
+        Dim ptPrintSetup As IntactPrinterSetup = New IntactPrinterSetup("Pay Bill Month Wise Report", PD)
         ptPrintSetup.ShowPrintPreviewDialog()
     End Sub
 

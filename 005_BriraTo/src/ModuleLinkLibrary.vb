@@ -725,4 +725,72 @@ Module ModuleLinkLibrary
         End With
     End Sub
 
+#Region "Payroll"
+    Public Sub ShowArrearPayBillForm()
+        With New frmArrearBill
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowBonusPayBillForm()
+        With New frmBonusBil
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowDeductionSettingForm(ByVal Operation As Byte)
+        With New frmDeductionSetting
+            .byteOperation = Operation
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowDepartmentForm(ByVal Operation As Byte)
+        With New frmDepartment
+            .ByteOperation = Operation
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowPayBandSettingForm()
+        With New frmPayBandSetting
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowIncrementInBasicPayForm()
+        With New frmIncrementInBasicPay
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowNPSPreDetails()
+        With New frmNPSPreDetails
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowNPSBallanceReport()
+        With New frmNPSBallenceReport
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowPayBillMonthWiseReport()
+        With New frmPayBillMonthWiseReport
+            .Show()
+        End With
+    End Sub
+    Public Sub ShowPayBillMonthWiseDetailReport()
+        With New frmPayBillMonthWiseDetailReport
+            .Show()
+        End With
+    End Sub
+    ''' <summary>
+    ''' Like ShowFindAndSetRegistrationNo: the employee on the current row when the list is closed
+    ''' with OK goes into a blank box.
+    ''' </summary>
+    Public Sub ShowFindAndSetEmpID(ByRef EmpIDTextBox As TextBox)
+        With New frmEmployeeList
+            .SqlStatement = "Select Emp_ID From PS_Employee Order By Emp_Name"
+            .RefreshData()
+            If .ShowDialog() = DialogResult.OK And Trim(EmpIDTextBox.Text) = "" And .Grid.CurrentRow IsNot Nothing Then
+                EmpIDTextBox.Text = .Grid.CurrentRow.Cells(1).Value
+            End If
+        End With
+    End Sub
+#End Region
+
 End Module

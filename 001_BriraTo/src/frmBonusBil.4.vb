@@ -1,0 +1,213 @@
+Partial Public Class frmBonusBil
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>An old bill lists the employees it was made for; a new one those of the category.</summary>
+    Private Sub RefreshEmpList()
+        If rbOldBill.Checked Then
+            frmObjEmpList.SqlStatement = "Select Distinct Emp_ID From PS_BonusBillDetails Where BonusBillID=?"
+            frmObjEmpList.RefreshData(Trim(cmbReferenceID.Text))
+        ElseIf Trim(cmbCategory.Text) = "All" Then
+            frmObjEmpList.SqlStatement = "Select Emp_ID From PS_Employee Order By Emp_ID"
+            frmObjEmpList.RefreshData()
+        Else
+            frmObjEmpList.SqlStatement = "Select Emp_ID From PS_Employee Where Category=? Order By Emp_ID"
+            frmObjEmpList.RefreshData(Trim(cmbCategory.Text))
+        End If
+    End Sub
+
+    Private Sub cmdShowBill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowBill.Click
+        SetGrid()
+        FillGridByData()
+    End Sub
+
+    Private Sub cmdSelectEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectEmp.Click
+        frmObjEmpList.ShowDialog()
+    End Sub
+
+    Private Sub cmbCategory_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCategory.SelectedValueChanged
+        If WantChange And IsFormLoded Then RefreshEmpList()
+    End Sub
+
+    ''' <summary>Choosing a saved bill opens it for change; its employees come from the bill.</summary>
+    Private Sub cmbReferenceID_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbReferenceID.SelectedValueChanged
+        If WantChange And IsFormLoded Then
+            rbOldBill.Checked = True
+            byteOperation = 2
+            txtOperation.Text = "MODIFY"
+            RefreshEmpList()
+        End If
+    End Sub
+
+    Private Sub cmbBonusFormatID_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBonusFormatID.SelectedValueChanged
+        If WantChange And IsFormLoded Then
+            txtBillTitle.Text = Trim(GetSetupValue("Select BonusBillTitle From PS_BonusSettingHead Where BonusFormatID=?", Trim(cmbBonusFormatID.Text)))
+        End If
+    End Sub
+
+    Private Function GetSetupValue(ByVal Sql As String, ByVal Key As String) As Object
+        Dim Con As New OleDb.OleDbConnection(ConString)
+        Con.Open()
+        Dim Cmd As New OleDb.OleDbCommand(Sql, Con)
+        Cmd.Parameters.Add(New OleDb.OleDbParameter("?", Key))
+        GetSetupValue = Cmd.ExecuteScalar
+        Con.Close()
+    End Function
+
+    ''' <summary>Education cess goes with income tax, the rest-to-GPF choice with GPF/EPF.</summary>
+    Private Sub cmbDistField_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDistField.SelectedValueChanged
+        eduCessPan.Visible = Trim(cmbDistField.Text) = "Income Tax"
+        chkRestAmtToGPF.Visible = Trim(cmbDistField.Text) = "GPF/EPF"
+    End Sub
+
+#Region "Cell editor"
+    Private Function IsEditCell() As Boolean
+        Return Grid.Row >= Grid.FixedRows And Grid.Row < Grid.Rows - 1 And Grid.Col >= Grid.FixedCols And Trim(Grid.get_TextMatrix(4, Grid.Col)) <> "S__"
+    End Function
+
+    Private Sub Grid_EnterCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.EnterCell
+        TxtTemp.Visible = IsEditCell()
+        If TxtTemp.Visible Then
+            ' Twips to pixels, as in the deduction setting.
+            TxtTemp.Top = Grid.Top + Grid.CellTop / 15
+            TxtTemp.Left = Grid.Left + Grid.CellLeft / 15
+            TxtTemp.Width = Grid.CellWidth / 15
+            TxtTemp.BringToFront()
+            WantChange = False
+            TxtTemp.Text = Grid.get_TextMatrix(Grid.Row, Grid.Col)
+            WantChange = True
+            TxtTemp.Focus()
+        End If
+    End Sub
+
+    Private Sub Grid_LeaveCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.LeaveCell
+        If IsEditCell() And Trim(Grid.get_TextMatrix(4, Grid.Col)) <> "SB_" Then
+            Grid.set_TextMatrix(Grid.Row, Grid.Col, FormatNum(DeformatNum(Trim(Grid.get_TextMatrix(Grid.Row, Grid.Col))), 2))
+        End If
+    End Sub
+
+    Private Sub Grid_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.Scroll
+        TxtTemp.Visible = False
+    End Sub
+
+    Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
+        Dim KeyAscii As Short = Asc(e.KeyChar)
+        If KeyAscii = 13 Then
+            If Grid.Col < Grid.Cols - 1 Then Grid.Col = Grid.Col + 1
+            KeyAscii = 0
+        ElseIf KeyAscii <> 27 And Trim(Grid.get_TextMatrix(4, Grid.Col)) <> "SB_" And byteOperation <> 5 Then
+            Call GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
+        End If
+        e.KeyChar = Chr(KeyAscii)
+        If KeyAscii = 0 Then e.Handled = True
+    End Sub
+
+    ''' <summary>A GPF, EPF or tax cell moves the cash.</summary>
+    Private Sub TxtTemp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemp.TextChanged
+        If WantChange And TxtTemp.Visible Then
+            Grid.set_TextMatrix(Grid.Row, Grid.Col, TxtTemp.Text)
+            If Grid.Col = iColGPF Or Grid.Col = iColEPF Or Grid.Col = iColTotTax Then CalcCashAmt(Grid.Row)
+            CalculateColumnTotal()
+        End If
+    End Sub
+#End Region
+
+#Region "Printing"
+    Private Function PrintSource() As String
+        If rbOldBill.Checked Then Return Trim(cmbReferenceID.Text)
+        Return "Bonus Bill"
+    End Function
+
+    Private Function IsPrintCol(ByVal iCol As Integer) As Boolean
+        Return Val(Grid.get_TextMatrix(2, iCol)) > 0
+    End Function
+
+    Private Sub StartPrint()
+        strPrintSetupSource = PrintSource()
+        PrnPixelRatioX = Val(GetPrintSetupEnvironment("Width_Ratio_Col", strPrintSetupSource))
+        If PrnPixelRatioX = 0 Then PrnPixelRatioX = 15
+        NormalFontSize = Val(GetPrintSetupEnvironment("Normal_Font_Size", strPrintSetupSource))
+        If NormalFontSize = 0 Then NormalFontSize = 11
+        NormalFontFace = Trim(GetPrintSetupEnvironment("Normal_Font_Face", strPrintSetupSource))
+        If NormalFontFace = "" Then NormalFontFace = "Verdana"
+        CenterAline.Alignment = StringAlignment.Center
+        IsReportHeader = True
+        Page = 1
+        iRR = Grid.FixedRows
+    End Sub
+
+    Private Sub PrintRow(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal iRow As Integer, ByVal fnt As Font)
+        For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
+            If IsPrintCol(iCC) Then
+                strTemp = Grid.get_TextMatrix(iRow, iCC)
+                AligmentPara = IIf(Mid(Grid.get_TextMatrix(4, iCC), 1, 1) = "S", 1, 3)
+                prnObj.PrintField(e, Trim(strTemp), Val(Grid.get_TextMatrix(2, iCC)) / PrnPixelRatioX, 5, AligmentPara, fnt, Brushes.Black)
+            End If
+        Next
+        prnObj.NewLine(5)
+        e.Graphics.DrawLine(Pens.Black, LeftMarg, prnObj.CurLine, e.MarginBounds.Right, prnObj.CurLine)
+    End Sub
+
+    ''' <summary>Firm and bill title once, then on every page its number, the column titles and
+    ''' as many employee rows as fit; the foot note after the total row.</summary>
+    Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
+        MyFont = New Font(NormalFontFace, NormalFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
+        MyTempFont = New Font(NormalFontFace, NormalFontSize, FontStyle.Bold, GraphicsUnit.Pixel)
+        HeightOfNextLine = MyFont.GetHeight(e.Graphics)
+        LeftMarg = e.MarginBounds.Left
+        YCo_ordinate = e.MarginBounds.Top
+        If IsReportHeader Then
+            e.Graphics.DrawString(Trim(G__COMPANYNAME), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, HeightOfNextLine), CenterAline)
+            YCo_ordinate += HeightOfNextLine
+            e.Graphics.DrawString(Trim(txtBillTitle.Text), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, HeightOfNextLine), CenterAline)
+            YCo_ordinate += HeightOfNextLine * 2
+            IsReportHeader = False
+        End If
+        e.Graphics.DrawString("Page : " & Page, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
+        YCo_ordinate += HeightOfNextLine
+        prnObj.StartPrintFrom(LeftMarg, YCo_ordinate)
+        PrintRow(e, Grid.FixedRows - 1, MyTempFont)
+        Do While iRR < Grid.Rows
+            PrintRow(e, iRR, IIf(iRR = Grid.Rows - 1, MyTempFont, MyFont))
+            iRR += 1
+            If iRR < Grid.Rows And prnObj.CurLine + HeightOfNextLine > e.MarginBounds.Bottom Then
+                Page += 1
+                e.HasMorePages = True
+                Exit Sub
+            End If
+        Loop
+        e.Graphics.DrawString(Trim(txtFootNote.Text), MyFont, Brushes.Black, LeftMarg, prnObj.CurLine + HeightOfNextLine)
+        ' A preview and a print after it each start from the first row.
+        StartPrint()
+    End Sub
+
+    Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetup.Click
+        Dim objDialog As New frmReportSetupDialog
+        objDialog.strSource = PrintSource()
+        objDialog.ShowDialog()
+    End Sub
+
+    Private Sub cmdPageSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPageSetting.Click
+        Call New IntactPrinting.IntactPrinterSetup(PrintSource(), PD).ShowPageSetupDialog()
+    End Sub
+
+    Private Sub cmdPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPreview.Click
+        If Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to print Bonus Bill.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        StartPrint()
+        Call New IntactPrinting.IntactPrinterSetup(PrintSource(), PD).ShowPrintPreviewDialog()
+    End Sub
+
+    Private Sub cmdPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintReport.Click
+        If Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to print Bonus Bill.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        StartPrint()
+        Call New IntactPrinting.IntactPrinterSetup(PrintSource(), PD).ShowPrintDialog()
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,36 @@
+''' <summary>
+''' The confirmation that CommonLibrary.ShowQuit opens before a save or delete. G__OPERATION holds
+''' the operation (1 add, 2 modify, 3 delete); MYQUIT is set to 1 to go ahead, 0 otherwise.
+''' </summary>
+Public Class frmQuit
+
+    Private Sub frmQuit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        MYQUIT = 0
+        Select Case G__OPERATION
+            Case 1
+                lblMessage.Text = "Save this record?"
+            Case 2
+                lblMessage.Text = "Save the changes to this record?"
+            Case 3
+                lblMessage.Text = "Delete this record?"
+            Case Else
+                lblMessage.Text = "Go ahead?"
+        End Select
+        cmdNo.Focus()
+    End Sub
+
+    Private Sub cmdYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdYes.Click
+        MYQUIT = 1
+        Me.Close()
+    End Sub
+
+    Private Sub cmdNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNo.Click
+        MYQUIT = 0
+        Me.Close()
+    End Sub
+
+    Private Sub frmQuit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        ' Esc answers No.
+        If e.KeyChar = Chr(27) Then cmdNo_Click(sender, e)
+    End Sub
+End Class

@@ -496,6 +496,14 @@ Partial Public Class MDIParent1
 
             End If
 
+            ' Payroll (part 001): its service codes as 001 checks them.
+            If CheckAuthentication(825, G__CURRENT_UID) = False Then mnPayBandAndHRASetting.Enabled = False
+            If CheckAuthentication(830, G__CURRENT_UID) = False Then mnIncrementInBasicPay.Enabled = False
+            If CheckAuthentication(920, G__CURRENT_UID) = False Then MnDeductionSetting.Enabled = False
+            If CheckAuthentication(940, G__CURRENT_UID) = False Then mnArrearBill.Enabled = False
+            If CheckAuthentication(950, G__CURRENT_UID) = False Then mnBonusBill.Enabled = False
+            If CheckAuthentication(1030, G__CURRENT_UID) = False Then ToolStripMenuItem2.Enabled = False
+
         End If
 
     End Sub
@@ -954,4 +962,46 @@ Partial Public Class MDIParent1
         ShowMarksSheetInfo(0)
 
     End Sub
+
+#Region "Payroll (part 001)"
+    Private Sub DepartmentCreation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DepartmentCreation.Click
+        Call ModuleLinkLibrary.ShowDepartmentForm(1)
+    End Sub
+
+    Private Sub mnPayBandAndHRASetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnPayBandAndHRASetting.Click
+        Call ModuleLinkLibrary.ShowPayBandSettingForm()
+    End Sub
+
+    Private Sub mnIncrementInBasicPay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnIncrementInBasicPay.Click
+        Call ModuleLinkLibrary.ShowIncrementInBasicPayForm()
+    End Sub
+
+    Private Sub MnDeductionSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnDeductionSetting.Click
+        Call ModuleLinkLibrary.ShowDeductionSettingForm(1)
+    End Sub
+
+    Private Sub mnArrearBill_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnArrearBill.Click
+        Call ModuleLinkLibrary.ShowArrearPayBillForm()
+    End Sub
+
+    Private Sub mnBonusBill_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnBonusBill.Click
+        Call ModuleLinkLibrary.ShowBonusPayBillForm()
+    End Sub
+
+    Private Sub mnNPSPreDetailsSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnNPSPreDetailsSetting.Click
+        Call ModuleLinkLibrary.ShowNPSPreDetails()
+    End Sub
+
+    Private Sub MnNPSBallanceReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnNPSBallanceReport.Click
+        Call ModuleLinkLibrary.ShowNPSBallanceReport()
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        Call ModuleLinkLibrary.ShowPayBillMonthWiseReport()
+    End Sub
+
+    Private Sub MonthWisePayDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthWisePayDetailsToolStripMenuItem.Click
+        Call ModuleLinkLibrary.ShowPayBillMonthWiseDetailReport()
+    End Sub
+#End Region
 End Class

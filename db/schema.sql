@@ -1289,3 +1289,15 @@ INSERT INTO p_environmentsetup (u_id, fielddetail, fieldvalue) VALUES
     ('**', 'PR_TV_PG_PL2', '550'),
     ('**', 'PR_TV_PG_TM', '25'),
     ('**', 'PR_TV_PG_TM2', '25');
+
+-- Payroll: what PayRollHeadsLib reads (a head's amounts in the pay bill, a head's type, title and
+-- formula in the pay rule, the employee's GPF and NPS choices, the days present in a month).
+ALTER TABLE ps_paybilldetails ADD COLUMN emp_id bigint, ADD COLUMN payhead citext, ADD COLUMN payamt double precision;
+ALTER TABLE ps_payrule_payheads ADD COLUMN ph_title citext, ADD COLUMN phheadtype citext, ADD COLUMN expression citext;
+ALTER TABLE ps_employee ADD COLUMN isgpfapplicable citext, ADD COLUMN isnpsapplicable citext;
+CREATE TABLE ps_empattendance (
+    emp_id                   bigint,
+    p_year                   smallint,
+    p_mon                    smallint,
+    presentdays              double precision
+);

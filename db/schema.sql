@@ -790,6 +790,7 @@ CREATE TABLE p_transportpoints (
 
 CREATE TABLE p_universities (
     universitycode           citext,
+    universityname           citext,
     PRIMARY KEY (universitycode)
 );
 

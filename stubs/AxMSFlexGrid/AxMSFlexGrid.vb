@@ -804,14 +804,15 @@ Namespace Global.AxMSFlexGridLib
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             MyBase.OnKeyDown(e)
             If e.Handled OrElse Rows <= mFixedRows OrElse mCols <= mFixedCols Then Return
-            Dim r As Integer = Math.Max(mRow, mFixedRows), c As Integer = Math.Max(mCol, mFixedCols)
+            Dim r As Integer = mRow, c As Integer = mCol
+            Dim page As Integer = Math.Max(1, VisibleRows().Count - mFixedRows - 1)
             Select Case e.KeyCode
                 Case Keys.Up : r = NextRow(r, -1)
-                Case Keys.Down : r = NextRow(r, 1)
+                Case Keys.Down : r = NextRow(Math.Max(r, mFixedRows - 1), 1)
                 Case Keys.Left : c = NextCol(c, -1)
-                Case Keys.Right : c = NextCol(c, 1)
-                Case Keys.PageUp : r = Math.Max(mFixedRows, r - Math.Max(1, VisibleRows().Count - mFixedRows - 1))
-                Case Keys.PageDown : r = Math.Min(Rows - 1, r + Math.Max(1, VisibleRows().Count - mFixedRows - 1))
+                Case Keys.Right : c = NextCol(Math.Max(c, mFixedCols - 1), 1)
+                Case Keys.PageUp : r = Math.Max(mFixedRows, r - page)
+                Case Keys.PageDown : r = Math.Min(Rows - 1, Math.Max(r, mFixedRows) + page)
                 Case Keys.Home : c = NextCol(mFixedCols - 1, 1)
                 Case Keys.End : c = NextCol(mCols, -1)
                 Case Else : Return
@@ -837,7 +838,7 @@ Namespace Global.AxMSFlexGridLib
                 If ColPx(i) > 0 Then Return i
                 i += d
             End While
-            Return Math.Max(c, mFixedCols)
+            Return c
         End Function
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)

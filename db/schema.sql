@@ -1050,7 +1050,16 @@ CREATE TABLE ps_employee (
     pan_no                   citext,
     state                    citext,
     department               citext,
+    isgpfapplicable          citext,
+    isnpsapplicable          citext,
     PRIMARY KEY (emp_id)
+);
+
+CREATE TABLE ps_empattendance (
+    emp_id                   bigint,
+    p_year                   smallint,
+    p_mon                    smallint,
+    presentdays              double precision
 );
 
 CREATE TABLE ps_gpfpostedamount (
@@ -1074,7 +1083,10 @@ CREATE TABLE ps_incometaxpostedamt (
 CREATE TABLE ps_paybilldetails (
     p_mon                    smallint,
     p_year                   smallint,
-    paybillid                citext
+    paybillid                citext,
+    emp_id                   bigint,
+    payhead                  citext,
+    payamt                   double precision
 );
 
 CREATE TABLE ps_paybillempdetails (
@@ -1108,7 +1120,10 @@ CREATE TABLE ps_payrule_payheads (
     isprintinpaybill         citext,
     payheadid                citext,
     payruleid                citext,
-    ph_seqno                 smallint
+    ph_seqno                 smallint,
+    ph_title                 citext,
+    phheadtype               citext,
+    expression               citext
 );
 
 CREATE TABLE tblvouchertype (
@@ -1291,14 +1306,3 @@ INSERT INTO p_environmentsetup (u_id, fielddetail, fieldvalue) VALUES
     ('**', 'PR_TV_PG_TM', '25'),
     ('**', 'PR_TV_PG_TM2', '25');
 
--- Payroll: what PayRollHeadsLib reads (a head's amounts in the pay bill, a head's type, title and
--- formula in the pay rule, the employee's GPF and NPS choices, the days present in a month).
-ALTER TABLE ps_paybilldetails ADD COLUMN emp_id bigint, ADD COLUMN payhead citext, ADD COLUMN payamt double precision;
-ALTER TABLE ps_payrule_payheads ADD COLUMN ph_title citext, ADD COLUMN phheadtype citext, ADD COLUMN expression citext;
-ALTER TABLE ps_employee ADD COLUMN isgpfapplicable citext, ADD COLUMN isnpsapplicable citext;
-CREATE TABLE ps_empattendance (
-    emp_id                   bigint,
-    p_year                   smallint,
-    p_mon                    smallint,
-    presentdays              double precision
-);

@@ -694,7 +694,6 @@ CREATE TABLE p_student (
     aadhaarno                citext,
     nadid                    citext,
     hostelalloted            citext,
-    usercode                 citext,
     PRIMARY KEY (registration_no)
 );
 

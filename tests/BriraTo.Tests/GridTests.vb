@@ -1,0 +1,102 @@
+Imports BriraTo
+Imports Npgsql
+
+''' <summary>The forms' grids, through two screens: one that fills its grid from the database and
+''' one whose cell editor (a text box laid over the current cell) writes back into the grid.</summary>
+<TestFixture>
+Public Class GridTests
+    Private Const Course As String = "GRIDT"
+
+    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Dim b As New System.Data.Common.DbConnectionStringBuilder()
+        b.ConnectionString = DatabaseLibrary.ConString
+        Dim cs As String = "Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
+                           ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString()
+        Using cn As New NpgsqlConnection(cs)
+            cn.Open()
+            Using cmd As New NpgsqlCommand(sql, cn)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function OpenedForm(Of T As Form)() As T
+        Application.DoEvents()
+        Dim found As T = Nothing
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is T Then found = DirectCast(f, T)
+        Next
+        Return found
+    End Function
+
+    <SetUp>
+    Public Sub MakeRows()
+        If G__CUR_SESSIONCODE = 0 Then G__CUR_SESSIONCODE = 1
+        CleanUp()
+        Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'Grid test course','Y')", Course)
+        Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No,FeeBookNo,FeeBookNoP,NoOfCPapers,NoOfOPapers) Values (@p0,'GP1',1,11,12,3,2)", Course)
+        Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No,FeeBookNo,FeeBookNoP,NoOfCPapers,NoOfOPapers) Values (@p0,'GP2',2,21,22,4,1)", Course)
+        Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('GT1','Grid test tuition','F','Y'),('GT2','Grid test library','F','Y')")
+        Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) " &
+             "Select @p0,VoucherTypeCode,'GT1',240,'G',1 From TblVoucherType Where VoucherTypeCode>100 And VoucherTypeCode<=102 And VoucherCategory='REC' Union All " &
+             "Select @p0,VoucherTypeCode,'GT2',241,'G',1 From TblVoucherType Where VoucherTypeCode>100 And VoucherTypeCode<=102 And VoucherCategory='REC'", CShort(G__CUR_SESSIONCODE))
+    End Sub
+
+    <TearDown>
+    Public Sub CleanUp()
+        Dim open As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmCoursePart OrElse TypeOf f Is frmInstallmentSetting Then open.Add(f)
+        Next
+        For Each f In open
+            f.Dispose()
+        Next
+        Exec("Delete From P_Course_Part Where CourseCode=@p0", Course)
+        Exec("Delete From P_Course Where CourseCode=@p0", Course)
+        Exec("Delete From P_FH_InVoucher Where FH_Code In ('GT1','GT2')")
+        Exec("Delete From P_FeeHeads Where FH_Code In ('GT1','GT2')")
+    End Sub
+
+    <Test>
+    Public Sub CoursePartsFillTheGrid()
+        ModuleLinkLibrary.ShowCoursePartForm(1)
+        Dim f = OpenedForm(Of frmCoursePart)()
+        Dim g = f.Grid
+        Dim first As Integer = -1
+        For r As Integer = 1 To g.Rows - 1
+            If g.TextMatrix(r, 5) = Course Then first = r : Exit For
+        Next
+        Assert.That(first, [Is].GreaterThan(0), "the course's parts are in the grid")
+        Assert.That({g.TextMatrix(first, 6), g.TextMatrix(first, 7), g.TextMatrix(first, 8), g.TextMatrix(first, 9), g.TextMatrix(first, 10), g.TextMatrix(first, 11)},
+                    [Is].EqualTo({"1", "GP1", "11", "12", "3", "2"}))
+        Assert.That({g.TextMatrix(first + 1, 5), g.TextMatrix(first + 1, 7)}, [Is].EqualTo({Course, "GP2"}))
+        Assert.That(g.TextMatrix(g.Rows - 1, 5), [Is].Not.Empty, "the spare row is dropped")
+        Assert.That({g.Row, g.ColSel}, [Is].EqualTo({1, g.Cols - 1}), "the first row is selected")
+    End Sub
+
+    <Test>
+    Public Sub AmountsTypedInTheCellEditorGoIntoTheGridAndTheTotal()
+        ModuleLinkLibrary.ShowInstallmentSettingForm(1)
+        Dim f = OpenedForm(Of frmInstallmentSetting)()
+        Dim g = f.Grid
+        Dim r As Integer = -1
+        For i As Integer = 1 To g.Rows - 1
+            If g.TextMatrix(i, 1) = "GT1" Then r = i : Exit For
+        Next
+        Assert.That(r, [Is].GreaterThan(0), "the fee heads set in the receipt fill the grid")
+        Assert.That({g.TextMatrix(r, 5), g.TextMatrix(r + 1, 1), g.TextMatrix(r + 1, 5)}, [Is].EqualTo({"Grid test tuition", "GT2", "Grid test library"}))
+
+        g.Row = r
+        f.TxtTemp.Text = "1500"
+        Dim down = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        down.Invoke(f.TxtTemp, {New KeyEventArgs(Keys.Down)})
+        Assert.That(g.Row, [Is].EqualTo(r + 1))
+        f.TxtTemp.Text = "250.5"
+
+        Assert.That({g.TextMatrix(r, 6), g.TextMatrix(r + 1, 6)}, [Is].EqualTo({"1500", "250.5"}))
+        Assert.That(f.lblSum.Text, [Is].EqualTo(FormatNum(1750.5, 2)))
+    End Sub
+End Class

@@ -1,0 +1,211 @@
+Imports BriraTo
+Imports Npgsql
+
+''' <summary>The screens whose own code was mended to compile (issue 9): the fee structure's totals,
+''' the scholar register's dates, the charges on subject and the transport allowance.</summary>
+<TestFixture>
+Public Class FixesTests
+    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Using cn As NpgsqlConnection = Db(), cmd As New NpgsqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("p" & i, values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Rows(ByVal sql As String, ParamArray values() As Object) As List(Of String)
+        Dim found As New List(Of String)
+        Using cn As NpgsqlConnection = Db(), cmd As New NpgsqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("p" & i, values(i))
+            Next
+            Using rd = cmd.ExecuteReader()
+                While rd.Read()
+                    Dim cells As New List(Of String)
+                    For c As Integer = 0 To rd.FieldCount - 1
+                        cells.Add(Convert.ToString(rd.GetValue(c), Globalization.CultureInfo.InvariantCulture))
+                    Next
+                    found.Add(String.Join("|", cells))
+                End While
+            End Using
+        End Using
+        Return found
+    End Function
+
+    Private Shared Function Db() As NpgsqlConnection
+        Dim b As New System.Data.Common.DbConnectionStringBuilder()
+        b.ConnectionString = DatabaseLibrary.ConString
+        Dim cn As New NpgsqlConnection("Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
+                                       ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString())
+        cn.Open()
+        Return cn
+    End Function
+
+    Private Shared Function OpenedForm(Of T As Form)() As T
+        Application.DoEvents()
+        Dim found As T = Nothing
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is T Then found = DirectCast(f, T)
+        Next
+        Return found
+    End Function
+
+    ''' <summary>A click on a button of a form whose MDI parent is not shown (PerformClick would do nothing).</summary>
+    Private Shared Sub Click(ByVal b As Button)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    <SetUp>
+    Public Sub MakeRows()
+        G__CURRENT_UID = "ADMIN"
+        G__CUR_SESSIONCODE = 1
+        G__CUR_SESSIONDESC = "2026-2027"
+        CleanUp()
+        Exec("Insert Into P_Category (CategoryName,SeqNo,Active) Values ('FXCat',91,'Y')")
+        Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('FXT','FX tuition','F','Y'),('FXL','FX library','F','Y')")
+        Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (1,101,'FXT',251,'G',1),(1,101,'FXL',252,'G',1)")
+        For Each course In {"FXFS", "FXCS", "FXTA"}
+            Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,@p1,'Y')", course, course & " course")
+            Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values (@p0,'FXP1',1)", course)
+            Exec("Insert Into P_Installment (SessionCode,V_Type,CourseCode,Part_Seq_No,Installment_No,InstallmentDate,Inst_Description) Values " &
+                 "(1,101,@p0,1,1,'2026-07-01','FX first'),(1,101,@p0,1,2,'2026-12-01','FX second')", course)
+        Next
+    End Sub
+
+    <TearDown>
+    Public Sub CleanUp()
+        Dim open As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister Then open.Add(f)
+        Next
+        For Each f In open
+            f.Close()
+        Next
+        Application.DoEvents()
+        For Each table In {"P_Course_Part", "P_Installment", "P_AmountInFH", "P_AmountOnSubject", "P_Course_Subject", "P_Course"}
+            Exec("Delete From " & table & " Where CourseCode Like 'FX%'")
+        Next
+        Exec("Delete From P_FH_InVoucher Where FH_Code Like 'FX%'")
+        Exec("Delete From P_FeeHeads Where FH_Code Like 'FX%'")
+        Exec("Delete From P_Category Where CategoryName='FXCat'")
+        For Each table In {"P_Student", "P_StudentInPart", "P_TransportAllowance", "P_AdditionalCharges"}
+            Exec("Delete From " & table & " Where Registration_No=990001")
+        Next
+        Exec("Delete From P_TransportPoints Where TransportPoint='FX Stop'")
+    End Sub
+
+    <Test>
+    Public Sub FeeStructureTotalsEachInstallmentAndThePartPerGender()
+        For Each a In {New Object() {1, "FXT", "Male", 1000.0}, New Object() {1, "FXL", "Male", 50.0}, New Object() {1, "FXT", "Female", 900.0},
+                       New Object() {1, "FXL", "Female", 40.0}, New Object() {2, "FXT", "Male", 1100.0}, New Object() {2, "FXT", "Female", 950.0}}
+            Exec("Insert Into P_AmountInFH (SessionCode,V_Type,FH_Code,CourseCode,Part_Seq_No,Installment_No,Amt_Charges,Gender,Category,EnrollType) " &
+                 "Values (1,101,@p1,'FXFS',1,@p0,@p3,@p2,'FXCat','Regular')", CShort(a(0)), a(1), a(2), a(3))
+        Next
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")
+        Dim before = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder).Length, 0)
+
+        Dim f As New frmFeeStructure
+        f.Show()
+        f.chkAll1.Checked = False
+        f.cmbCourseCode.Text = "FXFS"
+        Click(f.cmdSend)
+
+        Assert.That(IO.Directory.GetFiles(folder).Length, [Is].GreaterThan(before), "the export is written")
+        Dim file As String = Nothing
+        For Each p In IO.Directory.GetFiles(folder, "*Fee Structure*")
+            If file Is Nothing OrElse IO.File.GetLastWriteTime(p) >= IO.File.GetLastWriteTime(file) Then file = p
+        Next
+        Dim xl As New Microsoft.Office.Interop.Excel.Application
+        xl.Workbooks.Open(file)
+        Dim cell = Function(c As String, r As Integer) Convert.ToString(xl.Cells.Range(c & r).Value)
+        Dim male As String = Nothing, female As String = Nothing
+        For c As Integer = Asc("G") To Asc("Z")
+            If cell(Chr(c), 4) = "FXCat(M)" Then male = Chr(c) : female = Chr(c + 1)
+        Next
+        Assert.That(male, [Is].Not.Null, "the category's columns")
+        Dim totals As New List(Of String)
+        For r As Integer = 5 To 40
+            If cell("F", r).EndsWith("Total:-") OrElse cell("F", r) = "Total Fee:-" Then totals.Add(cell("F", r) & " " & cell(male, r) & " / " & cell(female, r))
+        Next
+        Assert.That(totals, [Is].EqualTo({
+            "Receipt Total:- " & FormatNum(1050, 2) & " / " & FormatNum(940, 2),
+            "Installment Total:- " & FormatNum(1050, 2) & " / " & FormatNum(940, 2),
+            "Receipt Total:- " & FormatNum(1100, 2) & " / " & FormatNum(950, 2),
+            "Installment Total:- " & FormatNum(1100, 2) & " / " & FormatNum(950, 2),
+            "Total Fee:- " & FormatNum(2150, 2) & " / " & FormatNum(1890, 2)}))
+    End Sub
+
+    <Test>
+    Public Sub ScholarRegisterWritesTheDateOfBirthInWords()
+        Dim f As New frmScholarRegister
+        Dim inWords = GetType(frmScholarRegister).GetMethod("getStrDate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.That(inWords.Invoke(f, {#3/7/2005#}), [Is].EqualTo("Seven Mar Two Thousand Five"))
+        Assert.That(inWords.Invoke(f, {#12/28/1999#}), [Is].EqualTo("Twenty Eight Dec One Thousand Nine Hundred Ninety Nine"))
+        f.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub ChargesOnSubjectAddsACharge_AndBrowsingShowsIt()
+        Exec("Insert Into P_Course_Subject (CourseCode,Part_Seq_No,SemesterNo,SubjectCode,SeqNo,SubjectName,IsActive) Values " &
+             "('FXCS',1,0,'FXS1',1,'FX physics','Y'),('FXCS',1,0,'FXS2',2,'FX chemistry','Y')")
+        Dim choose = Sub(f As frmChargesOnSubject)
+                         f.cmbVoucher.Text = "Fee Receipt"
+                         f.cmbCourseCode.Text = "FXCS"
+                         f.cmbPart.Text = "FXP1"
+                         f.txtInstNo.Text = "1"
+                         f.cmbGender.Text = "Female"
+                         f.cmbCategory.Text = "FXCat"
+                         f.cmbFHCode.Text = "FXL"
+                     End Sub
+
+        ModuleLinkLibrary.ShowChargeOnSubjectForm(Operation.ADD)
+        Dim add = OpenedForm(Of frmChargesOnSubject)()
+        choose(add)
+        Dim g = add.Grid
+        Assert.That({add.txtOperation.Text, g.TextMatrix(1, 5), g.TextMatrix(2, 5)}, [Is].EqualTo({"NEW", "FX physics", "FX chemistry"}))
+        g.Row = 1 : g.Col = 6
+        add.TxtTemp.Text = "300"
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        keyDown.Invoke(add.TxtTemp, {New KeyEventArgs(Keys.Down)})
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            keyDown.Invoke(add.TxtTemp, {New KeyEventArgs(Keys.Enter)})
+            Assert.That(m.Seen, Has.Count.EqualTo(1), "the save is confirmed")
+        End Using
+        Assert.That(Rows("Select SubjectCode,Amt_Charges,Gender,Category,EnrollType,Installment_No,V_Type From P_AmountOnSubject Where CourseCode='FXCS'"),
+                    [Is].EqualTo({"FXS1|300|Female|FXCat|Regular|1|101"}), "a blank amount is not stored")
+        add.Dispose()
+
+        ModuleLinkLibrary.ShowChargeOnSubjectForm(Operation.BROWSE)
+        Dim browse = OpenedForm(Of frmChargesOnSubject)()
+        Assert.That(browse.txtOperation.Text, [Is].EqualTo("DISPLAY"))
+        choose(browse)
+        Assert.That({browse.txtOperation.Text, browse.Grid.TextMatrix(1, 6), browse.Grid.TextMatrix(2, 6)}, [Is].EqualTo({"ALTER", "300", ""}))
+    End Sub
+
+    <Test>
+    Public Sub TransportAllowanceSavesTheStopAndItsChargeForEveryInstallment()
+        Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,SessionCode) Values (990001,'FX Student','FX Father','FXTA',1)")
+        Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode) Values (990001,1,1)")
+        Exec("Insert Into P_TransportPoints (TransportPoint,Charges,Activated) Values ('FX Stop',450,1)")
+        G__TRANSPORT_V_TYPE = 101
+        G__TRANSPORT_FEE_HEAD = "FXBUS"
+
+        ModuleLinkLibrary.ShowTransportAllowance(ADDNEW, 990001)
+        Dim f = OpenedForm(Of frmTransportAllowance)()
+        Assert.That({f.txtStudentName.Text, f.cmbInstallment.Text}, [Is].EqualTo({"FX Student", "All"}))
+        f.cmbTransportPoint.Text = "FX Stop"
+        Assert.That(f.txtAmount.Text, [Is].EqualTo("450"))
+        f.txtTransportNo.Text = "FX-7"
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdSave)
+            Assert.That(m.Seen, Has.Count.EqualTo(1), "the save is confirmed")
+        End Using
+
+        Assert.That(Rows("Select Transport_ID,TransportPoint From P_TransportAllowance Where Registration_No=990001 And SessionCode=1"), [Is].EqualTo({"FX-7|FX Stop"}))
+        Assert.That(Rows("Select Installment_No,FH_Code,Amount,Comments From P_AdditionalCharges Where Registration_No=990001 And V_Type=101 And Part_Seq_No=1 Order By Installment_No"),
+                    [Is].EqualTo({"1|FXBUS|450|Transport Charges", "2|FXBUS|450|Transport Charges"}))
+        Dim again = OpenedForm(Of frmTransportAllowance)()
+        Assert.That(again, [Is].Not.SameAs(f), "a fresh form opens for the next student")
+    End Sub
+End Class

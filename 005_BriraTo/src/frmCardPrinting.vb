@@ -5,8 +5,9 @@ Imports System.Drawing
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' Lists students by the chosen filters and prints the ticked ones as bus cards (CardType 1), library cards (2) or
-''' identity cards (CardType 3). A card's fields are drawn where its ViewLayout entry places them.
+''' Lists students by the chosen filters and prints the ticked ones as bus cards (CardType 1),
+''' library cards (2) or identity cards (CardType 3). A card's fields are drawn where its
+''' ViewLayout entry places them.
 ''' </summary>
 Public Class frmCardPrinting
     ''' <summary>

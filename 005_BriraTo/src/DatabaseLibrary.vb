@@ -299,11 +299,11 @@ Partial Module DatabaseLibrary
             frmMenu.lblDate.Text = "Today is:[" & Format$(G__CUR_DATE, "dd-MMM-yyyy") & "]"
             Call SetCurFinYear(G__CUR_DATE)
         ElseIf Trim(FieldName = "Cur_Session") Then
-            ' FieldValue is already encrypted at this point. The code is decrypted for display,
-            ' while the cookie keeps the encrypted form.
+            ' FieldValue is already encrypted at this point. The code is decrypted for display
+            ' and for the cookie (which IntactTools encrypts itself), as frmSession writes it.
             G__CUR_SESSIONCODE = Trim(Decrypt_v1(FieldValue))
             G__CUR_SESSIONDESC = Trim(AdditionalInfo)
-            IntactTool.AddCoockieEncripted("G__CUR_SESSIONCODE", Trim(FieldValue))
+            IntactTool.AddCoockieEncripted("G__CUR_SESSIONCODE", Trim(G__CUR_SESSIONCODE))
             IntactTool.AddCoockieEncripted("G__CUR_SESSIONDESC", Trim(AdditionalInfo))
             frmMenu.lblSession.Text = "Academic Session : " & Trim(G__CUR_SESSIONDESC) & " (" & G__CUR_SESSIONCODE & ")"
         ElseIf Trim(FieldName = "Admin_Lock_Date") Then

@@ -119,7 +119,7 @@ Partial Public Class frmArrearBill
 
     ''' <summary>A month cell moves its head's total; a GPF, EPF or tax total moves the cash.</summary>
     Private Sub TxtTemp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemp.TextChanged
-        If WantChange And TxtTemp.Visible Then
+        If WantChange And IsEditCell() Then
             Grid.set_TextMatrix(Grid.Row, Grid.Col, TxtTemp.Text)
             If Trim(Grid.get_TextMatrix(6, Grid.Col)) = "M" Then CalculateMonthTotal(Grid.Row, Grid.Col)
             If Grid.Col = iColGPF Or Grid.Col = iColEPF Or Grid.Col = iColTotTax Then CalcCashAmt(Grid.Row)

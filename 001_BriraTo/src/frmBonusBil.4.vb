@@ -103,7 +103,7 @@ Partial Public Class frmBonusBil
 
     ''' <summary>A GPF, EPF or tax cell moves the cash.</summary>
     Private Sub TxtTemp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemp.TextChanged
-        If WantChange And TxtTemp.Visible Then
+        If WantChange And IsEditCell() Then
             Grid.set_TextMatrix(Grid.Row, Grid.Col, TxtTemp.Text)
             If Grid.Col = iColGPF Or Grid.Col = iColEPF Or Grid.Col = iColTotTax Then CalcCashAmt(Grid.Row)
             CalculateColumnTotal()

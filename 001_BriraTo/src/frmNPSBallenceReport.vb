@@ -333,7 +333,7 @@ Public Class frmNPSBallenceReport
     End Sub
 
     Private Sub lnkExtSetting_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkExtSetting.LinkClicked
-        Dim frmObj As New frmTransferListOfDeductionsSetup
+        Dim frmObj As New frmHeaderFooterSetup
         ' This key must match strSource in SendToExcel, or lines saved here are never read by the
         ' export.
         frmObj.strSource = "NPSBalReport"

@@ -1,0 +1,43 @@
+Imports BriraTo
+
+' Paths of the program that go through the VB6 list boxes and the wait window's Windows calls.
+<TestFixture>
+Public Class StandInPathsTests
+    <Test>
+    Public Sub RestoreScreenTakesTheFolderPickedInItsFolderList()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "brirato-restore-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "Backups"))
+        Try
+            Global.BriraTo.My.MyProject.Forms.MDIParent1.RestoreDatabaseToolStripMenuItem.PerformClick()
+            Dim f = Global.BriraTo.My.MyProject.Forms.frmRestoreToSQLServer
+            Try
+                f.Dir1.Path = IO.Path.Combine(Folder, "Backups")
+                Assert.That(f.lblDatabaseFolder.Text, [Is].EqualTo(IO.Path.Combine(Folder, "Backups")))
+                f.Dir1.Path = Folder
+                Assert.That(f.lblDatabaseFolder.Text, [Is].EqualTo(Folder))
+                Assert.That(f.Dir1.Items.Cast(Of Object).Last().ToString().Trim(), [Is].EqualTo("Backups"))
+            Finally
+                f.Close()
+            End Try
+        Finally
+            IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub WaitWindowShowsAndHides()
+        CommonLibrary.ShowWaitWindow()
+        Assert.That(Global.BriraTo.My.MyProject.Forms.frmWaitWindow.Visible, [Is].True)
+        CommonLibrary.HideWaitWindow()
+        Assert.That(Application.OpenForms.OfType(Of frmWaitWindow)().Any(), [Is].False)
+    End Sub
+
+    ' The session the set-up saves is the cookie that LorviRex's OBREVEXEnvironment reads (through
+    ' its own IntactTools object) as a plain session code.
+    <Test>
+    Public Sub SessionSavedBySetupIsTheCookieLorviRexReads()
+        Dim Code As String = CStr(CommonLibrary.G__CUR_SESSIONCODE)
+        DatabaseLibrary.SetEnvironment("Cur_Session", Code, "**", CommonLibrary.G__CUR_SESSIONDESC)
+        Assert.That(New Global.IntactTools.IntactTools().GetCoockieEncripted("G__CUR_SESSIONCODE"), [Is].EqualTo(Code))
+    End Sub
+End Class

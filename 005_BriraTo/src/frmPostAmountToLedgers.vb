@@ -56,6 +56,8 @@ Public Class frmPostAmountToLedgers
         Me.MdiParent = MDIParent1
         byteOperation = 1
         strPrintSetupSource = "Post Amount"
+        ' The transfer list's header/footer setup (lnkExtSetting) can be opened before any print.
+        strSource = "Transfer List"
         dtVoucherDate.Text = G__CUR_DATE
         dtVoucherDateTo.Text = G__CUR_DATE
 

@@ -100,7 +100,7 @@ Partial Module DatabaseLibrary
                 CString = tmpCon.ConnectionString()
                 fno = FreeFile()
                 ' Output mode replaces the whole file.
-                FileOpen(fno, My.Application.Info.DirectoryPath & "\ConnectionString.TXT", OpenMode.Output)
+                FileOpen(fno, My.Application.Info.DirectoryPath & "\ConnectionString.Txt", OpenMode.Output)
                 PrintLine(fno, CString)
                 FileClose(fno)
                 ConString = CString

@@ -40,4 +40,39 @@ Public Class StandInPathsTests
         DatabaseLibrary.SetEnvironment("Cur_Session", Code, "**", CommonLibrary.G__CUR_SESSIONDESC)
         Assert.That(New Global.IntactTools.IntactTools().GetCoockieEncripted("G__CUR_SESSIONCODE"), [Is].EqualTo(Code))
     End Sub
+
+    ' "Connection to database server": the string typed in the data-link dialog is tried, then kept
+    ' in ConnectionString.Txt beside the program, which the next start reads.
+    <Test>
+    Public Sub ConnectionToDatabaseServerKeepsTheStringThatOpens()
+        Dim Original As String = DatabaseLibrary.ConString
+        Dim TxtFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ConnectionString.Txt")
+        Dim OriginalFile() As Byte = IO.File.ReadAllBytes(TxtFile)
+        Dim Typed As String = Original & ";"
+        Dim TypeIt As Action(Of Form) = Sub(d)
+                                            d.Controls("txtConnectionString").Text = Typed
+                                            d.AcceptButton.PerformClick()
+                                        End Sub
+        Try
+            Using m As New ModalAnswerer(TypeIt, MsgBoxResult.Ok, MsgBoxResult.Ok)
+                Global.BriraTo.My.MyProject.Forms.MDIParent1.ConnectionToDatabaseToolStripMenuItem.PerformClick()
+                Assert.That(m.Seen(1), Does.Contain("Connection Successful."))
+            End Using
+            DatabaseLibrary.ConString = ""
+            Assert.That(DatabaseLibrary.SetConnectionString(), [Is].True)
+            Assert.That(DatabaseLibrary.ConString, [Is].EqualTo(Typed))
+        Finally
+            DatabaseLibrary.ConString = Original
+            IO.File.WriteAllBytes(TxtFile, OriginalFile)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub ConnectionToDatabaseServerCancelledFails()
+        Using m As New ModalAnswerer(DialogResult.Cancel, MsgBoxResult.Ok, MsgBoxResult.Ok)
+            Global.BriraTo.My.MyProject.Forms.MDIParent1.ConnectionToDatabaseToolStripMenuItem.PerformClick()
+            Assert.That(m.Seen(1), Does.Contain("Connection Error..."))
+            Assert.That(m.Seen(2), Does.Contain("Fail to make connection"))
+        End Using
+    End Sub
 End Class

@@ -3,7 +3,8 @@
 ' were added (names are not used, as in OleDb). Values go to the server untyped, as text, so that
 ' PostgreSQL converts them to the column or operand they meet, as SQL Server converts them; only
 ' byte arrays go typed (bytea). Inside a transaction each statement runs under a savepoint, so a
-' failed statement is undone alone and the transaction goes on, as on SQL Server.
+' failed statement is undone alone and the transaction goes on, as on SQL Server. A blank string
+' where a number or date goes is read as SQL Server reads it (0, 1 Jan 1900).
 Namespace Global.System.Data.OleDb
 
     Friend Class OleDbCommand
@@ -66,24 +67,55 @@ Namespace Global.System.Data.OleDb
                     cmd.Parameters.Add(Parameters.List(i).ToPg("p" & (i + 1)))
                 Next
                 Dim tx As OleDbTransaction = Connection.CurrentTransaction
-                If tx Is Nothing Then Return work(cmd)
-
-                cmd.Transaction = tx.Pg
-                tx.Pg.Save("oledb_statement")
+                If tx IsNot Nothing Then cmd.Transaction = tx.Pg
                 Try
-                    For Each table As String In locks
-                        Using lk As New Global.Npgsql.NpgsqlCommand("LOCK TABLE " & table & " IN EXCLUSIVE MODE", Connection.Pg, tx.Pg)
-                            lk.ExecuteNonQuery()
-                        End Using
-                    Next
-                    Dim result As T = work(cmd)
-                    tx.Pg.Release("oledb_statement")
-                    Return result
-                Catch
-                    tx.Pg.Rollback("oledb_statement")
-                    Throw
+                    Return Attempt(cmd, work, tx, locks)
+                Catch ex As Global.Npgsql.PostgresException When ex.SqlState = "22P02" OrElse ex.SqlState = "22007" OrElse ex.SqlState = "22008"
+                    If Not BlankToZero(cmd) Then Throw
                 End Try
+                Return Attempt(cmd, work, tx, locks)
             End Using
+        End Function
+
+        Private Function Attempt(Of T)(ByVal cmd As Global.Npgsql.NpgsqlCommand, ByVal work As Func(Of Global.Npgsql.NpgsqlCommand, T), ByVal tx As OleDbTransaction, ByVal locks As List(Of String)) As T
+            If tx Is Nothing Then Return work(cmd)
+            tx.Pg.Save("oledb_statement")
+            Try
+                For Each table As String In locks
+                    Using lk As New Global.Npgsql.NpgsqlCommand("LOCK TABLE " & table & " IN EXCLUSIVE MODE", Connection.Pg, tx.Pg)
+                        lk.ExecuteNonQuery()
+                    End Using
+                Next
+                Dim result As T = work(cmd)
+                tx.Pg.Release("oledb_statement")
+                Return result
+            Catch
+                tx.Pg.Rollback("oledb_statement")
+                Throw
+            End Try
+        End Function
+
+        ''' <summary>SQL Server reads a blank string as 0 where an integer or float goes, and as
+        ''' 1 Jan 1900 where a date goes. Gives the blank parameters those values where the server
+        ''' takes them so; False when there is none.</summary>
+        Private Function BlankToZero(ByVal cmd As Global.Npgsql.NpgsqlCommand) As Boolean
+            Dim blanks As New List(Of Integer)
+            For i As Integer = 0 To cmd.Parameters.Count - 1
+                If TypeOf cmd.Parameters(i).Value Is String AndAlso CStr(cmd.Parameters(i).Value).Trim() = "" Then blanks.Add(i)
+            Next
+            If blanks.Count = 0 Then Return False
+            Dim types As New Global.Npgsql.NpgsqlCommand(cmd.CommandText, cmd.Connection, cmd.Transaction)
+            Global.Npgsql.NpgsqlCommandBuilder.DeriveParameters(types)
+            Dim changed As Boolean = False
+            For Each i As Integer In blanks
+                Select Case types.Parameters(i).DataTypeName.ToLowerInvariant().Replace("public.", "")
+                    Case "smallint", "integer", "bigint", "real", "double precision"
+                        cmd.Parameters(i).Value = "0" : changed = True
+                    Case "timestamp without time zone", "timestamp", "date", "datetime"
+                        cmd.Parameters(i).Value = "1900-01-01" : changed = True
+                End Select
+            Next
+            Return changed
         End Function
     End Class
 

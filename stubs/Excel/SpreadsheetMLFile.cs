@@ -45,7 +45,8 @@ namespace Microsoft.Office.Interop.Excel
                 }
 
             XmlWriterSettings settings = new XmlWriterSettings { Indent = true, Encoding = new UTF8Encoding(false) };
-            using (XmlWriter w = XmlWriter.Create(path, settings))
+            using (FileStream file = File.Create(path))
+            using (XmlWriter w = XmlWriter.Create(file, settings))
             {
                 w.WriteStartDocument();
                 w.WriteProcessingInstruction("mso-application", "progid=\"Excel.Sheet\"");
@@ -238,7 +239,8 @@ namespace Microsoft.Office.Interop.Excel
         internal static Workbook Read(string path)
         {
             XmlDocument doc = new XmlDocument();
-            doc.Load(path);
+            using (FileStream file = File.OpenRead(path))
+                doc.Load(file);
             XmlNamespaceManager ns = new XmlNamespaceManager(doc.NameTable);
             ns.AddNamespace("ss", Ns);
             Workbook book = new Workbook(Path.GetFileNameWithoutExtension(path));

@@ -1,0 +1,83 @@
+Imports BriraTo
+Imports Npgsql
+
+''' <summary>Formulas of fee-distribution columns, evaluated by SelvoRix (JClass.Evaluate): the
+''' register's value of a head, and the formula check of the setting screen.</summary>
+<TestFixture>
+Public Class FormulaTests
+    Private Const Col As String = "FTCOL"
+
+    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Dim b As New System.Data.Common.DbConnectionStringBuilder()
+        b.ConnectionString = DatabaseLibrary.ConString
+        Dim cs As String = "Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
+                           ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString()
+        Using cn As New NpgsqlConnection(cs)
+            cn.Open()
+            Using cmd As New NpgsqlCommand(sql, cn)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Sub Click(ByVal b As Button)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    <SetUp>
+    Public Sub CleanUp()
+        Exec("Delete From P_FeeDistributionExp Where ColID=@p0", Col)
+    End Sub
+
+    <TearDown>
+    Public Sub CloseForms()
+        Dim open As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmFeeDistributionSetting Then open.Add(f)
+        Next
+        For Each f In open
+            f.Close()
+        Next
+        Application.DoEvents()
+        CleanUp()
+    End Sub
+
+    <Test>
+    Public Sub HeadValueExpandsNestedFormulasAndRoundsAMarkedHead()
+        ' FTTOT = (FTSUB + 10) * 2, and FTSUB = ((5 + 2.5) * 3) = 22.5 is a round-off head: 23.
+        Const sql As String = "Insert Into P_FeeDistributionExp (ColID,TH_ID,TH_Narration,IsVisible,IsRoundOff,EffectedVoucherTypeCode,CourseCode,PartSeqNo,Expression) " &
+                              "Values (@p0,@p1,'Formula test','Y',@p2,101,'All',0,@p3)"
+        Exec(sql, Col, "FTTOT", "N", "(FTSUB+10)*2")
+        Exec(sql, Col, "FTSUB", "Y", "((5+2.5)*3)")
+
+        Assert.That(FeeDistInterpretorLib.GetTransHeadValueFD("FTTOT", Col, Today, Today), [Is].EqualTo(66.0))
+    End Sub
+
+    <Test>
+    Public Sub SettingScreenRefusesAMalformedFormula()
+        Dim frm As New frmFeeDistributionSetting
+        frm.Show()
+        Dim rows As Integer = frm.Grid.Rows
+        frm.cmbTHID.Text = "FTNEW"
+        frm.txtTHTitle.Text = "Formula test"
+        frm.cmbVoucherType.Text = "Receipt Voucher"
+        frm.txtExpression.Text = "(10+2)*"
+        Using m As New ModalAnswerer(MsgBoxResult.Ok)
+            Click(frm.cmdAdd)
+            Assert.That(m.Seen, Has.Count.EqualTo(1))
+            Assert.That(m.Seen(0), Does.Contain("Wrong Expression/Formula."))
+        End Using
+        Assert.That(frm.Grid.Rows, [Is].EqualTo(rows))
+
+        frm.txtExpression.Text = "(10+2)*3"
+        Using m As New ModalAnswerer()
+            Click(frm.cmdAdd)
+            Assert.That(m.Seen, [Is].Empty)
+        End Using
+        Assert.That(frm.Grid.Rows, [Is].EqualTo(rows + 1))
+        Assert.That(frm.Grid.TextMatrix(rows - 1, 12), [Is].EqualTo("(10+2)*3"))
+    End Sub
+End Class

@@ -15,7 +15,7 @@ namespace Microsoft.Office.Interop.Excel
 
         public Application()
         {
-            workbooks = new Workbooks(this);
+            workbooks = new Workbooks();
             Caption = "Microsoft Excel";
         }
 
@@ -78,12 +78,10 @@ namespace Microsoft.Office.Interop.Excel
     public class Workbooks
     {
         private static int bookCount;
-        private readonly Application application;
         internal readonly List<Workbook> Books = new List<Workbook>();
 
-        internal Workbooks(Application application)
+        internal Workbooks()
         {
-            this.application = application;
         }
 
         internal Workbook Active
@@ -122,7 +120,7 @@ namespace Microsoft.Office.Interop.Excel
         internal Workbook(string name)
         {
             Name = name;
-            worksheets = new Sheets(this);
+            worksheets = new Sheets();
         }
 
         public Sheets Worksheets
@@ -138,12 +136,10 @@ namespace Microsoft.Office.Interop.Excel
 
     public class Sheets
     {
-        private readonly Workbook workbook;
         internal readonly List<Worksheet> List = new List<Worksheet>();
 
-        internal Sheets(Workbook workbook)
+        internal Sheets()
         {
-            this.workbook = workbook;
         }
 
         internal Worksheet Add(string name)

@@ -137,6 +137,7 @@ Public Class ExcelTests
             "</Table></Worksheet></Workbook>")
         Dim frm As New frmAdmission
         frm.Show()
+        Application.DoEvents()
         frm.byteOperation = 1
         Dim typeKey As Action(Of Form) = Sub(box)
                                              box.Controls.OfType(Of TextBox)().First().Text = "K-78"

@@ -60,6 +60,7 @@ Public Class FormulaTests
     Public Sub SettingScreenRefusesAMalformedFormula()
         Dim frm As New frmFeeDistributionSetting
         frm.Show()
+        Application.DoEvents()
         Dim rows As Integer = frm.Grid.Rows
         frm.cmbTHID.Text = "FTNEW"
         frm.txtTHTitle.Text = "Formula test"

@@ -180,7 +180,7 @@ Public Class frmDailyAttendanceSheet
             MsgBox("You are not authorised to enter attendance.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Grid.Visible = False Or Grid.Rows <= 1 Then
+        If Grid.Rows <= 1 Then
             MsgBox("Show the students of a class first.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -205,7 +205,6 @@ Public Class frmDailyAttendanceSheet
             Next
             Trans.Commit()
             MsgBox("Attendance Saved.", MsgBoxStyle.Information)
-            Grid.Visible = False
         Catch ex As Exception
             Trans.Rollback()
             MsgBox(ex.Message)

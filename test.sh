@@ -4,6 +4,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 bash db/setup.sh
+bash stubs/Printer/setup.sh
 dotnet build tests/BriraTo.Tests/BriraTo.Tests.vbproj -c Release -nologo -v q
 OUT=tests/BriraTo.Tests/bin/Release/net48
 if [ -n "${BRIRATO_OUT:-}" ]; then OUT="$BRIRATO_OUT/bin/BriraTo.Tests/Release/net48"; fi

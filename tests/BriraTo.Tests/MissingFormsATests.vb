@@ -14,6 +14,20 @@ Public Class MissingFormsATests
     Private Day As Date
     Private SavedCulture As Globalization.CultureInfo
 
+    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = DatabaseLibrary.ConString}
+        Using cn As New Npgsql.NpgsqlConnection("Host=" & CStr(b("Data Source")) & ";Database=" & CStr(b("Initial Catalog")) &
+                                                ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")))
+            cn.Open()
+            Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
     Private Shared Sub Click(ByVal b As Button)
         GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
     End Sub
@@ -39,14 +53,16 @@ Public Class MissingFormsATests
     End Function
 
     Private Shared Sub Voucher(ByVal vNo As Long, ByVal vDate As Date, ByVal flag As String, ByVal user As String, ByVal rc As String, ByVal amount As Double)
-        TestDb.Exec("Insert Into P_ReceiptVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,Reg_No,StudentName,FatherName,CourseCode,Part_Seq_No,UserCode,CreateTimeStamp,Flag,Narration,AdditionalInfo,EnrollmentType) " &
+        Exec("Insert Into P_ReceiptVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,Reg_No,StudentName,FatherName,CourseCode,Part_Seq_No,UserCode,CreateTimeStamp,Flag,Narration,AdditionalInfo,EnrollmentType) " &
                     "Values (1,1,@p0,@p0,112,@p1,1,@p0,'MFA Student','MFA Father','MFAC',1,@p2,@p1,@p3,'-','-','Regular')", vNo, vDate, user, flag)
-        TestDb.Exec("Insert Into P_ReceiptVoucherDetails (V_No,V_Type,SrNo,RC_Code,Amount) Values (@p0,112,1,@p1,@p2)", vNo, rc, amount)
+        Exec("Insert Into P_ReceiptVoucherDetails (V_No,V_Type,SrNo,RC_Code,Amount) Values (@p0,112,1,@p1,@p2)", vNo, rc, amount)
     End Sub
 
     <SetUp>
     Public Sub MakeRows()
-        DatabaseSetUp.AsAdmin()
+        ' Signed in as ADMIN, with the environment the start reads (current date, session).
+        G__CURRENT_UID = "ADMIN" : G__CURRENT_UNAME = "Administrator" : G__CURRENT_UTYPE = "A"
+        Global.BriraTo.My.MyProject.Forms.frmMenu.ReadEnvironment()
         Day = G__CUR_DATE.Date
         CleanUp()
         ' The regional date format the voucher screens are made for: they put a date into a date
@@ -55,12 +71,12 @@ Public Class MissingFormsATests
         Dim c = CType(SavedCulture.Clone(), Globalization.CultureInfo)
         c.DateTimeFormat.ShortDatePattern = "dd-MMM-yyyy"
         Threading.Thread.CurrentThread.CurrentCulture = c
-        TestDb.Exec("Insert Into P_ReceiptHead (RC_Code,RC_Desc,Amount,Active) Values (@p0,'MFA Library',0,'Y'),(@p1,'MFA Games',0,'Y')", Head1, Head2)
-        TestDb.Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'MFA course','Y')", Course)
-        TestDb.Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values (@p0,'MFA P1',1)", Course)
+        Exec("Insert Into P_ReceiptHead (RC_Code,RC_Desc,Amount,Active) Values (@p0,'MFA Library',0,'Y'),(@p1,'MFA Games',0,'Y')", Head1, Head2)
+        Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'MFA course','Y')", Course)
+        Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values (@p0,'MFA P1',1)", Course)
         For i As Integer = 1 To 3
-            TestDb.Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,Status) Values (@p0,@p1,'MFA Father',@p2,'Continue')", 9100000L + i, "MFA Student " & i, Course)
-            TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,@p1,'Z')", 9100000L + i, CShort(G__CUR_SESSIONCODE))
+            Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,Status) Values (@p0,@p1,'MFA Father',@p2,'Continue')", 9100000L + i, "MFA Student " & i, Course)
+            Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,@p1,'Z')", 9100000L + i, CShort(G__CUR_SESSIONCODE))
         Next
     End Sub
 
@@ -76,17 +92,17 @@ Public Class MissingFormsATests
         For Each f In open
             f.Dispose()
         Next
-        TestDb.Exec("Delete From P_ReceiptVoucherDetails Where V_No Between 9100000 And 9100099")
-        TestDb.Exec("Delete From P_ReceiptVoucher Where V_No Between 9100000 And 9100099")
-        TestDb.Exec("Delete From P_ReceiptHead Where RC_Code In (@p0,@p1)", Head1, Head2)
-        TestDb.Exec("Delete From P_DailyAttendanceEntry Where RegNo Between 9100000 And 9100099")
-        TestDb.Exec("Delete From P_StudentInPart Where Registration_No Between 9100000 And 9100099")
-        TestDb.Exec("Delete From P_Student Where Registration_No Between 9100000 And 9100099")
-        TestDb.Exec("Delete From P_Course_Part Where CourseCode=@p0", Course)
-        TestDb.Exec("Delete From P_Course Where CourseCode=@p0", Course)
-        TestDb.Exec("Delete From P_PrintSetupEnvironment Where SetupFor='Transfer List'")
+        Exec("Delete From P_ReceiptVoucherDetails Where V_No Between 9100000 And 9100099")
+        Exec("Delete From P_ReceiptVoucher Where V_No Between 9100000 And 9100099")
+        Exec("Delete From P_ReceiptHead Where RC_Code In (@p0,@p1)", Head1, Head2)
+        Exec("Delete From P_DailyAttendanceEntry Where RegNo Between 9100000 And 9100099")
+        Exec("Delete From P_StudentInPart Where Registration_No Between 9100000 And 9100099")
+        Exec("Delete From P_Student Where Registration_No Between 9100000 And 9100099")
+        Exec("Delete From P_Course_Part Where CourseCode=@p0", Course)
+        Exec("Delete From P_Course Where CourseCode=@p0", Course)
+        Exec("Delete From P_PrintSetupEnvironment Where SetupFor='Transfer List'")
         For Each k In PrintKeys
-            TestDb.Exec("Update P_EnvironmentSetup Set FieldValue=@p1 Where U_ID='**' And FieldDetail=@p0", k, If(k.Contains("_PL"), If(k = "PR_PR_CHALN_PL", "1100", "550"), "25"))
+            Exec("Update P_EnvironmentSetup Set FieldValue=@p1 Where U_ID='**' And FieldDetail=@p0", k, If(k.Contains("_PL"), If(k = "PR_PR_CHALN_PL", "1100", "550"), "25"))
         Next
     End Sub
 

@@ -4,7 +4,10 @@
 ''' </summary>
 Public Class frmQuit
 
-    Private Sub frmQuit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ' The form is shown again for every question (ShowDialog only hides it), so it is set up
+    ' each time it becomes visible.
+    Private Sub frmQuit_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Not Me.Visible Then Exit Sub
         MYQUIT = 0
         Select Case G__OPERATION
             Case 1

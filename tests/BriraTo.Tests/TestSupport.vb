@@ -1,9 +1,12 @@
 ' Shared test support. How to use it:
 ' - Every test runs on one STA thread (the Apartment attribute below), so WinForms and the
 '   program's default form instances (frmMenu, MDIParent1, ...) are the same in every test.
-' - Before any test, DatabaseSetUp opens the program's database connection as the start does behind
-'   the licence check (DatabaseLibrary.OpenConnection reads ConnectionString.Txt beside the
-'   program); ConString is then set for every module of the program.
+' - Before any test, DatabaseSetUp does what the start does behind the licence check: opens the
+'   program's database connection (DatabaseLibrary.OpenConnection reads ConnectionString.Txt beside
+'   the program; ConString is then set), and AsAdmin sets the user ADMIN as the log-on does and
+'   reads the environment (current date, session, financial year, policies; frmMenu's labels).
+' - TestDb.Exec(sql, values...) runs SQL of a test's own rows on the program's database
+'   (parameters @p0, @p1, ...).
 ' - A modal MsgBox / MessageBox / ShowDialog form that the code under test opens is answered by a
 '   ModalAnswerer made before the call:
 '       Using m As New ModalAnswerer(MsgBoxResult.Yes)          ' or DialogResult.Yes
@@ -13,7 +16,8 @@
 '   Each answer is used for one modal window, in the order they open: a DialogResult or
 '   MsgBoxResult (clicks the button giving that result, or sets the form's DialogResult), or an
 '   Action(Of Form) that works the form itself (fill its boxes, click its button). When the answers
-'   run out, further modal windows are closed with Cancel.
+'   run out, further modal windows are closed with Cancel. Seen holds a form's label texts in
+'   place of a message.
 Imports System.Reflection
 Imports System.Threading
 
@@ -24,8 +28,46 @@ Public Class DatabaseSetUp
     <OneTimeSetUp>
     Public Sub OpenTheProgramsConnection()
         Assert.That(BriraTo.DatabaseLibrary.OpenConnection(), [Is].True, "OpenConnection failed: is db/setup.sh run and ConnectionString.Txt beside the program?")
+        AsAdmin()
+    End Sub
+
+    Public Shared Sub AsAdmin()
+        BriraTo.CommonLibrary.G__CURRENT_UID = "ADMIN"
+        BriraTo.CommonLibrary.G__CURRENT_UNAME = "Administrator"
+        BriraTo.CommonLibrary.G__CURRENT_UTYPE = "A"
+        BriraTo.DatabaseLibrary.IntactTool.AddCoockieEncripted("G__CURRENT_UID", "ADMIN")
+        Global.BriraTo.My.MyProject.Forms.frmMenu.ReadEnvironment()
+        ShowMainWindow()
+    End Sub
+
+    ''' <summary>
+    ''' The main window shown as the start leaves it, so that the forms that make themselves its MDI
+    ''' children are visible. frmMenu's Load handler (the licence check that tests begin behind) is
+    ''' taken off the test's frmMenu first.
+    ''' </summary>
+    Public Shared Sub ShowMainWindow()
+        Dim menu As Form = Global.BriraTo.My.MyProject.Forms.frmMenu
+        GetType(Form).GetEvent("Load").RemoveEventHandler(menu, [Delegate].CreateDelegate(GetType(EventHandler), menu, "frmMenu_Load"))
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.Show()
+        Application.DoEvents()
     End Sub
 End Class
+
+Public Module TestDb
+    Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = BriraTo.DatabaseLibrary.ConString}
+        Using cn As New Npgsql.NpgsqlConnection("Host=" & CStr(b("Data Source")) & ";Database=" & CStr(b("Initial Catalog")) &
+                                                ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")))
+            cn.Open()
+            Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+End Module
 
 Public NotInheritable Class ModalAnswerer
     Implements IDisposable
@@ -53,7 +95,7 @@ Public NotInheritable Class ModalAnswerer
         lastActed = top
         AddHandler top.VisibleChanged, AddressOf OnActedFormHidden
         Dim field = top.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Seen.Add(top.Text & " | " & If(field IsNot Nothing, CStr(field.GetValue(top)), ""))
+        Seen.Add(top.Text & " | " & If(field IsNot Nothing, CStr(field.GetValue(top)), String.Join(" ", LabelTexts(top))))
         Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.Cancel)
         ' Answered after this tick returns, so that a modal window the answer opens is answered too.
         If TypeOf answer Is Action(Of Form) Then
@@ -80,6 +122,15 @@ Public NotInheritable Class ModalAnswerer
         Next
         f.DialogResult = result
     End Sub
+
+    Private Shared Iterator Function LabelTexts(c As Control) As IEnumerable(Of String)
+        For Each child As Control In c.Controls
+            If TypeOf child Is Label Then Yield child.Text
+            For Each t In LabelTexts(child)
+                Yield t
+            Next
+        Next
+    End Function
 
     Private Shared Iterator Function AllButtons(c As Control) As IEnumerable(Of Button)
         For Each child As Control In c.Controls

@@ -190,6 +190,7 @@ Partial Class MDIParent1
         Me.TopStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSStudentProfile, Me.ToolStripSeparator1, Me.TSFormSelling, Me.ToolStripSeparator2, Me.TSFeeReceipt, Me.ToolStripSeparator20, Me.TSFeeReceiptGen, Me.ToolStripSeparator21, Me.TSReceiptVoucher, Me.ToolStripSeparator22, Me.TSImageMngt, Me.ToolStripSeparator6, Me.TSLock, Me.ToolStripSeparator4})
         Me.MainMenu.Name = "MainMenu"
         Me.MainMenu.BackColor = System.Drawing.Color.LightSteelBlue
+        Me.MainMenu.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnSystemSetting, Me.FormSellingToolStripMenuItem, Me.StudentProfileToolStripMenuItem, Me.ReportsToolStripMenuItem1, Me.QueriesToolStripMenuItem1, Me.TransportaionToolStripMenuItem, Me.HostelToolStripMenuItem, Me.CertificationToolStripMenuItem, Me.ToolStripLedgers, Me.mnExaminations, Me.MnPayroll, Me.MnUtility, Me.UserManualToolStripMenuItem, Me.ToolStripExit})
         Me.TSStudentProfile.Name = "TSStudentProfile"
         Me.TSStudentProfile.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text

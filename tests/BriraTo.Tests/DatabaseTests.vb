@@ -1,23 +1,9 @@
 Imports BriraTo
-Imports Npgsql
 Imports System.Reflection
 
 ''' <summary>The program's database routines on PostgreSQL through the OleDb stand-in.</summary>
 <TestFixture>
 Public Class DatabaseTests
-
-    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        Dim s As New System.Data.Common.DbConnectionStringBuilder() With {.ConnectionString = DatabaseLibrary.ConString}
-        Using cn As New NpgsqlConnection("Host=" & s("Data Source").ToString() & ";Database=" & s("Initial Catalog").ToString() & ";Username=" & s("User ID").ToString() & ";Password=" & s("Password").ToString())
-            cn.Open()
-            Using cmd As New NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     <SetUp>
     Public Sub CleanUp()
@@ -92,6 +78,40 @@ Public Class DatabaseTests
             Assert.That(ids, [Is].EquivalentTo({99102L, 99103L}))
         Finally
             f.Dispose()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub ABackupRestoredUnderAnotherNameHoldsTheRowsOfTheBackup()
+        Dim token As String = Guid.NewGuid().ToString("N")
+        Exec("Insert Into P_EnvironmentSetup (U_ID,FieldDetail,FieldValue) Values ('DBT_USER','DBT_Backup',@p0)", token)
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "BriraTo.DatabaseTests")
+        IO.Directory.CreateDirectory(folder)
+        Dim backup As New frmBackupSQLServer
+        backup.Show()
+        backup.lblDatabaseFolder.Text = folder
+        backup.txtBackupFile.Text = "DBT.BAK"
+        Using m As New ModalAnswerer(DialogResult.OK)
+            backup.CmdBackup.PerformClick()
+            Assert.That(m.Seen(0), Does.Contain("Complete Backup Of Database."))
+        End Using
+
+        Dim restore As New frmRestoreToSQLServer
+        restore.Show()
+        restore.txtDatabaseName.Text = "DBT_Restored"
+        restore.lblBackupFile.Text = IO.Path.Combine(folder, "DBT.BAK")
+        restore.lblDatabaseFolder.Text = folder
+        Using m As New ModalAnswerer(DialogResult.OK)
+            restore.CmdRestore.PerformClick()
+            Assert.That(m.Seen(0), Does.Contain("Complete Restoring Database."))
+        End Using
+
+        Dim main As String = DatabaseLibrary.ConString
+        Try
+            DatabaseLibrary.ConString = main.Replace("Initial Catalog=OfficeSys_v1", "Initial Catalog=DBT_Restored")
+            Assert.That(DatabaseLibrary.GetEnvironment("DBT_Backup", "DBT_USER"), [Is].EqualTo(token))
+        Finally
+            DatabaseLibrary.ConString = main
         End Try
     End Sub
 End Class

@@ -83,6 +83,9 @@ Public Class FixesTests
             f.Close()
         Next
         Application.DoEvents()
+        ' On Mono, closing a screen that made itself an MDI child in its Load hides the main window;
+        ' it is shown again as the start leaves it, for the tests that follow.
+        If Not Global.BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
         For Each table In {"P_Course_Part", "P_Installment", "P_AmountInFH", "P_AmountOnSubject", "P_Course_Subject", "P_Course"}
             Exec("Delete From " & table & " Where CourseCode Like 'FX%'")
         Next
@@ -174,7 +177,9 @@ Public Class FixesTests
         End Using
         Assert.That(Rows("Select SubjectCode,Amt_Charges,Gender,Category,EnrollType,Installment_No,V_Type From P_AmountOnSubject Where CourseCode='FXCS'"),
                     [Is].EqualTo({"FXS1|300|Female|FXCat|Regular|1|101"}), "a blank amount is not stored")
-        add.Dispose()
+        add.Close()
+        Application.DoEvents()
+        If Not Global.BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
 
         ModuleLinkLibrary.ShowChargeOnSubjectForm(Operation.BROWSE)
         Dim browse = OpenedForm(Of frmChargesOnSubject)()

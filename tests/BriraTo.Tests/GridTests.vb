@@ -1,27 +1,10 @@
 Imports BriraTo
-Imports Npgsql
 
 ''' <summary>The forms' grids, through two screens: one that fills its grid from the database and
 ''' one whose cell editor (a text box laid over the current cell) writes back into the grid.</summary>
 <TestFixture>
 Public Class GridTests
     Private Const Course As String = "GRIDT"
-
-    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        Dim b As New System.Data.Common.DbConnectionStringBuilder()
-        b.ConnectionString = DatabaseLibrary.ConString
-        Dim cs As String = "Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
-                           ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString()
-        Using cn As New NpgsqlConnection(cs)
-            cn.Open()
-            Using cmd As New NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     Private Shared Function OpenedForm(Of T As Form)() As T
         Application.DoEvents()
@@ -34,7 +17,6 @@ Public Class GridTests
 
     <SetUp>
     Public Sub MakeRows()
-        If G__CUR_SESSIONCODE = 0 Then G__CUR_SESSIONCODE = 1
         CleanUp()
         Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'Grid test course','Y')", Course)
         Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No,FeeBookNo,FeeBookNoP,NoOfCPapers,NoOfOPapers) Values (@p0,'GP1',1,11,12,3,2)", Course)
@@ -52,8 +34,10 @@ Public Class GridTests
             If TypeOf f Is frmCoursePart OrElse TypeOf f Is frmInstallmentSetting Then open.Add(f)
         Next
         For Each f In open
-            f.Dispose()
+            f.Close()
         Next
+        Application.DoEvents()
+        If Not Global.BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
         Exec("Delete From P_Course_Part Where CourseCode=@p0", Course)
         Exec("Delete From P_Course Where CourseCode=@p0", Course)
         Exec("Delete From P_FH_InVoucher Where FH_Code In ('GT1','GT2')")
@@ -61,7 +45,7 @@ Public Class GridTests
     End Sub
 
     <Test>
-    Public Sub CoursePartsFillTheGrid()
+    Public Sub CoursePartsFillTheGridAndTypingAPartSelectsItsRow()
         ModuleLinkLibrary.ShowCoursePartForm(1)
         Dim f = OpenedForm(Of frmCoursePart)()
         Dim g = f.Grid
@@ -75,6 +59,9 @@ Public Class GridTests
         Assert.That({g.TextMatrix(first + 1, 5), g.TextMatrix(first + 1, 7)}, [Is].EqualTo({Course, "GP2"}))
         Assert.That(g.TextMatrix(g.Rows - 1, 5), [Is].Not.Empty, "the spare row is dropped")
         Assert.That({g.Row, g.ColSel}, [Is].EqualTo({1, g.Cols - 1}), "the first row is selected")
+
+        f.txtPart.Text = "gp2"
+        Assert.That({g.Row, g.ColSel}, [Is].EqualTo({first + 1, g.Cols - 1}), "typing a part selects its row")
     End Sub
 
     <Test>

@@ -22,8 +22,8 @@ Partial Public Class frmArrearBill
     End Sub
 
     Private Sub cmdShowBill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowBill.Click
-        ' SetGrid walks the months from Bill From until it meets Bill To.
-        If dtBillFrom.Value > dtBillTo.Value Then
+        ' SetGrid walks the months from Bill From until it meets Bill To (an old bill brings its own).
+        If rbNewBill.Checked And dtBillFrom.Value.Year * 12 + dtBillFrom.Value.Month > dtBillTo.Value.Year * 12 + dtBillTo.Value.Month Then
             MsgBox("Invalid Months Range of Arrear Bill.", MsgBoxStyle.Critical)
             dtBillFrom.Focus()
             Exit Sub

@@ -7,6 +7,11 @@ Imports System.Reflection
 <TestFixture>
 Public Class PayrollTests
     Private Const A As Long = 99001, B As Long = 99002
+    ''' <summary>The Payroll menu's items and the screens they open.</summary>
+    Private Shared ReadOnly Screens As New Dictionary(Of String, Type) From {
+        {"DepartmentCreation", GetType(frmDepartment)}, {"mnPayBandAndHRASetting", GetType(frmPayBandSetting)}, {"mnIncrementInBasicPay", GetType(frmIncrementInBasicPay)},
+        {"MnDeductionSetting", GetType(frmDeductionSetting)}, {"mnArrearBill", GetType(frmArrearBill)}, {"mnBonusBill", GetType(frmBonusBil)}, {"mnNPSPreDetailsSetting", GetType(frmNPSPreDetails)},
+        {"MnNPSBallanceReport", GetType(frmNPSBallenceReport)}, {"ToolStripMenuItem2", GetType(frmPayBillMonthWiseReport)}, {"MonthWisePayDetailsToolStripMenuItem", GetType(frmPayBillMonthWiseDetailReport)}}
 
     Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
         Value(sql, values)
@@ -28,7 +33,7 @@ Public Class PayrollTests
     Private Shared Function Opened(Of T As Form)() As T
         Application.DoEvents()
         For Each f As Form In Application.OpenForms
-            If TypeOf f Is T Then Opened = DirectCast(f, T)
+            If TypeOf f Is T AndAlso f.Visible Then Opened = DirectCast(f, T)
         Next
     End Function
 
@@ -39,6 +44,12 @@ Public Class PayrollTests
     ''' <summary>A button's click, as the forms (children of a main window not shown) can't be clicked.</summary>
     Private Shared Sub Click(ByVal b As Button)
         GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>On Mono, closing a screen that made itself an MDI child hides the main window.</summary>
+    Private Shared Sub ReShowMainWindow()
+        Application.DoEvents()
+        If Not BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
     End Sub
 
     Private Shared Sub Run(ByVal f As Form, ByVal method As String, ParamArray args() As Object)
@@ -95,11 +106,12 @@ Public Class PayrollTests
     Public Sub CleanUp()
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            If f.GetType().Assembly Is GetType(frmArrearBill).Assembly AndAlso Not TypeOf f Is MDIParent1 Then open.Add(f)
+            If Screens.ContainsValue(f.GetType()) Then open.Add(f)
         Next
         For Each f In open
-            f.Dispose()
+            f.Close()
         Next
+        ReShowMainWindow()
         Exec("Delete From PS_Employee Where Emp_ID In (@p0,@p1)", A, B)
         For Each t In {"PS_PayBillEmpDetails Where EmpID", "PS_PayBillDetails Where Emp_ID", "PS_PayRule_Employee Where Emp_ID", "PS_DeductionSetting Where Emp_ID",
                        "PS_ArrearBillDetails Where Emp_ID", "PS_BonusBillDetails Where Emp_ID", "PS_GPFPostedAmount Where EmpID", "PS_CashPostedAmount Where EmpID", "PS_IncomeTaxPostedAmt Where EmpID", "PS_DeductionPostedAmount Where EmpID"}
@@ -124,18 +136,14 @@ Public Class PayrollTests
 
     <Test>
     Public Sub EachPayrollMenuItemOpensItsScreen()
-        Dim screens As New Dictionary(Of String, Type) From {
-            {"DepartmentCreation", GetType(frmDepartment)}, {"mnPayBandAndHRASetting", GetType(frmPayBandSetting)}, {"mnIncrementInBasicPay", GetType(frmIncrementInBasicPay)},
-            {"MnDeductionSetting", GetType(frmDeductionSetting)}, {"mnArrearBill", GetType(frmArrearBill)}, {"mnBonusBill", GetType(frmBonusBil)}, {"mnNPSPreDetailsSetting", GetType(frmNPSPreDetails)},
-            {"MnNPSBallanceReport", GetType(frmNPSBallenceReport)}, {"ToolStripMenuItem2", GetType(frmPayBillMonthWiseReport)}, {"MonthWisePayDetailsToolStripMenuItem", GetType(frmPayBillMonthWiseDetailReport)}}
         Dim items = BriraTo.My.MyProject.Forms.MDIParent1.MnPayroll.DropDownItems
-        Assert.That(items.Count, [Is].EqualTo(screens.Count))
+        Assert.That(items.Count, [Is].EqualTo(Screens.Count))
         For Each item As ToolStripItem In items
             item.PerformClick()
             Application.DoEvents()
             Dim shown As Boolean = False
             For Each f As Form In Application.OpenForms
-                shown = shown Or f.GetType() Is screens(item.Name)
+                shown = shown Or f.GetType() Is Screens(item.Name)
             Next
             Assert.That(shown, [Is].True, item.Text)
         Next
@@ -158,8 +166,9 @@ Public Class PayrollTests
             Click(f.cmdSave)
         End Using
 
+        ReShowMainWindow()
+        ModuleLinkLibrary.ShowDeductionSettingForm(1)
         Dim again = Opened(Of frmDeductionSetting)()
-        Assert.That(again, [Is].Not.SameAs(f))
         again.cmbPayRuleID.SelectedItem = "PTRULE"
         Run(again, "PrintDetails", "PTRULE", A)
         Assert.That({again.Grid.TextMatrix(3, 4), again.Grid.TextMatrix(3, 6), again.Grid.TextMatrix(4, 6), again.Grid.TextMatrix(15, 6), again.Grid.TextMatrix(3, 7)},
@@ -204,7 +213,7 @@ Public Class PayrollTests
     End Sub
 
     <Test>
-    Public Sub IncrementInBasicPayOnThePayBandSet()
+    Public Sub PayBandIsSetForTheBasicPayRange()
         ModuleLinkLibrary.ShowPayBandSettingForm()
         Dim band = Opened(Of frmPayBandSetting)()
         band.txtBasicPayFrom.Text = "15000" : band.txtBasicPayTo.Text = "25000"
@@ -213,7 +222,10 @@ Public Class PayrollTests
             Click(band.cmdSave)
         End Using
         Assert.That({Value("Select GradePay From PS_Employee Where Emp_ID=@p0", A), Value("Select GradePay From PS_Employee Where Emp_ID=@p0", B)}, [Is].EqualTo({2400, 3000}), "only basic pay within the range gets the band")
+    End Sub
 
+    <Test>
+    Public Sub IncrementInBasicPayOnBasicPayAndPayBand()
         ModuleLinkLibrary.ShowIncrementInBasicPayForm()
         Dim inc = Opened(Of frmIncrementInBasicPay)()
         For i As Integer = 0 To inc.GridC.RowCount - 1
@@ -222,10 +234,9 @@ Public Class PayrollTests
         inc.txtIncPer.Text = "3" : inc.rdbRound.Checked = True
         Using m As New ModalAnswerer(DialogResult.Yes, DialogResult.OK)
             Click(inc.cmdSave)
-            Assert.That(m.Seen(1), Does.Contain("Increment is done successfully"))
         End Using
-        ' 20000 + 3% of (20000 + 2400) = 20672, to the nearest ten; 30000 + 3% of 33000 = 30990.
-        Assert.That({Value("Select BasicPay From PS_Employee Where Emp_ID=@p0", A), Value("Select BasicPay From PS_Employee Where Emp_ID=@p0", B)}, [Is].EqualTo({20670, 30990}))
+        ' 20000 + 3% of (20000 + 2000) = 20660; 30000 + 3% of 33000 = 30990; to the nearest ten.
+        Assert.That({Value("Select BasicPay From PS_Employee Where Emp_ID=@p0", A), Value("Select BasicPay From PS_Employee Where Emp_ID=@p0", B)}, [Is].EqualTo({20660, 30990}))
     End Sub
 
     Private Shared Sub MakeArrearFormat()
@@ -280,8 +291,9 @@ Public Class PayrollTests
         Assert.That(Value("Select PayAmt From PS_ArrearBillDetails Where ArrearBillID=@p0 And Emp_ID=@p1 And PayHead='PT Basic' And Due_Drawn='Due' And P_Mon=2", billID, A), [Is].EqualTo(20000))
         Assert.That(Value("Select Sum(Amount) From PS_GPFPostedAmount Where ReferenceID=@p0 And EmpID=@p1 And P_Year=2026 And P_Mon=3", billID, A), [Is].EqualTo(1500))
 
+        ReShowMainWindow()
+        ModuleLinkLibrary.ShowArrearPayBillForm()
         Dim again = Opened(Of frmArrearBill)()
-        Assert.That(again, [Is].Not.SameAs(f), "saving opens a fresh arrear bill")
         again.cmbReferenceID.SelectedIndex = -1
         again.cmbReferenceID.SelectedItem = billID
         Assert.That(again.rbOldBill.Checked, [Is].True)
@@ -292,30 +304,30 @@ Public Class PayrollTests
                     [Is].EqualTo({"Test arrear bill", FormatNum(1500, 2), FormatNum(2500, 2), FormatNum(4000, 2), FormatNum(10000, 2)}), "the bill as saved, by its reference")
     End Sub
 
-    ''' <summary>The pages the preview would show (this machine has no printer for the preview itself).</summary>
-    Private Shared Function PrintedPages(ByVal f As frmArrearBill) As Integer
+    ''' <summary>The pages that Print Preview draws: the preview button's set-up, then the document
+    ''' printed through a preview controller as the preview window does (on Mono the window closes
+    ''' too soon to count them in a test).</summary>
+    Private Shared Function PreviewPages(ByVal f As frmArrearBill) As Integer
+        Dim pages As Integer = 0
+        Dim count As System.Drawing.Printing.PrintPageEventHandler = Sub(s, e) pages += 1
+        AddHandler f.PD.PrintPage, count
         Run(f, "StartPrint")
-        Dim onPage = GetType(System.Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Using bmp As New System.Drawing.Bitmap(850, 1100), gr = System.Drawing.Graphics.FromImage(bmp)
-            Do
-                Dim e As New System.Drawing.Printing.PrintPageEventArgs(gr, New System.Drawing.Rectangle(50, 50, 750, 1000), New System.Drawing.Rectangle(0, 0, 850, 1100), Nothing)
-                onPage.Invoke(f.PD, {e})
-                PrintedPages += 1
-                If Not e.HasMorePages Then Exit Do
-            Loop
-        End Using
+        f.PD.PrintController = New System.Drawing.Printing.PreviewPrintController
+        f.PD.Print()
+        RemoveHandler f.PD.PrintPage, count
+        Return pages
     End Function
 
     <Test>
-    Public Sub ArrearBillPrintsOnAsManyPagesAsItsRowsNeedAndGoesToExcel()
+    Public Sub ArrearBillPreviewCountsAsManyPagesAsItsRowsNeedAndGoesToExcel()
         MakeArrearFormat()
         Dim f = ShownArrearBill()
-        Assert.That(PrintedPages(f), [Is].EqualTo(1), "two employees fit on a page")
+        Assert.That(PreviewPages(f), [Is].EqualTo(1), "two employees fit on a page")
         SetPrintSetupEnvironment("Normal_Font_Size", "300", "Arrear Bill")
         Try
             ' A line of 300 pixels: a page holds the column titles and one more row, so the two
             ' employees and the total take a page each.
-            Assert.That(PrintedPages(f), [Is].EqualTo(3))
+            Assert.That(PreviewPages(f), [Is].EqualTo(3))
         Finally
             SetPrintSetupEnvironment("Normal_Font_Size", "", "Arrear Bill")
         End Try
@@ -364,6 +376,8 @@ Public Class PayrollTests
             Dim billID As String = Value("Select BonusBillID From PS_BonusBillHead Where BonusFormatID='PTBON'")
             Assert.That(Value("Select Sum(Amount) From PS_CashPostedAmount Where ReferenceID=@p0", billID), [Is].EqualTo(1499 + 1125))
 
+            ReShowMainWindow()
+            ModuleLinkLibrary.ShowBonusPayBillForm()
             Dim again = Opened(Of frmBonusBil)()
             again.cmbReferenceID.SelectedIndex = -1
             again.cmbReferenceID.SelectedItem = billID

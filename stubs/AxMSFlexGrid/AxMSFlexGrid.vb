@@ -95,6 +95,7 @@ Namespace Global.AxMSFlexGridLib
         Private WithEvents vs As New VScrollBar
         Private WithEvents hs As New HScrollBar
         Private mSyncing As Boolean
+        Private mDefaultRowPx As Integer = 16
 
         Public Event KeyPressEvent As DMSFlexGridEvents_KeyPressEventHandler
         Public Event EnterCell As EventHandler
@@ -104,6 +105,7 @@ Namespace Global.AxMSFlexGridLib
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+            mDefaultRowPx = Font.Height + 3
             BackColor = SystemColors.Window
             ForeColor = SystemColors.WindowText
             vs.Visible = False : hs.Visible = False
@@ -505,7 +507,7 @@ Namespace Global.AxMSFlexGridLib
         End Function
 
         Private Function RowPx(ByVal r As Integer) As Integer
-            If r >= mRows.Count OrElse mRows(r).Height < 0 Then Return Font.Height + 3
+            If r >= mRows.Count OrElse mRows(r).Height < 0 Then Return mDefaultRowPx
             Return mRows(r).Height \ TPP
         End Function
 
@@ -609,10 +611,17 @@ Namespace Global.AxMSFlexGridLib
         Private Sub UpdateScroll()
             If vs Is Nothing OrElse mRows Is Nothing Then Return
             mSyncing = True
-            Dim rowsH As Integer = 0, colsW As Integer = 0
-            For r As Integer = 0 To Rows - 1 : rowsH += RowPx(r) : Next
-            For c As Integer = 0 To mCols - 1 : colsW += ColPx(c) : Next
             Dim w As Integer = ClientSize.Width - 2 * B, h As Integer = ClientSize.Height - 2 * B
+            ' Summed only as far as the area, which is all the comparisons below need.
+            Dim rowsH As Integer = 0, colsW As Integer = 0
+            For r As Integer = 0 To Rows - 1
+                rowsH += RowPx(r)
+                If rowsH > h Then Exit For
+            Next
+            For c As Integer = 0 To mCols - 1
+                colsW += ColPx(c)
+                If colsW > w Then Exit For
+            Next
             Dim needV As Boolean = rowsH > h, needH As Boolean = colsW > w
             If needV AndAlso Not needH Then needH = colsW > w - SystemInformation.VerticalScrollBarWidth
             If needH AndAlso Not needV Then needV = rowsH > h - SystemInformation.HorizontalScrollBarHeight
@@ -660,6 +669,7 @@ Namespace Global.AxMSFlexGridLib
 
         Protected Overrides Sub OnFontChanged(ByVal e As EventArgs)
             MyBase.OnFontChanged(e)
+            mDefaultRowPx = Font.Height + 3
             Reclamp()
         End Sub
 

@@ -78,10 +78,12 @@ Public Class GridTests
 
         g.Row = r
         f.TxtTemp.Text = "1500"
-        Dim down = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        down.Invoke(f.TxtTemp, {New KeyEventArgs(Keys.Down)})
-        Assert.That(g.Row, [Is].EqualTo(r + 1))
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        keyDown.Invoke(f.TxtTemp, {New KeyEventArgs(Keys.Down)})
+        Assert.That({g.Row, f.TxtTemp.Text}, [Is].EqualTo({r + 1, ""}), "the editor moves to the next row's amount")
         f.TxtTemp.Text = "250.5"
+        keyDown.Invoke(f.TxtTemp, {New KeyEventArgs(Keys.Up)})
+        Assert.That({g.Row, f.TxtTemp.Text}, [Is].EqualTo({r, "1500"}))
 
         Assert.That({g.TextMatrix(r, 6), g.TextMatrix(r + 1, 6)}, [Is].EqualTo({"1500", "250.5"}))
         Assert.That(f.lblSum.Text, [Is].EqualTo(FormatNum(1750.5, 2)))

@@ -41,6 +41,12 @@ Public Class frmMenu
     Public Sub ReadEnvironment()
         Dim SessionCode As String
 
+        ' The forms give their date pickers a date as text (dtVoucherDate.Text = G__CUR_DATE). Mono's
+        ' picker reads such a text only in its own format, dd-MMM-yyyy, so dates are written so.
+        Dim Culture As Globalization.CultureInfo = CType(Threading.Thread.CurrentThread.CurrentCulture.Clone(), Globalization.CultureInfo)
+        Culture.DateTimeFormat.ShortDatePattern = "dd-MMM-yyyy"
+        Threading.Thread.CurrentThread.CurrentCulture = Culture
+
         G__CUR_DATE_POLICY = GetEnvironment("Cur_Date_Policy")
         G__VOUCHER_DATE_POLICY = GetEnvironment("VoucherDtPolicy")
         G__VOUCHER_NUMBER_POLICY = GetEnvironment("VoucherNoPolicy")

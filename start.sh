@@ -4,6 +4,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 bash db/setup.sh
+bash stubs/Printer/setup.sh
 dotnet build 005_BriraTo/src/BriraTo.vbproj -c Release -nologo -v q
 OUT=005_BriraTo/src/bin/Release/net48
 if [ -n "${BRIRATO_OUT:-}" ]; then OUT="$BRIRATO_OUT/bin/BriraTo/Release/net48"; fi

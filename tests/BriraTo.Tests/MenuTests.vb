@@ -29,10 +29,6 @@ Public Class MenuTests
         Next
     End Function
 
-    <TearDown> Public Sub Progress()
-        TestContext.Progress.WriteLine("@@ " & TestContext.CurrentContext.Test.Name & " " & TestContext.CurrentContext.Result.Outcome.ToString() & " " & TestContext.CurrentContext.Result.Message)
-    End Sub
-
     <TestCaseSource(NameOf(Jobs))>
     Public Sub ItemOpensItsScreen(ByVal name As String)
         Dim main = Global.BriraTo.My.MyProject.Forms.MDIParent1
@@ -49,6 +45,10 @@ Public Class MenuTests
                                                 f.DialogResult = DialogResult.Cancel
                                             End If
                                         End Sub
+        ' An exception in a screen's Load or event handlers reaches the message loop, not the click.
+        Dim thrown As New List(Of Exception)
+        Dim onThrown As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown.Add(e.Exception)
+        AddHandler Application.ThreadException, onThrown
         Try
             Using m As New ModalAnswerer(answer, answer, answer)
                 item.PerformClick()
@@ -56,8 +56,10 @@ Public Class MenuTests
                 opened.AddRange(Application.OpenForms.Cast(Of Form)().Where(Function(f) Not before.Contains(f)))
                 Dim screens = opened.Where(Function(f) f.GetType().DeclaringType IsNot GetType(MessageBox) AndAlso Not TypeOf f Is frmWaitWindow).ToList()
                 Assert.That(screens, [Is].Not.Empty, item.Text & ": no screen opened; modal windows seen: " & String.Join(" / ", m.Seen))
+                Assert.That(thrown, [Is].Empty, item.Text & ": " & String.Join(vbLf, thrown))
             End Using
         Finally
+            RemoveHandler Application.ThreadException, onThrown
             For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not before.Contains(o)).ToList()
                 f.Close()
             Next

@@ -4,7 +4,8 @@
 # db/schema.sql into OfficeSys_v1 and db/schema_image.sql into OfficeSysImage.
 # Run as root (or postgres). Running it again does no harm: when those SQL files are unchanged
 # since the last load it leaves the databases as they are; when they changed it makes the three
-# databases afresh from them.
+# databases afresh from them. With --fresh it makes them afresh in any case (test.sh does, so
+# every test run starts from the schema's rows alone).
 set -euo pipefail
 cd "$(dirname "$0")/.."
 ROOT="$PWD"
@@ -37,7 +38,7 @@ END \$\$;"
 
 current=$(psql_q -d postgres -c "SELECT shobj_description(oid, 'pg_database') FROM pg_database WHERE datname = 'OfficeSys_v1'")
 all_there=$(psql_q -d postgres -c "SELECT count(*) FROM pg_database WHERE datname IN ('OfficeSys_v1', 'OfficeSysImage', 'Master')")
-if [ "$current" = "$stamp" ] && [ "$all_there" = 3 ]; then
+if [ "${1:-}" != --fresh ] && [ "$current" = "$stamp" ] && [ "$all_there" = 3 ]; then
   exit 0
 fi
 

@@ -56,7 +56,7 @@ Public Class frmServiceAuthentication
         Grid.Columns(0).Width = 60
         ' Column 1 is hidden but holds ServiceNo, the key that both loading and saving use for
         ' each row.
-        Grid.Columns(1).Width = 0
+        Grid.Columns(1).Visible = False
         Grid.Columns(2).Width = 300
         Grid.Columns(3).Width = 70
         Grid.Columns(4).Width = 70

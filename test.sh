@@ -10,4 +10,20 @@ OUT=tests/BriraTo.Tests/bin/Release/net48
 if [ -n "${BRIRATO_OUT:-}" ]; then OUT="$BRIRATO_OUT/bin/BriraTo.Tests/Release/net48"; fi
 RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
 cd "$OUT"
-MONO_IOMAP=all xvfb-run -a mono "$RUNNER" BriraTo.Tests.dll --noresult --labels=Before "$@"
+# A test that hangs (a modal window nobody answers) is stopped after 25 minutes and fails the run.
+LOG=$(mktemp)
+set +e
+MONO_IOMAP=all timeout -k 30 25m xvfb-run -a mono "$RUNNER" BriraTo.Tests.dll --noresult --labels=Before "$@" | tee "$LOG"
+RC=${PIPESTATUS[0]}
+set -e
+[ "$RC" = 124 ] && echo "The tests ran longer than 25 minutes and were stopped."
+# NUnit's "Test Count: 52, Passed: 50, Failed: 2, ..., Skipped: 0" as a closing line.
+SUMMARY=$(grep -m1 "Test Count:" "$LOG" || true)
+rm -f "$LOG"
+if [ -n "$SUMMARY" ]; then
+  n() { sed -E "s/.*$1: ([0-9]+).*/\\1/" <<<"$SUMMARY"; }
+  echo "$(n Passed) passed, $(n Failed) failed, $(n Skipped) skipped"
+elif [ "$RC" = 0 ]; then
+  RC=1
+fi
+exit "$RC"

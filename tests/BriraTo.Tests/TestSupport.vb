@@ -22,6 +22,38 @@ Imports System.Reflection
 Imports System.Threading
 
 <Assembly: Apartment(ApartmentState.STA)>
+<Assembly: BetweenTests>
+
+''' <summary>
+''' After each test its window messages are handled before the next test begins. On Mono a form
+''' closed by a test may still have a paint pending, which fails (ObjectDisposedException); Mono
+''' then closes every window and posts a quit (Application.Exit). Left to the next test, that quit
+''' ends its modal window at once or its windows close under it. Handled here, the quit is used up
+''' and the main window shown again.
+''' </summary>
+<AttributeUsage(AttributeTargets.Assembly)>
+Public NotInheritable Class BetweenTestsAttribute
+    Inherits Attribute
+    Implements NUnit.Framework.ITestAction
+
+    Public ReadOnly Property Targets As ActionTargets Implements NUnit.Framework.ITestAction.Targets
+        Get
+            Return ActionTargets.Test
+        End Get
+    End Property
+
+    Public Sub BeforeTest(test As NUnit.Framework.Interfaces.ITest) Implements NUnit.Framework.ITestAction.BeforeTest
+    End Sub
+
+    Public Sub AfterTest(test As NUnit.Framework.Interfaces.ITest) Implements NUnit.Framework.ITestAction.AfterTest
+        For i As Integer = 1 To 3
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Next
+        Dim main As Form = Global.BriraTo.My.MyProject.Forms.MDIParent1
+        If Not main.Visible Then DatabaseSetUp.ShowMainWindow()
+    End Sub
+End Class
 
 <SetUpFixture>
 Public Class DatabaseSetUp
@@ -114,6 +146,16 @@ Public NotInheritable Class ModalAnswerer
     End Sub
 
     Private Shared Sub Reply(f As Form, result As DialogResult)
+        If TypeOf f Is PrintPreviewDialog Then
+            ' A preview is looked at before it is answered: Mono draws its pages in its first paint.
+            Dim c As PrintPreviewControl = DirectCast(f, PrintPreviewDialog).PrintPreviewControl
+            Dim pages = GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim until As Date = Now.AddSeconds(10)
+            Do While pages.GetValue(c) Is Nothing AndAlso Now < until AndAlso f.Visible
+                Application.DoEvents()
+                Thread.Sleep(20)
+            Loop
+        End If
         For Each b In AllButtons(f)
             If b.DialogResult = result OrElse b.Text.Replace("&", "") = result.ToString() Then
                 b.PerformClick()

@@ -12,7 +12,6 @@ Public Class MissingFormsATests
     Private Const Course As String = "MFAC"
     Private Shared ReadOnly PrintKeys() As String = {"PR_RVJ_PG_LM", "PR_RVJ_PG_TM", "PR_RVJ_PG_PL", "PR_CHALN_LM", "PR_CHALN_TM", "PR_PR_CHALN_PL", "PR_TV_PG_LM2", "PR_TV_PG_TM2", "PR_TV_PG_PL2"}
     Private Day As Date
-    Private SavedCulture As Globalization.CultureInfo
 
     Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
         Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = DatabaseLibrary.ConString}
@@ -65,12 +64,6 @@ Public Class MissingFormsATests
         Global.BriraTo.My.MyProject.Forms.frmMenu.ReadEnvironment()
         Day = G__CUR_DATE.Date
         CleanUp()
-        ' The regional date format the voucher screens are made for: they put a date into a date
-        ' picker's Text, which Mono reads back in the picker's own dd-MMM-yyyy format.
-        SavedCulture = Threading.Thread.CurrentThread.CurrentCulture
-        Dim c = CType(SavedCulture.Clone(), Globalization.CultureInfo)
-        c.DateTimeFormat.ShortDatePattern = "dd-MMM-yyyy"
-        Threading.Thread.CurrentThread.CurrentCulture = c
         Exec("Insert Into P_ReceiptHead (RC_Code,RC_Desc,Amount,Active) Values (@p0,'MFA Library',0,'Y'),(@p1,'MFA Games',0,'Y')", Head1, Head2)
         Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'MFA course','Y')", Course)
         Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values (@p0,'MFA P1',1)", Course)
@@ -82,8 +75,6 @@ Public Class MissingFormsATests
 
     <TearDown>
     Public Sub CleanUp()
-        If SavedCulture IsNot Nothing Then Threading.Thread.CurrentThread.CurrentCulture = SavedCulture
-        SavedCulture = Nothing
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
             If TypeOf f Is frmReceiptVoucher OrElse TypeOf f Is frmDailyAttendanceSheet OrElse TypeOf f Is frmAttendanceRegister OrElse

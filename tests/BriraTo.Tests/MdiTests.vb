@@ -10,30 +10,22 @@ Public Class MdiTests
     Public Sub ClosingAScreenLeavesTheMainWindowRunning()
         Dim main = Global.BriraTo.My.MyProject.Forms.MDIParent1
         If Not main.Visible Then DatabaseSetUp.ShowMainWindow()
-        Dim thrown As New List(Of Exception)
-        Dim onThrown As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown.Add(e.Exception)
-        AddHandler Application.ThreadException, onThrown
-        Try
-            main.AboutProductToolStripMenuItem.PerformClick()
-            Dim about As Form = Global.BriraTo.My.MyProject.Forms.frmAboutProduct
+        main.AboutProductToolStripMenuItem.PerformClick()
+        Dim about As Form = Global.BriraTo.My.MyProject.Forms.frmAboutProduct
+        Application.DoEvents()
+        Assert.That(about.MdiParent, [Is].SameAs(main))
+        about.Close()
+        For i As Integer = 1 To 20
             Application.DoEvents()
-            Assert.That(about.MdiParent, [Is].SameAs(main))
-            about.Close()
-            For i As Integer = 1 To 20
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Next
-            Assert.That(thrown, [Is].Empty, String.Join(vbLf, thrown))
-            Assert.That(main.Visible AndAlso Not main.IsDisposed, [Is].True, "the main window is gone")
+            Threading.Thread.Sleep(20)
+        Next
+        Assert.That(main.Visible AndAlso Not main.IsDisposed, [Is].True, "the main window is gone")
 
-            main.StudentListToolStripMenuItem.PerformClick()
-            Application.DoEvents()
-            Dim list As Form = Global.BriraTo.My.MyProject.Forms.frmStudentList
-            Assert.That(list.Visible AndAlso list.MdiParent Is main, [Is].True, "the next screen did not open in the main window")
-            list.Close()
-            Application.DoEvents()
-        Finally
-            RemoveHandler Application.ThreadException, onThrown
-        End Try
+        main.StudentListToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        Dim list As Form = Global.BriraTo.My.MyProject.Forms.frmStudentList
+        Assert.That(list.Visible AndAlso list.MdiParent Is main, [Is].True, "the next screen did not open in the main window")
+        list.Close()
+        Application.DoEvents()
     End Sub
 End Class

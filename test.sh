@@ -3,7 +3,7 @@
 # Needs PostgreSQL running on this machine; db/setup.sh creates and loads the databases.
 set -euo pipefail
 cd "$(dirname "$0")"
-bash db/setup.sh
+bash db/setup.sh --fresh
 bash stubs/Printer/setup.sh
 dotnet build tests/BriraTo.Tests/BriraTo.Tests.vbproj -c Release -nologo -v q
 OUT=tests/BriraTo.Tests/bin/Release/net48

@@ -268,6 +268,8 @@ Module ModuleLinkLibrary
         With New frmInstallmentSetting
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            ' A child before Show: under Mono one made so in its Load runs its Load twice.
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -355,6 +357,8 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .lngVoucherNumber = VoucherNumber
+            ' A child before Show: under Mono one made so in its Load runs its Load twice.
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -739,6 +743,8 @@ Module ModuleLinkLibrary
     Public Sub ShowDeductionSettingForm(ByVal Operation As Byte)
         With New frmDeductionSetting
             .byteOperation = Operation
+            ' A child before Show: under Mono one made so in its Load runs its Load twice.
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub

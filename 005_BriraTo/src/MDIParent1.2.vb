@@ -18,11 +18,13 @@ Partial Public Class MDIParent1
         ' MdiParent. The window is therefore not made a child of this parent by this code.
         ' Clicking while the form is still open does not create a second copy. After the form is
         ' closed, the next click creates a new instance.
+        frmTransferLockerAmtToBank.MdiParent = Me
         frmTransferLockerAmtToBank.Show()
     End Sub
 
    
     Private Sub mnNominalRollEmprovment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnNominalRollEmprovment.Click
+        frmNominalRollEmprove.MdiParent = Me
         frmNominalRollEmprove.Show()
     End Sub
 
@@ -33,34 +35,42 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNViewLayoutSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNViewLayoutSetting.Click
+        frmViewLayoutSetting.MdiParent = Me
         frmViewLayoutSetting.Show()
     End Sub
 
     Private Sub MNDailyAttendanceEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNDailyAttendanceEntry.Click
+        frmDailyAttendanceSheet.MdiParent = Me
         frmDailyAttendanceSheet.Show()
     End Sub
 
     Private Sub MNAttendanceRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAttendanceRegister.Click
+        frmAttendanceRegister.MdiParent = Me
         frmAttendanceRegister.Show()
     End Sub
 
     Private Sub MNAdmitCardPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAdmitCardPrinting.Click
+        frmAdmitCardPrinting.MdiParent = Me
         frmAdmitCardPrinting.Show()
     End Sub
 
     Private Sub MNRollNumberFeeding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNRollNumberFeeding.Click
+        frmRollNumberFeeding.MdiParent = Me
         frmRollNumberFeeding.Show()
     End Sub
 
     Private Sub MNModuleSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNModuleSetting.Click
+        frmModuleSetupDialog.MdiParent = Me
         frmModuleSetupDialog.Show()
     End Sub
 
     Private Sub MNVerificationSheetPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNVerificationSheetPrinting.Click
+        frmVerificationSheetPrinting.MdiParent = Me
         frmVerificationSheetPrinting.Show()
     End Sub
 
     Private Sub MNAttendanceReportMonthly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAttendanceReportMonthly.Click
+        frmAttendanceReportMonthly.MdiParent = Me
         frmAttendanceReportMonthly.Show()
     End Sub
 
@@ -89,14 +99,17 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNLedgerQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNLedgerQuery.Click
+        frmLedgerQuery.MdiParent = Me
         frmLedgerQuery.Show()
     End Sub
 
     Private Sub StudentSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StudentSummaryToolStripMenuItem.Click
+        frmSummary.MdiParent = Me
         frmSummary.Show()
     End Sub
 
     Private Sub MNFeeDifferenceList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeDifferenceList.Click
+        frmFeeCompWithCat.MdiParent = Me
         frmFeeCompWithCat.Show()
     End Sub
 
@@ -113,6 +126,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNFeeTally_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeTally.Click
+        frmFeeTally.MdiParent = Me
         frmFeeTally.Show()
     End Sub
 
@@ -121,10 +135,12 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MnScholarRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnScholarRegister.Click
+        frmScholarRegister.MdiParent = Me
         frmScholarRegister.Show()
     End Sub
 
     Private Sub ShowChalanDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowChalanDetailsToolStripMenuItem.Click, MNShowChalanDetails.Click
+        frmShowChalanDetails.MdiParent = Me
         frmShowChalanDetails.Show()
     End Sub
 
@@ -133,6 +149,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNSubjectsOptedList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSubjectsOptedList.Click
+        frmSubjectOpted.MdiParent = Me
         frmSubjectOpted.Show()
     End Sub
 End Class

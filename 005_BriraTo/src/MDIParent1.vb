@@ -515,6 +515,7 @@ Partial Public Class MDIParent1
         ' frmChangePassword is used through its Visual Basic default instance. A second click
         ' shows the form already open instead of a new copy, and a closed form is created again on
         ' the next access.
+        frmChangePassword.MdiParent = Me
         frmChangePassword.Show()
 
     End Sub
@@ -558,6 +559,7 @@ Partial Public Class MDIParent1
     Private Sub AutheniticationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutheniticationToolStripMenuItem.Click
         ' Only the administrator can reach this from the menu, because BlockUnauthorisedServices
         ' disables the item for everyone else.
+        frmServiceAuthentication.MdiParent = Me
         frmServiceAuthentication.Show()
 
     End Sub
@@ -567,6 +569,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ImageManagementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageManagementToolStripMenuItem.Click
+        frmImageManagement.MdiParent = Me
         frmImageManagement.Show()
 
     End Sub
@@ -608,6 +611,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TSImageMngt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSImageMngt.Click
+        frmImageManagement.MdiParent = Me
         frmImageManagement.Show()
 
     End Sub
@@ -638,11 +642,13 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ManagePhotographToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManagePhotographToolStripMenuItem.Click
+        frmImageManagement.MdiParent = Me
         frmImageManagement.Show()
 
     End Sub
 
     Private Sub ChangeCourseOfStudentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeCourseOfStudentToolStripMenuItem.Click
+        frmCourseChange.MdiParent = Me
         frmCourseChange.Show()
 
     End Sub
@@ -668,11 +674,13 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ReportsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportsToolStripMenuItem.Click
+        frmFormSellingReport.MdiParent = Me
         frmFormSellingReport.Show()
 
     End Sub
 
     Private Sub QueriesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueriesToolStripMenuItem.Click
+        frmFormSaleQuery.MdiParent = Me
         frmFormSaleQuery.Show()
 
     End Sub
@@ -760,6 +768,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TransportationQueriesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransportationQueriesToolStripMenuItem.Click
+        frmTransportationQuery.MdiParent = Me
         frmTransportationQuery.Show()
     End Sub
 
@@ -775,21 +784,25 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub AboutProductToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutProductToolStripMenuItem.Click
+        frmAboutProduct.MdiParent = Me
         frmAboutProduct.Show()
 
     End Sub
 
     Private Sub StudentListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StudentListToolStripMenuItem.Click
+        frmStudentList.MdiParent = Me
         frmStudentList.Show()
 
     End Sub
 
     Private Sub FeeStructureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeeStructureToolStripMenuItem.Click
+        frmFeeStructure.MdiParent = Me
         frmFeeStructure.Show()
 
     End Sub
 
     Private Sub ChargesOnSubjectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChargesOnSubjectToolStripMenuItem.Click
+        frmFeeStructure.MdiParent = Me
         frmFeeStructure.Show()
 
     End Sub
@@ -797,16 +810,19 @@ Partial Public Class MDIParent1
     Private Sub ConcessionListToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConcessionListToolStripMenuItem.Click
         ' Opens frmFeeStructure, the same form opened by the fee structure and charges-on-subject
         ' items.
+        frmFeeStructure.MdiParent = Me
         frmFeeStructure.Show()
     End Sub
 
     Private Sub DefaulterListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaulterListToolStripMenuItem.Click
+        frmDefaulterList.MdiParent = Me
         frmDefaulterList.Show()
 
     End Sub
 
 
     Private Sub IdentificationCardsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IdentificationCardsToolStripMenuItem.Click
+        frmCardPrinting.MdiParent = Me
         frmCardPrinting.Show()
 
     End Sub
@@ -815,6 +831,7 @@ Partial Public Class MDIParent1
 
 
     Private Sub QueryOnReceiptVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryOnReceiptVoucherToolStripMenuItem.Click
+        frmQueriesOnReceiptVoucher.MdiParent = Me
         frmQueriesOnReceiptVoucher.Show()
 
     End Sub
@@ -830,6 +847,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub QueryOnCertificationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryOnCertificationToolStripMenuItem.Click
+        frmQueriesOnCertification.MdiParent = Me
         frmQueriesOnCertification.Show()
 
     End Sub
@@ -951,10 +969,12 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub QueriesOnHostel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueriesOnHostel.Click
+        frmQueriesOnHostel.MdiParent = Me
         frmQueriesOnHostel.Show()
     End Sub
 
     Private Sub QueriesOnExaminationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueriesOnExaminationToolStripMenuItem.Click
+        frmQueriesOnMarks.MdiParent = Me
         frmQueriesOnMarks.Show()
     End Sub
 

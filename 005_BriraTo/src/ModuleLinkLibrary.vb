@@ -42,6 +42,7 @@ Module ModuleLinkLibrary
         With New frmUserCreation
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -62,6 +63,7 @@ Module ModuleLinkLibrary
         With New frmSession
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -72,6 +74,7 @@ Module ModuleLinkLibrary
         With New frmCourse
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -81,6 +84,7 @@ Module ModuleLinkLibrary
         With New frmSeetLimits
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -90,6 +94,7 @@ Module ModuleLinkLibrary
         With New frmCategory
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -100,6 +105,7 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
 
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -109,6 +115,7 @@ Module ModuleLinkLibrary
         With New frmCourseSubject
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -127,6 +134,7 @@ Module ModuleLinkLibrary
         With New frmSubjectSelectionSetting
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -136,6 +144,7 @@ Module ModuleLinkLibrary
         With New frmRequiredDocument
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -153,6 +162,7 @@ Module ModuleLinkLibrary
             .byteOperation = Operation
             'Pass Registration Number
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -166,6 +176,7 @@ Module ModuleLinkLibrary
         With New frmStudentAdditionalInfo
             'Pass Registration Number
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -175,6 +186,7 @@ Module ModuleLinkLibrary
         With New frmUpgradation
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -209,6 +221,7 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .lngVoucherNumber = VoucherNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -232,6 +245,7 @@ Module ModuleLinkLibrary
         With New frmFormType
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -241,6 +255,7 @@ Module ModuleLinkLibrary
         With New frmTestExamDateSetting
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -250,6 +265,7 @@ Module ModuleLinkLibrary
         With New frmFeeHeadCreation
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -259,6 +275,7 @@ Module ModuleLinkLibrary
         With New frmSettingHeadsInReceipt1
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -268,7 +285,6 @@ Module ModuleLinkLibrary
         With New frmInstallmentSetting
             'Pass Creation Mode to Form
             .byteOperation = Operation
-            ' A child before Show: under Mono one made so in its Load runs its Load twice.
             .MdiParent = MDIParent1
             'Show Form
             .Show()
@@ -279,6 +295,7 @@ Module ModuleLinkLibrary
         With New frmChargesOnSubject
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -297,6 +314,7 @@ Module ModuleLinkLibrary
             .byteOperation = Operation
             .lngVoucherNumber = VoucherNumber
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -311,6 +329,7 @@ Module ModuleLinkLibrary
             .byteOperation = Operation
             .lngVoucherNumber = VoucherNumber
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -324,6 +343,7 @@ Module ModuleLinkLibrary
         With New frmConcessionAllowance
             'Pass Registration Number
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -331,6 +351,7 @@ Module ModuleLinkLibrary
     Public Sub ShowAdditionalCharges()
         'Create Instance
         With New frmAdditionalCharges
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -357,7 +378,6 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .lngVoucherNumber = VoucherNumber
-            ' A child before Show: under Mono one made so in its Load runs its Load twice.
             .MdiParent = MDIParent1
             'Show Form
             .Show()
@@ -370,6 +390,7 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .lngVoucherNumber = VoucherNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -380,6 +401,7 @@ Module ModuleLinkLibrary
         With New frmReceiptHeadCreation
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -460,6 +482,7 @@ Module ModuleLinkLibrary
         With New frmTransportPoint
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -469,6 +492,7 @@ Module ModuleLinkLibrary
         With New frmChangesInTransportationCharge
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -482,6 +506,7 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -498,6 +523,7 @@ Module ModuleLinkLibrary
     Public Sub ShowTransferCertificateForm()
         'Create Instance
         With New frmTransferCertificate
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -511,6 +537,7 @@ Module ModuleLinkLibrary
         With New frmLTHeads
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -528,6 +555,7 @@ Module ModuleLinkLibrary
     Public Sub ShowDetailsFeeRegister()
         'Create Instance
         With New frmDetailFeeRegister
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -535,6 +563,7 @@ Module ModuleLinkLibrary
     Public Sub ShowSummaryFeeRegister()
         'Create Instance
         With New frmSummaryFeeRegister
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -542,6 +571,7 @@ Module ModuleLinkLibrary
     Public Sub ShowLedgers()
         'Create Instance
         With New frmShowLedgers
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -549,6 +579,7 @@ Module ModuleLinkLibrary
     Public Sub ShowPostAmountToLedger()
         'Create Instance
         With New frmPostAmountToLedgers
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -569,6 +600,7 @@ Module ModuleLinkLibrary
         With New frmExams
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -578,6 +610,7 @@ Module ModuleLinkLibrary
         With New frmExamMarks
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -588,6 +621,7 @@ Module ModuleLinkLibrary
         With New frmInteranceTestMarks
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -598,6 +632,7 @@ Module ModuleLinkLibrary
         With New frmAdmissionList
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -607,6 +642,7 @@ Module ModuleLinkLibrary
         With New frmRollNoFeeding
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -619,6 +655,7 @@ Module ModuleLinkLibrary
         With New frmMarksSheetInfo
             'Pass Registration Number
             .lngRegistrationNumber = RegistrationNumber
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -638,6 +675,7 @@ Module ModuleLinkLibrary
         With New frmPhotographUploader
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -649,6 +687,7 @@ Module ModuleLinkLibrary
         With New frmHostelMaster1
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -658,6 +697,7 @@ Module ModuleLinkLibrary
         With New frmHostelAllotment
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -668,6 +708,7 @@ Module ModuleLinkLibrary
         With New frmNominalRole
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -676,6 +717,7 @@ Module ModuleLinkLibrary
     Public Sub ShowMistakeCorrectionForm()
         'Create Instance
         With New frmMistakeCorrection
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -685,6 +727,7 @@ Module ModuleLinkLibrary
         With New frmMarksOnMarksSheet
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -707,6 +750,7 @@ Module ModuleLinkLibrary
         With New frmFeeDistributionSetting
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -724,6 +768,7 @@ Module ModuleLinkLibrary
         With New frmSettingCourseVoucher
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -732,18 +777,19 @@ Module ModuleLinkLibrary
 #Region "Payroll"
     Public Sub ShowArrearPayBillForm()
         With New frmArrearBill
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub
     Public Sub ShowBonusPayBillForm()
         With New frmBonusBil
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub
     Public Sub ShowDeductionSettingForm(ByVal Operation As Byte)
         With New frmDeductionSetting
             .byteOperation = Operation
-            ' A child before Show: under Mono one made so in its Load runs its Load twice.
             .MdiParent = MDIParent1
             .Show()
         End With
@@ -751,16 +797,19 @@ Module ModuleLinkLibrary
     Public Sub ShowDepartmentForm(ByVal Operation As Byte)
         With New frmDepartment
             .ByteOperation = Operation
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub
     Public Sub ShowPayBandSettingForm()
         With New frmPayBandSetting
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub
     Public Sub ShowIncrementInBasicPayForm()
         With New frmIncrementInBasicPay
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub
@@ -771,6 +820,7 @@ Module ModuleLinkLibrary
     End Sub
     Public Sub ShowNPSBallanceReport()
         With New frmNPSBallenceReport
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub

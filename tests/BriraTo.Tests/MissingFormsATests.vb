@@ -68,7 +68,7 @@ Public Class MissingFormsATests
         Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'MFA course','Y')", Course)
         Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values (@p0,'MFA P1',1)", Course)
         For i As Integer = 1 To 3
-            Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,Status) Values (@p0,@p1,'MFA Father',@p2,'Continue')", 9100000L + i, "MFA Student " & i, Course)
+            Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,Status,EnrollmentType,DOB) Values (@p0,@p1,'MFA Father',@p2,'Continue','Regular','2000-01-01')", 9100000L + i, "MFA Student " & i, Course)
             Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,@p1,'Z')", 9100000L + i, CShort(G__CUR_SESSIONCODE))
         Next
     End Sub

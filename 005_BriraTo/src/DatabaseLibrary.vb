@@ -169,6 +169,18 @@ Partial Module DatabaseLibrary
         End Try
         tmpCon.Close()
     End Function
+
+    ''' <summary>True when Password is the one P_User keeps, with Encrypt_v1, for the user.</summary>
+    Public Function IsPasswordOfUser(ByVal UserID As String, ByVal Password As String) As Boolean
+        Dim tmpCon = New OleDbConnection
+        tmpCon.ConnectionString = ConString
+        tmpCon.open()
+        Dim Cmd As OleDbCommand = New OleDbCommand("Select Password From P_User Where U_ID=?", tmpCon)
+        Cmd.Parameters.Add(New OleDbParameter("@U_ID", Trim(UserID)))
+        Dim Stored As Object = Cmd.ExecuteScalar
+        tmpCon.Close()
+        IsPasswordOfUser = Stored IsNot Nothing AndAlso Trim(Decrypt_v1(Stored)) = Trim(Password)
+    End Function
 #End Region
 
 #Region "Data Check"

@@ -40,18 +40,11 @@ Public Class frmChangePassword
     Private Sub SaveData()
         Dim Cn As Object = New OleDbConnection
         Dim MyDS As OleDbCommand
-        Dim MyDR As OleDbDataReader
-        Dim OldPassword As String = Nothing
 
         Cn.ConnectionString = ConString
         Cn.open()
-        MyDS = New OleDbCommand("Select Password From P_User Where U_ID=?", Cn)
-        MyDS.Parameters.AddWithValue("?", Trim(G__CURRENT_UID))
-        MyDR = MyDS.ExecuteReader
-        If MyDR.Read Then OldPassword = Trim(Decrypt_v1(MyDR.GetString(0)))
-        MyDR.Close()
 
-        If OldPassword Is Nothing OrElse OldPassword <> Trim(txtOldPassword.Text) Then
+        If Not IsPasswordOfUser(G__CURRENT_UID, txtOldPassword.Text) Then
             MsgBox("Old Password Is Not Correct.", MsgBoxStyle.Critical)
             txtOldPassword.Text = ""
             txtOldPassword.Focus()

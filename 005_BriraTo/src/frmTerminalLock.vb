@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 ''' <summary>
 ''' Shown modal from the toolbar's Lock: the program takes no input until the signed-in user's
 ''' password (P_User, kept with Encrypt_v1) is typed. The form cannot be closed before that.
@@ -34,20 +33,7 @@ Public Class frmTerminalLock
     End Sub
 
     Private Sub UnlockTerminal()
-        Dim Cn As Object = New OleDbConnection
-        Dim MyDS As OleDbCommand
-        Dim MyDR As OleDbDataReader
-
-        Cn.ConnectionString = ConString
-        Cn.open()
-        MyDS = New OleDbCommand("Select Password From P_User Where U_ID=?", Cn)
-        MyDS.Parameters.AddWithValue("?", Trim(G__CURRENT_UID))
-        MyDR = MyDS.ExecuteReader
-        If MyDR.Read Then
-            bUnlocked = (Trim(Decrypt_v1(MyDR.GetString(0))) = Trim(txtPassword.Text))
-        End If
-        MyDR.Close()
-        Cn.Close()
+        bUnlocked = IsPasswordOfUser(G__CURRENT_UID, txtPassword.Text)
 
         If bUnlocked = False Then
             MsgBox("Invalid Password. Terminal Remains Locked.", MsgBoxStyle.Critical)

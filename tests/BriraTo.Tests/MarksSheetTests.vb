@@ -35,14 +35,18 @@ Public Class MarksSheetTests
         Return f
     End Function
 
-    ''' <summary>The pages that Print Preview draws.</summary>
+    ''' <summary>The pages that Print Preview draws (Mono's preview may lay the document out again:
+    ''' each layout starts the count afresh).</summary>
     Private Shared Function PreviewPages(ByVal f As frmMarksSheetPrinting, ByVal m As ModalAnswerer) As Integer
         Dim pages As Integer = 0
         Dim pd As System.Drawing.Printing.PrintDocument = Member(f, "PD")
         Dim count As System.Drawing.Printing.PrintPageEventHandler = Sub(s, e) pages += 1
+        Dim restart As System.Drawing.Printing.PrintEventHandler = Sub(s, e) pages = 0
+        AddHandler pd.BeginPrint, restart
         AddHandler pd.PrintPage, count
         Click(Member(f, "cmdPrintPreview"))
         RemoveHandler pd.PrintPage, count
+        RemoveHandler pd.BeginPrint, restart
         Return pages
     End Function
 

@@ -88,7 +88,8 @@ End Class
 Public Module TestDb
     Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
         Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = BriraTo.DatabaseLibrary.ConString}
-        Using cn As New Npgsql.NpgsqlConnection("Host=" & CStr(b("Data Source")) & ";Database=" & CStr(b("Initial Catalog")) &
+        Dim host() As String = CStr(b("Data Source")).Split(","c)
+        Using cn As New Npgsql.NpgsqlConnection("Host=" & host(0) & If(host.Length > 1, ";Port=" & host(1), "") & ";Database=" & CStr(b("Initial Catalog")) &
                                                 ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")))
             cn.Open()
             Using cmd As New Npgsql.NpgsqlCommand(sql, cn)

@@ -18,22 +18,6 @@ Public Class ExcelTests
         End Get
     End Property
 
-    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        Dim b As New System.Data.Common.DbConnectionStringBuilder()
-        b.ConnectionString = DatabaseLibrary.ConString
-        Dim cs As String = "Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
-                           ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString()
-        Using cn As New NpgsqlConnection(cs)
-            cn.Open()
-            Using cmd As New NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     ''' <summary>The cells ("B5" -> text) of the one workbook written since the test began.</summary>
     Private Function WrittenSheet() As Dictionary(Of String, String)
         Dim written = IO.Directory.GetFiles(ShownFolder, "*.xml").Except(shownBefore).ToList()

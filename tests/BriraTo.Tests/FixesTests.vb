@@ -34,12 +34,7 @@ Public Class FixesTests
     End Function
 
     Private Shared Function Db() As NpgsqlConnection
-        Dim b As New System.Data.Common.DbConnectionStringBuilder()
-        b.ConnectionString = DatabaseLibrary.ConString
-        Dim cn As New NpgsqlConnection("Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
-                                       ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString())
-        cn.Open()
-        Return cn
+        Return TestDb.Connection()
     End Function
 
     Private Shared Function OpenedForm(Of T As Form)() As T

@@ -7,22 +7,6 @@ Imports Npgsql
 Public Class FormulaTests
     Private Const Col As String = "FTCOL"
 
-    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        Dim b As New System.Data.Common.DbConnectionStringBuilder()
-        b.ConnectionString = DatabaseLibrary.ConString
-        Dim cs As String = "Host=" & b("Data Source").ToString() & ";Database=" & b("Initial Catalog").ToString() &
-                           ";Username=" & b("User ID").ToString() & ";Password=" & b("Password").ToString()
-        Using cn As New NpgsqlConnection(cs)
-            cn.Open()
-            Using cmd As New NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Sub Click(ByVal b As Button)
         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
     End Sub

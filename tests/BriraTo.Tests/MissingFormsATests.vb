@@ -13,20 +13,6 @@ Public Class MissingFormsATests
     Private Shared ReadOnly PrintKeys() As String = {"PR_RVJ_PG_LM", "PR_RVJ_PG_TM", "PR_RVJ_PG_PL", "PR_CHALN_LM", "PR_CHALN_TM", "PR_PR_CHALN_PL", "PR_TV_PG_LM2", "PR_TV_PG_TM2", "PR_TV_PG_PL2"}
     Private Day As Date
 
-    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = DatabaseLibrary.ConString}
-        Using cn As New Npgsql.NpgsqlConnection("Host=" & CStr(b("Data Source")) & ";Database=" & CStr(b("Initial Catalog")) &
-                                                ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")))
-            cn.Open()
-            Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Sub Click(ByVal b As Button)
         GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
     End Sub

@@ -24,9 +24,7 @@ Public Class MissingFormsBTests
     End Function
 
     Private Shared Function StoredPassword(ByVal uid As String) As String
-        Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = ConString}
-        Using cn As New Npgsql.NpgsqlConnection("Host=" & CStr(b("Data Source")) & ";Database=" & CStr(b("Initial Catalog")) & ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")) & ";Pooling=false")
-            cn.Open()
+        Using cn = TestDb.Connection()
             Using cmd As New Npgsql.NpgsqlCommand("Select Password From P_User Where U_ID=@u", cn)
                 cmd.Parameters.AddWithValue("u", uid)
                 Dim v = cmd.ExecuteScalar()

@@ -18,9 +18,7 @@ Public Class PayrollTests
     End Sub
 
     Private Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
-        Dim s As New System.Data.Common.DbConnectionStringBuilder() With {.ConnectionString = DatabaseLibrary.ConString}
-        Using cn As New NpgsqlConnection("Host=" & s("Data Source").ToString() & ";Database=" & s("Initial Catalog").ToString() & ";Username=" & s("User ID").ToString() & ";Password=" & s("Password").ToString())
-            cn.Open()
+        Using cn = TestDb.Connection()
             Using cmd As New NpgsqlCommand(sql, cn)
                 For i As Integer = 0 To values.Length - 1
                     cmd.Parameters.AddWithValue("p" & i, values(i))

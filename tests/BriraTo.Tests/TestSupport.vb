@@ -86,12 +86,18 @@ Public Class DatabaseSetUp
 End Class
 
 Public Module TestDb
-    Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
+    ''' <summary>An opened connection to the program's database (its Data Source may be "host,port").</summary>
+    Public Function Connection() As Npgsql.NpgsqlConnection
         Dim b As New System.Data.Common.DbConnectionStringBuilder With {.ConnectionString = BriraTo.DatabaseLibrary.ConString}
         Dim host() As String = CStr(b("Data Source")).Split(","c)
-        Using cn As New Npgsql.NpgsqlConnection("Host=" & host(0) & If(host.Length > 1, ";Port=" & host(1), "") & ";Database=" & CStr(b("Initial Catalog")) &
-                                                ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")))
-            cn.Open()
+        Dim cn As New Npgsql.NpgsqlConnection("Host=" & host(0) & If(host.Length > 1, ";Port=" & host(1), "") & ";Database=" & CStr(b("Initial Catalog")) &
+                                              ";Username=" & CStr(b("User ID")) & ";Password=" & CStr(b("Password")))
+        cn.Open()
+        Return cn
+    End Function
+
+    Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Using cn = Connection()
             Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
                 For i As Integer = 0 To values.Length - 1
                     cmd.Parameters.AddWithValue("p" & i, values(i))

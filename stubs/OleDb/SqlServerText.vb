@@ -1,6 +1,7 @@
 ' Part of the SQL Server stand-in (with stubs/sqlserver/tsql.sql): the T-SQL that the code sends
 ' and that can't be a PostgreSQL function, operator or domain, rewritten here before the OleDb
-' stand-in hands a command to PostgreSQL: "?" markers, [bracketed] names, table hints such as
+' stand-in hands a command to PostgreSQL: "?" markers, [bracketed] names, a number run into a word
+' ("=1Order By"), table hints such as
 ' WITH(TABLOCKX,HOLDLOCK) (an exclusive table lock inside a transaction), DateAdd(Month,...),
 ' CONVERT(DATETIME,CONVERT(VARCHAR(10),x,111)) and Cast(... As datetime). BACKUP DATABASE ... TO
 ' DISK and RESTORE FILELISTONLY / DATABASE ... FROM DISK are carried out with pg_dump and
@@ -40,6 +41,12 @@ Namespace Global.System.Data.OleDb
                     Dim name As String = sql.Substring(i + 1, j - i - 1)
                     If Regex.IsMatch(name, "^[A-Za-z_][A-Za-z0-9_]*$") Then sb.Append(name) Else sb.Append("""").Append(name.Replace("""", """""")).Append("""")
                     i = j + 1
+                ElseIf Char.IsDigit(ch) AndAlso (i = 0 OrElse Not IsWordChar(sql(i - 1))) Then
+                    ' A number ends where SQL Server ends it: "Part_Seq_No=1Order By" is "1 Order By".
+                    Dim n As Match = Number.Match(sql, i)
+                    sb.Append(n.Value)
+                    i += n.Length
+                    If i < sql.Length AndAlso IsWordChar(sql(i)) Then sb.Append(" "c)
                 Else
                     sb.Append(ch)
                     i += 1
@@ -59,6 +66,13 @@ Namespace Global.System.Data.OleDb
             ' The date part is a keyword in T-SQL; dateadd(text, integer, timestamp) is in tsql.sql.
             s = Replace(s, "\bDATEADD\s*\(\s*([A-Za-z]+)\s*,", Function(m) "DateAdd('" & m.Groups(1).Value & "',")
             Return CastAsDatetime(s)
+        End Function
+
+        ''' <summary>A number as SQL Server reads it: 0x1F (binary), 12, 1.5, 1e5, 1E+5.</summary>
+        Private Shared ReadOnly Number As New Regex("\G(?:0x[0-9A-F]*|[0-9]+(?:\.[0-9]*)?(?:E[+-]?[0-9]+)?)", RegexOptions.IgnoreCase)
+
+        Private Shared Function IsWordChar(ByVal c As Char) As Boolean
+            Return Char.IsLetterOrDigit(c) OrElse c = "_"c OrElse c = "@"c OrElse c = "#"c OrElse c = "$"c
         End Function
 
         ''' <summary>Cast(x As datetime) becomes tsql_datetime(x) (tsql.sql), which reads dates the

@@ -181,6 +181,15 @@ Namespace Global.System.Data.OleDb
                     End Using
                 End If
                 RunTool(conn, "pg_restore", {"--clean", "--if-exists", "--no-owner", "--no-privileges", "--single-transaction", "--exit-on-error", "--dbname=" & db, LocalPath(m.Groups(2).Value)})
+                ' pg_restore makes the types (citext ...) anew, under new ids. Npgsql keeps the old
+                ' ones for the connection string the program uses for that database: reloaded here,
+                ' and its pooled connections take them up when they open again.
+                Dim cs As New Global.System.Data.Common.DbConnectionStringBuilder() With {.ConnectionString = conn.ConnectionString}
+                cs("Initial Catalog") = db
+                Using c As New Global.Npgsql.NpgsqlConnection(OleDbConnection.PgConnectionString(cs.ConnectionString))
+                    c.Open()
+                    c.ReloadTypes()
+                End Using
                 Return True
             End If
             Return False

@@ -59,4 +59,33 @@ Public Class SqlServerStandInTests
         f.rdbReg.Checked = True
         Assert.That(Listed(f), [Is].EqualTo({"9300002", "9300003", "9300001", "9300004"}), "female first, by registration number")
     End Sub
+
+    <Test>
+    Public Sub AfterARestoreOfTheDatabaseInUseAScreenReadsItsRows()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "BriraTo.SqlServerStandInTests")
+        IO.Directory.CreateDirectory(folder)
+        Dim main = Global.BriraTo.My.MyProject.Forms.MDIParent1
+        main.BackupDatabaseToolStripMenuItem.PerformClick()
+        Dim backup = Global.BriraTo.My.MyProject.Forms.frmBackupSQLServer
+        backup.lblDatabaseFolder.Text = folder
+        backup.txtBackupFile.Text = "SSI.BAK"
+        Using m As New ModalAnswerer(DialogResult.OK)
+            backup.CmdBackup.PerformClick()
+            Assert.That(m.Seen(0), Does.Contain("Complete Backup Of Database."))
+        End Using
+
+        main.RestoreDatabaseToolStripMenuItem.PerformClick()
+        Dim restore = Global.BriraTo.My.MyProject.Forms.frmRestoreToSQLServer
+        Assert.That(restore.txtDatabaseName.Text, [Is].EqualTo(DatabaseLibrary.G__DATABASENAME), "the database in use")
+        restore.lblBackupFile.Text = IO.Path.Combine(folder, "SSI.BAK")
+        restore.lblDatabaseFolder.Text = folder
+        Using m As New ModalAnswerer(DialogResult.OK)
+            restore.CmdRestore.PerformClick()
+            Assert.That(m.Seen(0), Does.Contain("Complete Restoring Database."))
+        End Using
+
+        Dim f = RollNoFeeding()
+        Assert.That(f.cmbCourseCode.Items, Does.Contain(Course))
+        Assert.That(Listed(f), [Is].EqualTo({"9300003", "9300004", "9300002", "9300001"}))
+    End Sub
 End Class

@@ -345,8 +345,8 @@ Public Class frmFeeCompWithCat
 
     Private Sub CalculateColumnTotal()
         Dim ColumnTotal As Double = 0
-        ' Columns are summed from 8 up to and including the total column.
-        For ColCount = 8 To Grid.Cols - 1
+        ' Columns are summed from 7, the first fee head, up to and including the total column.
+        For ColCount = 7 To Grid.Cols - 1
             ColumnTotal = 0
             ' Starts at row 8, the first difference row, and steps 3 to reach each student's
             ' difference row. Rows - 2 leaves out the total row being filled.

@@ -652,6 +652,7 @@ Public Class frmSummaryFeeRegister
                     Else
                         R = cmd1.ExecuteScalar
                     End If
+                    If Trim(GetFH_TypeToFH_Code(Grid.TextMatrix(0, Part))) = "C" Then R = -1 * R
 
                     cmd1 = Nothing
 

@@ -576,10 +576,10 @@ NextRow:
                     '------------------------------------------
                     'Next date head display.
                     '------------------------------------------
+                    lng1 = lng1 + 1
                     objApp.Cells.Range(ExcelCol(Asc("A")).Trim & lng1.ToString.Trim).Value = Grid.TextMatrix(iRR + 1, 3)
 
                     '***************************************
-                    lng1 = lng1 + 1
                 End If
                 iRR = iRR + 1
                 lng1 = lng1 + 1

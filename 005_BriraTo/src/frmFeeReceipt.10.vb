@@ -306,7 +306,7 @@ Partial Public Class frmFeeReceipt
         PP.Document = PD
         If intSource = 3 Then
             PP.ShowDialog()
-        Else
+        ElseIf intSource = 4 Then
             PP.Document.Print()
         End If
         frm = Nothing

@@ -571,7 +571,8 @@ Public Class frmFeeDistributionSetting
     End Sub
     ''' <summary>
     ''' Checks only the shape of a formula. Each known literal is replaced by a number, and the
-    ''' result is passed to the evaluator; any exception means the formula is rejected.
+    ''' result is passed to the evaluator; an unknown literal or any exception means the formula
+    ''' is rejected.
     ''' </summary>
     Private Function IsExpressionRight(ByVal strExp As String) As Boolean
 
@@ -603,6 +604,7 @@ Public Class frmFeeDistributionSetting
                                     Mid(strExp, i, 1)
                     Else
                         MsgBox(strExpression & " Not a valid literal.", MsgBoxStyle.Critical)
+                        Exit Function
                     End If
                 End If
 
@@ -624,6 +626,7 @@ Public Class frmFeeDistributionSetting
                             Mid(strExp, i, 1)
             Else
                 MsgBox(strExpression & " Not a valid literal.", MsgBoxStyle.Critical)
+                Exit Function
             End If
         End If
         bIsEvaluationOK = False

@@ -294,7 +294,7 @@ Public Class frmCardPrinting
                         Gr.DrawString(" " + Trim(dtRd1.Item("StudentName")), vl_SName.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_SName.LeftPosition, YCo_ordinate + vl_SName.TopPositon, vl_SName.Width, vl_SName.Height), vl_SName.Alignment)
                     End If
                     If Trim(vl_Bus.ViewName) <> "" Then
-                        Gr.DrawString(" " + Grid.Item(1, iRw).Value, vl_Bus.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_Bus.LeftPosition, YCo_ordinate + vl_Bus.TopPositon, vl_Bus.Width, vl_Bus.Height), vl_Bus.Alignment)
+                        Gr.DrawString(" " & Grid.Item(1, iRw).Value, vl_Bus.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_Bus.LeftPosition, YCo_ordinate + vl_Bus.TopPositon, vl_Bus.Width, vl_Bus.Height), vl_Bus.Alignment)
                     End If
                     If Trim(vl_CCode.ViewName) <> "" Then
                         Gr.DrawString("  " + dtRd1.Item("CourseCode"), vl_CCode.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_CCode.LeftPosition, YCo_ordinate + vl_CCode.TopPositon, vl_CCode.Width, vl_CCode.Height), vl_CCode.Alignment)
@@ -416,7 +416,7 @@ Public Class frmCardPrinting
                         Gr.DrawString(UCase(Trim(dtRd1.Item("StudentName"))), vl_SName.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_SName.LeftPosition, YCo_ordinate + vl_SName.TopPositon, vl_SName.Width, vl_SName.Height), vl_SName.Alignment)
                     End If
                     If Trim(vl_Bus.ViewName) <> "" Then
-                        Gr.DrawString(" " + Grid.Item(1, iRw).Value, vl_Bus.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_Bus.LeftPosition, YCo_ordinate + vl_Bus.TopPositon, vl_Bus.Width, vl_Bus.Height), vl_Bus.Alignment)
+                        Gr.DrawString(" " & Grid.Item(1, iRw).Value, vl_Bus.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_Bus.LeftPosition, YCo_ordinate + vl_Bus.TopPositon, vl_Bus.Width, vl_Bus.Height), vl_Bus.Alignment)
                     End If
                     If Trim(vl_CCode.ViewName) <> "" Then
                         Gr.DrawString("  " + dtRd1.Item("CourseCode"), vl_CCode.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_CCode.LeftPosition, YCo_ordinate + vl_CCode.TopPositon, vl_CCode.Width, vl_CCode.Height), vl_CCode.Alignment)

@@ -136,11 +136,12 @@ Partial Public Class frmArrearBill
             End While
             Grid.set_TextMatrix(iRw, iColCash, FormatNum(chkTotAmtFrSpHead, 2))
         Else
-            ' For any other head, this steps back to the first column of the run sharing this head
-            ' ID, then sums its month columns rightward into the head's total column.
+            ' For any other head, this steps back to the first month column of the run sharing
+            ' this head ID (a Due run's total column ends the walk back from a Drawn month), then
+            ' sums its month columns rightward into the head's total column.
             iLCol = iCol
             chkValue = Grid.get_TextMatrix(0, iCol)
-            While Trim(Grid.get_TextMatrix(0, iLCol)) = Trim(chkValue)
+            While Trim(Grid.get_TextMatrix(0, iLCol)) = Trim(chkValue) And Trim(Grid.get_TextMatrix(6, iLCol)) = "M"
                 iLCol = iLCol - 1
             End While
             iLCol += 1

@@ -861,9 +861,9 @@ Public Class frmPayBillMonthWiseDetailReport
         iRecordCount = 3
 
         Do While iCC < Grid.Cols
-            ' At codes 67-77 the 11 employee-detail captions fill that span in place of the grid
-            ' column reached at that point. The data loop below must advance iAC by the same 11 so
-            ' values stay under their captions.
+            ' At codes 67-77 the 11 employee-detail captions fill that span before the grid column
+            ' reached at that point. The data loop below must advance iAC by the same 11 so values
+            ' stay under their captions.
             If iAC >= 67 And iAC <= 77 Then
                 ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = "Employee ID"
                 iAC = iAC + 1
@@ -886,9 +886,9 @@ Public Class frmPayBillMonthWiseDetailReport
                 ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = "Date of Retirement"
                 iAC = iAC + 1
                 ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = "PAN No."
-            Else
-                ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(Grid.TextMatrix(Grid.FixedRows - 1, iCC))
+                iAC = iAC + 1
             End If
+            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(Grid.TextMatrix(Grid.FixedRows - 1, iCC))
             iCC = iCC + 1
             iAC = iAC + 1
         Loop
@@ -952,11 +952,13 @@ Public Class frmPayBillMonthWiseDetailReport
                         cmdXL = Nothing
                         drXL = Nothing
                     Else
-                        ' Together with the step at the end of the loop, this skips the same 11
+                        ' Together with the step after this block, this skips the same 11
                         ' columns that a filled row would use.
                         iAC = iAC + 10
                     End If
-                ElseIf Trim(Grid.TextMatrix(4, iCC)) = "S__" Or Trim(Grid.TextMatrix(4, iCC)) = "SB_" Or Trim(Grid.TextMatrix(4, iCC)) = "SMN" Then
+                    iAC = iAC + 1
+                End If
+                If Trim(Grid.TextMatrix(4, iCC)) = "S__" Or Trim(Grid.TextMatrix(4, iCC)) = "SB_" Or Trim(Grid.TextMatrix(4, iCC)) = "SMN" Then
                     ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(Grid.TextMatrix(iRR, iCC))
                 Else
                     If Trim(Grid.TextMatrix(iRR, iCC)) <> "" Then

@@ -691,9 +691,9 @@ Public Class frmPayBillMonthWiseReport
                 myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = "Date of Retirement"
                 k = k + 1
                 myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = "PAN No."
-            Else
-                myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(Grid.TextMatrix(Grid.FixedRows - 1, iCC))
+                k = k + 1
             End If
+            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(Grid.TextMatrix(Grid.FixedRows - 1, iCC))
             k = k + 1
         Next
 
@@ -746,7 +746,9 @@ Public Class frmPayBillMonthWiseReport
                     Else
                         k = k + 10
                     End If
-                ElseIf Trim(Grid.TextMatrix(4, iCC)) = "S__" Or Trim(Grid.TextMatrix(4, iCC)) = "SB_" Then
+                    k = k + 1
+                End If
+                If Trim(Grid.TextMatrix(4, iCC)) = "S__" Or Trim(Grid.TextMatrix(4, iCC)) = "SB_" Then
                     myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(Grid.TextMatrix(iRR, iCC))
                 Else
                     If Trim(Grid.TextMatrix(iRR, iCC)) <> "" Then

@@ -204,12 +204,12 @@ Public Class PayrollTests
         Assert.That({g.TextMatrix(RowOf(g, A), basic), g.TextMatrix(RowOf(g, B), basic), g.TextMatrix(g.Rows - 1, basic)},
                     [Is].EqualTo({FormatNum(36000, 2), FormatNum(54000, 2), FormatNum(90000, 2)}), "two months of basic pay each, and their total")
         Assert.That(g.TextMatrix(RowOf(g, A), Col(g, 0, "PT Name")), [Is].EqualTo("Payroll Test A"))
-        ' Sheet columns: Sr. No., Name, the employee's details in place of the third column (from
-        ' Employee ID to PAN No.), then basic pay.
+        ' Sheet columns: Sr. No., Name, the employee's details (from Employee ID to PAN No.), then
+        ' designation and basic pay.
         Dim xl = Sheet("Pay Bill Month Wise Report")
-        Assert.That({xl.Range("A2").Value, xl.Range("B3").Value, xl.Range("C3").Value, xl.Range("N3").Value}, [Is].EqualTo({"From Jan-2026 To Feb-2026", "Name", "Employee ID", "Basic Pay"}))
+        Assert.That({xl.Range("A2").Value, xl.Range("B3").Value, xl.Range("C3").Value, xl.Range("N3").Value, xl.Range("O3").Value}, [Is].EqualTo({"From Jan-2026 To Feb-2026", "Name", "Employee ID", "Designation", "Basic Pay"}))
         Dim ra As Integer = If(xl.Range("B4").Value = "Payroll Test A", 4, 5)
-        Assert.That({xl.Range("C" & ra).Value, xl.Range("D" & ra).Value, xl.Range("N" & ra).Value, xl.Range("N6").Value}, [Is].EqualTo({A, "PTCAT", 36000, 90000}))
+        Assert.That({xl.Range("C" & ra).Value, xl.Range("D" & ra).Value, xl.Range("O" & ra).Value, xl.Range("O6").Value}, [Is].EqualTo({A, "PTCAT", 36000, 90000}))
     End Sub
 
     <Test>

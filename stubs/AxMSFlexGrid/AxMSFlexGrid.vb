@@ -398,8 +398,9 @@ Namespace Global.AxMSFlexGridLib
             End Set
         End Property
 
-        ''' <summary>Makes (r, c) the current cell; LeaveCell before and EnterCell after a change. The
-        ''' selection shrinks to the cell.</summary>
+        ''' <summary>Makes (r, c) the current cell; LeaveCell before and EnterCell after a change (as
+        ''' with the control, no EnterCell on a row inside the fixed rows). The selection shrinks to
+        ''' the cell.</summary>
         Private Sub MoveTo(ByVal r As Integer, ByVal c As Integer)
             If r = mRow AndAlso c = mCol Then
                 mRowSel = r : mColSel = c
@@ -409,7 +410,7 @@ Namespace Global.AxMSFlexGridLib
             RaiseEvent LeaveCell(Me, EventArgs.Empty)
             mRow = r : mCol = c : mRowSel = r : mColSel = c
             Invalidate()
-            RaiseEvent EnterCell(Me, EventArgs.Empty)
+            If r >= mFixedRows Then RaiseEvent EnterCell(Me, EventArgs.Empty)
         End Sub
 
         Public Property TopRow As Integer

@@ -608,11 +608,14 @@ Public Class frmAdmitCardPrinting
                             PrintBmp = Nothing
                             Gr = Nothing
                         End If
-                        ' Exit Sub below skips the loop's own increment, so the row just drawn is
-                        ' passed here. Without this, the next page would start with the same card
-                        ' again.
+                        ' Exit Sub below skips the loop's own increment, so the row just drawn
+                        ' (and the unticked rows after it) is passed here. Without this, the next
+                        ' page would start with the same card again; with no ticked row left the
+                        ' page is the last, and the counters start again as at the end.
                         iRw = iRw + 1
-                        e.HasMorePages = True
+                        Do While iRw < Grid.RowCount AndAlso Grid.Item(0, iRw).Value <> True : iRw = iRw + 1 : Loop
+                        e.HasMorePages = iRw < Grid.RowCount
+                        If Not e.HasMorePages Then iRw = 0 : Page = 1
                         TempDBConnection.Close()
                         ImageConnection.Close()
                         Exit Sub

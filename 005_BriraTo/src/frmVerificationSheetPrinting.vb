@@ -396,8 +396,8 @@ Public Class frmVerificationSheetPrinting
         cmd1 = Nothing : dtRd1 = Nothing
 
 
-        ' The title fields come from row iRw. On later pages that row is the first one not yet
-        ' printed, which need not be ticked. Every row holds the same course and part.
+        ' The title fields come from row iRw. On later pages that row is the next ticked one.
+        ' Every row holds the same course and part.
         If Trim(VL_CourseCode.ViewName) <> "" Then
             Gr.DrawString("  " & Grid.Item(2, iRw).Value, VL_CourseCode.fntFont, Brushes.Black, New RectangleF(LeftMarg + VL_CourseCode.LeftPosition, YCo_ordinate + VL_CourseCode.TopPositon, VL_CourseCode.Width, VL_CourseCode.Height), VL_CourseCode.Alignment)
         End If
@@ -545,11 +545,14 @@ Public Class frmVerificationSheetPrinting
                         PrintBmp = Nothing
                         Gr = Nothing
                     End If
-                    ' Skip past the row just printed before leaving, because the loop's own
-                    ' increment at the bottom is not reached on this path. The next PrintPage call
-                    ' resumes at the first row not yet printed.
+                    ' Skip past the row just printed (and the unticked rows after it) before
+                    ' leaving, because the loop's own increment at the bottom is not reached on
+                    ' this path. The next PrintPage call resumes at the next ticked row; with none
+                    ' left the page is the last, and the counters start again as at the end.
                     iRw += 1
-                    e.HasMorePages = True
+                    While iRw < Grid.RowCount AndAlso Grid.Item(0, iRw).Value <> True : iRw += 1 : End While
+                    e.HasMorePages = iRw < Grid.RowCount
+                    If Not e.HasMorePages Then iRw = 0 : Page = 1
                     Con.Close()
                     Conimage.Close()
                     Exit Sub

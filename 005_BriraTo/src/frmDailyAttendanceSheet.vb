@@ -26,6 +26,7 @@ Public Class frmDailyAttendanceSheet
         myReader = Nothing
 
         dtDate.Value = G__CUR_DATE
+        Grid.Rows = 1
         Grid.Visible = False
         myConnection.Close()
     End Sub

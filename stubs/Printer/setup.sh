@@ -2,7 +2,9 @@
 # Stand-in for a printer: Mono's printing (PrinterSettings, PageSettings.Margins, PrintDocument,
 # the print preview) asks CUPS for an installed printer and throws InvalidPrinterException when
 # there is none. This makes a CUPS queue, BriraToPrinter, that discards what it is sent, and makes
-# it the default printer. test.sh runs it (as root); running it again does no harm.
+# it the default printer. Its description, BriraToPrinter.ppd, lists the papers that Mono's page
+# settings and page setup dialog read from a printer. test.sh runs it (as root); running it again
+# does no harm.
 set -euo pipefail
 if ! command -v cupsd >/dev/null || ! command -v lpadmin >/dev/null; then
   DEBIAN_FRONTEND=noninteractive apt-get install -y cups-daemon cups-client >/dev/null
@@ -16,5 +18,6 @@ fi
 running() { lpstat -r 2>/dev/null | grep -q 'is running'; }
 running || cupsd
 for i in $(seq 1 40); do running && break; sleep 0.5; done
-lpstat -p BriraToPrinter >/dev/null 2>&1 || lpadmin -p BriraToPrinter -E -v file:///dev/null
+PPD="$(dirname "$0")/BriraToPrinter.ppd"
+cmp -s "$PPD" /etc/cups/ppd/BriraToPrinter.ppd || lpadmin -p BriraToPrinter -E -v file:///dev/null -P "$PPD"
 lpadmin -d BriraToPrinter

@@ -1,0 +1,81 @@
+Imports BriraTo
+Imports System.Reflection
+
+''' <summary>Issue 17: under Mono a pick in a drop-down list runs the screen's TextChanged handler
+''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).</summary>
+<TestFixture>
+Public Class MonoListAndPageSetupTests
+    Private Shared Sub Click(ByVal b As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Opened(Of T As Form)() As T
+        Application.DoEvents()
+        Dim found As T = Nothing
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is T AndAlso Not f.IsDisposed Then found = DirectCast(f, T)
+        Next
+        Return found
+    End Function
+
+    <SetUp>
+    Public Sub MakeRows()
+        DatabaseSetUp.AsAdmin()
+        CleanUp()
+        TestDb.Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('MLT','ML transport','F','Y')")
+        TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (@p0,101,'MLT',261,'G',1)", CShort(G__CUR_SESSIONCODE))
+    End Sub
+
+    <TearDown>
+    Public Sub CleanUp()
+        Dim open As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is frmTransportPoint OrElse TypeOf f Is frmShowLedgers Then open.Add(f)
+        Next
+        For Each f In open
+            f.Dispose()
+        Next
+        TestDb.Exec("Delete From P_EnvironmentSetup Where FieldDetail In ('Trans_V_Type','Trans_FH_Code')")
+        TestDb.Exec("Delete From P_FH_InVoucher Where FH_Code='MLT'")
+        TestDb.Exec("Delete From P_FeeHeads Where FH_Code='MLT'")
+        TestDb.Exec("Delete From IntactPageSetupEnvironment Where SetupFor='ShowLedgers'")
+        DatabaseSetUp.AsAdmin()
+    End Sub
+
+    <Test>
+    Public Sub PickedVoucherTypeListsItsFeeHeadsOnTransportCharges()
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.TransportChargesToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmTransportPoint)()
+        f.cmbVoucher.SelectedItem = "Fee Receipt"
+        Assert.That(f.cmbFH.Items, Has.Member("ML transport"))
+
+        f.cmbFH.SelectedItem = "ML transport"
+        Click(f.cmdSet)
+        Assert.That({GetEnvironment("Trans_V_Type"), GetEnvironment("Trans_FH_Code")}, [Is].EqualTo({"101", "MLT"}))
+    End Sub
+
+    <Test>
+    Public Sub PageSettingOnShowLedgersKeepsTheChoice()
+        ' Each answer notes whether the dialog shows Landscape, ticks it and presses OK.
+        Dim landscapeShown As New List(Of Boolean)
+        Dim landscape As Action(Of Form) =
+            Sub(d)
+                For Each r As RadioButton In d.Controls.Find("radio_landscape", True)
+                    landscapeShown.Add(r.Checked)
+                    r.Checked = True
+                Next
+                d.AcceptButton.PerformClick()
+            End Sub
+
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.ShowLedgersToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmShowLedgers)()
+        Using m As New ModalAnswerer(landscape, landscape)
+            Click(f.cmdPageSetting)
+            Click(f.cmdPageSetting)
+            Assert.That(m.Seen, Has.Count.EqualTo(2).And.All.StartsWith("Page Setup |"))
+        End Using
+        Assert.That(landscapeShown, [Is].EqualTo({False, True}), "the next Page Setting shows the choice")
+        Assert.That(IsAnyRecord("IntactPageSetupEnvironment", "SetupFor='ShowLedgers' And Landscape=1"), [Is].True, "stored")
+        Assert.That(f.PD.DefaultPageSettings.Landscape, [Is].True, "the document that the preview shows")
+    End Sub
+End Class

@@ -14,8 +14,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TransferLockerAmountToBankToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferLockerAmountToBankToolStripMenuItem.Click
-        ' Show() on the form's default instance opens it modeless, and nothing here sets
-        ' MdiParent. The window is therefore not made a child of this parent by this code.
+        ' Show() on the form's default instance opens it modeless.
         ' Clicking while the form is still open does not create a second copy. After the form is
         ' closed, the next click creates a new instance.
         frmTransferLockerAmtToBank.MdiParent = Me

@@ -6,15 +6,15 @@ Partial Public Class MDIParent1
     ''' middle of making it and leaves one copy behind, still tied to the screen and hidden behind
     ''' it. When the screen is closed that copy is uncovered, and its paint reaches the disposed
     ''' screen, which throws and ends the program. This filter destroys such a left-over window at
-    ''' its first paint and drops the paint. On .NET a closed screen has no window left, so the
-    ''' filter never acts.
+    ''' its first paint, of its client area or of its frame, and drops the paint. On .NET a closed
+    ''' screen has no window left, so the filter never acts.
     ''' </summary>
     Private NotInheritable Class LeftOverWindowFilter
         Implements IMessageFilter
 
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-            Const WM_PAINT As Integer = &HF
-            If m.Msg <> WM_PAINT Then Return False
+            Const WM_PAINT As Integer = &HF, WM_NCPAINT As Integer = &H85
+            If m.Msg <> WM_PAINT AndAlso m.Msg <> WM_NCPAINT Then Return False
             Dim owner As Control = Control.FromHandle(m.HWnd)
             If owner Is Nothing OrElse Not owner.IsDisposed Then Return False
             Dim leftOver As New NativeWindow

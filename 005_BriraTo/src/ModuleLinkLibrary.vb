@@ -125,6 +125,7 @@ Module ModuleLinkLibrary
         With New frmPapersSubject
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -232,6 +233,7 @@ Module ModuleLinkLibrary
         With New frmFormSubmission
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -362,6 +364,7 @@ Module ModuleLinkLibrary
     ''' </summary>
     Public Sub ShowFeeAdjustment()
         'Show Default Instance
+        frmFeeAdjustment.MdiParent = MDIParent1
         frmFeeAdjustment.Show()
 
     End Sub
@@ -516,6 +519,7 @@ Module ModuleLinkLibrary
     Public Sub ShowCharacterCertificateForm()
         'Create Instance
         With New frmCharacterCertificate
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -548,6 +552,7 @@ Module ModuleLinkLibrary
         With New frmLedgers
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -589,6 +594,7 @@ Module ModuleLinkLibrary
         With New frmLedgerTransaction
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -666,6 +672,7 @@ Module ModuleLinkLibrary
         With New frmEnrollmentNoFeeding
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -733,8 +740,7 @@ Module ModuleLinkLibrary
         End With
     End Sub
     ''' <summary>
-    ''' This form comes from the OBREVEXMarksSheetPrint namespace, and it is the only screen here
-    ''' that opens inside the MDI window.
+    ''' This form comes from the OBREVEXMarksSheetPrint namespace.
     ''' </summary>
     Public Sub ShowMarksSheetPrinting()
         'Create Instance
@@ -758,6 +764,7 @@ Module ModuleLinkLibrary
     Public Sub ShowFeeDistributionRegister()
         'Create Instance
         With New frmFeeDistributionRegister
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -815,6 +822,7 @@ Module ModuleLinkLibrary
     End Sub
     Public Sub ShowNPSPreDetails()
         With New frmNPSPreDetails
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub

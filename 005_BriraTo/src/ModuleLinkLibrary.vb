@@ -288,9 +288,23 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .MdiParent = MDIParent1
+            AddHandler .FormClosing, AddressOf CloseAfterShow
             'Show Form
             .Show()
+            RemoveHandler .FormClosing, AddressOf CloseAfterShow
         End With
+    End Sub
+    ''' <summary>
+    ''' A child screen that closes itself in its own Load (a message, then Close) while Show runs:
+    ''' under Mono, Show raises the screen's LocationChanged after its Load, and Mono's MDI code
+    ''' then reads the MdiParent that the close has cleared, which throws and ends the program. The
+    ''' close is therefore put off until Show has returned.
+    ''' </summary>
+    Private Sub CloseAfterShow(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        Dim screen As Form = sender
+        RemoveHandler screen.FormClosing, AddressOf CloseAfterShow
+        e.Cancel = True
+        screen.BeginInvoke(New MethodInvoker(AddressOf screen.Close))
     End Sub
     Public Sub ShowChargeOnSubjectForm(ByVal Operation As Byte)
         'Create Instance
@@ -798,7 +812,9 @@ Module ModuleLinkLibrary
         With New frmDeductionSetting
             .byteOperation = Operation
             .MdiParent = MDIParent1
+            AddHandler .FormClosing, AddressOf CloseAfterShow
             .Show()
+            RemoveHandler .FormClosing, AddressOf CloseAfterShow
         End With
     End Sub
     Public Sub ShowDepartmentForm(ByVal Operation As Byte)

@@ -8,17 +8,10 @@ Imports BriraTo
 Public Class MenuTests
     Private Shared ReadOnly NotClicked As String() = {"ToolStripExit", "HelpFileToolStripMenuItem"}
 
-    ' Open under Mono: on the schema's rows alone these screens close themselves in their Load, and
-    ' Mono's MDI code then throws (README, "Known limits under Mono").
-    Private Shared ReadOnly MonoMdiFault As String() = {"InstallmentSettingToolStripMenuItem", "MnDeductionSetting"}
-
-    Public Shared Iterator Function Jobs() As IEnumerable(Of TestCaseData)
+    Public Shared Iterator Function Jobs() As IEnumerable(Of String)
         Using main As New MDIParent1()
             For Each item In Leaves(main.MainMenu.Items).Concat(Leaves(main.TopStrip.Items))
-                If NotClicked.Contains(item.Name) Then Continue For
-                Dim job As New TestCaseData(item.Name)
-                If MonoMdiFault.Contains(item.Name) Then job.Ignore("Mono's MDI code throws when the screen closes itself in its Load")
-                Yield job
+                If Not NotClicked.Contains(item.Name) Then Yield item.Name
             Next
         End Using
     End Function
@@ -43,8 +36,11 @@ Public Class MenuTests
         Dim item = Leaves(main.MainMenu.Items).Concat(Leaves(main.TopStrip.Items)).First(Function(i) i.Name = name)
         Dim before = Application.OpenForms.Cast(Of Form)().ToList()
         Dim opened As New List(Of Form)
+        ' A screen that gives a message in its Load and closes itself counts: it is open while the
+        ' message is answered.
         Dim answer As Action(Of Form) = Sub(f)
                                             opened.Add(f)
+                                            opened.AddRange(Application.OpenForms.Cast(Of Form)().Where(Function(o) Not before.Contains(o)))
                                             If TypeOf f Is frmTerminalLock Then
                                                 DirectCast(f, frmTerminalLock).txtPassword.Text = "admin"
                                                 DirectCast(f, frmTerminalLock).cmdUnlock.PerformClick()

@@ -11,9 +11,12 @@ if [ -n "${BRIRATO_OUT:-}" ]; then OUT="$BRIRATO_OUT/bin/BriraTo.Tests/Release/n
 RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
 cd "$OUT"
 # A test that hangs (a modal window nobody answers) is stopped after 25 minutes and fails the run.
+# In the runner's own process: on Mono, NUnit 3.16.3's separate agent may exit before its answer to
+# the runner's Stop arrives, and the runner then ends with "RemotingException: Connection closed"
+# and no "Test Count" line.
 LOG=$(mktemp)
 set +e
-MONO_IOMAP=all timeout -k 30 25m xvfb-run -a mono "$RUNNER" BriraTo.Tests.dll --noresult --labels=Before "$@" | tee "$LOG"
+MONO_IOMAP=all timeout -k 30 25m xvfb-run -a mono "$RUNNER" BriraTo.Tests.dll --inprocess --noresult --labels=Before "$@" | tee "$LOG"
 RC=${PIPESTATUS[0]}
 set -e
 [ "$RC" = 124 ] && echo "The tests ran longer than 25 minutes and were stopped."

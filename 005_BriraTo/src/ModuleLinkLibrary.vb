@@ -125,6 +125,7 @@ Module ModuleLinkLibrary
         With New frmPapersSubject
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -232,6 +233,7 @@ Module ModuleLinkLibrary
         With New frmFormSubmission
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -286,9 +288,23 @@ Module ModuleLinkLibrary
             'Pass Creation Mode to Form
             .byteOperation = Operation
             .MdiParent = MDIParent1
+            AddHandler .FormClosing, AddressOf CloseAfterShow
             'Show Form
             .Show()
+            RemoveHandler .FormClosing, AddressOf CloseAfterShow
         End With
+    End Sub
+    ''' <summary>
+    ''' A child screen that closes itself in its own Load (a message, then Close) while Show runs:
+    ''' under Mono, Show raises the screen's LocationChanged after its Load, and Mono's MDI code
+    ''' then reads the MdiParent that the close has cleared, which throws and ends the program. The
+    ''' close is therefore put off until Show has returned.
+    ''' </summary>
+    Private Sub CloseAfterShow(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        Dim screen As Form = sender
+        RemoveHandler screen.FormClosing, AddressOf CloseAfterShow
+        e.Cancel = True
+        screen.BeginInvoke(New MethodInvoker(AddressOf screen.Close))
     End Sub
     Public Sub ShowChargeOnSubjectForm(ByVal Operation As Byte)
         'Create Instance
@@ -362,6 +378,7 @@ Module ModuleLinkLibrary
     ''' </summary>
     Public Sub ShowFeeAdjustment()
         'Show Default Instance
+        frmFeeAdjustment.MdiParent = MDIParent1
         frmFeeAdjustment.Show()
 
     End Sub
@@ -516,6 +533,7 @@ Module ModuleLinkLibrary
     Public Sub ShowCharacterCertificateForm()
         'Create Instance
         With New frmCharacterCertificate
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -548,6 +566,7 @@ Module ModuleLinkLibrary
         With New frmLedgers
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -589,6 +608,7 @@ Module ModuleLinkLibrary
         With New frmLedgerTransaction
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -666,6 +686,7 @@ Module ModuleLinkLibrary
         With New frmEnrollmentNoFeeding
             'Pass Creation Mode to Form
             .byteOperation = Operation
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -733,8 +754,7 @@ Module ModuleLinkLibrary
         End With
     End Sub
     ''' <summary>
-    ''' This form comes from the OBREVEXMarksSheetPrint namespace, and it is the only screen here
-    ''' that opens inside the MDI window.
+    ''' This form comes from the OBREVEXMarksSheetPrint namespace.
     ''' </summary>
     Public Sub ShowMarksSheetPrinting()
         'Create Instance
@@ -758,6 +778,7 @@ Module ModuleLinkLibrary
     Public Sub ShowFeeDistributionRegister()
         'Create Instance
         With New frmFeeDistributionRegister
+            .MdiParent = MDIParent1
             'Show Form
             .Show()
         End With
@@ -791,7 +812,9 @@ Module ModuleLinkLibrary
         With New frmDeductionSetting
             .byteOperation = Operation
             .MdiParent = MDIParent1
+            AddHandler .FormClosing, AddressOf CloseAfterShow
             .Show()
+            RemoveHandler .FormClosing, AddressOf CloseAfterShow
         End With
     End Sub
     Public Sub ShowDepartmentForm(ByVal Operation As Byte)
@@ -815,6 +838,7 @@ Module ModuleLinkLibrary
     End Sub
     Public Sub ShowNPSPreDetails()
         With New frmNPSPreDetails
+            .MdiParent = MDIParent1
             .Show()
         End With
     End Sub

@@ -1305,3 +1305,13 @@ INSERT INTO p_environmentsetup (u_id, fielddetail, fieldvalue) VALUES
     ('**', 'PR_TV_PG_TM', '25'),
     ('**', 'PR_TV_PG_TM2', '25');
 
+-- The report settings that the print previews read (GetPrintSetupEnvironment) before a report's
+-- Report Setting has been saved, for each report that reads them: font size, column width ratio
+-- and font face as frmReportSetupDialog saves them.
+INSERT INTO p_printsetupenvironment (setupfor, fielddetail, fieldvalue)
+SELECT s, f.d, f.v FROM
+    (VALUES ('ShowLedgers'), ('AttendanceReg'), ('Nominal Roll'), ('Nominal Roll Emprovment'),
+            ('Detail Fee Resister'), ('Fee Distribution Reg'), ('Post Amount'),
+            ('Pay Bill Month Wise Report'), ('Pay Bill Month Wise Detail Report')) AS r (s),
+    (VALUES ('Normal_Font_Size', '9'), ('Width_Ratio_Col', '15'), ('Normal_Font_Face', 'Verdana')) AS f (d, v);
+

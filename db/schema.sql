@@ -1315,3 +1315,12 @@ SELECT s, f.d, f.v FROM
             ('Pay Bill Month Wise Report'), ('Pay Bill Month Wise Detail Report')) AS r (s),
     (VALUES ('Normal_Font_Size', '9'), ('Width_Ratio_Col', '15'), ('Normal_Font_Face', 'Verdana')) AS f (d, v);
 
+-- The states and union territories of India, which the Admission Form lists (P_States).
+INSERT INTO p_states (state) VALUES
+    ('Andhra Pradesh'), ('Arunachal Pradesh'), ('Assam'), ('Bihar'), ('Chhattisgarh'), ('Goa'),
+    ('Gujarat'), ('Haryana'), ('Himachal Pradesh'), ('Jharkhand'), ('Karnataka'), ('Kerala'),
+    ('Madhya Pradesh'), ('Maharashtra'), ('Manipur'), ('Meghalaya'), ('Mizoram'), ('Nagaland'),
+    ('Odisha'), ('Punjab'), ('Rajasthan'), ('Sikkim'), ('Tamil Nadu'), ('Telangana'), ('Tripura'),
+    ('Uttar Pradesh'), ('Uttarakhand'), ('West Bengal'),
+    ('Andaman and Nicobar Islands'), ('Chandigarh'), ('Dadra and Nagar Haveli and Daman and Diu'),
+    ('Delhi'), ('Jammu and Kashmir'), ('Ladakh'), ('Lakshadweep'), ('Puducherry');

@@ -14,7 +14,7 @@ Partial Public Class frmAdmission
         Dim lnglastno As Long
 
         ' The lookup arrays are rebuilt here only when the ListHintRefresh setting is "Y";
-        ' otherwise the lists use what is already loaded.
+        ' otherwise the lists use what the start loaded (frmMenu.StartBehindLicence).
         If Trim(GetEnvironment("ListHintRefresh", "**")) = "Y" Then
             setDBHindsForAdmition()
         End If

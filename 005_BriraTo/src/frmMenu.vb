@@ -30,6 +30,10 @@ Public Class frmMenu
         If frmLogin.ShowDialog() <> DialogResult.OK Then Return False
 
         ReadEnvironment()
+        ' The hint lists (DBH_) are loaded once here; the screens reload them only when
+        ' ListHintRefresh is "Y".
+        setDBHindsForAdmition()
+        setDBHindsForVouchers()
         MDIParent1.BlockUnauthorisedServices()
         Return True
     End Function

@@ -107,9 +107,11 @@ CREATE TABLE p_bankchalan (
     paystatus                citext,
     remark                   citext,
     usercode                 citext,
-    paidamount               double precision,
-    paydate                  timestamp,
-    payrefid                 citext
+    -- Unpaid: the challan inserts leave these out; 01-Jan-2000 is the PayDate that stands for
+    -- none (Show Chalan Details' export says so).
+    paidamount               double precision DEFAULT 0,
+    paydate                  timestamp DEFAULT '2000-01-01',
+    payrefid                 citext DEFAULT ''
 );
 
 CREATE TABLE p_category (
@@ -693,7 +695,7 @@ CREATE TABLE p_student (
     studcast                 citext,
     aadhaarno                citext,
     nadid                    citext,
-    hostelalloted            citext,
+    hostelalloted            citext DEFAULT '0',  -- not allotted (the admission insert leaves it out)
     PRIMARY KEY (registration_no)
 );
 

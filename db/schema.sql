@@ -1159,8 +1159,9 @@ INSERT INTO tblvouchertype (vouchertypecode, vouchertypename, vouchercategory) V
     (201, 'Ledger Transaction', 'LDG'),
     (202, 'Transfer Locker Amount To Bank', 'LDG');
 
--- One academic session, the current one (Cur_Session below).
-INSERT INTO p_session (sessioncode, sessiondesc) VALUES (1, '2026-2027');
+-- One academic session, the current one (Cur_Session below). Its code is the session's first
+-- year less 2000, as the Students Ledger reads refunds under FinYearCode 2000 + session code.
+INSERT INTO p_session (sessioncode, sessiondesc) VALUES (26, '2026-2027');
 
 -- The services that BlockUnauthorisedServices (005 and 001 MDIParent1) and the forms'
 -- PermissionOnCCC check, as frmServiceAuthentication lists them. A new user gets
@@ -1251,7 +1252,7 @@ INSERT INTO p_services (serviceno, servicename, defaultpermission, addnew, mod, 
 -- The environment that the start and the screens read with GetEnvironment ("**" = every user).
 -- Cur_Session and Admin_Lock_Date are stored encrypted, as SetEnvironment stores them.
 INSERT INTO p_environmentsetup (u_id, fielddetail, fieldvalue) VALUES
-    ('**', 'Cur_Session', U&'\0005\0067\0004'),  -- Encrypt_v1('1'): session 1
+    ('**', 'Cur_Session', U&'\0005\0068\006C\0004'),  -- Encrypt_v1('26'): session 26
     ('**', 'Admin_Lock_Date', U&'\0005\0066\0067\0063\0077\00A6\00A8\0063\0068\0066\0066\0066\0004'),  -- Encrypt_v1('01-Apr-2000')
     ('**', 'Cur_Date_Policy', 'Automatic'),
     ('**', 'VoucherDtPolicy', 'SameAsCurDate'),

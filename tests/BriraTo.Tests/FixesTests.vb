@@ -59,17 +59,17 @@ Public Class FixesTests
     <SetUp>
     Public Sub MakeRows()
         G__CURRENT_UID = "ADMIN"
-        G__CUR_SESSIONCODE = 1
+        G__CUR_SESSIONCODE = 26
         G__CUR_SESSIONDESC = "2026-2027"
         CleanUp()
         Exec("Insert Into P_Category (CategoryName,SeqNo,Active) Values ('FXCat',91,'Y')")
         Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('FXT','FX tuition','F','Y'),('FXL','FX library','F','Y')")
-        Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (1,101,'FXT',251,'G',1),(1,101,'FXL',252,'G',1)")
+        Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (26,101,'FXT',251,'G',1),(26,101,'FXL',252,'G',1)")
         For Each course In {"FXFS", "FXCS", "FXTA"}
             Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,@p1,'Y')", course, course & " course")
             Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values (@p0,'FXP1',1)", course)
             Exec("Insert Into P_Installment (SessionCode,V_Type,CourseCode,Part_Seq_No,Installment_No,InstallmentDate,Inst_Description) Values " &
-                 "(1,101,@p0,1,1,'2026-07-01','FX first'),(1,101,@p0,1,2,'2026-12-01','FX second')", course)
+                 "(26,101,@p0,1,1,'2026-07-01','FX first'),(26,101,@p0,1,2,'2026-12-01','FX second')", course)
         Next
     End Sub
 
@@ -103,7 +103,7 @@ Public Class FixesTests
         For Each a In {New Object() {1, "FXT", "Male", 1000.0}, New Object() {1, "FXL", "Male", 50.0}, New Object() {1, "FXT", "Female", 900.0},
                        New Object() {1, "FXL", "Female", 40.0}, New Object() {2, "FXT", "Male", 1100.0}, New Object() {2, "FXT", "Female", 950.0}}
             Exec("Insert Into P_AmountInFH (SessionCode,V_Type,FH_Code,CourseCode,Part_Seq_No,Installment_No,Amt_Charges,Gender,Category,EnrollType) " &
-                 "Values (1,101,@p1,'FXFS',1,@p0,@p3,@p2,'FXCat','Regular')", CShort(a(0)), a(1), a(2), a(3))
+                 "Values (26,101,@p1,'FXFS',1,@p0,@p3,@p2,'FXCat','Regular')", CShort(a(0)), a(1), a(2), a(3))
         Next
         Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")
         Dim before = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder).Length, 0)
@@ -190,8 +190,8 @@ Public Class FixesTests
 
     <Test>
     Public Sub TransportAllowanceSavesTheStopAndItsChargeForEveryInstallment()
-        Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,SessionCode) Values (990001,'FX Student','FX Father','FXTA',1)")
-        Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode) Values (990001,1,1)")
+        Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,SessionCode) Values (990001,'FX Student','FX Father','FXTA',26)")
+        Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode) Values (990001,1,26)")
         Exec("Insert Into P_TransportPoints (TransportPoint,Charges,Activated) Values ('FX Stop',450,1)")
         G__TRANSPORT_V_TYPE = 101
         G__TRANSPORT_FEE_HEAD = "FXBUS"
@@ -207,7 +207,7 @@ Public Class FixesTests
             Assert.That(m.Seen, Has.Count.EqualTo(1), "the save is confirmed")
         End Using
 
-        Assert.That(Rows("Select Transport_ID,TransportPoint From P_TransportAllowance Where Registration_No=990001 And SessionCode=1"), [Is].EqualTo({"FX-7|FX Stop"}))
+        Assert.That(Rows("Select Transport_ID,TransportPoint From P_TransportAllowance Where Registration_No=990001 And SessionCode=26"), [Is].EqualTo({"FX-7|FX Stop"}))
         Assert.That(Rows("Select Installment_No,FH_Code,Amount,Comments From P_AdditionalCharges Where Registration_No=990001 And V_Type=101 And Part_Seq_No=1 Order By Installment_No"),
                     [Is].EqualTo({"1|FXBUS|450|Transport Charges", "2|FXBUS|450|Transport Charges"}))
         Dim again = OpenedForm(Of frmTransportAllowance)()

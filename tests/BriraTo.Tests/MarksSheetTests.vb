@@ -28,7 +28,7 @@ Public Class MarksSheetTests
             Assert.That(m.Seen.Count, [Is].EqualTo(2), "the licence message of the form's environment and of its PermissionOfUser")
         End Using
         Dim f = Application.OpenForms.OfType(Of frmMarksSheetPrinting)().Last()
-        Member(f, "cmbSessionCode").Text = "1"
+        Member(f, "cmbSessionCode").Text = "26"
         Member(f, "cmbCourseCode").Text = Course
         Member(f, "cmbPart").Text = "MST P1"
         Click(Member(f, "cmdShowList"))
@@ -63,8 +63,8 @@ Public Class MarksSheetTests
         TestDb.Exec("Insert Into P_MarksSheetInfo (Registration_No,Part_Seq_No,SemesterNo,RollNumber,MarksSheetDate,ObtMarks,PassingYear) Values (@p0,1,0,'MST-202','2027-04-30',250,2027)", Passing)
         ' -9999 absent and -8888 no mark, as the marks entry for the marks sheet stores them.
         TestDb.Exec("Insert Into P_MarksOnMarksSheet (SessionCode,RegNo,PartSeqNo,SemesterNo,SubjectCode,PaperNo,ExtObtMarks,IntObtMarks) Values " &
-                    "(1,@p0,1,0,'MST1',1,-9999,20),(1,@p0,1,0,'MST1',2,20,15),(1,@p0,1,0,'MST2',1,60,-8888)," &
-                    "(1,@p1,1,0,'MST1',1,40,20),(1,@p1,1,0,'MST1',2,25,10),(1,@p1,1,0,'MST2',1,35,-8888)", Failing, Passing)
+                    "(26,@p0,1,0,'MST1',1,-9999,20),(26,@p0,1,0,'MST1',2,20,15),(26,@p0,1,0,'MST2',1,60,-8888)," &
+                    "(26,@p1,1,0,'MST1',1,40,20),(26,@p1,1,0,'MST1',2,25,10),(26,@p1,1,0,'MST2',1,35,-8888)", Failing, Passing)
     End Sub
 
     <TearDown>

@@ -107,9 +107,11 @@ CREATE TABLE p_bankchalan (
     paystatus                citext,
     remark                   citext,
     usercode                 citext,
-    paidamount               double precision,
-    paydate                  timestamp,
-    payrefid                 citext
+    -- Unpaid: the challan inserts leave these out; 01-Jan-2000 is the PayDate that stands for
+    -- none (Show Chalan Details' export says so).
+    paidamount               double precision DEFAULT 0,
+    paydate                  timestamp DEFAULT '2000-01-01',
+    payrefid                 citext DEFAULT ''
 );
 
 CREATE TABLE p_category (
@@ -693,7 +695,7 @@ CREATE TABLE p_student (
     studcast                 citext,
     aadhaarno                citext,
     nadid                    citext,
-    hostelalloted            citext,
+    hostelalloted            citext DEFAULT '0',  -- not allotted (the admission insert leaves it out)
     PRIMARY KEY (registration_no)
 );
 
@@ -1157,8 +1159,9 @@ INSERT INTO tblvouchertype (vouchertypecode, vouchertypename, vouchercategory) V
     (201, 'Ledger Transaction', 'LDG'),
     (202, 'Transfer Locker Amount To Bank', 'LDG');
 
--- One academic session, the current one (Cur_Session below).
-INSERT INTO p_session (sessioncode, sessiondesc) VALUES (1, '2026-2027');
+-- One academic session, the current one (Cur_Session below). Its code is the session's first
+-- year less 2000, as the Students Ledger reads refunds under FinYearCode 2000 + session code.
+INSERT INTO p_session (sessioncode, sessiondesc) VALUES (26, '2026-2027');
 
 -- The services that BlockUnauthorisedServices (005 and 001 MDIParent1) and the forms'
 -- PermissionOnCCC check, as frmServiceAuthentication lists them. A new user gets
@@ -1249,7 +1252,7 @@ INSERT INTO p_services (serviceno, servicename, defaultpermission, addnew, mod, 
 -- The environment that the start and the screens read with GetEnvironment ("**" = every user).
 -- Cur_Session and Admin_Lock_Date are stored encrypted, as SetEnvironment stores them.
 INSERT INTO p_environmentsetup (u_id, fielddetail, fieldvalue) VALUES
-    ('**', 'Cur_Session', U&'\0005\0067\0004'),  -- Encrypt_v1('1'): session 1
+    ('**', 'Cur_Session', U&'\0005\0068\006C\0004'),  -- Encrypt_v1('26'): session 26
     ('**', 'Admin_Lock_Date', U&'\0005\0066\0067\0063\0077\00A6\00A8\0063\0068\0066\0066\0066\0004'),  -- Encrypt_v1('01-Apr-2000')
     ('**', 'Cur_Date_Policy', 'Automatic'),
     ('**', 'VoucherDtPolicy', 'SameAsCurDate'),
@@ -1305,3 +1308,22 @@ INSERT INTO p_environmentsetup (u_id, fielddetail, fieldvalue) VALUES
     ('**', 'PR_TV_PG_TM', '25'),
     ('**', 'PR_TV_PG_TM2', '25');
 
+-- The report settings that the print previews read (GetPrintSetupEnvironment) before a report's
+-- Report Setting has been saved, for each report that reads them: font size, column width ratio
+-- and font face as frmReportSetupDialog saves them.
+INSERT INTO p_printsetupenvironment (setupfor, fielddetail, fieldvalue)
+SELECT s, f.d, f.v FROM
+    (VALUES ('ShowLedgers'), ('AttendanceReg'), ('Nominal Roll'), ('Nominal Roll Emprovment'),
+            ('Detail Fee Resister'), ('Fee Distribution Reg'), ('Post Amount'),
+            ('Pay Bill Month Wise Report'), ('Pay Bill Month Wise Detail Report')) AS r (s),
+    (VALUES ('Normal_Font_Size', '9'), ('Width_Ratio_Col', '15'), ('Normal_Font_Face', 'Verdana')) AS f (d, v);
+
+-- The states and union territories of India, which the Admission Form lists (P_States).
+INSERT INTO p_states (state) VALUES
+    ('Andhra Pradesh'), ('Arunachal Pradesh'), ('Assam'), ('Bihar'), ('Chhattisgarh'), ('Goa'),
+    ('Gujarat'), ('Haryana'), ('Himachal Pradesh'), ('Jharkhand'), ('Karnataka'), ('Kerala'),
+    ('Madhya Pradesh'), ('Maharashtra'), ('Manipur'), ('Meghalaya'), ('Mizoram'), ('Nagaland'),
+    ('Odisha'), ('Punjab'), ('Rajasthan'), ('Sikkim'), ('Tamil Nadu'), ('Telangana'), ('Tripura'),
+    ('Uttar Pradesh'), ('Uttarakhand'), ('West Bengal'),
+    ('Andaman and Nicobar Islands'), ('Chandigarh'), ('Dadra and Nagar Haveli and Daman and Diu'),
+    ('Delhi'), ('Jammu and Kashmir'), ('Ladakh'), ('Lakshadweep'), ('Puducherry');

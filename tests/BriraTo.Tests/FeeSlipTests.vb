@@ -57,7 +57,7 @@ Public Class FeeSlipTests
 
     Private Shared Sub Voucher(ByVal vNo As Long, ByVal day As Date, ByVal regNo As Long, ByVal flag As String, ParamArray heads() As Object)
         TestDb.Exec("Insert Into P_FeeVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,CourseCode,Part_Seq_No,Registration_No,Installment_No,Installment_NoTo,UserCode,CreateTimeStamp,Flag,Narration) " &
-                    "Values (2026,1,@p0 - 9300000,@p0,101,@p1,1,@p2,1,@p3,1,1,'ADMIN',@p1,@p4,'-')", vNo, day, Course, regNo, flag)
+                    "Values (2026,1,@p0 - 9300000,@p0,101,@p1,26,@p2,1,@p3,1,1,'ADMIN',@p1,@p4,'-')", vNo, day, Course, regNo, flag)
         For i As Integer = 0 To heads.Length - 1 Step 2
             TestDb.Exec("Insert Into P_FeeVoucherDetails (V_No,V_Type,Seq_No,FH_Code,Amt_Deposited) Values (@p0,101,@p1,@p2,@p3)", vNo, CShort(i \ 2 + 1), heads(i), CDbl(heads(i + 1)))
         Next
@@ -71,16 +71,16 @@ Public Class FeeSlipTests
         written = IO.Directory.GetFiles(ExcelFolder, "*.xml")
         TestDb.Exec("Insert Into P_Category (CategoryName,SeqNo,Active) Values (@p0,94,'Y')", Category)
         TestDb.Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('FSLT','FSL Tuition','F','Y'),('FSLL','FSL Library','F','Y'),('FSLS','FSL Scholarship','C','Y')")
-        TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (1,101,'FSLT',1,'FSL',0),(1,101,'FSLL',2,'FSL',0),(1,101,'FSLS',3,'FSL',0)")
+        TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (26,101,'FSLT',1,'FSL',0),(26,101,'FSLL',2,'FSL',0),(26,101,'FSLS',3,'FSL',0)")
         TestDb.Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values (@p0,'FSL course','Y')", Course)
         TestDb.Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No,PrintSubjectsOnVoucher) Values (@p0,'FSL P1',1,0)", Course)
-        TestDb.Exec("Insert Into P_Installment (SessionCode,V_Type,CourseCode,Part_Seq_No,Installment_No,InstallmentDate,Inst_Description) Values (1,101,@p0,1,1,'2026-07-01','FSL first')", Course)
+        TestDb.Exec("Insert Into P_Installment (SessionCode,V_Type,CourseCode,Part_Seq_No,Installment_No,InstallmentDate,Inst_Description) Values (26,101,@p0,1,1,'2026-07-01','FSL first')", Course)
         TestDb.Exec("Insert Into P_AmountInFH (SessionCode,V_Type,FH_Code,CourseCode,Part_Seq_No,Installment_No,Amt_Charges,Gender,Category,EnrollType) Values " &
-                    "(1,101,'FSLT',@p0,1,1,3000,'Male',@p1,'Regular'),(1,101,'FSLL',@p0,1,1,500,'Male',@p1,'Regular')", Course, Category)
+                    "(26,101,'FSLT',@p0,1,1,3000,'Male',@p1,'Regular'),(26,101,'FSLL',@p0,1,1,500,'Male',@p1,'Regular')", Course, Category)
         For i As Integer = 1 To 3
             TestDb.Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,Gender,CourseCode,SessionCode,Status,EnrollmentType,Category,DOB) " &
-                        "Values (@p0,@p1,'FSL Father','Male',@p2,1,'Continue','Regular',@p3,'2005-01-01')", 9300000L + i, "FSL Student " & i, Course, Category)
-            TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,1,'A')", 9300000L + i)
+                        "Values (@p0,@p1,'FSL Father','Male',@p2,26,'Continue','Regular',@p3,'2005-01-01')", 9300000L + i, "FSL Student " & i, Course, Category)
+            TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,26,'A')", 9300000L + i)
         Next
         Voucher(9300011, #12/10/2026#, 9300001, "O", "FSLT", 2500, "FSLL", 500)
         Voucher(9300012, #12/10/2026#, 9300002, "O", "FSLT", 3000, "FSLL", 500, "FSLS", 1500)
@@ -155,7 +155,7 @@ Public Class FeeSlipTests
     <Test>
     Public Sub CancelInTheChallansPrintDialogPrintsNothing()
         TestDb.Exec("Insert Into P_BankChalan (ChalanNo,Chalan_Date,V_Type,VoucherName,FinYearCode,SessionCode,SessionName,Registration_No,CourseCode,CourseName,Part_Seq_No,PartName,StudentName,FatherName,DOB,Installment_no,Installment_noTo,ChalanAmount,AmountInWord,PayStatus,Remark,UserCode) " &
-                    "Values (@p0,'2026-12-12',101,'Fee Receipt',2026,1,'2026-2027',9300003,@p1,'FSL course',1,'FSL P1','FSL Student 3','FSL Father','2005-01-01',1,1,2500,'Two Thousand Five Hundred','N','-','ADMIN')", Challan, Course)
+                    "Values (@p0,'2026-12-12',101,'Fee Receipt',2026,26,'2026-2027',9300003,@p1,'FSL course',1,'FSL P1','FSL Student 3','FSL Father','2005-01-01',1,1,2500,'Two Thousand Five Hundred','N','-','ADMIN')", Challan, Course)
         Main.FeeReceiptFnToolStripMenuItem.PerformClick()
         Dim f = Opened(Of frmFeeReceipt)()
         f.txtChallanNo.Text = Challan.ToString()

@@ -15,7 +15,7 @@ Public Class SqlServerStandInTests
         TestDb.Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,Gender) Values " &
                     "(9300001,'SSI Dev','SSI Father D',@p0,'Male'),(9300002,'SSI Chitra','SSI Father C',@p0,'Female')," &
                     "(9300003,'SSI Asha','SSI Father A',@p0,'Female'),(9300004,'SSI Bala','SSI Father B',@p0,'Male')", Course)
-        TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode) Values (9300001,1,1),(9300002,1,1),(9300003,1,1),(9300004,1,1)")
+        TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode) Values (9300001,1,26),(9300002,1,26),(9300003,1,26),(9300004,1,26)")
     End Sub
 
     <TearDown>

@@ -35,10 +35,6 @@ Public Class ExcelTests
         Return cells
     End Function
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
     <SetUp>
     Public Sub MakeRows()
         G__CURRENT_UID = "ADMIN"

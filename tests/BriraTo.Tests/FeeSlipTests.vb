@@ -18,19 +18,6 @@ Public Class FeeSlipTests
         End Get
     End Property
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Dim found As T = Nothing
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso Not f.IsDisposed Then found = DirectCast(f, T)
-        Next
-        Return found
-    End Function
-
     ''' <summary>The rows (column letter -> text) of the one sheet with this caption that the Excel
     ''' stand-in wrote since the test began.</summary>
     Private Function Sheet(ByVal caption As String) As List(Of Dictionary(Of String, String))

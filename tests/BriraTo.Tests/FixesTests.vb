@@ -46,11 +46,6 @@ Public Class FixesTests
         Return found
     End Function
 
-    ''' <summary>A click on a button of a form whose MDI parent is not shown (PerformClick would do nothing).</summary>
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
     <SetUp>
     Public Sub MakeRows()
         G__CURRENT_UID = "ADMIN"

@@ -7,10 +7,6 @@ Imports Npgsql
 Public Class FormulaTests
     Private Const Col As String = "FTCOL"
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
     <SetUp>
     Public Sub CleanUp()
         Exec("Delete From P_FeeDistributionExp Where ColID=@p0", Col)

@@ -12,10 +12,6 @@ Public Class MarksSheetTests
     Private Const Failing As Long = 9200001
     Private Const Passing As Long = 9200002
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function Member(ByVal f As Form, ByVal name As String) As Object
         Return f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
     End Function

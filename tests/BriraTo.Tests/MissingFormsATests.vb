@@ -13,19 +13,6 @@ Public Class MissingFormsATests
     Private Shared ReadOnly PrintKeys() As String = {"PR_RVJ_PG_LM", "PR_RVJ_PG_TM", "PR_RVJ_PG_PL", "PR_CHALN_LM", "PR_CHALN_TM", "PR_PR_CHALN_PL", "PR_TV_PG_LM2", "PR_TV_PG_TM2", "PR_TV_PG_PL2"}
     Private Day As Date
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Dim found As T = Nothing
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso Not f.IsDisposed Then found = DirectCast(f, T)
-        Next
-        Return found
-    End Function
-
     Private Shared Function Field(ByVal f As Form, ByVal name As String) As Object
         Return f.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
     End Function

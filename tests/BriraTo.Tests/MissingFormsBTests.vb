@@ -10,19 +10,6 @@ Public Class MissingFormsBTests
     Private Const User As String = "MFBUSR"
     Private Day As Date
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Dim found As T = Nothing
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso Not f.IsDisposed Then found = DirectCast(f, T)
-        Next
-        Return found
-    End Function
-
     Private Shared Function StoredPassword(ByVal uid As String) As String
         Using cn = TestDb.Connection()
             Using cmd As New Npgsql.NpgsqlCommand("Select Password From P_User Where U_ID=@u", cn)

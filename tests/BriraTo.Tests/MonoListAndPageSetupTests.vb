@@ -5,19 +5,6 @@ Imports System.Reflection
 ''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).</summary>
 <TestFixture>
 Public Class MonoListAndPageSetupTests
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Dim found As T = Nothing
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso Not f.IsDisposed Then found = DirectCast(f, T)
-        Next
-        Return found
-    End Function
-
     <SetUp>
     Public Sub MakeRows()
         DatabaseSetUp.AsAdmin()

@@ -13,19 +13,6 @@ Public Class NewDatabaseTests
     Private Const RegNo As Long = 9300001
     Private Const FeeVoucherNo As Long = 9300001
 
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub LoseFocus(ByVal c As Control)
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) Not f.IsDisposed)
-    End Function
-
     Private Shared Function Field(ByVal f As Form, ByVal name As String) As Object
         Return f.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
     End Function
@@ -149,7 +136,7 @@ Public Class NewDatabaseTests
         Dim again = Opened(Of frmAdmission)()
         Assert.That(again, [Is].Not.SameAs(f), "a new admission form follows the save")
         again.txtRegNumber.Text = CStr(saved)
-        LoseFocus(again.txtRegNumber)
+        Raise(again.txtRegNumber, "LostFocus")
         Assert.That({again.txtStudentName.Text, again.cmbCourseCode.Text, again.cmbState.Text}, [Is].EqualTo({"NDB Bela", Course, "Rajasthan"}))
         Assert.That(again.chkHostel.Checked, [Is].False)
     End Sub
@@ -162,7 +149,7 @@ Public Class NewDatabaseTests
         Global.BriraTo.My.MyProject.Forms.MDIParent1.FeeReceiptFnToolStripMenuItem.PerformClick()
         Dim f = Opened(Of frmFeeReceipt)()
         f.txtRegistrationNumber.Text = CStr(RegNo)
-        LoseFocus(f.txtRegistrationNumber)
+        Raise(f.txtRegistrationNumber, "LostFocus")
         f.ChkGenChalan.Checked = True
         Using m As New ModalAnswerer(DialogResult.Yes, Preview(), DialogResult.Cancel)
             Click(f.cmdSave)
@@ -234,7 +221,7 @@ Public Class NewDatabaseTests
         Global.BriraTo.My.MyProject.Forms.MDIParent1.RefundVoucherToolStripMenuItem.PerformClick()
         Dim r = Opened(Of frmRefundVoucher)()
         r.txtRegistrationNumber.Text = CStr(RegNo)
-        LoseFocus(r.txtRegistrationNumber)
+        Raise(r.txtRegistrationNumber, "LostFocus")
         Using m As New ModalAnswerer(DialogResult.Yes, Preview(), DialogResult.Cancel)
             Click(r.cmdSave)
             Assert.That(m.Seen.Count, [Is].EqualTo(3), "confirmation, print dialog, preview: " & String.Join(" / ", m.Seen))
@@ -244,7 +231,7 @@ Public Class NewDatabaseTests
         Using m As New ModalAnswerer(New Action(Of Form)(Sub(l)
                                          ledger = DirectCast(l, frmStudentLedger)
                                          ledger.txtRegNumber.Text = CStr(RegNo)
-                                         LoseFocus(ledger.txtRegNumber)
+                                         Raise(ledger.txtRegNumber, "LostFocus")
                                          Click(ledger.cmdShow)
                                      End Sub), DialogResult.Cancel, DialogResult.Cancel)
             Global.BriraTo.My.MyProject.Forms.MDIParent1.StudentsLedgerToolStripMenuItem.PerformClick()

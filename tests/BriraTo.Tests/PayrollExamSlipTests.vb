@@ -8,32 +8,6 @@ Imports System.Reflection
 Public Class PayrollSlipTests
     Private Const A As Long = 99041, B As Long = 99042
 
-    Private Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
-        Dim s As New System.Data.Common.DbConnectionStringBuilder() With {.ConnectionString = DatabaseLibrary.ConString}
-        Dim host() As String = CStr(s("Data Source")).Split(","c)
-        Using cn As New Npgsql.NpgsqlConnection("Host=" & host(0) & If(host.Length > 1, ";Port=" & host(1), "") & ";Database=" & CStr(s("Initial Catalog")) &
-                                                ";Username=" & CStr(s("User ID")) & ";Password=" & CStr(s("Password")))
-            cn.Open()
-            Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso f.Visible Then Opened = DirectCast(f, T)
-        Next
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal what As String)
-        GetType(Control).GetMethod("On" & what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function Col(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal row As Integer, ByVal text As String, ByVal row2 As Integer, ByVal text2 As String) As Integer
         For c As Integer = 0 To g.Cols - 1
             If g.TextMatrix(row, c) = text And g.TextMatrix(row2, c) = text2 Then Return c
@@ -108,7 +82,7 @@ Public Class PayrollSlipTests
     ''' <summary>The Arrear Bill screen from its menu item, showing a new bill of January to February.</summary>
     Private Shared Function ShownNewArrearBill() As frmArrearBill
         BriraTo.My.MyProject.Forms.MDIParent1.mnArrearBill.PerformClick()
-        Dim f = Opened(Of frmArrearBill)()
+        Dim f = Shown(Of frmArrearBill)()
         f.cmbArrearFormatID.SelectedIndex = -1
         f.cmbArrearFormatID.SelectedItem = "PSARR"
         f.dtBillFrom.Value = #1/1/2026# : f.dtBillTo.Value = #2/1/2026# : f.dtPostOn.Value = #3/1/2026#
@@ -143,7 +117,7 @@ Public Class PayrollSlipTests
         If Not BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
 
         BriraTo.My.MyProject.Forms.MDIParent1.mnArrearBill.PerformClick()
-        Dim again = Opened(Of frmArrearBill)()
+        Dim again = Shown(Of frmArrearBill)()
         Assert.That(again.cmbReferenceID.Text, [Is].EqualTo(billID), "the list shows the saved bill")
         Raise(again.rbOldBill, "Click")
         again.cmdShowBill.PerformClick()
@@ -156,7 +130,7 @@ Public Class PayrollSlipTests
     <Test>
     Public Sub MonthWisePayDetailsInExcelKeepTheMonthColumn()
         BriraTo.My.MyProject.Forms.MDIParent1.MonthWisePayDetailsToolStripMenuItem.PerformClick()
-        Dim f = Opened(Of frmPayBillMonthWiseDetailReport)()
+        Dim f = Shown(Of frmPayBillMonthWiseDetailReport)()
         f.dtFrom.Value = #1/1/2026# : f.dtTo.Value = #2/1/2026#
         Raise(f.dtTo, "LostFocus")
         OnlyOurEmployees(f)
@@ -175,28 +149,6 @@ Public Class ExamSlipTests
     Private Const Course As String = "PXC"
     Private Const First As Long = 9600001
     Private Const ExamSeq As Long = 960001
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso f.Visible Then Opened = DirectCast(f, T)
-        Next
-    End Function
-
-    Private Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
-        Dim s As New System.Data.Common.DbConnectionStringBuilder() With {.ConnectionString = DatabaseLibrary.ConString}
-        Dim host() As String = CStr(s("Data Source")).Split(","c)
-        Using cn As New Npgsql.NpgsqlConnection("Host=" & host(0) & If(host.Length > 1, ";Port=" & host(1), "") & ";Database=" & CStr(s("Initial Catalog")) &
-                                                ";Username=" & CStr(s("User ID")) & ";Password=" & CStr(s("Password")))
-            cn.Open()
-            Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     ''' <summary>The most pages that a layout of Print Preview asks for, a page that fails included
     ''' (Mono's preview may lay the document out again, and shows a failed page as an error). The
@@ -256,7 +208,7 @@ Public Class ExamSlipTests
         TestDb.Exec("Insert Into P_ExamSubjects (ExamSeqID,SubjectCode,MaxMarks,PassingMarks) Values (@p0,'PXS1',100,33)", ExamSeq)
         TestDb.Exec("Insert Into P_SubjectsChoosen (Registration_No,Part_Seq_No,SemesterNo,SubjectCode) Values (@p0,1,0,'PXS1')", First)
         BriraTo.My.MyProject.Forms.MDIParent1.MarksEntryToolStripMenuItem.PerformClick()
-        Dim f = Opened(Of frmExamMarks)()
+        Dim f = Shown(Of frmExamMarks)()
         f.cmbCourseCode.SelectedItem = Course
         f.cmbPart.SelectedItem = "PX P1"
         f.cmbExamName.SelectedItem = "PX Test"
@@ -275,7 +227,7 @@ Public Class ExamSlipTests
         TestDb.Exec("Insert Into P_VeiwLayoutSetting (ViewName,FieldName,LeftPosition,TopPositon,Width,Height,Alignment,FontName,FontSize,IsBold,IsItalic,IsUnderline,FontColourR,FontColourG,FontColourB) " &
                     "Values ('Verification Sheet','Course Code',10,10,200,30,'Left','Arial',10,'N','N','N',0,0,0)")
         BriraTo.My.MyProject.Forms.MDIParent1.MNVerificationSheetPrinting.PerformClick()
-        Dim f = Opened(Of frmVerificationSheetPrinting)()
+        Dim f = Shown(Of frmVerificationSheetPrinting)()
         f.cmbReferenceID.SelectedItem = "PXREF"
         f.cmdShowList.PerformClick()
         Assert.That(f.Grid.RowCount, [Is].EqualTo(4))
@@ -285,7 +237,7 @@ Public Class ExamSlipTests
     <Test>
     Public Sub AdmitCardsThatFillTheLastPageTakeNoBlankPage()
         BriraTo.My.MyProject.Forms.MDIParent1.MNAdmitCardPrinting.PerformClick()
-        Dim f = Opened(Of frmAdmitCardPrinting)()
+        Dim f = Shown(Of frmAdmitCardPrinting)()
         f.cmbReferenceID.SelectedItem = "PXREF"
         f.cmdShowList.PerformClick()
         Assert.That(f.Grid.RowCount, [Is].EqualTo(4))
@@ -295,7 +247,7 @@ Public Class ExamSlipTests
     <Test>
     Public Sub DailyAttendanceSaveBeforeShowAsksForTheStudents()
         BriraTo.My.MyProject.Forms.MDIParent1.MNDailyAttendanceEntry.PerformClick()
-        Dim f = Opened(Of frmDailyAttendanceSheet)()
+        Dim f = Shown(Of frmDailyAttendanceSheet)()
         Using m As New ModalAnswerer(MsgBoxResult.Ok, MsgBoxResult.Ok)
             f.cmdSave.PerformClick()
             Assert.That(m.Seen.Count, [Is].EqualTo(1))

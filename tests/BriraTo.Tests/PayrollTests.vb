@@ -13,37 +13,6 @@ Public Class PayrollTests
         {"MnDeductionSetting", GetType(frmDeductionSetting)}, {"mnArrearBill", GetType(frmArrearBill)}, {"mnBonusBill", GetType(frmBonusBil)}, {"mnNPSPreDetailsSetting", GetType(frmNPSPreDetails)},
         {"MnNPSBallanceReport", GetType(frmNPSBallenceReport)}, {"ToolStripMenuItem2", GetType(frmPayBillMonthWiseReport)}, {"MonthWisePayDetailsToolStripMenuItem", GetType(frmPayBillMonthWiseDetailReport)}}
 
-    Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        Value(sql, values)
-    End Sub
-
-    Private Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
-        Using cn = TestDb.Connection()
-            Using cmd As New NpgsqlCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        For Each f As Form In Application.OpenForms
-            If TypeOf f Is T AndAlso f.Visible Then Opened = DirectCast(f, T)
-        Next
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal what As String)
-        GetType(Control).GetMethod("On" & what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>A button's click, as the forms (children of a main window not shown) can't be clicked.</summary>
-    Private Shared Sub Click(ByVal b As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>On Mono, closing a screen that made itself an MDI child hides the main window.</summary>
     Private Shared Sub ReShowMainWindow()
         Application.DoEvents()
@@ -150,7 +119,7 @@ Public Class PayrollTests
     <Test>
     Public Sub DeductionSetForAnEmployeeIsSavedAndReadBack()
         ModuleLinkLibrary.ShowDeductionSettingForm(1)
-        Dim f = Opened(Of frmDeductionSetting)()
+        Dim f = Shown(Of frmDeductionSetting)()
         f.cmbPayRuleID.SelectedItem = "PTRULE"
         Assert.That({f.Grid.Cols, f.Grid.TextMatrix(2, 6), f.Grid.TextMatrix(2, 7)}, [Is].EqualTo({8, "GPF", "Society"}), "the built-in deduction and the other deduction get a column, basic pay none")
         Run(f, "PrintDetails", "PTRULE", A)
@@ -166,7 +135,7 @@ Public Class PayrollTests
 
         ReShowMainWindow()
         ModuleLinkLibrary.ShowDeductionSettingForm(1)
-        Dim again = Opened(Of frmDeductionSetting)()
+        Dim again = Shown(Of frmDeductionSetting)()
         again.cmbPayRuleID.SelectedItem = "PTRULE"
         Run(again, "PrintDetails", "PTRULE", A)
         Assert.That({again.Grid.TextMatrix(3, 4), again.Grid.TextMatrix(3, 6), again.Grid.TextMatrix(4, 6), again.Grid.TextMatrix(15, 6), again.Grid.TextMatrix(3, 7)},
@@ -178,7 +147,7 @@ Public Class PayrollTests
     Public Sub DeductionSettingRefusesAnEmployeeOutsideThePayRule()
         Exec("Delete From PS_PayRule_Employee Where Emp_ID=@p0", B)
         ModuleLinkLibrary.ShowDeductionSettingForm(1)
-        Dim f = Opened(Of frmDeductionSetting)()
+        Dim f = Shown(Of frmDeductionSetting)()
         f.cmbPayRuleID.SelectedItem = "PTRULE"
         Using m As New ModalAnswerer(DialogResult.OK)
             Run(f, "PrintDetails", "PTRULE", B)
@@ -190,7 +159,7 @@ Public Class PayrollTests
     <Test>
     Public Sub MonthWisePaySummaryOfTwoEmployeesOverTwoMonthsAndItsExcelExport()
         ModuleLinkLibrary.ShowPayBillMonthWiseReport()
-        Dim f = Opened(Of frmPayBillMonthWiseReport)()
+        Dim f = Shown(Of frmPayBillMonthWiseReport)()
         f.dtFrom.Value = #1/1/2026# : f.dtTo.Value = #2/1/2026#
         Raise(f.dtTo, "LostFocus")
         Dim emps = DirectCast(f.GetType().GetField("frmObjEmpList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), frmEmployeeList)
@@ -213,7 +182,7 @@ Public Class PayrollTests
     <Test>
     Public Sub PayBandIsSetForTheBasicPayRange()
         ModuleLinkLibrary.ShowPayBandSettingForm()
-        Dim band = Opened(Of frmPayBandSetting)()
+        Dim band = Shown(Of frmPayBandSetting)()
         band.txtBasicPayFrom.Text = "15000" : band.txtBasicPayTo.Text = "25000"
         band.txtPayBand.Text = "2400" : band.chkHRA.Checked = False
         Using m As New ModalAnswerer(DialogResult.Yes)
@@ -225,7 +194,7 @@ Public Class PayrollTests
     <Test>
     Public Sub IncrementInBasicPayOnBasicPayAndPayBand()
         ModuleLinkLibrary.ShowIncrementInBasicPayForm()
-        Dim inc = Opened(Of frmIncrementInBasicPay)()
+        Dim inc = Shown(Of frmIncrementInBasicPay)()
         For i As Integer = 0 To inc.GridC.RowCount - 1
             inc.GridC(0, i).Value = (inc.GridC(1, i).Value = "PTCAT")
         Next
@@ -250,7 +219,7 @@ Public Class PayrollTests
 
     Private Shared Function ShownArrearBill() As frmArrearBill
         ModuleLinkLibrary.ShowArrearPayBillForm()
-        Dim f = Opened(Of frmArrearBill)()
+        Dim f = Shown(Of frmArrearBill)()
         f.cmbArrearFormatID.SelectedIndex = -1
         f.cmbArrearFormatID.SelectedItem = "PTARR"
         f.dtBillFrom.Value = #1/1/2026# : f.dtBillTo.Value = #2/1/2026# : f.dtPostOn.Value = #3/1/2026#
@@ -291,7 +260,7 @@ Public Class PayrollTests
 
         ReShowMainWindow()
         ModuleLinkLibrary.ShowArrearPayBillForm()
-        Dim again = Opened(Of frmArrearBill)()
+        Dim again = Shown(Of frmArrearBill)()
         again.cmbReferenceID.SelectedIndex = -1
         again.cmbReferenceID.SelectedItem = billID
         Assert.That(again.rbOldBill.Checked, [Is].True)
@@ -351,7 +320,7 @@ Public Class PayrollTests
         Exec("Insert Into PS_EmpAttendance (Emp_ID,P_Year,P_Mon,PresentDays) Values (@p0,2026,1,15.5)", B)
         Try
             ModuleLinkLibrary.ShowBonusPayBillForm()
-            Dim f = Opened(Of frmBonusBil)()
+            Dim f = Shown(Of frmBonusBil)()
             f.cmbBonusFormatID.SelectedIndex = -1
             f.cmbBonusFormatID.SelectedItem = "PTBON"
             f.dtBonusMonthYear.Value = #1/1/2026#
@@ -376,7 +345,7 @@ Public Class PayrollTests
 
             ReShowMainWindow()
             ModuleLinkLibrary.ShowBonusPayBillForm()
-            Dim again = Opened(Of frmBonusBil)()
+            Dim again = Shown(Of frmBonusBil)()
             again.cmbReferenceID.SelectedIndex = -1
             again.cmbReferenceID.SelectedItem = billID
             Click(again.cmdShowBill)

@@ -19,6 +19,7 @@
 '   run out, further modal windows are closed with Cancel. Seen holds a form's label texts in
 '   place of a message.
 Imports System.Reflection
+Imports System.Linq
 Imports System.Threading
 
 <Assembly: Apartment(ApartmentState.STA)>
@@ -97,15 +98,46 @@ Public Module TestDb
     End Function
 
     Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        Value(sql, values)
+    End Sub
+
+    ''' <summary>Runs the SQL and gives the first column of its first row (Nothing when none).</summary>
+    Public Function Value(ByVal sql As String, ParamArray values() As Object) As Object
         Using cn = Connection()
             Using cmd As New Npgsql.NpgsqlCommand(sql, cn)
                 For i As Integer = 0 To values.Length - 1
                     cmd.Parameters.AddWithValue("p" & i, values(i))
                 Next
-                cmd.ExecuteNonQuery()
+                Return cmd.ExecuteScalar()
             End Using
         End Using
+    End Function
+End Module
+
+''' <summary>The screens as a test works them: a button's click and a control's event raised as the
+''' user's action raises them (the screens are children of a main window that may not be shown),
+''' and the open screen of a type.</summary>
+Public Module Screens
+    Public Sub Click(ByVal b As Button)
+        Raise(b, "Click")
     End Sub
+
+    ''' <summary>Raises the control's event of that name (Click, LostFocus, TextChanged ...).</summary>
+    Public Sub Raise(ByVal c As Control, ByVal what As String)
+        GetType(Control).GetMethod("On" & what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The last opened screen of type T that is not disposed.</summary>
+    Public Function Opened(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) Not f.IsDisposed)
+    End Function
+
+    ''' <summary>The last opened screen of type T that is visible.</summary>
+    Public Function Shown(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible)
+    End Function
 End Module
 
 Public NotInheritable Class ModalAnswerer

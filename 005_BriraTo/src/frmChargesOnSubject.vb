@@ -191,7 +191,7 @@ Public Class frmChargesOnSubject
 
     Private Sub ExitPoint()
         ' The installment is cleared before closing.
-        txtInstNo.Text = ""
+        txtInstNo.Text = Nothing
         txtInstNo.Focus()
         Me.Close()
     End Sub
@@ -357,7 +357,7 @@ Public Class frmChargesOnSubject
             ' After an add, the installment is cleared. FillGrid then skips the mode check and
             ' stored amounts, and lists the subjects with blank amounts for the next entry.
             If ByteOperation = Operation.ADD Then
-                txtInstNo.Text = ""
+                txtInstNo.Text = Nothing
                 Call FillGrid()
                 txtInstNo.Focus()
             ElseIf ByteOperation = Operation.MODIFY Then

@@ -278,7 +278,7 @@ Public Class frmFeeAdjustment
             ' This runs even when the transaction rolled back, so the grid is reloaded from the
             ' database either way.
             If byteOperation = 1 Or byteOperation = 2 Then
-                txtInstNo.Text = ""
+                txtInstNo.Text = Nothing
                 txtInstDesc.Text = ""
                 FillGrid()
                 txtInstNo.Focus()

@@ -317,7 +317,7 @@ Public Class frmFeeDistributionSetting
                 ' deleted row's values.
                 Grid.RemoveItem((i))
                 txtTHTitle.Text = ""
-                cmbVisible.Text = ""
+                cmbVisible.Text = Nothing
                 txtExpression.Text = ""
                 Exit While
             End If

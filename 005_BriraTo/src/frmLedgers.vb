@@ -308,7 +308,7 @@ Public Class frmLedgers
                 ' Removing a row shifts the later rows up. Only the first matching row is removed.
                 Grid.RemoveItem(bytei)
                 txtTHTitle.Text = ""
-                cmbPostInLedger.Text = ""
+                cmbPostInLedger.Text = Nothing
                 txtExpression.Text = ""
                 Exit Do
             End If

@@ -217,7 +217,7 @@ Public Class frmSettingHeadsInReceipt1
     Private Sub ExitPoint()
         ' Blanking the code first makes cmbFHCode_LostFocus skip its lookup when focus leaves
         ' during close.
-        cmbFHCode.Text = ""
+        cmbFHCode.Text = Nothing
         Me.Close()
     End Sub
 
@@ -418,7 +418,7 @@ Public Class frmSettingHeadsInReceipt1
             ' fields; after a modify or delete it reopens in NEW mode.
             If ByteOperation = 1 Then
                 FillGrid()
-                cmbFHCode.Text = ""
+                cmbFHCode.Text = Nothing
                 txtSeqNo.Text = ""
                 cmbFHCode.Focus()
             Else

@@ -155,7 +155,7 @@ Public Class frmTransportAllowance
                 cmbTransportPoint.Text = Trim(rst.GetString(1))
             Else
                 txtTransportNo.Text = ""
-                cmbTransportPoint.Text = ""
+                cmbTransportPoint.Text = Nothing
             End If
             PrintData(txtRegNumber.Text)
         Else

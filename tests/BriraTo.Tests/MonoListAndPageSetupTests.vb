@@ -2,7 +2,8 @@ Imports BriraTo
 Imports System.Reflection
 
 ''' <summary>Issue 17: under Mono a pick in a drop-down list runs the screen's TextChanged handler
-''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).</summary>
+''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).
+''' Issue 24: a drop-down list cleared after a save is empty (Setting FH In Receipt).</summary>
 <TestFixture>
 Public Class MonoListAndPageSetupTests
     <SetUp>
@@ -17,14 +18,14 @@ Public Class MonoListAndPageSetupTests
     Public Sub CleanUp()
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmTransportPoint OrElse TypeOf f Is frmShowLedgers Then open.Add(f)
+            If TypeOf f Is frmTransportPoint OrElse TypeOf f Is frmShowLedgers OrElse TypeOf f Is frmSettingHeadsInReceipt1 Then open.Add(f)
         Next
         For Each f In open
             f.Dispose()
         Next
         TestDb.Exec("Delete From P_EnvironmentSetup Where FieldDetail In ('Trans_V_Type','Trans_FH_Code')")
-        TestDb.Exec("Delete From P_FH_InVoucher Where FH_Code='MLT'")
-        TestDb.Exec("Delete From P_FeeHeads Where FH_Code='MLT'")
+        TestDb.Exec("Delete From P_FH_InVoucher Where FH_Code In ('MLT','MLA')")
+        TestDb.Exec("Delete From P_FeeHeads Where FH_Code In ('MLT','MLA')")
         TestDb.Exec("Delete From IntactPageSetupEnvironment Where SetupFor='ShowLedgers'")
         DatabaseSetUp.AsAdmin()
     End Sub
@@ -64,5 +65,28 @@ Public Class MonoListAndPageSetupTests
         Assert.That(landscapeShown, [Is].EqualTo({False, True}), "the next Page Setting shows the choice")
         Assert.That(IsAnyRecord("IntactPageSetupEnvironment", "SetupFor='ShowLedgers' And Landscape=1"), [Is].True, "stored")
         Assert.That(f.PD.DefaultPageSettings.Landscape, [Is].True, "the document that the preview shows")
+    End Sub
+
+    <Test>
+    Public Sub SettingFHInReceiptTakesASecondHeadForTheSameVoucherType()
+        ' SetUp's row (Sequence_No 261) is beyond the Byte that the screen's grid reads.
+        TestDb.Exec("Delete From P_FH_InVoucher Where FH_Code='MLT'")
+        TestDb.Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('MLA','ML library','F','Y')")
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.SettingFHInReceiptToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmSettingHeadsInReceipt1)()
+        f.cmbVoucher.SelectedItem = "Fee Receipt"
+        For Each head In {"MLT", "MLA"}
+            ' The user leaves the code box (to the sequence number) before picking the next code.
+            Raise(f.cmbFHCode, "LostFocus")
+            f.cmbFHCode.SelectedItem = head
+            f.txtSeqNo.Text = "1"
+            f.cmbGrpTitle.Text = "G"
+            f.txtGrpSeqNo.Text = "1"
+            Using m As New ModalAnswerer(DialogResult.Yes)
+                GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtGrpSeqNo, {New KeyPressEventArgs(ChrW(13))})
+            End Using
+        Next
+        Assert.That(f.txtOperation.Text, [Is].EqualTo("NEW"))
+        Assert.That(TestDb.Value("Select string_agg(FH_Code,',' Order By FH_Code) From P_FH_InVoucher Where V_Type=101 And SessionCode=@p0 And FH_Code In ('MLT','MLA')", CShort(G__CUR_SESSIONCODE)), [Is].EqualTo("MLA,MLT"))
     End Sub
 End Class

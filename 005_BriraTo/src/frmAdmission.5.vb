@@ -200,6 +200,7 @@ Partial Public Class frmAdmission
 
             ' The loop counter and count are Byte, so the document list must stay within 255
             ' items.
+            If byteLstDocCount > 0 Then
             For byteLoop = 0 To byteLstDocCount - 1
                 byteDocSeq = GetDocCodeSeqToDesc(cmbCourseCode.Text, lstDocuments.Items(byteLoop))
 
@@ -225,6 +226,7 @@ Partial Public Class frmAdmission
                 myCmd = Nothing
                 myDr = Nothing
             Next byteLoop
+            End If
         End If
 
         ' The connection is closed before PrintdssData, which then works on its own.
@@ -315,9 +317,11 @@ Partial Public Class frmAdmission
         End If
 
         ' Ticks or clears every document at once, overwriting individual choices.
+        If lstDocuments.Items.Count > 0 Then
         For byteLoop = 0 To lstDocuments.Items.Count - 1
             lstDocuments.SetItemChecked(byteLoop, blnCheckAll)
         Next byteLoop
+        End If
     End Sub
 
     Private Sub cmbPart_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPart.SelectedValueChanged
@@ -438,6 +442,7 @@ Partial Public Class frmAdmission
 
         byteLstDocCount = lstDocuments.Items.Count
 
+        If byteLstDocCount > 0 Then
         For byteLoop = 0 To byteLstDocCount - 1
             ' Document codes are resolved against the course now on screen, but submissions are
             ' looked up under the earlier registration number.
@@ -463,6 +468,7 @@ Partial Public Class frmAdmission
             myCmd = Nothing
             myDr = Nothing
         Next byteLoop
+        End If
 
         myConn.Close()
     End Sub

@@ -141,6 +141,20 @@ Public Class NewDatabaseTests
         Assert.That(again.chkHostel.Checked, [Is].False)
     End Sub
 
+    ''' <summary>Issue 25: a course with no required document; its student is shown again.</summary>
+    <Test>
+    Public Sub AdmissionFormShowsAStudentOfACourseWithNoRequiredDocument()
+        Masters()
+        TestDb.Exec("Delete From P_RequiredDocument Where CourseCode=@p0", Course)
+        Student()
+        setDBHindsForAdmition()
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.AdmissionFormToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmAdmission)()
+        f.txtRegNumber.Text = CStr(RegNo)
+        Raise(f.txtRegNumber, "LostFocus")
+        Assert.That({f.txtStudentName.Text, f.cmbCourseCode.Text, f.cmbState.Text}, [Is].EqualTo({"NDB Asha", Course, "Rajasthan"}))
+    End Sub
+
     <Test>
     Public Sub ChallanMadeByFeeReceiptIsListedByShowChalanDetails()
         Masters()

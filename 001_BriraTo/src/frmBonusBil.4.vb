@@ -28,8 +28,9 @@ Partial Public Class frmBonusBil
         If WantChange And IsFormLoded Then RefreshEmpList()
     End Sub
 
-    ''' <summary>Choosing a saved bill opens it for change; its employees come from the bill.</summary>
-    Private Sub cmbReferenceID_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbReferenceID.SelectedValueChanged
+    ''' <summary>Choosing a saved bill, or ticking Old Bill for the one the list shows, opens it for
+    ''' change; its employees come from the bill.</summary>
+    Private Sub cmbReferenceID_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbReferenceID.SelectedValueChanged, rbOldBill.Click
         If WantChange And IsFormLoded Then
             rbOldBill.Checked = True
             byteOperation = 2

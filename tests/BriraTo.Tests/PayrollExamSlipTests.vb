@@ -3,10 +3,11 @@ Imports System.Reflection
 
 ''' <summary>Issue 21, items 1-3: the arrear bill's Drawn total and its one saved bill, and Month
 ''' Wise Pay (Details) sent to Excel (the Summary's sheet is checked in PayrollTests), on two
-''' employees paid 18,000 / 27,000 basic pay in January and February 2026.</summary>
+''' employees paid 18,000 / 27,000 basic pay in January and February 2026 (and a third of their
+''' category, C, paid nothing); issue 25: the bonus bill's one saved bill.</summary>
 <TestFixture>
 Public Class PayrollSlipTests
-    Private Const A As Long = 99041, B As Long = 99042
+    Private Const A As Long = 99041, B As Long = 99042, C As Long = 99043
 
     Private Shared Function Col(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal row As Integer, ByVal text As String, ByVal row2 As Integer, ByVal text2 As String) As Integer
         For c As Integer = 0 To g.Cols - 1
@@ -42,7 +43,8 @@ Public Class PayrollSlipTests
         CleanUp()
         Value("Insert Into PS_Employee (Emp_ID,Emp_Name,Designation,Category,Department,BasicPay,GradePay,HRA,DOJ,IsGPFApplicable,IsNPSApplicable,Address,City,State,Contact_No1,Contact_No2,PAN_No,DOB,DOR) Values " &
               "(@p0,'Slip Test A','Lecturer','PSCAT','PSDEP',20000,2000,0,'2010-01-01','Y','Y','-','-','-','-','-','-','1980-01-01','2040-01-01')," &
-              "(@p1,'Slip Test B','Clerk','PSCAT','PSDEP',30000,3000,0,'2010-01-01','N','Y','-','-','-','-','-','-','1980-01-01','2040-01-01')", A, B)
+              "(@p1,'Slip Test B','Clerk','PSCAT','PSDEP',30000,3000,0,'2010-01-01','N','Y','-','-','-','-','-','-','1980-01-01','2040-01-01')," &
+              "(@p2,'Slip Test C','Clerk','PSCAT','PSDEP',30000,3000,0,'2010-01-01','N','Y','-','-','-','-','-','-','1980-01-01','2040-01-01')", A, B, C)
         For Each m In {1, 2}
             Value("Insert Into PS_PayBillEmpDetails (EmpID,P_Year,P_Mon) Values (@p0,2026,@p2),(@p1,2026,@p2)", A, B, m)
             Value("Insert Into PS_PayBillDetails (PayBillID,Emp_ID,P_Year,P_Mon,PayHead,PayAmt) Values ('PSPB' || @p2,@p0,2026,@p2,'PS Basic',18000),('PSPB' || @p2,@p1,2026,@p2,'PS Basic',27000)", A, B, m)
@@ -57,18 +59,23 @@ Public Class PayrollSlipTests
               "('PSARR','PS Net','Net Arrear',4,'Y','Y','N','N',1200,'NE_','BasicPay - PS Basic','.')," &
               "('PSARR','PS GPFA','GPF',5,'Y','Y','N','N',1200,'ND_','0','.')," &
               "('PSARR','PS Cash','Cash',6,'Y','Y','N','N',1200,'ND_','0','.')")
+        Value("Insert Into PS_BonusSettingHead (BonusFormatID,NetAmtHeadID,DistIncomeTaxHID,DistGPFHID,DistCashHID,DistEduCess,DistTotTax,DistEPF,BonusBillTitle) Values ('PSBON','PS Bonus','PS Tax','PS GPFB','PS CashB','PS Cess','PS TotTax','PS EPF','Slip bonus bill')")
+        Value("Insert Into PS_BonusBillSetting (BonusFormatID,PayHeadID,PH_Title,PH_SeqNo,IsPrintInPayBill,IsPrintHeadTotal,IsRoundOff,IsEffectedOnAttendance,ColumnWidth,PHHeadType,Expression) Values " &
+              "('PSBON','PS Name','Name',1,'Y','N','N','N',2000,'S__','')," &
+              "('PSBON','PS Bonus','Bonus',2,'Y','Y','Y','N',1200,'NE_','PS Basic * 8.33 / 100')," &
+              "('PSBON','PS CashB','Cash',3,'Y','Y','N','N',1200,'ND_','0')")
     End Sub
 
     <TearDown>
     Public Sub CleanUp()
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmArrearBill OrElse TypeOf x Is frmPayBillMonthWiseReport OrElse TypeOf x Is frmPayBillMonthWiseDetailReport).ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmArrearBill OrElse TypeOf x Is frmBonusBil OrElse TypeOf x Is frmPayBillMonthWiseReport OrElse TypeOf x Is frmPayBillMonthWiseDetailReport).ToList()
             f.Close()
         Next
         Application.DoEvents()
         If Not BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
-        Value("Delete From PS_Employee Where Emp_ID In (@p0,@p1)", A, B)
-        For Each t In {"PS_PayBillEmpDetails Where EmpID", "PS_PayBillDetails Where Emp_ID", "PS_ArrearBillDetails Where Emp_ID", "PS_GPFPostedAmount Where EmpID", "PS_CashPostedAmount Where EmpID"}
-            Value("Delete From " & t & " In (@p0,@p1)", A, B)
+        Value("Delete From PS_Employee Where Emp_ID In (@p0,@p1,@p2)", A, B, C)
+        For Each t In {"PS_PayBillEmpDetails Where EmpID", "PS_PayBillDetails Where Emp_ID", "PS_ArrearBillDetails Where Emp_ID", "PS_BonusBillDetails Where Emp_ID", "PS_GPFPostedAmount Where EmpID", "PS_CashPostedAmount Where EmpID"}
+            Value("Delete From " & t & " In (@p0,@p1,@p2)", A, B, C)
         Next
         Value("Delete From PS_PayBillHeadDetails Where PayBillID Like 'PSPB%'")
         For Each t In {"PS_ArrearBillOldSetting", "PS_ArrearSettingOldHeads", "PS_ArearRestDistField"}
@@ -76,6 +83,12 @@ Public Class PayrollSlipTests
         Next
         For Each t In {"PS_ArrearBillHead", "PS_ArrearSettingHead", "PS_ArrearBillSetting"}
             Value("Delete From " & t & " Where ArrearFormatID='PSARR'")
+        Next
+        For Each t In {"PS_BonusBillOldSetting", "PS_BonusSettingOldHeads"}
+            Value("Delete From " & t & " Where BonusBillID In (Select BonusBillID From PS_BonusBillHead Where BonusFormatID='PSBON')")
+        Next
+        For Each t In {"PS_BonusBillHead", "PS_BonusSettingHead", "PS_BonusBillSetting"}
+            Value("Delete From " & t & " Where BonusFormatID='PSBON'")
         Next
     End Sub
 
@@ -125,6 +138,36 @@ Public Class PayrollSlipTests
         Dim netTot = Col(g, 0, "PS Net", 6, "T")
         Assert.That({again.txtOperation.Text, again.txtBillTitle.Text, g.TextMatrix(RowOf(g, A), netTot), g.TextMatrix(RowOf(g, B), netTot), g.TextMatrix(g.Rows - 1, netTot)},
                     [Is].EqualTo({"MODIFY", "Slip arrear bill", FormatNum(4000, 2), FormatNum(6000, 2), FormatNum(10000, 2)}))
+    End Sub
+
+    <Test>
+    Public Sub TheOneSavedBonusBillOpensWithItsEmployees()
+        BriraTo.My.MyProject.Forms.MDIParent1.mnBonusBill.PerformClick()
+        Dim f = Shown(Of frmBonusBil)()
+        f.cmbBonusFormatID.SelectedIndex = -1
+        f.cmbBonusFormatID.SelectedItem = "PSBON"
+        f.dtBonusMonthYear.Value = #1/1/2026#
+        f.cmbCategory.SelectedItem = "PSCAT"
+        OnlyOurEmployees(f)
+        f.cmdShowBill.PerformClick()
+        Using m As New ModalAnswerer(MsgBoxResult.Ok, DialogResult.Yes)
+            f.cmdSave.PerformClick()
+        End Using
+        Dim billID As String = Value("Select BonusBillID From PS_BonusBillHead Where BonusFormatID='PSBON'")
+        f.Close()
+        Application.DoEvents()
+        If Not BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
+
+        BriraTo.My.MyProject.Forms.MDIParent1.mnBonusBill.PerformClick()
+        Dim again = Shown(Of frmBonusBil)()
+        Assert.That(again.cmbReferenceID.Text, [Is].EqualTo(billID), "the list shows the saved bill")
+        Raise(again.rbOldBill, "Click")
+        again.cmdShowBill.PerformClick()
+        Dim g = again.Grid
+        Dim bonus = Col(g, 0, "PS Bonus", 9, "Bonus")
+        ' 8.33% of January's basic pay, to the rupee; C is not on the bill.
+        Assert.That({again.txtOperation.Text, g.Rows - g.FixedRows, RowOf(g, C), g.TextMatrix(RowOf(g, A), bonus), g.TextMatrix(RowOf(g, B), bonus), g.TextMatrix(g.Rows - 1, bonus)},
+                    [Is].EqualTo({"MODIFY", 3, -1, FormatNum(1499, 2), FormatNum(2249, 2), FormatNum(3748, 2)}))
     End Sub
 
     <Test>

@@ -2,7 +2,8 @@ Imports BriraTo
 Imports System.Reflection
 
 ''' <summary>Issue 17: under Mono a pick in a drop-down list runs the screen's TextChanged handler
-''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).</summary>
+''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).
+''' Issue 24: Print Report after Print Preview sends a job to the printer (Show Ledgers).</summary>
 <TestFixture>
 Public Class MonoListAndPageSetupTests
     <SetUp>
@@ -26,6 +27,8 @@ Public Class MonoListAndPageSetupTests
         TestDb.Exec("Delete From P_FH_InVoucher Where FH_Code='MLT'")
         TestDb.Exec("Delete From P_FeeHeads Where FH_Code='MLT'")
         TestDb.Exec("Delete From IntactPageSetupEnvironment Where SetupFor='ShowLedgers'")
+        TestDb.Exec("Delete From P_LedgerTransaction Where LedgerID='COLL'")
+        TestDb.Exec("Delete From P_Ledgers Where LedgerID='COLL'")
         DatabaseSetUp.AsAdmin()
     End Sub
 
@@ -64,5 +67,38 @@ Public Class MonoListAndPageSetupTests
         Assert.That(landscapeShown, [Is].EqualTo({False, True}), "the next Page Setting shows the choice")
         Assert.That(IsAnyRecord("IntactPageSetupEnvironment", "SetupFor='ShowLedgers' And Landscape=1"), [Is].True, "stored")
         Assert.That(f.PD.DefaultPageSettings.Landscape, [Is].True, "the document that the preview shows")
+    End Sub
+
+    ''' <summary>The number of the printer queue's last job.</summary>
+    Private Shared Function LastJob() As Integer
+        Dim lpstat = Process.Start(New ProcessStartInfo("lpstat", "-W all -o BriraToPrinter") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        LastJob = 0
+        For Each job As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(lpstat.StandardOutput.ReadToEnd(), "BriraToPrinter-(\d+)")
+            LastJob = Math.Max(LastJob, CInt(job.Groups(1).Value))
+        Next
+        lpstat.WaitForExit()
+    End Function
+
+    <Test>
+    Public Sub PrintReportAfterPrintPreviewOnShowLedgersSendsAJob()
+        TestDb.Exec("Insert Into P_Ledgers (LedgerID,LedgerDesc,SeqNo,BankName,BankAcNo,OpeningBalBank,OpeningBalCash,BalAsOn) Values ('COLL','College cash book',1,'','',0,1000,'2026-04-01')")
+        TestDb.Exec("Insert Into P_LedgerTransaction (FinYearCode,TransNo,TransDate,TransType,LedgerID,Head_ID,AmountBank,AmountCash,VoucherDescription,Narration) Values " &
+                    "(2026,990101,'2026-12-10','IN','COLL','MLT',0,500,'Fee','-'),(2026,990102,'2026-12-12','IN','COLL','MLT',0,300,'Fee','-')")
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.ShowLedgersToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmShowLedgers)()
+        f.cmbLedgerID.SelectedItem = "COLL"
+        f.dtFrom.Value = #12/10/2026#
+        f.dtTo.Value = #12/12/2026#
+        Dim before As Integer = LastJob()
+        Using m As New ModalAnswerer(DialogResult.Cancel, DialogResult.OK)
+            Click(f.cmdPrintPreview)
+            Click(f.cmdPrintReport)
+            Assert.That(m.Seen, Has.Count.EqualTo(2), "the preview and the print dialog")
+        End Using
+        Dim until As Date = Now.AddSeconds(10)
+        Do While LastJob() = before AndAlso Now < until
+            Threading.Thread.Sleep(200)
+        Loop
+        Assert.That(LastJob(), [Is].EqualTo(before + 1), "one job in the printer queue")
     End Sub
 End Class

@@ -12,16 +12,10 @@ Public Class ExcelTests
     Private Const EmpID As Long = 990001
     Private shownBefore As String()
 
-    Private Shared ReadOnly Property ShownFolder As String
-        Get
-            Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")
-        End Get
-    End Property
-
     ''' <summary>The cells ("B5" -> text) of the one workbook written since the test began.</summary>
     Private Function WrittenSheet() As Dictionary(Of String, String)
-        Dim written = IO.Directory.GetFiles(ShownFolder, "*.xml").Except(shownBefore).ToList()
-        Assert.That(written, Has.Count.EqualTo(1), "one workbook written to " & ShownFolder)
+        Dim written = IO.Directory.GetFiles(ExcelFolder(), "*.xml").Except(shownBefore).ToList()
+        Assert.That(written, Has.Count.EqualTo(1), "one workbook written to " & ExcelFolder())
         Dim doc As New XmlDocument()
         doc.Load(written(0))
         Dim nsm As New XmlNamespaceManager(doc.NameTable)
@@ -38,8 +32,8 @@ Public Class ExcelTests
     <SetUp>
     Public Sub MakeRows()
         G__CURRENT_UID = "ADMIN"
-        IO.Directory.CreateDirectory(ShownFolder)
-        shownBefore = IO.Directory.GetFiles(ShownFolder, "*.xml")
+        IO.Directory.CreateDirectory(ExcelFolder())
+        shownBefore = IO.Directory.GetFiles(ExcelFolder(), "*.xml")
         CleanUp()
     End Sub
 

@@ -12,16 +12,10 @@ Public Class FeeSlipTests
     Private ReadOnly Main As MDIParent1 = Global.BriraTo.My.MyProject.Forms.MDIParent1
     Private written As String()
 
-    Private Shared ReadOnly Property ExcelFolder As String
-        Get
-            Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")
-        End Get
-    End Property
-
     ''' <summary>The rows (column letter -> text) of the one sheet with this caption that the Excel
     ''' stand-in wrote since the test began.</summary>
     Private Function Sheet(ByVal caption As String) As List(Of Dictionary(Of String, String))
-        Dim files = IO.Directory.GetFiles(ExcelFolder, "*.xml").Except(written).Where(Function(p) IO.Path.GetFileName(p).Contains(" " & caption & " ")).ToList()
+        Dim files = IO.Directory.GetFiles(ExcelFolder(), "*.xml").Except(written).Where(Function(p) IO.Path.GetFileName(p).Contains(" " & caption & " ")).ToList()
         Assert.That(files, Has.Count.EqualTo(1), "one workbook """ & caption & """ written")
         Dim cells = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(files(0)).Worksheets(1).Cells
         Dim rows As New List(Of Dictionary(Of String, String))
@@ -54,8 +48,8 @@ Public Class FeeSlipTests
     Public Sub MakeRows()
         DatabaseSetUp.AsAdmin()
         CleanUp()
-        IO.Directory.CreateDirectory(ExcelFolder)
-        written = IO.Directory.GetFiles(ExcelFolder, "*.xml")
+        IO.Directory.CreateDirectory(ExcelFolder())
+        written = IO.Directory.GetFiles(ExcelFolder(), "*.xml")
         TestDb.Exec("Insert Into P_Category (CategoryName,SeqNo,Active) Values (@p0,94,'Y')", Category)
         TestDb.Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values ('FSLT','FSL Tuition','F','Y'),('FSLL','FSL Library','F','Y'),('FSLS','FSL Scholarship','C','Y')")
         TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (26,101,'FSLT',1,'FSL',0),(26,101,'FSLL',2,'FSL',0),(26,101,'FSLS',3,'FSL',0)")

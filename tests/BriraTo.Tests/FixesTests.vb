@@ -95,7 +95,7 @@ Public Class FixesTests
             Exec("Insert Into P_AmountInFH (SessionCode,V_Type,FH_Code,CourseCode,Part_Seq_No,Installment_No,Amt_Charges,Gender,Category,EnrollType) " &
                  "Values (26,101,@p1,'FXFS',1,@p0,@p3,@p2,'FXCat','Regular')", CShort(a(0)), a(1), a(2), a(3))
         Next
-        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")
+        Dim folder = ExcelFolder()
         Dim before = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder).Length, 0)
 
         Dim f As New frmFeeStructure

@@ -17,13 +17,6 @@ Public Class MissingFormsATests
         Return f.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
     End Function
 
-    ''' <summary>The sheet that the Excel stand-in wrote last for this caption.</summary>
-    Private Shared Function Sheet(ByVal caption As String) As Microsoft.Office.Interop.Excel.Range
-        Dim dir As New IO.DirectoryInfo(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel"))
-        Dim last = dir.GetFiles("*.xml").Where(Function(x) x.Name.Contains(" " & caption & " ")).OrderBy(Function(x) x.LastWriteTimeUtc).Last()
-        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(last.FullName).Worksheets(1).Cells
-    End Function
-
     Private Shared Sub Voucher(ByVal vNo As Long, ByVal vDate As Date, ByVal flag As String, ByVal user As String, ByVal rc As String, ByVal amount As Double)
         Exec("Insert Into P_ReceiptVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,Reg_No,StudentName,FatherName,CourseCode,Part_Seq_No,UserCode,CreateTimeStamp,Flag,Narration,AdditionalInfo,EnrollmentType) " &
                     "Values (1,1,@p0,@p0,112,@p1,1,@p0,'MFA Student','MFA Father','MFAC',1,@p2,@p1,@p3,'-','-','Regular')", vNo, vDate, user, flag)
@@ -179,7 +172,7 @@ Public Class MissingFormsATests
         Dim f = Opened(Of frmQueriesOnReceiptVoucher)()
         f.cmbReceiptHead.SelectedItem = "MFA Library"
         Click(f.cmdSendToExcel)
-        Dim xl = Sheet("Receipt Vouchers")
+        Dim xl = LastSheet("Receipt Vouchers")
         Assert.That({CStr(xl.Range("A5").Value), xl.Range("G5").Value, CStr(xl.Range("H5").Value), CStr(xl.Range("A6").Value), xl.Range("J6").Value},
                     [Is].EqualTo({"9100021", "MFA Library", "100", "9100022", "Cancelled"}))
         Assert.That({xl.Range("G7").Value, CStr(xl.Range("H7").Value)}, [Is].EqualTo({"Total", "100"}), "the cancelled voucher is listed but not added")

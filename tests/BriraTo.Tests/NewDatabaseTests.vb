@@ -177,9 +177,7 @@ Public Class NewDatabaseTests
         Assert.That({row.Cells(1).Value, row.Cells(2).Value, row.Cells(4).Value, row.Cells(5).Value}, [Is].EqualTo({"UNPAID", 500.0, "", 0.0}))
 
         Click(c.cmdSend)
-        Dim dir As New IO.DirectoryInfo(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel"))
-        Dim last = dir.GetFiles("*.xml").Where(Function(x) x.Name.Contains(" Chalan Details ")).OrderBy(Function(x) x.LastWriteTimeUtc).Last()
-        Dim cells = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(last.FullName).Worksheets(1).Cells
+        Dim cells = LastSheet("Chalan Details")
         Dim r As Integer = 4
         Do Until Convert.ToString(cells.Range("H" & r).Value) = CStr(RegNo) OrElse Convert.ToString(cells.Range("A" & r).Value) = ""
             r += 1

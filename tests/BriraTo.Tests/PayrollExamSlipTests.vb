@@ -9,20 +9,6 @@ Imports System.Reflection
 Public Class PayrollSlipTests
     Private Const A As Long = 99041, B As Long = 99042, C As Long = 99043
 
-    Private Shared Function Col(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal row As Integer, ByVal text As String, ByVal row2 As Integer, ByVal text2 As String) As Integer
-        For c As Integer = 0 To g.Cols - 1
-            If g.TextMatrix(row, c) = text And g.TextMatrix(row2, c) = text2 Then Return c
-        Next
-        Return -1
-    End Function
-
-    Private Shared Function RowOf(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal emp As Long) As Integer
-        For r As Integer = g.FixedRows To g.Rows - 1
-            If g.TextMatrix(r, 4) = CStr(emp) Then Return r
-        Next
-        Return -1
-    End Function
-
     ''' <summary>Ticks the test's two employees only in a screen's employee list.</summary>
     Private Shared Sub OnlyOurEmployees(ByVal f As Form)
         Dim list = DirectCast(f.GetType().GetField("frmObjEmpList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), frmEmployeeList)
@@ -30,12 +16,6 @@ Public Class PayrollSlipTests
             r.Cells(4).Value = (CLng(r.Cells(1).Value) = A Or CLng(r.Cells(1).Value) = B)
         Next
     End Sub
-
-    Private Shared Function Sheet(ByVal caption As String) As Microsoft.Office.Interop.Excel.Range
-        Dim dir As New IO.DirectoryInfo(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel"))
-        Dim last = dir.GetFiles("*.xml").Where(Function(x) x.Name.Contains(" " & caption & " ")).OrderBy(Function(x) x.LastWriteTimeUtc).Last()
-        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(last.FullName).Worksheets(1).Cells
-    End Function
 
     <SetUp>
     Public Sub MakeRows()
@@ -178,7 +158,7 @@ Public Class PayrollSlipTests
         Raise(f.dtTo, "LostFocus")
         OnlyOurEmployees(f)
         f.cmdSend.PerformClick()
-        Dim xl = Sheet("Pay Bill Month Wise Detail Report")
+        Dim xl = LastSheet("Pay Bill Month Wise Detail Report")
         Dim aFirst As Boolean = xl.Range("C4").Value = A
         Assert.That({xl.Range("C3").Value, xl.Range("N3").Value, xl.Range("O3").Value, xl.Range("N4").Value, xl.Range("N5").Value, xl.Range("N6").Value, xl.Range("O6").Value, xl.Range("N9").Value},
                     [Is].EqualTo({"Employee ID", "Month", "Basic Pay", "Jan 2026", "Feb 2026", "TOTAL", If(aFirst, 36000, 54000), "TOTAL"}))

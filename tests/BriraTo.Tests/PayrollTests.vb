@@ -23,32 +23,11 @@ Public Class PayrollTests
         f.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
     End Sub
 
-    Private Shared Function Col(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal row As Integer, ByVal text As String, Optional ByVal row2 As Integer = -1, Optional ByVal text2 As String = "") As Integer
-        For c As Integer = 0 To g.Cols - 1
-            If g.TextMatrix(row, c) = text And (row2 < 0 OrElse g.TextMatrix(row2, c) = text2) Then Return c
-        Next
-        Return -1
-    End Function
-
-    Private Shared Function RowOf(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal emp As Long) As Integer
-        For r As Integer = g.FixedRows To g.Rows - 1
-            If g.TextMatrix(r, 4) = CStr(emp) Then Return r
-        Next
-        Return -1
-    End Function
-
     Private Shared Sub OnlyOurEmployees(ByVal list As frmEmployeeList)
         For Each r As DataGridViewRow In list.Grid.Rows
             r.Cells(4).Value = (CLng(r.Cells(1).Value) = A Or CLng(r.Cells(1).Value) = B)
         Next
     End Sub
-
-    ''' <summary>The sheet that the Excel stand-in wrote last for this caption.</summary>
-    Private Shared Function Sheet(ByVal caption As String) As Microsoft.Office.Interop.Excel.Range
-        Dim dir As New IO.DirectoryInfo(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel"))
-        Dim last = dir.GetFiles("*.xml").Where(Function(x) x.Name.Contains(" " & caption & " ")).OrderBy(Function(x) x.LastWriteTimeUtc).Last()
-        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(last.FullName).Worksheets(1).Cells
-    End Function
 
     <SetUp>
     Public Sub MakeRows()
@@ -173,7 +152,7 @@ Public Class PayrollTests
         Assert.That(g.TextMatrix(RowOf(g, A), Col(g, 0, "PT Name")), [Is].EqualTo("Payroll Test A"))
         ' Sheet columns: Sr. No., Name, the employee's details (from Employee ID to PAN No.), then
         ' designation and basic pay.
-        Dim xl = Sheet("Pay Bill Month Wise Report")
+        Dim xl = LastSheet("Pay Bill Month Wise Report")
         Assert.That({xl.Range("A2").Value, xl.Range("B3").Value, xl.Range("C3").Value, xl.Range("N3").Value, xl.Range("O3").Value}, [Is].EqualTo({"From Jan-2026 To Feb-2026", "Name", "Employee ID", "Designation", "Basic Pay"}))
         Dim ra As Integer = If(xl.Range("B4").Value = "Payroll Test A", 4, 5)
         Assert.That({xl.Range("C" & ra).Value, xl.Range("D" & ra).Value, xl.Range("O" & ra).Value, xl.Range("O6").Value}, [Is].EqualTo({A, "PTCAT", 36000, 90000}))
@@ -300,11 +279,11 @@ Public Class PayrollTests
         End Try
 
         Click(f.cmdSedExcel)
-        Dim xl = Sheet("Arrear Bill")
+        Dim xl = LastSheet("Arrear Bill")
         Assert.That({xl.Range("A1").Value, xl.Range("A2").Value, xl.Range("C2").Value, xl.Range("E2").Value}, [Is].EqualTo({"Test arrear bill", "Sr. No.", "Basic Due Jan-2026", "Basic Due Total"}))
         f.chkMonthDetails.Checked = False
         Click(f.cmdSedExcel)
-        xl = Sheet("Arrear Bill")
+        xl = LastSheet("Arrear Bill")
         Dim ra As Integer = If(xl.Range("B3").Value = "Payroll Test A", 3, 4)
         Assert.That({xl.Range("C2").Value, xl.Range("E2").Value, xl.Range("E" & ra).Value, xl.Range("E5").Value}, [Is].EqualTo({"Basic Due Total", "Net Arrear Total", 4000, 10000}), "without month details only the totals")
     End Sub

@@ -140,6 +140,36 @@ Public Module Screens
     End Function
 End Module
 
+''' <summary>The payroll screens' grids (an employee's ID in column 4) and the sheets that the Excel
+''' stand-in writes.</summary>
+Public Module PayrollSheets
+    ''' <summary>The column whose heading in row holds text (and in row2 text2, when row2 is given).</summary>
+    Public Function Col(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal row As Integer, ByVal text As String, Optional ByVal row2 As Integer = -1, Optional ByVal text2 As String = "") As Integer
+        For c As Integer = 0 To g.Cols - 1
+            If g.TextMatrix(row, c) = text And (row2 < 0 OrElse g.TextMatrix(row2, c) = text2) Then Return c
+        Next
+        Return -1
+    End Function
+
+    Public Function RowOf(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal emp As Long) As Integer
+        For r As Integer = g.FixedRows To g.Rows - 1
+            If g.TextMatrix(r, 4) = CStr(emp) Then Return r
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>The folder that the Excel stand-in writes its workbooks to.</summary>
+    Public Function ExcelFolder() As String
+        Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")
+    End Function
+
+    ''' <summary>The sheet that the Excel stand-in wrote last for this caption.</summary>
+    Public Function LastSheet(ByVal caption As String) As Microsoft.Office.Interop.Excel.Range
+        Dim last = New IO.DirectoryInfo(ExcelFolder()).GetFiles("*.xml").Where(Function(x) x.Name.Contains(" " & caption & " ")).OrderBy(Function(x) x.LastWriteTimeUtc).Last()
+        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(last.FullName).Worksheets(1).Cells
+    End Function
+End Module
+
 Public NotInheritable Class ModalAnswerer
     Implements IDisposable
 

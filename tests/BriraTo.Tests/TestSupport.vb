@@ -224,6 +224,9 @@ Public NotInheritable Class ModalAnswerer
                 Application.DoEvents()
                 Thread.Sleep(20)
             Loop
+            ' Answered as its Close button does: Mono drops a preview's pages only in OnClosing.
+            f.Close()
+            Return
         End If
         For Each b In AllButtons(f)
             If b.DialogResult = result OrElse b.Text.Replace("&", "") = result.ToString() Then

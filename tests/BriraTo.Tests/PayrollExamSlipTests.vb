@@ -58,18 +58,7 @@ Public Class PayrollSlipTests
             Value("Delete From " & t & " In (@p0,@p1,@p2)", A, B, C)
         Next
         Value("Delete From PS_PayBillHeadDetails Where PayBillID Like 'PSPB%'")
-        For Each t In {"PS_ArrearBillOldSetting", "PS_ArrearSettingOldHeads", "PS_ArearRestDistField"}
-            Value("Delete From " & t & " Where ArrearBillID In (Select ArrearBillID From PS_ArrearBillHead Where ArrearFormatID='PSARR')")
-        Next
-        For Each t In {"PS_ArrearBillHead", "PS_ArrearSettingHead", "PS_ArrearBillSetting"}
-            Value("Delete From " & t & " Where ArrearFormatID='PSARR'")
-        Next
-        For Each t In {"PS_BonusBillOldSetting", "PS_BonusSettingOldHeads"}
-            Value("Delete From " & t & " Where BonusBillID In (Select BonusBillID From PS_BonusBillHead Where BonusFormatID='PSBON')")
-        Next
-        For Each t In {"PS_BonusBillHead", "PS_BonusSettingHead", "PS_BonusBillSetting"}
-            Value("Delete From " & t & " Where BonusFormatID='PSBON'")
-        Next
+        DeleteBillFormats("PSARR", "PSBON")
     End Sub
 
     ''' <summary>The Arrear Bill screen from its menu item, showing a new bill of January to February.</summary>

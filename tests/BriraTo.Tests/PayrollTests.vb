@@ -66,18 +66,7 @@ Public Class PayrollTests
         Exec("Delete From PS_PayRule Where PayRuleID='PTRULE'")
         Exec("Delete From PS_PayRule_PayHeads Where PayRuleID='PTRULE'")
         Exec("Delete From PS_PayBillHeadDetails Where PayBillID Like 'PTPB%'")
-        For Each t In {"PS_ArrearBillOldSetting", "PS_ArrearSettingOldHeads", "PS_ArearRestDistField"}
-            Exec("Delete From " & t & " Where ArrearBillID In (Select ArrearBillID From PS_ArrearBillHead Where ArrearFormatID='PTARR')")
-        Next
-        For Each t In {"PS_BonusBillOldSetting", "PS_BonusSettingOldHeads"}
-            Exec("Delete From " & t & " Where BonusBillID In (Select BonusBillID From PS_BonusBillHead Where BonusFormatID='PTBON')")
-        Next
-        For Each t In {"PS_ArrearBillHead", "PS_ArrearSettingHead", "PS_ArrearBillSetting"}
-            Exec("Delete From " & t & " Where ArrearFormatID='PTARR'")
-        Next
-        For Each t In {"PS_BonusBillHead", "PS_BonusSettingHead", "PS_BonusBillSetting"}
-            Exec("Delete From " & t & " Where BonusFormatID='PTBON'")
-        Next
+        DeleteBillFormats("PTARR", "PTBON")
     End Sub
 
     <Test>

@@ -158,6 +158,22 @@ Public Module PayrollSheets
         Return -1
     End Function
 
+    ''' <summary>Removes the bills of an arrear format and of a bonus format, their old settings and the formats.</summary>
+    Public Sub DeleteBillFormats(ByVal arrearFormat As String, ByVal bonusFormat As String)
+        For Each t In {"PS_ArrearBillOldSetting", "PS_ArrearSettingOldHeads", "PS_ArearRestDistField"}
+            TestDb.Exec("Delete From " & t & " Where ArrearBillID In (Select ArrearBillID From PS_ArrearBillHead Where ArrearFormatID=@p0)", arrearFormat)
+        Next
+        For Each t In {"PS_BonusBillOldSetting", "PS_BonusSettingOldHeads"}
+            TestDb.Exec("Delete From " & t & " Where BonusBillID In (Select BonusBillID From PS_BonusBillHead Where BonusFormatID=@p0)", bonusFormat)
+        Next
+        For Each t In {"PS_ArrearBillHead", "PS_ArrearSettingHead", "PS_ArrearBillSetting"}
+            TestDb.Exec("Delete From " & t & " Where ArrearFormatID=@p0", arrearFormat)
+        Next
+        For Each t In {"PS_BonusBillHead", "PS_BonusSettingHead", "PS_BonusBillSetting"}
+            TestDb.Exec("Delete From " & t & " Where BonusFormatID=@p0", bonusFormat)
+        Next
+    End Sub
+
     ''' <summary>The folder that the Excel stand-in writes its workbooks to.</summary>
     Public Function ExcelFolder() As String
         Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "BriraTo Excel")

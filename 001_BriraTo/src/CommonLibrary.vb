@@ -219,6 +219,8 @@ Module CommonLibrary
         Dim fstream As New FileStream(sPath, FileMode.Open, FileAccess.Read)
         Dim breader As New BinaryReader(fstream)
         bffr = breader.ReadBytes(numBytes)
+        breader.Close()
+        fstream.Close()
         GetRawdataOfImage = bffr
     End Function
     Public Function GetImageFromRawdata(ByVal RawData() As Byte) As Image
@@ -396,6 +398,7 @@ Module CommonLibrary
         Dim P2 As Byte, P4 As Byte, P5 As Byte
         Dim Ee As String : FormatNum = ""
         If Num = 0 Then Return ("")
+        Num = System.Math.Round(Num, Dec, System.MidpointRounding.AwayFromZero)
         Te = Str(Num) : Ee = TrimAll(Te)
         P3 = Len(Ee)
         If Num < 0 Then Ee = Right(Ee, P3 - 1) : P3 = P3 - 1
@@ -575,6 +578,7 @@ Module CommonLibrary
         Dim Te As String
         Dim RupeesTe As String, paisatext As String
         Dim PaisaStr As String : PaisaStr = ""
+        Num = System.Math.Round(Num, 2, System.MidpointRounding.AwayFromZero)
         RupeesTe = NumWordInt(System.Math.Floor(Num))
 
         Te = Trim(Str(Num))
@@ -695,7 +699,7 @@ ErrHandle:
         MakeDateConstForDisp = ""
         If DbEnv = GC__MSACCESS Then
             MakeDateConstForDisp = "#" & Format(dt, "dd-MMM-yyyy") & "#"
-        ElseIf G__DATABASE_ENV = GC__MSSQLSERVER Then
+        ElseIf DbEnv = GC__MSSQLSERVER Then
             MakeDateConstForDisp = "'" & Format(dt, "dd-MMM-yyyy") & "'"
         End If
     End Function
@@ -703,24 +707,24 @@ ErrHandle:
         MakeDateConstForUpdt = ""
         If DbEnv = GC__MSACCESS Then
             MakeDateConstForUpdt = "'" & Format(dt, "dd-MMM-yyyy") & "'"
-        ElseIf G__DATABASE_ENV = GC__MSSQLSERVER Then
+        ElseIf DbEnv = GC__MSSQLSERVER Then
             MakeDateConstForUpdt = "'" & Format(dt, "dd-MMM-yyyy") & "'" 'ex.date2:="10-Aug-1999"
         End If
     End Function
     Public Function MakeDateTimeConstForDisp(ByVal dt As Date, ByVal DbEnv As Byte) As String
         MakeDateTimeConstForDisp = ""
         If DbEnv = GC__MSACCESS Then
-            MakeDateTimeConstForDisp = "#" & Format(dt, "dd-MMM-yyyy hh:mm:ss") & "#"
-        ElseIf G__DATABASE_ENV = GC__MSSQLSERVER Then
-            MakeDateTimeConstForDisp = "'" & Format(dt, "dd-MMM-yyyy hh:mm:ss") & "'"
+            MakeDateTimeConstForDisp = "#" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "#"
+        ElseIf DbEnv = GC__MSSQLSERVER Then
+            MakeDateTimeConstForDisp = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
         End If
     End Function
     Public Function MakeDateTimeConstForUpdt(ByVal dt As Date, ByVal DbEnv As Byte) As String
         MakeDateTimeConstForUpdt = ""
         If DbEnv = GC__MSACCESS Then
-            MakeDateTimeConstForUpdt = "'" & Format(dt, "dd-MMM-yyyy hh:mm:ss") & "'"
-        ElseIf G__DATABASE_ENV = GC__MSSQLSERVER Then
-            MakeDateTimeConstForUpdt = "'" & Format(dt, "dd-MMM-yyyy hh:mm:ss") & "'"
+            MakeDateTimeConstForUpdt = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
+        ElseIf DbEnv = GC__MSSQLSERVER Then
+            MakeDateTimeConstForUpdt = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
         End If
     End Function
     Public Function Encrypt_v1(ByVal strText As String) As String

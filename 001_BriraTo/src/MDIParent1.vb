@@ -42,6 +42,7 @@ Public Class MDIParent1
             If CheckAuthentication(520, G__CURRENT_UID) = False Then ConnectionToDatabaseToolStripMenuItem.Enabled = False
 
             If CheckAuthentication(130, G__CURRENT_UID) = False Then ImageManagementToolStripMenuItem.Enabled = False
+            If CheckAuthentication(130, G__CURRENT_UID) = False Then TSImageMngt.Enabled = False
 
             If CheckAuthentication(600, G__CURRENT_UID) = False Then PayRuleCreationToolStripMenuItem.Enabled = False
 
@@ -66,6 +67,7 @@ Public Class MDIParent1
             If CheckAuthentication(710, G__CURRENT_UID) = False Then MNGPFInterestRateSettingToolStripMenuItem.Enabled = False
             If CheckAuthentication(800, G__CURRENT_UID) = False Then mnEmployeeDesignationEntry.Enabled = False
             If CheckAuthentication(810, G__CURRENT_UID) = False Then mnEmployeeEntryForm.Enabled = False
+            If CheckAuthentication(810, G__CURRENT_UID) = False Then TSMemberEntry.Enabled = False
             If CheckAuthentication(820, G__CURRENT_UID) = False Then SetEmployeeUnderPayRuleToolStripMenuItem.Enabled = False
             If CheckAuthentication(825, G__CURRENT_UID) = False Then mnPayBandAndHRASetting.Enabled = False
 
@@ -96,6 +98,7 @@ Public Class MDIParent1
             If CheckAuthentication(1010, G__CURRENT_UID) = False Then RecoveryOfLoanToolStripMenuItem.Enabled = False
 
             If CheckAuthentication(1020, G__CURRENT_UID) = False Then ToolStripMenuItem1.Enabled = False
+            If CheckAuthentication(1020, G__CURRENT_UID) = False Then TSBookEntry.Enabled = False
             If CheckAuthentication(1030, G__CURRENT_UID) = False Then ToolStripMenuItem2.Enabled = False
             If CheckAuthentication(1040, G__CURRENT_UID) = False Then ToolStripMenuItem4.Enabled = False
             If CheckAuthentication(1050, G__CURRENT_UID) = False Then ToolStripMenuItem3.Enabled = False

@@ -2,6 +2,7 @@ Partial Public Class frmArrearBill
     Inherits System.Windows.Forms.Form
 
 #Region "Class level Variable"
+    Dim IsDistCheckCancelled As Boolean
 #End Region
 
 #Region "Filling Grid by table"
@@ -177,18 +178,24 @@ Partial Public Class frmArrearBill
         Dim iRw As Integer
         Dim dblChkNetAmt, dblChkTot, dblChkGPF, dblChkEPF, dblChkCash As Double
         Dim chkNetAmt As String
+        IsDistCheckCancelled = False
         For iRw = Grid.FixedRows To Grid.Rows - 2
             dblChkNetAmt = DeformatNum(Grid.get_TextMatrix(iRw, iColNetAmt))
             dblChkTot = DeformatNum(Grid.get_TextMatrix(iRw, iColTotTax))
             dblChkGPF = DeformatNum(Grid.get_TextMatrix(iRw, iColGPF))
             dblChkEPF = DeformatNum(Grid.get_TextMatrix(iRw, iColEPF))
             dblChkCash = DeformatNum(Grid.get_TextMatrix(iRw, iColCash))
-            ' The comparison is exact on doubles read back from two-decimal text. For example, net
-            ' 1000 against tax 100, GPF 500 and cash 390 reports a difference of 10.
-            If dblChkNetAmt <> dblChkTot + dblChkGPF + dblChkEPF + dblChkCash Then
+            ' The difference is compared after rounding to two decimals, as the amounts are read
+            ' back from two-decimal text. For example, net 1000 against tax 100, GPF 500 and cash
+            ' 390 reports a difference of 10.
+            If Math.Round(dblChkNetAmt - (dblChkTot + dblChkGPF + dblChkEPF + dblChkCash), 2) <> 0 Then
                 chkNetAmt = "There is difference of Rs. " & dblChkNetAmt - (dblChkTot + dblChkGPF + dblChkEPF + dblChkCash) & " while distribution of Net Amount among Income Tax, GPF and Cash at Sr.No." & Grid.get_TextMatrix(iRw, 9) & "."
-                ' Cancel stops checking the remaining rows, while OK continues with the next row.
-                If MsgBox(chkNetAmt, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
+                ' Cancel stops checking the remaining rows and tells the caller not to save, while OK
+                ' continues with the next row.
+                If MsgBox(chkNetAmt, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                    IsDistCheckCancelled = True
+                    Exit Sub
+                End If
             End If
         Next
     End Sub

@@ -72,7 +72,7 @@ Partial Public Class frmArrearBill
             ' Users of type "A" skip the lock date check.
             If Not Trim(G__CURRENT_UTYPE) = "A" Then
                 If dtPostOn.Value.Year <= G__ADMIN_LOCK_DATE.Year Then
-                    If dtPostOn.Value.Month <= G__ADMIN_LOCK_DATE.Month Then
+                    If dtPostOn.Value.Year < G__ADMIN_LOCK_DATE.Year Or dtPostOn.Value.Month <= G__ADMIN_LOCK_DATE.Month Then
                         MsgBox("You Can't Generate Or Delete The Arear Bill Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
                         myConn.Close()
                         Exit Sub
@@ -339,6 +339,7 @@ Partial Public Class frmArrearBill
             ShowArrearPayBillForm()
         Else
             ' When the user declines the confirmation, a pending delete turns back into a modify.
+            myConn.Close()
             If byteOperation = 3 Then
                 byteOperation = 2
             End If

@@ -151,6 +151,12 @@ Partial Public Class frmBonusBil
                     DBCmd.ExecuteNonQuery()
                     DBCmd = Nothing
 
+                    DBCmd = New OleDb.OleDbCommand("Delete From PS_ArearRestDistField Where ArrearBillID=?", DBCon)
+                    DBCmd.Parameters.Add(New OleDb.OleDbParameter("@ArrearBillID", cmbReferenceID.Text))
+                    DBCmd.Transaction = T
+                    DBCmd.ExecuteNonQuery()
+                    DBCmd = Nothing
+
                     If byteOperation = 3 Then
                         ' Print setup rows are removed only when deleting; modify keeps them.
                         DBCmd = New OleDb.OleDbCommand("Delete From P_PrintSetupEnvironment Where SetupFor=?", DBCon)
@@ -352,6 +358,7 @@ Partial Public Class frmBonusBil
             If byteOperation = 3 Then
                 byteOperation = 2
             End If
+            DBCon.Close()
         End If
     End Sub
 

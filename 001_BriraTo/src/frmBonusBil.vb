@@ -24,6 +24,7 @@ Partial Public Class frmBonusBil
     Dim iColTotTax As Integer
     Dim iColEPF As Integer
     Dim frmObjEmpList As frmEmployeeList
+    Dim IsDistCheckCancelled As Boolean
     Private Sub frmBonusBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cnEstimate As Object = New OleDbConnection
         cnEstimate.ConnectionString = ConString
@@ -135,6 +136,7 @@ Partial Public Class frmBonusBil
         Grid.set_ColWidth(7, 0)
         Grid.set_ColWidth(8, 0)
         Grid.set_ColWidth(9, 800)
+        Try
 
         If rbOldBill.Checked Then
             cmd = New OleDbCommand("Select NetAmtHeadID,DistIncomeTaxHID,DistGPFHID,DistCashHID,DistEduCess,DistTotTax,DistEPF From PS_BonusSettingOldHeads Where BonusBillID=?", cnEstimate)
@@ -242,7 +244,9 @@ Partial Public Class frmBonusBil
             End If
         End While
         cmd = Nothing
+        Finally
         cnEstimate.Close()
+        End Try
 
         ' Cols not exceeding FixedCols means the format added no pay head column.
         If Grid.Cols <= Grid.FixedCols Then
@@ -372,18 +376,19 @@ Partial Public Class frmBonusBil
         Dim dblEPFAmt As Double
         Dim dblCashAmt As Double
         Dim iRow As Integer
+        IsDistCheckCancelled = False
         For iRow = Grid.FixedRows To Grid.Rows - 2
             dblNetAmt = DeformatNum(Grid.get_TextMatrix(iRow, iColNetAmt))
             dblTotTax = DeformatNum(Grid.get_TextMatrix(iRow, iColTotTax))
             dblGpfAmt = DeformatNum(Grid.get_TextMatrix(iRow, iColGPF))
             dblEPFAmt = DeformatNum(Grid.get_TextMatrix(iRow, iColEPF))
             dblCashAmt = DeformatNum(Grid.get_TextMatrix(iRow, iColCash))
-            ' Doubles are compared exactly. Example: net 10000 with tax 1000, GPF 3000, EPF 0 and
-            ' cash 5500 reports a difference of 500.
-            If dblNetAmt <> dblTotTax + dblGpfAmt + dblEPFAmt + dblCashAmt Then
+            ' The difference is compared after rounding to two decimals. Example: net 10000 with
+            ' tax 1000, GPF 3000, EPF 0 and cash 5500 reports a difference of 500.
+            If System.Math.Round(dblNetAmt - (dblTotTax + dblGpfAmt + dblEPFAmt + dblCashAmt), 2) <> 0 Then
                 If MsgBox("There is difference of Rs. " & dblNetAmt - (dblTotTax + dblGpfAmt + dblEPFAmt + dblCashAmt) & " while distribution of Bonus Amount among Income Tax, GPF and Cash at Sr.No." & Grid.get_TextMatrix(iRow, 9) & ".", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
-                    ' Cancel only stops checking later rows, and nothing is returned to the
-                    ' caller.
+                    ' Cancel stops checking later rows and tells the caller not to save.
+                    IsDistCheckCancelled = True
                     Exit Sub
                 End If
             End If
@@ -391,8 +396,11 @@ Partial Public Class frmBonusBil
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' The distribution check only warns; SaveData runs afterwards whatever the user answers.
+        ' SaveData runs only if the user does not cancel at a distribution warning.
         CheckDistributionCol()
+        If IsDistCheckCancelled Then
+            Exit Sub
+        End If
         SaveData()
     End Sub
 

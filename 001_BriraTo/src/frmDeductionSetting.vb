@@ -21,11 +21,13 @@ Public Class frmDeductionSetting
 
         Dim cmd1 As New OleDb.OleDbCommand("Select Distinct PayRuleID From PS_PayRule", cn)
         Dim dr1 As OleDb.OleDbDataReader = cmd1.ExecuteReader
+        Dim strLastRule As String = ""
         While dr1.Read
             cmbPayRuleID.Items.Add(Trim(dr1.GetString(0)))
-            ' Each rule read overwrites the text, so the last rule returned ends up selected.
-            cmbPayRuleID.Text = Trim(dr1.GetString(0))
+            ' Each rule read is remembered, so the last rule returned ends up selected.
+            strLastRule = Trim(dr1.GetString(0))
         End While
+        If strLastRule <> "" Then cmbPayRuleID.Text = strLastRule
         cmd1 = Nothing
 
         SetGrid()
@@ -450,6 +452,7 @@ Public Class frmDeductionSetting
             Me.Close()
             ShowDeductionSettingForm(1)
         Else
+            cn.Close()
             If byteOperation = Operation.Delete Then
                 ' When the user declines a Ctrl+D delete, the operation goes back to Modify so the
                 ' next save does not delete.
@@ -486,7 +489,7 @@ Public Class frmDeductionSetting
             TxtTemp.Top = Grid.Top + Grid.CellTop / 15
             TxtTemp.Left = Grid.Left + Grid.CellLeft / 15
             TxtTemp.Width = Grid.CellWidth / 15
-            TxtTemp.Height = Grid.CellHeight
+            TxtTemp.Height = Grid.CellHeight / 15
             TxtTemp.BringToFront()
         End If
     End Sub
@@ -527,7 +530,7 @@ Public Class frmDeductionSetting
 
         If intKeyAscii = System.Windows.Forms.Keys.Escape Then
         Else
-            If Grid.Col > Grid.FixedCols And byteOperation <> 5 Then
+            If Grid.Col >= Grid.FixedCols And byteOperation <> 5 Then
                 Call GetDigit(TxtTemp.Text, intKeyAscii, Mode.SignedFloat)
             End If
         End If

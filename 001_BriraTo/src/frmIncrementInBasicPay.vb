@@ -123,10 +123,13 @@ Public Class frmIncrementInBasicPay
                 MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
                 Transaction.Rollback()
                 Con.Close()
+                Exit Sub
             End Try
             Me.Close()
             MsgBox("Increment is done successfully.", MsgBoxStyle.Information)
             txtIncPer.Text = ""
+        Else
+            Con.Close()
         End If
     End Sub
 

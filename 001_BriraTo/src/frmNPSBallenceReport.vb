@@ -63,6 +63,7 @@ Public Class frmNPSBallenceReport
         Dim cmd As OleDbCommand
         CN.ConnectionString = ConString
         CN.Open()
+        Try
         cmd = New OleDbCommand("Select Emp_Name,Designation From PS_Employee Where Emp_ID=?", CN)
         cmd.Parameters.Add(New OleDbParameter("@EmpID", EmpID))
         Dim DR As OleDbDataReader = cmd.ExecuteReader
@@ -74,7 +75,9 @@ Public Class frmNPSBallenceReport
             txtDesignation.Text = ""
             MsgBox("Employee ID does not exists.", MsgBoxStyle.Critical)
         End If
-        CN.Close()
+        Finally
+            CN.Close()
+        End Try
     End Sub
 
     Private Function MSNum(ByVal strNum As String) As Double
@@ -104,6 +107,7 @@ Public Class frmNPSBallenceReport
         Dim CN As New OleDbConnection
         CN.ConnectionString = ConString
         CN.Open()
+        Try
         Dim Row As Long
 
         ' Header and footer lines are looked up under this key, which the Header/Footer Setting
@@ -329,7 +333,9 @@ Public Class frmNPSBallenceReport
         ' Excel is made visible only after every row is written, and it is left open for the user
         ' to save.
         xlApp.Visible = True
-        CN.Close()
+        Finally
+            CN.Close()
+        End Try
     End Sub
 
     Private Sub lnkExtSetting_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkExtSetting.LinkClicked

@@ -113,6 +113,7 @@ Public Class frmNPSPreDetails
         Dim Con As Object = New OleDbConnection
         Con.ConnectionString = ConString
         Con.open()
+        Try
         Dim cmd As New OleDbCommand("Select EmpId,BasicPay,DA,BalMon,BalYear,PaidWithBillId From NPS_PreDetails Where BalMon=? And BalYear=?", Con)
         cmd.Parameters.Add(New OleDbParameter("@BalMon", GetMonthNumber(cmbMonth.Text)))
         cmd.Parameters.Add(New OleDbParameter("@BalYear", Trim(txtYear.Text)))
@@ -137,7 +138,9 @@ Public Class frmNPSPreDetails
         ' no records leave only the header.
         Grid.Rows = Grid.Rows - 1
         If Grid.Rows > 1 Then : Grid.Row = 1 : Grid.Col = 0 : Grid.ColSel = Grid.Cols - 1 : End If
-        Con.close()
+        Finally
+            Con.close()
+        End Try
     End Sub
 
     Private Sub SaveData()
@@ -182,6 +185,18 @@ Public Class frmNPSPreDetails
         ' A delete needs only the key fields, so the pay, DA and NPS checks apply to new and
         ' modified entries.
         If Not ByteOperation = 3 Then
+            If Trim(cmbMonth.Text) = "" Then
+                MsgBox("Month Should Not be Blank.", vbCritical)
+                cmbMonth.Focus()
+                Con.Close()
+                Exit Sub
+            End If
+            If Not IsNumeric(Trim(txtYear.Text)) Then
+                MsgBox("Year Should be Numeric.", vbCritical)
+                txtYear.Focus()
+                Con.Close()
+                Exit Sub
+            End If
             ' Day 28 exists in every month, so this date can be built for any month and year.
             Dim dt As New Date(CInt(txtYear.Text), GetMonthNumber(cmbMonth.Text), 28)
             ' This check only warns; the save still goes ahead.
@@ -191,12 +206,6 @@ Public Class frmNPSPreDetails
             If Not isApplicableNPS(txtEmpID.Text) = "Y" Then
                 MsgBox("Emplyee is not applicable for NPS, Make it applicable from employee profile.", MsgBoxStyle.Critical)
                 txtEmpID.Focus()
-                Con.Close()
-                Exit Sub
-            End If
-            If Trim(cmbMonth.Text) = "" Then
-                MsgBox("Month Should Not be Blank.", vbCritical)
-                cmbMonth.Focus()
                 Con.Close()
                 Exit Sub
             End If
@@ -287,6 +296,7 @@ Public Class frmNPSPreDetails
             ByteOperation = 2
             txtOperation.Text = "MODIFY"
         End If
+        Con.Close()
     End Sub
 
     Private Sub PrintData(ByVal EmpID As String)

@@ -50,6 +50,15 @@ Public Class frmPayBandSetting
             e.Handled = True
         End If
     End Sub
+    Private Sub txtHRA_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtHRA.KeyPress
+        Dim K As Short
+        K = Asc(e.KeyChar)
+        GetDigit(txtHRA.Text, K, Mode.UnsignedFloat)
+        e.KeyChar = Chr(K)
+        If K = 0 Then
+            e.Handled = True
+        End If
+    End Sub
     Private Sub ExitPoint()
         Me.Close()
     End Sub
@@ -132,6 +141,8 @@ Public Class frmPayBandSetting
             txtPayBand.Text = ""
             txtHRA.Text = ""
             ShowPayBandSettingForm()
+        Else
+            Cnn.Close()
         End If
     End Sub
     Private Sub chkPayBand_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPayBand.CheckStateChanged

@@ -221,10 +221,13 @@ Public Class frmPayBillMonthWiseDetailReport
         Dim TmpYear, TmpRow As Integer
 
         For iRow = Grid.FixedRows To Grid.Rows - 2
+            TmpRow = iRow + (ToYear - FromYear) * 12 + ToMonth - FromMonth + 1
             For iCol = Grid.FixedCols To Grid.Cols - 1
                 ' Text ("S__") values go only on the block's first row. The month rows under them
                 ' stay empty.
                 If Trim(Grid.TextMatrix(4, iCol)) = "S__" Then
+                    TmpMon = FromMonth
+                    TmpYear = FromYear
                     strIncValue = GetPayHeadStringValue(Trim(Grid.TextMatrix(0, iCol)), Grid.TextMatrix(iRow, 4), TmpYear, TmpMon, "")
                     Grid.TextMatrix(iRow, iCol) = Trim(strIncValue)
                 Else
@@ -317,6 +320,22 @@ Public Class frmPayBillMonthWiseDetailReport
             MFNum = "0.00"
         Else
             MFNum = FormatNum(dblNum, 2)
+        End If
+    End Function
+
+    Private Function ReaderText(ByVal dr As OleDbDataReader, ByVal iField As Integer) As String
+        If dr.IsDBNull(iField) Then
+            ReaderText = ""
+        Else
+            ReaderText = Trim(dr.GetString(iField))
+        End If
+    End Function
+
+    Private Function ReaderDate(ByVal dr As OleDbDataReader, ByVal iField As Integer) As String
+        If dr.IsDBNull(iField) Then
+            ReaderDate = ""
+        Else
+            ReaderDate = Format(dr.GetDateTime(iField), "dd-MMM-yyyy")
         End If
     End Function
 
@@ -469,8 +488,8 @@ Public Class frmPayBillMonthWiseDetailReport
 
                     prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyFont, System.Drawing.Brushes.Black)
 
-                    ' Every printed row of a "Y" column is added, TOT rows included.
-                    If Trim(Grid.TextMatrix(1, iCC)) = "Y" Then
+                    ' Every printed row of a "Y" column is added, except TOT rows, whose months are already counted.
+                    If Trim(Grid.TextMatrix(1, iCC)) = "Y" And Trim(Grid.TextMatrix(iRR, 1)) <> "TOT" Then
                         PGTot(iCC) = PGTot(iCC) + DeformatNum(Grid.TextMatrix(iRR, iCC))
                     End If
 
@@ -603,13 +622,14 @@ Public Class frmPayBillMonthWiseDetailReport
 
                     YCo_ordinate = prnObj.CurLine
                     '   *** Check if the next line can be accorodated in the current page
-                    If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom Then
+                    If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom AndAlso iRR + 1 < Grid.Rows Then
                         IsPageHeader = True
                         e.HasMorePages = True
 
                         YCo_ordinate = e.MarginBounds.Top()
                         Page = Page + 1
 
+                        iRR = iRR + 1
                         Exit Sub
                     End If
                     iRR = iRR + 1
@@ -774,6 +794,9 @@ Public Class frmPayBillMonthWiseDetailReport
         ' The order matters: layout first, then values, then totals read from those values, and
         ' only then print state sized to the finished grid.
         SetGrid()
+        If Grid.Cols <= Grid.FixedCols Or Grid.Rows <= Grid.FixedRows Then
+            Exit Sub
+        End If
         FillGridByOldData()
         CalculateColumnTotal()
 
@@ -802,6 +825,9 @@ Public Class frmPayBillMonthWiseDetailReport
         ToYear = DateAndTime.Year(dtTo.Value)
 
         SetGrid()
+        If Grid.Cols <= Grid.FixedCols Or Grid.Rows <= Grid.FixedRows Then
+            Exit Sub
+        End If
         FillGridByOldData()
         CalculateColumnTotal()
 
@@ -818,6 +844,11 @@ Public Class frmPayBillMonthWiseDetailReport
     ''' employee's contact columns are looked up per row.
     ''' </summary>
     Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
+        If Perm.Display <> "Y" Or Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to show this report.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly + MsgBoxStyle.DefaultButton1)
+            Exit Sub
+        End If
+
         If dtTo.Value < dtFrom.Value Then
             MsgBox("Invalid Date Range.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly + MsgBoxStyle.DefaultButton1)
             dtTo.Focus()
@@ -833,6 +864,10 @@ Public Class frmPayBillMonthWiseDetailReport
         ToYear = DateAndTime.Year(dtTo.Value)
 
         SetGrid()
+        If Grid.Cols <= Grid.FixedCols Or Grid.Rows <= Grid.FixedRows Then
+            HideWaitWindow()
+            Exit Sub
+        End If
         FillGridByOldData()
         CalculateColumnTotal()
         HideWaitWindow()
@@ -840,12 +875,13 @@ Public Class frmPayBillMonthWiseDetailReport
         Dim ObjXL As Excel.Application = New Excel.Application
         Dim MyConnXL As Object = New OleDbConnection
         Dim cmdXL As OleDbCommand
-        Dim drXL As OleDbDataReader
+        Dim drXL As OleDbDataReader = Nothing
         Dim iAC As Integer
         Dim iRecordCount As Long
 
         MyConnXL.ConnectionString = ConString
         MyConnXL.Open()
+        Try
 
         ObjXL.Caption = "Pay Bill Month Wise Detail Report"
         ObjXL.Workbooks.Add()
@@ -929,23 +965,25 @@ Public Class frmPayBillMonthWiseDetailReport
                             iAC = iAC + 1
                             ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(1))
                             iAC = iAC + 1
-                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(2))
+                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = ReaderText(drXL, 2)
                             iAC = iAC + 1
                             ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(3))
                             iAC = iAC + 1
                             ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(4))
                             iAC = iAC + 1
-                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(5))
+                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = ReaderText(drXL, 5)
                             iAC = iAC + 1
-                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(6))
+                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = ReaderText(drXL, 6)
                             iAC = iAC + 1
-                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Format(drXL.GetDateTime(7), "dd-MMM-yyyy")
+                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = ReaderDate(drXL, 7)
                             iAC = iAC + 1
-                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Format(drXL.GetDateTime(8), "dd-MMM-yyyy")
+                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = ReaderDate(drXL, 8)
                             iAC = iAC + 1
-                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Format(drXL.GetDateTime(9), "dd-MMM-yyyy")
+                            ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = ReaderDate(drXL, 9)
                             iAC = iAC + 1
                             ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Value = Trim(drXL.GetString(10))
+                        Else
+                            iAC = iAC + 10
                         End If
 
                         drXL.Close()
@@ -968,7 +1006,7 @@ Public Class frmPayBillMonthWiseDetailReport
                         ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).NumberFormat = "#,##0.00"
                     End If
                 End If
-                If (Trim(Grid.TextMatrix(iRR, 1)) = "TOTTYPE") Then
+                If (Trim(Grid.TextMatrix(iRR, 1)) = "TOT") Then
                     ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Font.Bold = True
                 Else
                     ObjXL.Cells.Range(ExcelCol(iAC).Trim & iRecordCount.ToString.Trim).Font.Bold = False
@@ -987,6 +1025,10 @@ Public Class frmPayBillMonthWiseDetailReport
         ' continuous border.
         ObjXL.Cells.Range("A3:" & ExcelCol(iAC - 1).Trim & (iRecordCount - 1)).Borders.LineStyle = 1
         ObjXL.Visible = True
+        Finally
+            If drXL IsNot Nothing Then drXL.Close()
+            MyConnXL.Close()
+        End Try
     End Sub
 
     ''' <summary>

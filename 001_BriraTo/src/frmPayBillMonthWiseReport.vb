@@ -152,6 +152,8 @@ Public Class frmPayBillMonthWiseReport
         For j = Grid.FixedRows To Grid.Rows - 2
             For i = Grid.FixedCols To Grid.Cols - 1
                 If Trim(Grid.TextMatrix(4, i)) = "S__" Then
+                    P_Months = ToMonth
+                    P_Year = ToYear
                     TempPValue = PayRollHeadsLib.GetPayHeadStringValue(Trim(Grid.TextMatrix(0, i)), CLng(Grid.TextMatrix(j, 4)), P_Year, P_Months, "")
                     Grid.TextMatrix(j, i) = Trim(TempPValue)
                 Else
@@ -464,11 +466,12 @@ Public Class frmPayBillMonthWiseReport
 
 
                     YCo_ordinate = prnObj.CurLine
-                    If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
+                    If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom AndAlso iRR + 1 < Grid.Rows Then
                         IsPageHeader = True
                         e.HasMorePages = True
                         YCo_ordinate = e.MarginBounds.Top
                         Page = Page + 1
+                        iRR = iRR + 1
                         Exit Sub
                     End If
                 Next
@@ -601,6 +604,9 @@ Public Class frmPayBillMonthWiseReport
         ToYear = Year(dtTo.Value)
 
         SetGrid()
+        If Grid.Cols <= Grid.FixedCols Or Grid.Rows <= Grid.FixedRows Then
+            Exit Sub
+        End If
         FillGridByOldData()
         CalculateColumnTotal()
 
@@ -617,6 +623,9 @@ Public Class frmPayBillMonthWiseReport
         ToYear = Year(dtTo.Value)
 
         SetGrid()
+        If Grid.Cols <= Grid.FixedCols Or Grid.Rows <= Grid.FixedRows Then
+            Exit Sub
+        End If
         FillGridByOldData()
         CalculateColumnTotal()
         PrintReport()
@@ -626,6 +635,11 @@ Public Class frmPayBillMonthWiseReport
     End Sub
 
     Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
+
+        If Perm.Display <> "Y" Or Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to show this report.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
 
         If dtTo.Value < dtFrom.Value Then
             MsgBox("Invalid Date Range.", MsgBoxStyle.Critical)
@@ -641,6 +655,10 @@ Public Class frmPayBillMonthWiseReport
         ToYear = Year(dtTo.Value)
 
         SetGrid()
+        If Grid.Cols <= Grid.FixedCols Or Grid.Rows <= Grid.FixedRows Then
+            HideWaitWindow()
+            Exit Sub
+        End If
         FillGridByOldData()
         CalculateColumnTotal()
 
@@ -655,7 +673,10 @@ Public Class frmPayBillMonthWiseReport
         oConn.Open()
 
         Dim c As OleDb.OleDbCommand
-        Dim dr As OleDb.OleDbDataReader
+        Dim dr As OleDb.OleDbDataReader = Nothing
+        Dim k As Integer
+        Dim r As Long
+        Try
 
         myxls.Caption = "Pay Bill Month Wise Report"
         myxls.Workbooks.Add()
@@ -664,8 +685,6 @@ Public Class frmPayBillMonthWiseReport
         myxls.Cells.Range("A1", Missing.Value).Value = txtTitleLine1.Text
         myxls.Cells.Range("A2", Missing.Value).Value = txtTitleLine2.Text
 
-        Dim k As Integer
-        Dim r As Long
         k = 65   'For A
         r = 3
         For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
@@ -722,23 +741,25 @@ Public Class frmPayBillMonthWiseReport
                             k = k + 1
                             myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(1))
                             k = k + 1
-                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(2))
+                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = If(dr.IsDBNull(2), "", Trim(dr.GetString(2)))
                             k = k + 1
                             myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(3))
                             k = k + 1
                             myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(4))
                             k = k + 1
-                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(5))
+                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = If(dr.IsDBNull(5), "", Trim(dr.GetString(5)))
                             k = k + 1
-                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(6))
+                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = If(dr.IsDBNull(6), "", Trim(dr.GetString(6)))
                             k = k + 1
-                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Format(dr.GetDateTime(7), "dd-MMM-yyyy")
+                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = If(dr.IsDBNull(7), "", Format(dr.GetDateTime(7), "dd-MMM-yyyy"))
                             k = k + 1
-                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Format(dr.GetDateTime(8), "dd-MMM-yyyy")
+                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = If(dr.IsDBNull(8), "", Format(dr.GetDateTime(8), "dd-MMM-yyyy"))
                             k = k + 1
-                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Format(dr.GetDateTime(9), "dd-MMM-yyyy")
+                            myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = If(dr.IsDBNull(9), "", Format(dr.GetDateTime(9), "dd-MMM-yyyy"))
                             k = k + 1
                             myxls.Cells.Range(CommonLibrary.ExcelCol(k).Trim & r.ToString.Trim).Value = Trim(dr.GetString(10))
+                        Else
+                            k = k + 10
                         End If
                         dr.Close()
                         c = Nothing
@@ -767,7 +788,10 @@ Public Class frmPayBillMonthWiseReport
             Next
             r = r + 1
         Next
-        oConn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            oConn.Close()
+        End Try
         myxls.Cells.Range("A3:" & CommonLibrary.ExcelCol(k - 1).Trim & (r - 1).ToString.Trim).Borders.LineStyle = 1
         myxls.Visible = True
     End Sub

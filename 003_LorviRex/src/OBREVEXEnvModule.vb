@@ -159,7 +159,7 @@ Module OBREVEXEnvModule
             Dim ImportDBLine As String = ""
             Dim FNo As Int16 = FreeFile()
             FileOpen(FNo, My.Application.Info.DirectoryPath & "\ConnectionString.Txt", OpenMode.Input)
-            Input(FNo, ImportDBLine)
+            ImportDBLine = LineInput(FNo)
             FileClose(FNo)
             _ConString = ImportDBLine
         Catch ex As Exception
@@ -189,6 +189,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select IsSemesterSys From P_Course Where CourseCode=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         Dim Reader As OleDbDataReader = cmd.ExecuteReader()
@@ -201,7 +202,9 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _GetPartSeqNo(ByVal CourseCode As String, ByVal Part As String) As Byte
@@ -227,6 +230,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select RollNumber From P_RollNumbers Where RegNo=? And PartSeqNo=? And SemesterNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@RegNo", RegNo))
         cmd.Parameters.Add(New OleDbParameter("@PartSeqNo", PartSeqNo))
@@ -240,6 +244,7 @@ Module OBREVEXEnvModule
         Else
 
             cmd = Nothing
+            Reader.Close()
             Reader = Nothing
 
             cmd = New OleDbCommand("Select RollNumber From P_MarksSheetInfo Where Registration_No=? And Part_Seq_No=?", DirectCast(Con, OleDbConnection))
@@ -258,7 +263,9 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _GetImageFromRawdata(ByVal RawData As Byte()) As Image
@@ -295,6 +302,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select Max_Marks_Ext From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -312,8 +320,10 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
         Return Marks
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _GetMaxMarksInt(ByVal CourseCode As String, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte, ByVal SubjectCode As String, ByVal PaperNo As Byte) As Integer
@@ -321,6 +331,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select Max_Marks_Int From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -338,8 +349,10 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
         Return Marks
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _GetPassMarksExt(ByVal CourseCode As String, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte, ByVal SubjectCode As String, ByVal PaperNo As Byte) As Integer
@@ -347,6 +360,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select Pass_Marks_Ext From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -364,8 +378,10 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
         Return Marks
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _GetPassMarksInt(ByVal CourseCode As String, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte, ByVal SubjectCode As String, ByVal PaperNo As Byte) As Integer
@@ -373,6 +389,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select Pass_Marks_Int From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -390,8 +407,10 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
         Return Marks
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _getMarksExtOfStudent(ByVal SessionCode As Byte, ByVal RegNo As Long, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte, ByVal SubjectCode As String, ByVal PaperNo As Byte) As Int16
@@ -399,6 +418,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select ExtObtMarks From P_MarksOnMarksSheet Where SessionCode=? And RegNo=? And PartSeqNo=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@SessionCode", SessionCode))
         cmd.Parameters.Add(New OleDbParameter("@RegNo", RegNo))
@@ -418,7 +438,9 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
+        Finally
+            Con.Close()
+        End Try
     End Function
 
     Public Function _getMarksIntOfStudent(ByVal SessionCode As Byte, ByVal RegNo As Long, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte, ByVal SubjectCode As String, ByVal PaperNo As Byte) As Int16
@@ -426,6 +448,7 @@ Module OBREVEXEnvModule
         Con.ConnectionString = _ConString
         Con.open()
 
+        Try
         Dim cmd As New OleDbCommand("Select IntObtMarks From P_MarksOnMarksSheet Where SessionCode=? And RegNo=? And PartSeqNo=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@SessionCode", SessionCode))
         cmd.Parameters.Add(New OleDbParameter("@RegNo", RegNo))
@@ -445,7 +468,9 @@ Module OBREVEXEnvModule
         cmd = Nothing
         Reader = Nothing
 
-        Con.Close()
+        Finally
+            Con.Close()
+        End Try
     End Function
 
 End Module

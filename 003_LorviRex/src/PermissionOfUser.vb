@@ -19,6 +19,7 @@ Public Class PermissionOfUser
         If Trim(OBREVEXEnv.G__CURRENT_UID) = "ADMIN" Then Exit Sub
         DGM_CONN.ConnectionString = OBREVEXEnv.ConString
         DGM_CONN.Open()
+        Try
         cmd = New OleDb.OleDbCommand("Select AddNew,Mod,Del,Disp,Prn,PrnDupt From P_ServiceAuthentication " & _
         "Where ServiceNo=" & ServiceNo & " And U_ID=? ", DGM_CONN)
         cmd.Parameters.AddWithValue("?", Trim(OBREVEXEnv.G__CURRENT_UID))
@@ -44,6 +45,8 @@ Public Class PermissionOfUser
 
         cmd = Nothing
         dr = Nothing
-        DGM_CONN.Close()
+        Finally
+            DGM_CONN.Close()
+        End Try
     End Sub
 End Class

@@ -276,6 +276,7 @@ Module CommonLibrary
         Dim FS As New IO.FileStream(sPath, IO.FileMode.Open, IO.FileAccess.Read)
         Dim BR As New IO.BinaryReader(FS)
         RawData = BR.ReadBytes(Filesize)
+        BR.Close()
         GetRawdataOfImage = RawData
     End Function
     Public Function GetImageFromRawdata(ByVal RawData() As Byte) As Image
@@ -527,6 +528,7 @@ Module CommonLibrary
             FormatNum = ""
             Exit Function
         End If
+        Num = System.Math.Round(Num, Dec, System.MidpointRounding.AwayFromZero)
         StS = TrimAll(Str(Num))
         Len1 = Len(StS)
         If (Num < 0) Then
@@ -735,6 +737,7 @@ Module CommonLibrary
         Dim Len1 As Integer
         Dim lNum As Long
         Bg = ""
+        Num = System.Math.Round(Num, 2, System.MidpointRounding.AwayFromZero)
         Tmp = NumWordInt(Int(Num))
         Sm = Trim(Str(Num))
         Len1 = InStr(Sm, ".")
@@ -848,7 +851,7 @@ L0:
 
         If DbEnv = 1 Then 'MSAccess
             StrCondDate = "#" & Format(dt, "dd-MMM-yyyy") & "#"
-        ElseIf G__DATABASE_ENV = 2 Then 'MSSQLServer
+        ElseIf DbEnv = 2 Then 'MSSQLServer
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy") & "'"
         End If
         MakeDateConstForDisp = StrCondDate
@@ -859,7 +862,7 @@ L0:
 
         If DbEnv = 1 Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy") & "'"
-        ElseIf G__DATABASE_ENV = 2 Then 'MSSQLServer
+        ElseIf DbEnv = 2 Then 'MSSQLServer
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy") & "'"
         End If
         MakeDateConstForUpdt = StrCondDate
@@ -870,7 +873,7 @@ L0:
 
         If DbEnv = 1 Then 'MSAccess
             StrCondDate = "#" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "#"
-        ElseIf G__DATABASE_ENV = 2 Then 'MSSQLServer
+        ElseIf DbEnv = 2 Then 'MSSQLServer
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
         End If
         MakeDateTimeConstForDisp = StrCondDate
@@ -882,7 +885,7 @@ L0:
 
         If DbEnv = 1 Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
-        ElseIf G__DATABASE_ENV = 2 Then 'MSSQLServer
+        ElseIf DbEnv = 2 Then 'MSSQLServer
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
         End If
         MakeDateTimeConstForUpdt = StrCondDate
@@ -945,14 +948,16 @@ L0:
 
         strFile = My.Application.Info.DirectoryPath & "\MeltaRex.Txt"
         Try
-            objReader = New System.IO.StreamReader(strFile)
-            Do
-                strReadAll = objReader.ReadLine()
-                intCount = intCount + 1
-                ReDim Preserve Inputs(intCount)
-                Inputs(intCount) = strReadAll
-            Loop Until objReader.EndOfStream
-            objReader.Close()
+            If System.IO.File.Exists(strFile) Then
+                objReader = New System.IO.StreamReader(strFile)
+                Do
+                    strReadAll = objReader.ReadLine()
+                    intCount = intCount + 1
+                    ReDim Preserve Inputs(intCount)
+                    Inputs(intCount) = strReadAll
+                Loop Until objReader.EndOfStream
+                objReader.Close()
+            End If
             intCount = 1
             Do While intCount < Inputs.Length
                 intSeparetePos = Inputs(intCount).IndexOf(":")
@@ -989,7 +994,7 @@ L0:
         Dim intSeparetePos As Integer
         Dim strReadKey As String = ""
         Dim strReadAll As String = ""
-        Dim objReader As System.IO.StreamReader
+        Dim objReader As System.IO.StreamReader = Nothing
         Dim strFile As String
         Dim strReadValue As String = "<Not Found>"
         strFile = My.Application.Info.DirectoryPath & "\MeltaRex.Txt"
@@ -1012,6 +1017,8 @@ L0:
             End While
             objReader.Close()
         Catch ex As Exception
+        Finally
+            If objReader IsNot Nothing Then objReader.Close()
         End Try
         GetCoockie = strReadValue
     End Function

@@ -30,6 +30,7 @@ Partial Module DatabaseLibrary
             GetNoOfStudentsInCat = Ocmd.ExecuteScalar()
         Catch ee As Exception
             GetNoOfStudentsInCat = 0
+            MsgBox(ee.Message)
         Finally
         End Try
         Ocon.Close()
@@ -71,6 +72,7 @@ Partial Module DatabaseLibrary
         Dim [Cstr] As String = GetCourseCodeOfStudent(RegNo)
         Ocon.ConnectionString = ConString
         Ocon.open()
+        Try
         Ocmd = New OleDbCommand("Select SubjectName,SeqNo From P_Course_Subject Where SubjectCode In (Select SubjectCode From P_SubjectsChoosen Where Registration_No=? And Part_Seq_No=?) Order By SeqNo", Ocon)
         Ocmd.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", RegNo))
         Ocmd.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -86,7 +88,9 @@ Partial Module DatabaseLibrary
         Ocmd = Nothing
         Ordr = Nothing
         getSubjectCodesChoosen = Cadd
-        Ocon.Close()
+        Finally
+            Ocon.Close()
+        End Try
     End Function
 
     Public Function getSubjectListChoosen(ByVal RegNo As Long, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte) As String
@@ -203,25 +207,30 @@ Partial Module DatabaseLibrary
         Dim Ocon As Object = New OleDbConnection
         Dim Ocmd As OleDbCommand
         Dim Da1, Da2 As Double
+        Dim Sc As Object
         Ocon.ConnectionString = ConString
         Ocon.Open()
 
         Ocmd = New OleDbCommand("Select Sum(Amt_Deposited) From P_FeeVoucherDetails Where V_No=" & VNo & " And V_Type=" & VType & " And FH_Code In (" & _
                                 " Select FH_Code From P_FeeHeads Where FH_Type = 'C') ", Ocon)
         Try
-            Da1 = Ocmd.ExecuteScalar()
+            Sc = Ocmd.ExecuteScalar()
+            If Not IsDBNull(Sc) Then Da1 = Sc
         Catch ee As Exception
             Da1 = 0
+            MsgBox(ee.Message)
         End Try
         Ocmd = Nothing
         Ocmd = New OleDbCommand("Select Sum(Amt_Deposited) From P_FeeVoucherDetails Where V_No=" & VNo & " And V_Type=" & VType & " And FH_Code In (" & _
                                " Select FH_Code From P_FeeHeads Where FH_Type <> 'C') ", Ocon)
 
         Try
-            Da2 = Ocmd.ExecuteScalar()
+            Sc = Ocmd.ExecuteScalar()
+            If Not IsDBNull(Sc) Then Da2 = Sc
             NetAmountReceived = Da2 - Da1
         Catch ee As Exception
             NetAmountReceived = 0
+            MsgBox(ee.Message)
         End Try
         Ocon.Close()
     End Function

@@ -7,6 +7,7 @@ Partial Module DatabaseLibrary
         cn.ConnectionString = ConString
         cn.open()
         Dim rst As OleDb.OleDbDataReader
+        Try
         ' The lists are 1-based. Index 0 stays Nothing, and each row grows the array by one with
         ' ReDim Preserve. If a query returns no rows, the array keeps its old state: Nothing on
         ' the first load, or the values from an earlier load.
@@ -14,22 +15,24 @@ Partial Module DatabaseLibrary
         Dim cmd2 As New OleDb.OleDbCommand("Select Distinct Location From P_Student Order By Location", cn)
         rst = cmd2.ExecuteReader
         Do While rst.Read
+            If rst.IsDBNull(0) Then Continue Do
             ReDim Preserve DBH_Locations(DBH_indx)
-            ' GetString throws if the column holds NULL. One NULL location stops the whole load
-            ' before the later lists are filled.
             DBH_Locations(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
         cmd2 = New OleDb.OleDbCommand("Select Distinct City From P_Student Order By City", cn)
         rst = cmd2.ExecuteReader
         Do While rst.Read
+            If rst.IsDBNull(0) Then Continue Do
             ReDim Preserve DBH_City(DBH_indx)
             DBH_City(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -40,6 +43,7 @@ Partial Module DatabaseLibrary
             DBH_State(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -48,20 +52,24 @@ Partial Module DatabaseLibrary
         cmd2 = New OleDb.OleDbCommand("Select Distinct Citizenship From P_Student", cn)
         rst = cmd2.ExecuteReader
         Do While rst.Read
+            If rst.IsDBNull(0) Then Continue Do
             ReDim Preserve DBH_Citizenship(DBH_indx)
             DBH_Citizenship(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
         cmd2 = New OleDb.OleDbCommand("Select Distinct Religion From P_Student", cn)
         rst = cmd2.ExecuteReader
         Do While rst.Read
+            If rst.IsDBNull(0) Then Continue Do
             ReDim Preserve DBH_Religion(DBH_indx)
             DBH_Religion(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -72,16 +80,19 @@ Partial Module DatabaseLibrary
             DBH_Category(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
         cmd2 = New OleDb.OleDbCommand("Select Distinct PreviousSchool From P_DSSInfoOfStudent", cn)
         rst = cmd2.ExecuteReader
         Do While rst.Read
+            If rst.IsDBNull(0) Then Continue Do
             ReDim Preserve DBH_Preschool(DBH_indx)
             DBH_Preschool(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -92,6 +103,7 @@ Partial Module DatabaseLibrary
             DBH_FormTypeDesc(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -104,6 +116,7 @@ Partial Module DatabaseLibrary
             DBH_SessionCode(DBH_indx) = Trim(rst.GetByte(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -114,23 +127,28 @@ Partial Module DatabaseLibrary
             DBH_CourseCode(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
         cmd2 = New OleDb.OleDbCommand("Select Distinct StudCast From P_Student Order By StudCast", cn)
         rst = cmd2.ExecuteReader
         Do While rst.Read
+            If rst.IsDBNull(0) Then Continue Do
             ReDim Preserve DBH_StudCast(DBH_indx)
             DBH_StudCast(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         ' After the last loop, DBH_indx is one past the final StudCast index. It holds no count
         ' for any of the earlier lists.
         cmd2 = Nothing
         cmd2 = Nothing
 
         rst = Nothing
+        Finally
         cn.Close()
+        End Try
     End Sub
     Public Sub setDBHindsForVouchers()
         Dim cn As New OleDb.OleDbConnection
@@ -148,6 +166,7 @@ Partial Module DatabaseLibrary
             DBH_BankName(DBH_indx) = Trim(rst.GetString(0))
             DBH_indx = DBH_indx + 1
         Loop
+        rst.Close()
         cmd2 = Nothing
 
         DBH_indx = 1
@@ -186,6 +205,7 @@ Partial Module DatabaseLibrary
         Dim FontVerdana15Pixel As Font = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim FontVerdana18Pixel As Font = New Font("Verdana", 18, FontStyle.Bold, GraphicsUnit.Pixel)
         Dim FontVerdana10Pixel As Font = New Font("Verdana", 10, FontStyle.Regular, GraphicsUnit.Pixel)
+        Try
         Dim rsp As OleDb.OleDbDataReader
         Dim cmdp As OleDb.OleDbCommand
         Dim rs As OleDb.OleDbDataReader
@@ -346,9 +366,16 @@ Partial Module DatabaseLibrary
         End If
         cmd = Nothing
         rs = Nothing
+        Finally
         cn.Close()
+        FontVerdana15Pixel.Dispose()
+        FontVerdana18Pixel.Dispose()
+        FontVerdana10Pixel.Dispose()
+        AddJustify.Dispose()
+        AddJustifyCenter.Dispose()
         FontVerdana15Pixel = Nothing
         FontVerdana18Pixel = Nothing
+        End Try
 
     End Sub
 

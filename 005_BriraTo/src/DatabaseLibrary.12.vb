@@ -21,6 +21,7 @@ Partial Module DatabaseLibrary
             If Trim(G__CURRENT_UID) <> "ADMIN" Then
                 dbCon.ConnectionString = ConString
                 dbCon.Open()
+                Try
                 dbComm = New OleDbCommand("Select AddNew,Mod,Del,Disp,Prn,PrnDupt From P_ServiceAuthentication Where ServiceNo=" & ServiceNo & " And U_ID=? ", dbCon)
                 ' OleDb binds parameters by position to the ?, not by this name.
                 dbComm.Parameters.AddWithValue("@U_ID", Trim(G__CURRENT_UID))
@@ -44,7 +45,9 @@ Partial Module DatabaseLibrary
                 End If
                 dbComm = Nothing
                 dbRecord = Nothing
+                Finally
                 dbCon.Close()
+                End Try
             End If
         End Sub
     End Class

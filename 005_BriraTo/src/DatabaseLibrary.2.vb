@@ -17,6 +17,7 @@ Partial Module DatabaseLibrary
 
             .ConnectionString = ConString
             .open()
+            Try
             ' OleDb binds ? placeholders by position, not by name. The parameters must be added in
             ' the order SetupFor, then FieldDetail.
             Dim cmdPrintSetup As New OleDbCommand("Select FieldValue From P_PrintSetupEnvironment Where SetupFor=? And FieldDetail=?", cn)
@@ -28,7 +29,9 @@ Partial Module DatabaseLibrary
             Dim tempStr As String = Trim(cmdPrintSetup.ExecuteScalar)
             cmdPrintSetup = Nothing
             GetPrintSetupEnvironment = tempStr
+            Finally
             .close()
+            End Try
         End With
 
     End Function
@@ -107,6 +110,8 @@ Partial Module DatabaseLibrary
                 ' Rollback runs only after both modal message boxes are dismissed, so the deletes
                 ' stay pending until the user closes them.
                 trnsClearListMaster.Rollback()
+            Finally
+                .close()
             End Try
 
         End With
@@ -154,6 +159,8 @@ Partial Module DatabaseLibrary
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
                 trnsClearListMaster.Rollback()
+            Finally
+                .close()
             End Try
 
         End With
@@ -191,6 +198,8 @@ Partial Module DatabaseLibrary
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
                 trnsClearFeeHeadMaster.Rollback()
+            Finally
+                .close()
             End Try
 
         End With
@@ -237,6 +246,8 @@ Partial Module DatabaseLibrary
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
                 trnsClearCourseMaster.Rollback()
+            Finally
+                .close()
             End Try
 
         End With
@@ -296,6 +307,8 @@ Partial Module DatabaseLibrary
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
                 trnsClearCourseMaster.Rollback()
+            Finally
+                .close()
             End Try
 
         End With
@@ -400,6 +413,8 @@ Partial Module DatabaseLibrary
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
                 trnsClearCourseMaster.Rollback()
+            Finally
+                .close()
             End Try
 
         End With

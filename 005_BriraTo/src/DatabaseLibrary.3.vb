@@ -62,6 +62,8 @@ Partial Module DatabaseLibrary
             ' Rollback runs only after both messages are dismissed, so until then the deletions
             ' made so far are still pending.
             TR.Rollback()
+        Finally
+            DBCon.Close()
         End Try
     End Sub
 
@@ -91,6 +93,8 @@ Partial Module DatabaseLibrary
             MsgBox(ex.Message)
             MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
             TR.Rollback()
+        Finally
+            DBCon.Close()
         End Try
     End Sub
 
@@ -112,10 +116,14 @@ Partial Module DatabaseLibrary
         DBCon.open()
         ' ExecuteScalar returns only the first column of the first row, so the value comes from
         ' whatever row P_Duel returns first.
-        DBComm = New OleDbCommand("Select GetDate() From P_Duel", DBCon)
-        Dim DT As Date = DBComm.ExecuteScalar
-        Dim sDT As Date = DT
-        DBCon.Close()
+        Dim sDT As Date
+        Try
+            DBComm = New OleDbCommand("Select GetDate() From P_Duel", DBCon)
+            Dim DT As Date = DBComm.ExecuteScalar
+            sDT = DT
+        Finally
+            DBCon.Close()
+        End Try
         Return sDT
     End Function
 
@@ -132,16 +140,20 @@ Partial Module DatabaseLibrary
         DBCon.open()
         Xcommand = New OleDbCommand("Select Part_Seq_No From P_Course_Part Where Part=?", DBCon)
         Xcommand.Parameters.Add(New OleDbParameter("@Part", Trim(Part)))
-        DR = Xcommand.ExecuteReader
-        If DR.Read Then
-            ' GetByte throws unless the column is stored as a byte type.
-            GetPartSeqNo = DR.GetByte(0)
-        Else
-            GetPartSeqNo = 0
-        End If
-        Xcommand = Nothing
-        DR = Nothing
-        DBCon.Close()
+        Try
+            DR = Xcommand.ExecuteReader
+            If DR.Read Then
+                ' GetByte throws unless the column is stored as a byte type.
+                GetPartSeqNo = DR.GetByte(0)
+            Else
+                GetPartSeqNo = 0
+            End If
+            Xcommand = Nothing
+            DR = Nothing
+        Finally
+            ' Closing the connection also closes any reader still open on it.
+            DBCon.Close()
+        End Try
     End Function
 
     ''' <summary>

@@ -308,17 +308,22 @@ Partial Module DatabaseLibrary
                                                         & "V_Type=" & V_Type & " And CourseCode=? And " _
                                                         & "Part_Seq_No=" & Part_Seq_No & " And Installment_No=" & Installment_No & " ", cn)
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", VB.Trim(CourseCode)))
-        ' This method has no Try. Query errors reach the caller, and so does GetDateTime on a NULL
+        ' This method has no Catch. Query errors reach the caller, and so does GetDateTime on a NULL
         ' InstallmentDate.
-        Dim Myreader As OleDbDataReader = cmd.ExecuteReader()
+        Dim Myreader As OleDbDataReader = Nothing
         Dim dtpDate As Date
-        ' With no matching row, dtpDate keeps its default, Date.MinValue (1/1/0001). Callers have
-        ' to treat that value as "not found".
-        If Myreader.Read Then
-            dtpDate = Myreader.GetDateTime(0)
-        End If
+        Try
+            Myreader = cmd.ExecuteReader()
+            ' With no matching row, dtpDate keeps its default, Date.MinValue (1/1/0001). Callers have
+            ' to treat that value as "not found".
+            If Myreader.Read Then
+                dtpDate = Myreader.GetDateTime(0)
+            End If
+        Finally
+            If Myreader IsNot Nothing Then Myreader.Close()
+            cn.close()
+        End Try
         Myreader = Nothing
         GetDateOfInstallment = dtpDate
-        cn.close()
     End Function
 End Module

@@ -207,6 +207,7 @@ Partial Module DatabaseLibrary
         cmd.Parameters.Add(New OleDbParameter("@Gender", Trim(Gender)))
         cmd.Parameters.Add(New OleDbParameter("@Category", Trim(Category)))
         cmd.Parameters.Add(New OleDbParameter("@EnrollType", Trim(EnrollType)))
+        Try
         rs = cmd.ExecuteReader
 
         ' The exact category is tried first. Only when it has no row is the same key retried with
@@ -248,7 +249,9 @@ Partial Module DatabaseLibrary
             End If
         End If
         GetFixedAmountOfCourse = FixedAmount
-        DBCon.Close()
+        Finally
+            DBCon.Close()
+        End Try
     End Function
 
     Public Function GetFixedAmountOnSubject(ByVal SessionCode As Byte, ByVal V_TypeCode As Byte, ByVal CourseCode As String, ByVal Part_Seq_No As Byte, ByVal Installment_No As Byte, ByVal FH_Code As String, ByVal Gender As String, ByVal Category As String, ByVal EnrollType As String, ByVal SubjectCode As String) As Double
@@ -276,6 +279,7 @@ Partial Module DatabaseLibrary
         cmd.Parameters.Add(New OleDbParameter("@Category", Trim(Category)))
         cmd.Parameters.Add(New OleDbParameter("@EnrollType", Trim(EnrollType)))
         cmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(SubjectCode)))
+        Try
         rs = cmd.ExecuteReader
 
         If rs.Read Then
@@ -312,7 +316,9 @@ Partial Module DatabaseLibrary
 
         End If
         GetFixedAmountOnSubject = FixedAmount
-        DBCon.Close()
+        Finally
+            DBCon.Close()
+        End Try
 
     End Function
 
@@ -388,6 +394,7 @@ Partial Module DatabaseLibrary
 
         cmd = New OleDbCommand(strSQL, DBCon)
         cmd.Parameters.Add(New OleDbParameter("@FH_Code", Trim(FH_Code)))
+        Try
         rs = cmd.ExecuteReader
 
         ' A fee-adjustment row replaces the whole amount. Neither the course amount nor any
@@ -437,7 +444,9 @@ Partial Module DatabaseLibrary
 
         End If
 
-        DBCon.Close()
+        Finally
+            DBCon.Close()
+        End Try
         GetFixedAmountForStudent = FixedAmount
 
     End Function
@@ -501,7 +510,7 @@ Partial Module DatabaseLibrary
                         ' A code already present in the list is not appended again, so a subject
                         ' charged in several installments appears once. The output is
                         ' comma-separated with no spaces, for example "M1,P2".
-                        If GetSebjectCodesForChargedAmt.IndexOf(Trim(rs.GetString(0))) < 0 Then
+                        If ("," & Trim(GetSebjectCodesForChargedAmt) & ",").IndexOf("," & Trim(rs.GetString(0)) & ",") < 0 Then
                             GetSebjectCodesForChargedAmt = Trim(GetSebjectCodesForChargedAmt) & "," & Trim(rs.GetString(0))
                         End If
                     End If

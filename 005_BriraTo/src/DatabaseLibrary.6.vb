@@ -32,6 +32,7 @@ Partial Module DatabaseLibrary
 
         Connection.ConnectionString = ConString
         Connection.open()
+        Try
         objOLEDBCommand = New OleDb.OleDbCommand("Select Amount,IsInPer,Comments From P_AdditionalCharges Where Registration_No=" & Registration_No & " And Part_Seq_No=" & PartSeqNo & " And V_Type=" & V_Type & " And Installment_No=" & Installment_No & " And FH_Code=? ", Connection)
         objOLEDBCommand.Parameters.Add(New OleDb.OleDbParameter("@FH_Code", Trim(FH_Code)))
         objOLEDBReader = objOLEDBCommand.ExecuteReader()
@@ -41,13 +42,15 @@ Partial Module DatabaseLibrary
         If objOLEDBReader.Read() Then
             dblAmount = objOLEDBReader.GetDouble(0)
             byteIsInPer = objOLEDBReader.GetByte(1)
-            strComments = objOLEDBReader.GetString(2)
+            strComments = If(objOLEDBReader.IsDBNull(2), "", objOLEDBReader.GetString(2))
         Else
             dblAmount = 0
             byteIsInPer = 0
             strComments = ""
         End If
-        Connection.Close()
+        Finally
+            Connection.Close()
+        End Try
     End Sub
 
     Public Function GetAdditionalAmount(ByVal Registration_No As Long, ByVal PartSeqNo As Byte, ByVal V_Type As Byte, ByVal Installment_NoFrom As Byte, ByVal Installment_NoTo As Byte, ByVal FH_Code As String, Optional ByVal byteSessionCode As Byte = Nothing) As Double
@@ -93,6 +96,7 @@ Partial Module DatabaseLibrary
 
         Connection.ConnectionString = ConString
         Connection.open()
+        Try
         objOLEDBCommand = New OleDb.OleDbCommand("Select Concession,IsConInPer,Comments From P_Concession Where Registration_No=" & Registration_No & " And Part_Seq_No=" & PartSeqNo & " And V_Type=" & V_Type & " And Installment_No=" & Installment_No & " And FH_Code=? ", Connection)
         objOLEDBCommand.Parameters.Add(New OleDb.OleDbParameter("@FH_Code", Trim(FH_Code)))
         objOLEDBReader = objOLEDBCommand.ExecuteReader()
@@ -102,13 +106,15 @@ Partial Module DatabaseLibrary
         If objOLEDBReader.Read() Then
             dblConcession = objOLEDBReader.GetDouble(0)
             byteIsConInPer = objOLEDBReader.GetByte(1)
-            strComments = objOLEDBReader.GetString(2)
+            strComments = If(objOLEDBReader.IsDBNull(2), "", objOLEDBReader.GetString(2))
         Else
             dblConcession = 0
             byteIsConInPer = 0
             strComments = ""
         End If
-        Connection.Close()
+        Finally
+            Connection.Close()
+        End Try
     End Sub
 
     Public Function GetConcessionAmount(ByVal Registration_No As Long, ByVal PartSeqNo As Byte, ByVal V_Type As Byte, ByVal Installment_NoFrom As Byte, ByVal Installment_NoTo As Byte, ByVal FH_Code As String, Optional ByVal byteSessionCode As Byte = Nothing) As Double
@@ -244,6 +250,7 @@ Partial Module DatabaseLibrary
         Dim OLEDBCommand As OleDb.OleDbCommand
 
         Dim conAmount, Amount As Double
+        Dim Sc As Object
 
         Connection.ConnectionString = ConString
         Connection.Open()
@@ -272,10 +279,10 @@ Partial Module DatabaseLibrary
 
 
         Try
-            Amount = CDbl(OLEDBCommand.ExecuteScalar())
+            Sc = OLEDBCommand.ExecuteScalar()
+            If Not IsDBNull(Sc) Then Amount = Sc
             ' Heads of type 'C' are subtracted from the rest. For example, 5000 on other heads
-            ' with 500 on 'C' heads gives 4500. If the first sum is NULL, the result is 0 even
-            ' when 'C' amounts exist.
+            ' with 500 on 'C' heads gives 4500.
             NetAmountReceivedOnFeeVoucher = Amount - conAmount
         Catch ex As Exception
             NetAmountReceivedOnFeeVoucher = 0

@@ -182,6 +182,8 @@ Partial Module DatabaseLibrary
                 dblTotalBallanceAmt += dblBallance
             End If
         End While
+        DR.Close()
+        CN.Close()
         If dblTotalBallanceAmt > 0 Then
             GetRemainingAmountOnInstallment = dblTotalBallanceAmt
         Else
@@ -198,7 +200,7 @@ Partial Module DatabaseLibrary
         Dim CN As New OledbConnection
         CN.ConnectionString = ConString
         CN.Open()
-        Dim CM As New OleDbCommand("Select Max(Installment_NoTo) From P_FeeVoucher Where SessionCode=" & intSessionCode & " And V_Type=" & V_TypeCode & " And Registration_No=" & RegistrationNo & " And Flag='O'", CN)
+        Dim CM As New OleDbCommand("Select Max(Installment_NoTo) From P_FeeVoucher Where SessionCode=" & intSessionCode & " And V_Type=" & V_TypeCode & " And Registration_No=" & RegistrationNo & " And Part_Seq_No=" & Part_Seq_No & " And Flag='O'", CN)
         Dim DR As OleDbDataReader = CM.ExecuteReader()
         Dim intMaxPaidInstNo As Byte
         intMaxPaidInstNo = 0
@@ -213,7 +215,7 @@ Partial Module DatabaseLibrary
         DR = Nothing
 
         Dim dblBallanceOfInstallmentNo As Double
-        ' Starts at the highest installment covered by any voucher with Flag 'O' and walks down to
+        ' Starts at the highest installment covered by any voucher with Flag 'O' for this part and walks down to
         ' the first one that still owes money. The result is 0 when there is no such voucher or
         ' every covered installment is fully paid. The loop stops at 0, so the Byte never goes
         ' below zero.

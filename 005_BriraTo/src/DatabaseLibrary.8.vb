@@ -45,14 +45,18 @@ Partial Module DatabaseLibrary
 		SelCommand = New OleDb.OleDbCommand("Select BalAsOn From P_Ledgers Where LedgerID=?", ConToGetOpenBalDate)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		dr = SelCommand.ExecuteReader
-		If dr.Read Then
-			' GetDateTime throws if BalAsOn is null, and there is no Try here, so that error
-			' reaches the caller.
-			DtOfBal = dr.GetDateTime(0)
-		End If
+		Try
+			If dr.Read Then
+				' GetDateTime throws if BalAsOn is null, and there is no Catch here, so that error
+				' reaches the caller.
+				DtOfBal = dr.GetDateTime(0)
+			End If
+		Finally
+			dr.Close()
+			ConToGetOpenBalDate.close()
+		End Try
 		dr = Nothing
 		GetDateOfOpeningBal = DtOfBal
-		ConToGetOpenBalDate.close()
 	End Function
 	'To get Ballance
 	Public Function GetBallanceInBankAsOnOfLedger(ByVal LedgerID As String, ByVal dtDate As Date) As Double

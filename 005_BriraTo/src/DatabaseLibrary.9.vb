@@ -107,6 +107,7 @@ Partial Module DatabaseLibrary
         cmd.Parameters.Add(New OleDbParameter("@Registration_No", RegNo))
         cmd.Parameters.Add(New OleDbParameter("@ExamSeqID", ExamSeqID))
         cmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(SubjectCode)))
+        Try
         rst = cmd.ExecuteReader
         If rst.Read Then
             If rst.GetString(0) = "Y" Then
@@ -122,7 +123,9 @@ Partial Module DatabaseLibrary
         cmd = Nothing
         rst = Nothing
         getMarksOfStudent = dbTemp
-        con.Close()
+        Finally
+            con.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Returns ExtObtMarks, or -8888 when no row matches. -8888 fits in Short and lies outside any
@@ -262,6 +265,7 @@ Partial Module DatabaseLibrary
         If rst.Read Then
             RollNo = rst.GetString(0)
         Else
+            rst.Close()
             cmd = Nothing
             rst = Nothing
             cmd = New OleDbCommand("Select RollNumber From P_MarksSheetInfo Where Registration_No=? And Part_Seq_No=?", con)

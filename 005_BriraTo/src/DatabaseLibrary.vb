@@ -69,16 +69,17 @@ Partial Module DatabaseLibrary
         Dim RecordFound As String = ""
         Try
             fno = FreeFile()
-            ' Input reads one field, up to a comma or the end of the line, so only the first line
-            ' of the file is used.
+            ' LineInput reads the whole line, commas included, so only the first line of the file
+            ' is used.
             FileOpen(fno, My.Application.Info.DirectoryPath & "\ConnectionString.Txt", OpenMode.Input)
-            Input(fno, RecordFound)
+            RecordFound = LineInput(fno)
             FileClose(fno)
             ConString = RecordFound
             SetConnectionString = True
             Exit Function
         Catch Excep As Exception
             MsgBox("Geting Database Connection Error...", MsgBoxStyle.Critical)
+            FileClose(fno)
             Exit Function
         End Try
     End Function
@@ -106,10 +107,12 @@ Partial Module DatabaseLibrary
                 ConString = CString
                 SetupStatus = True
             End If
+            tmpCon.Close()
             ReSetConnectionString = SetupStatus
             Exit Function
         Catch Excep As Exception
             MsgBox("Connection Error...", MsgBoxStyle.Critical)
+            tmpCon.Close()
             Exit Function
         End Try
     End Function
@@ -192,7 +195,8 @@ Partial Module DatabaseLibrary
         ' parameter.
         Dim AdaptorRS As New OleDbCommand("Select " & FieldName & " From " & TableName & " Where " & FieldName & "=?", tmpCon)
         AdaptorRS.Parameters.Add(New OleDbParameter("@Value", Trim(Value)))
-        If Trim(AdaptorRS.ExecuteScalar) = Trim(Value) Then
+        Dim FoundValue As Object = AdaptorRS.ExecuteScalar
+        If FoundValue IsNot Nothing AndAlso Trim(FoundValue) = Trim(Value) Then
             IsExistStrValue = True
         Else
             IsExistStrValue = False
@@ -205,7 +209,8 @@ Partial Module DatabaseLibrary
         tmpCon.ConnectionString = ConString
         tmpCon.open()
         Dim AdaptorRS As New OleDbCommand("Select " & FieldName & " From " & TableName & " Where " & FieldName & "=" & Value & " ", tmpCon)
-        If AdaptorRS.ExecuteScalar = Value Then
+        Dim FoundValue As Object = AdaptorRS.ExecuteScalar
+        If FoundValue IsNot Nothing AndAlso FoundValue = Value Then
             IsExistIntValue = True
         Else
             IsExistIntValue = False
@@ -302,6 +307,8 @@ Partial Module DatabaseLibrary
             MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
             Trans.Rollback()
             SetEnvironment = 0
+            tmpCon.close()
+            Exit Function
         End Try
 
         If Trim(FieldName = "Cur_Date") Then
@@ -386,6 +393,8 @@ Partial Module DatabaseLibrary
             MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
             Trans.Rollback()
             SetPrintSetupEnvironment = 0
+            tmpCon.close()
+            Exit Function
         End Try
         SetPrintSetupEnvironment = 1
         tmpCon.close()

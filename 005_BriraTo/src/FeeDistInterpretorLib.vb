@@ -507,8 +507,8 @@ Private Function GetTHDoubleValueFD(ByVal VoucherTypeNo As Byte, _
   cnObj.ConnectionString = DatabaseLibrary.ConString
   cnObj.Open()
 
-  ' The value stays -1 when the voucher type matches none of the branches below.
-  dblFHValue = -1
+  ' The value stays 0 when the voucher type matches none of the branches below.
+  dblFHValue = 0
 
   'For Receipt Voucher
   strExpr = ""

@@ -79,6 +79,7 @@ Module IntactPrinting
             Dim dtrEnv As OleDbDataReader
 
             cnEnv.ConnectionString = DatabaseLibrary.ConString
+            Try
             cnEnv.Open()
             cmdEnv = New OleDbCommand("Select PaperWidth,PaperHeight,PaperKind,Landscape,MargineLeft,MargineRight,MargineTop,MargineButtom From IntactPageSetupEnvironment Where SetupFor=?", cnEnv)
             cmdEnv.Parameters.Add(New OleDbParameter("@SetupFor", Trim$(SetupFor)))
@@ -97,7 +98,10 @@ Module IntactPrinting
                 MarginTop = dtrEnv.GetDouble(6)
                 MarginButtom = dtrEnv.GetDouble(7)
             End If
-            cnEnv.Close()
+            Finally
+                If dtrEnv IsNot Nothing Then dtrEnv.Close()
+                cnEnv.Close()
+            End Try
         End Sub
 
         Private Sub SaveEnvironment()

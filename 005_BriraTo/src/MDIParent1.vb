@@ -73,6 +73,7 @@ Partial Public Class MDIParent1
             If CheckAuthentication(130, G__CURRENT_UID) = False Then
                 ImageManagementToolStripMenuItem.Enabled = False
                 PhotographUploaderToolStripMenuItem.Enabled = False
+                ManagePhotographToolStripMenuItem.Enabled = False
 
                 ' Toolbar counterpart of ImageManagementToolStripMenuItem; both open
                 ' frmImageManagement, so both are disabled under code 130.

@@ -208,6 +208,7 @@ Module ModuleLinkLibrary
                 ' example, 1024 becomes "1024".
                 RegistrationTextBox.Text = .lngRegNo
             End If
+            .Dispose()
         End With
     End Sub
 #End Region
@@ -464,6 +465,7 @@ Module ModuleLinkLibrary
         With New frmCollectionReport
             'Show Form
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Public Sub ShowCollectionReportByReceiptVoucher()

@@ -35,9 +35,11 @@ Module PostingInterpretorLib
         G__DigitStr = SecondPhasePipe(G__DigitStr, 1)
 
         Try
-            ' Any failure evaluating the final text posts 0.
+            ' A failure evaluating the final text is told, and gives 0, which leaves the head
+            ' unticked in the posting list.
             Val = Jobj.Evaluate(G__DigitStr)
         Catch e As Exception
+            MsgBox("The amount of head " & Trim(TransHeadID) & " could not be worked out: " & e.Message, MsgBoxStyle.Exclamation)
             Val = 0
         End Try
         GetTransHeadValue = Val
@@ -366,7 +368,7 @@ Module PostingInterpretorLib
         conIMS.open()
 
         ' This starts as True, so "All" and any voucher type outside the branches below count as
-        ' receipt heads. Such types then reach GetTHDoubleValue, which returns -1 for them.
+        ' receipt heads. Such types then reach GetTHDoubleValue, which gives 0 for them.
         IsReceiptHead = True
 
         If Trim(Rec_Head) = "All" Then
@@ -426,8 +428,8 @@ Module PostingInterpretorLib
         conIMS.ConnectionString = DatabaseLibrary.ConString
         conIMS.open()
 
-        ' Voucher types other than 101, 102, 103, 111 and 112 run no query and keep this -1.
-        GetTHDoubleValue = -1
+        ' Voucher types other than 101, 102, 103, 111 and 112 run no query and keep this 0.
+        GetTHDoubleValue = 0
 
         Dim str As String = ""
 

@@ -68,9 +68,9 @@ Module ViewLayoutSetting
                 FontColourG = DR.GetByte(11)
                 FontColourB = DR.GetByte(12)
                 Dim MyColor As Color
-                ' Alpha is passed as 0, so only R, G and B come from the row. For example, 255, 0,
-                ' 0 gives ARGB 0x00FF0000.
-                MyColor = Color.FromArgb(0, FontColourR, FontColourG, FontColourB)
+                ' Alpha is passed as 255, so only R, G and B come from the row. For example, 255, 0,
+                ' 0 gives ARGB 0xFFFF0000.
+                MyColor = Color.FromArgb(255, FontColourR, FontColourG, FontColourB)
                 FColor = MyColor
                 strFontName = Trim(DR.GetString(5))
                 ' The double read from the row is narrowed to Single, which Option Strict Off
@@ -294,6 +294,8 @@ Module ViewLayoutSetting
                 retstr = "*****"
             End If
         End If
+        If DR IsNot Nothing Then DR.Close()
+        CN.Close()
         CM = Nothing
         DR = Nothing
         getStudentFieldByRegNo = retstr

@@ -108,7 +108,7 @@ Public Class frmAdditionalCharges
         ' registration finder only while in new mode.
         If lngKeyPressed = 83 And ShiftKeystatus = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
             SaveData()
-        ElseIf lngKeyPressed = 68 And ShiftKeystatus = 2 And G__OPERATION <> 1 And Me.ActiveControl.Name <> txtRegNumber.Name Then
+        ElseIf lngKeyPressed = 68 And ShiftKeystatus = 2 And byteOperation = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
             byteOperation = 3
             SaveData()
         ElseIf lngKeyPressed = 70 And ShiftKeystatus = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegNumber.Name Then
@@ -237,7 +237,7 @@ Public Class frmAdditionalCharges
         Dim byteKeyPressed As Short
 
 
-        byteKeyPressed = Asc(e.keyAscii)
+        byteKeyPressed = e.keyAscii
 
         If byteKeyPressed = 49 And Grid.Row > 0 Then
 
@@ -349,7 +349,7 @@ Public Class frmAdditionalCharges
         ElseIf rdbFixedAmt.Checked = True Then
             If Trim$(txtFixedAmt.Text) = "" Then
                 MsgBox("Additional Charges Amount Should Not be Blank", MsgBoxStyle.Critical)
-                txtInPercent.Focus()
+                txtFixedAmt.Focus()
                 Con.Close()
                 Exit Sub
             End If

@@ -129,6 +129,7 @@ Partial Public Class frmAdmission
         ' matter.
         If Trim(CmbSub1.Text) = "" And Trim(CmbSub2.Text) = "" And Trim(CmbSub3.Text) = "" And Trim(CmbSub4.Text) = "" And Trim(CmbSub5.Text) = "" And Trim(CmbSub6.Text) = "" Then
             MsgBox("You Have Not Selected Any Subject.", MsgBoxStyle.Critical)
+            objStudCon.Close()
             Exit Sub
         End If
 
@@ -154,6 +155,7 @@ Partial Public Class frmAdmission
             If reader.Read Then
                 MsgBox("Same Record Might Be Exist With Registration Number " & reader.GetInt64(0) & ".")
             End If
+            reader.Close()
             reader = Nothing
             objCommand = Nothing
         End If
@@ -393,6 +395,7 @@ Partial Public Class frmAdmission
                 MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
                 OleTrans.Rollback()
                 objStudCon.Close()
+                Exit Sub
             End Try
 
             ' Parsing and re-stringing drops leading zeros, so "00123" becomes "123".

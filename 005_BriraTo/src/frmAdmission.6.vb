@@ -189,6 +189,7 @@ Partial Public Class frmAdmission
         Catch ex As Exception
             Trn.Rollback()
             cn.Close()
+            Throw
         End Try
     End Sub
 End Class

@@ -113,10 +113,12 @@ Partial Public Class frmAdmission
 
         Catch ex As Exception
             ' Any failure undoes the student row and every exam row together, so they are saved
-            ' all or none. The exception is not rethrown, so the caller cannot tell a rolled-back
-            ' save from a committed one.
+            ' all or none. The student's own rows are committed by then, so the user is told
+            ' that these details were not saved.
             trnDSSInsert.Rollback()
             cnDSSInsert.Close()
+            MsgBox(ex.Message)
+            MsgBox("Database Updation Error. Details and academic background of the student are not saved.", MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -206,6 +208,7 @@ Partial Public Class frmAdmission
 
         cnCmb.ConnectionString = BriraTo.DatabaseLibrary.ConString
         cnCmb.open()
+        Try
 
         cmbBox.Items.Clear()
         ' The first entry is blank so that no subject can be chosen.
@@ -326,7 +329,9 @@ Partial Public Class frmAdmission
 
         cmdCmbS = Nothing
         drnCmbS = Nothing
+        Finally
         cnCmb.Close()
+        End Try
 
 
     End Sub

@@ -262,7 +262,7 @@ Public Class frmAdmissionList
         catCnt = 5 : totFilled = 0
         ' The first SheetLimit candidates by merit fill the General seats whatever their category.
         ' Leaving the loop keeps the reader just after the last one taken.
-        While dr.Read
+        While totFilled < SheetLimit AndAlso dr.Read
             Grid.TextMatrix(catCnt, 0) = Trim(dr.GetString(0))
             Grid.TextMatrix(catCnt, 1) = dr.GetInt64(1)
             Grid.TextMatrix(catCnt, 3) = Trim(dr.GetString(6))

@@ -150,6 +150,7 @@ Public Class frmAdmitCardPrinting
         Dim dbConnection As Object = New OleDb.OleDbConnection
         dbConnection.ConnectionString = DatabaseLibrary.ConString
         dbConnection.Open()
+        Try
 
         Dim Cmd As System.Data.OleDb.OleDbCommand
         Cmd = New System.Data.OleDb.OleDbCommand("Select SessionCode,CourseCode,Part_Seq_No,NoOfPapers,NoOfOptionalPapers,NominalRollType,SemesterNo From P_NominalRollTitle Where RefNo=?", dbConnection)
@@ -235,13 +236,16 @@ Public Class frmAdmitCardPrinting
             RD1 = Nothing
             RWS = RWS + 1
         Loop
+        Finally
         dbConnection.Close()
+        End Try
     End Sub
 
     Private Sub FillGridFromNominalRollEmpv()
         Dim dbConnection As Object = New OleDb.OleDbConnection
         dbConnection.ConnectionString = DatabaseLibrary.ConString
         dbConnection.Open()
+        Try
 
         Dim Cmd As System.Data.OleDb.OleDbCommand
         Cmd = New System.Data.OleDb.OleDbCommand("Select SessionCode,CourseCode,Part_Seq_No,NoOfPapers,SemesterNo From P_NominalRollEmprovTitle Where RefNo=?", dbConnection)
@@ -253,6 +257,7 @@ Public Class frmAdmitCardPrinting
             strPart = Trim(DatabaseLibrary.GetPart(RD.GetString(1), RD.GetByte(2)))
 
             NoOfCP = RD.GetByte(3)
+            NoOfOP = 0
             SessionCode = RD.GetByte(0)
             PartCSeqNo = RD.GetByte(2)
 
@@ -310,7 +315,9 @@ Public Class frmAdmitCardPrinting
             RD1 = Nothing
             RWS = RWS + 1
         Loop
+        Finally
         dbConnection.Close()
+        End Try
     End Sub
 
     Private Sub ChkAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkAll.CheckedChanged
@@ -419,12 +426,12 @@ Public Class frmAdmitCardPrinting
                         cmd1 = New System.Data.OleDb.OleDbCommand("Select PassportPhoto From P_Photograph Where Registration_No=?", ImageConnection)
                         cmd1.Parameters.Add(New System.Data.OleDb.OleDbParameter("@Registration_No", Grid.Item(1, iRw).Value))
                         dtRd1 = cmd1.ExecuteReader
-                        If dtRd1.Read Then
+                        If dtRd1.Read AndAlso Not IsDBNull(dtRd1.Item("PassportPhoto")) Then
                             Gr.DrawImage(GetImageFromRawdata(dtRd1.Item("PassportPhoto")), LeftMarg + LayoutStudentPhoto.LeftPosition, YCo_ordinate + LayoutStudentPhoto.TopPositon, LayoutStudentPhoto.Width, LayoutStudentPhoto.Height)
                         End If
                     End If
                 Catch ex As Exception
-
+                    MsgBox("Photo of Reg. No. " & Grid.Item(1, iRw).Value & " could not be printed: " & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 cmd1 = Nothing
                 dtRd1 = Nothing
@@ -436,12 +443,12 @@ Public Class frmAdmitCardPrinting
                         cmd1 = New System.Data.OleDb.OleDbCommand("Select StampPhoto From P_Photograph Where Registration_No=?", ImageConnection)
                         cmd1.Parameters.Add(New System.Data.OleDb.OleDbParameter("@Registration_No", Grid.Item(1, iRw).Value))
                         dtRd1 = cmd1.ExecuteReader
-                        If dtRd1.Read Then
+                        If dtRd1.Read AndAlso Not IsDBNull(dtRd1.Item("StampPhoto")) Then
                             Gr.DrawImage(GetImageFromRawdata(dtRd1.Item("StampPhoto")), LeftMarg + LayoutSignture.LeftPosition, YCo_ordinate + LayoutSignture.TopPositon, LayoutSignture.Width, LayoutSignture.Height)
                         End If
                     End If
                 Catch ex As Exception
-
+                    MsgBox("Signature of Reg. No. " & Grid.Item(1, iRw).Value & " could not be printed: " & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 cmd1 = Nothing
                 dtRd1 = Nothing
@@ -605,6 +612,8 @@ Public Class frmAdmitCardPrinting
                             Page = Page + 1
                             ' Dropping the bitmap here makes the next PrintPage call build a fresh
                             ' one at the top of the method.
+                            Gr.Dispose()
+                            PrintBmp.Dispose()
                             PrintBmp = Nothing
                             Gr = Nothing
                         End If
@@ -629,6 +638,8 @@ Public Class frmAdmitCardPrinting
         ' Saves the last, partly filled page when the rows run out before the page is full.
         If Trim(lblPath.Text) <> "" And chkPrintToFile.Checked = True Then
             PrintBmp.Save(Trim(lblPath.Text) & Trim(Str(Page)) & ".png")
+            Gr.Dispose()
+            PrintBmp.Dispose()
             PrintBmp = Nothing
             Gr = Nothing
         End If

@@ -422,6 +422,7 @@ Public Class frmAttendanceRegister
         myCommand.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
         myCommand.Parameters.Add(New OleDbParameter("@PartSection", Trim(txtSection.Text)))
         myReader = myCommand.ExecuteReader
+        Try
         Do While myReader.Read
             Grid.Rows = Grid.Rows + 1
             ' The first student lands in row 6 once Rows is 7, so Rows - 6 gives serial 1.
@@ -432,6 +433,10 @@ Public Class frmAttendanceRegister
             Grid.TextMatrix(Grid.Rows - 1, 2) = myReader.GetString(1)
             Grid.TextMatrix(Grid.Rows - 1, 3) = myReader.GetString(2)
         Loop
+        Finally
+            myReader.Close()
+            myConnection.Close()
+        End Try
         'Assign null value to call garbage collector
         myCommand = Nothing
         myReader = Nothing
@@ -520,9 +525,9 @@ Public Class frmAttendanceRegister
             Grid.TextMatrix(lngRow, Grid.Cols - 3) = lngPresent
             Grid.TextMatrix(lngRow, Grid.Cols - 2) = lngAbsent
             ' P(%) is present days over marked days, blank days excluded: 20 P and 5 A gives 2000
-            ' / 25 = 80. When no day of the month has entries, both counts are 0 and this divides
-            ' 0 by 0.
-            Grid.TextMatrix(lngRow, Grid.Cols - 1) = MFNum((lngPresent * 100) / (lngPresent + lngAbsent))
+            ' / 25 = 80. When no day of the month has entries, both counts are 0 and the
+            ' percentage is shown as 0.
+            Grid.TextMatrix(lngRow, Grid.Cols - 1) = MFNum(If(lngPresent + lngAbsent > 0, (lngPresent * 100) / (lngPresent + lngAbsent), 0))
         Next
 
         myConnection.Close()

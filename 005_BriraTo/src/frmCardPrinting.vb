@@ -332,17 +332,17 @@ Public Class frmCardPrinting
                 Else : iCol = 1 : LeftMarg = e.MarginBounds.Left : YCo_ordinate = YCo_ordinate + Hight + Gap
                     ' After the fifth row (5 x (190 + 20) = 1050 below the top margin) the page is
                     ' complete.
-                    If iRow = 5 Then
+                    If iRow = 5 AndAlso TickedRowAfter(iRw + 1) Then
                         iRow = 1
                         If Trim(lblPath.Text) <> "" And chkPrintToFile.Checked = True Then
                             ' Each page becomes its own file: the chosen path followed by the page
                             ' number and ".png". Trim removes the leading space Str puts before
                             ' positive numbers, so "cards" gives cards1.png, cards2.png and so on.
-                            PrintBmp.Save(Trim(lblPath.Text) + Trim(Str(Page)) + ".png") : Page = Page + 1 : PrintBmp = Nothing : Gr = Nothing
+                            PrintBmp.Save(Trim(lblPath.Text) + Trim(Str(Page)) + ".png") : Page = Page + 1 : Gr.Dispose() : PrintBmp.Dispose() : PrintBmp = Nothing : Gr = Nothing
                         End If
                         ' Exit Sub skips the increment at the bottom of the loop, so the row is
                         ' advanced here to avoid printing it again on the next page.
-                        iRw = iRw + 1 : e.HasMorePages = True : Cn.Close() : Exit Sub
+                        iRw = iRw + 1 : e.HasMorePages = True : Cn.Close() : Cn_Img.Close() : Exit Sub
                     Else : iRow = iRow + 1
                     End If
                 End If
@@ -352,7 +352,7 @@ Public Class frmCardPrinting
 
         ' The last page is saved even when it is only partly filled.
         If Trim(lblPath.Text) <> "" And chkPrintToFile.Checked = True Then
-            PrintBmp.Save(Trim(lblPath.Text) + Trim(Str(Page)) + ".png") : PrintBmp = Nothing : Gr = Nothing
+            PrintBmp.Save(Trim(lblPath.Text) + Trim(Str(Page)) + ".png") : Gr.Dispose() : PrintBmp.Dispose() : PrintBmp = Nothing : Gr = Nothing
         End If
 
         ' Resetting here means that printing again from the preview starts from the first row.
@@ -452,9 +452,8 @@ Public Class frmCardPrinting
                         End If
                     End If
                     If Trim(vl_Session.ViewName) <> "" Then
-                        ' Prints the global current session description, not the session chosen in
-                        ' cmbSessionCode.
-                        Gr.DrawString(Trim(G__CUR_SESSIONDESC), vl_Session.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_Session.LeftPosition, YCo_ordinate + vl_Session.TopPositon, vl_Session.Width, vl_Session.Height), vl_Session.Alignment)
+                        ' Prints the description of the session chosen in cmbSessionCode.
+                        Gr.DrawString(Trim(GetSessionDesciption(cmbSessionCode.Text)), vl_Session.fntFont, Brushes.Black, New RectangleF(LeftMarg + vl_Session.LeftPosition, YCo_ordinate + vl_Session.TopPositon, vl_Session.Width, vl_Session.Height), vl_Session.Alignment)
                     End If
                 End If
                 ' Columns start Wdth + Gap = 230 apart: at x = 80, 310 and 540, so the third card
@@ -467,11 +466,13 @@ Public Class frmCardPrinting
                     iCol = 1 : LeftMarg = e.MarginBounds.Left : YCo_ordinate = YCo_ordinate + Hight + Gap
                     ' Three rows of 340 + 20 take 1080 below the top margin of 10 on an 1100-high
                     ' page.
-                    If iRow = 3 Then
+                    If iRow = 3 AndAlso TickedRowAfter(iRw + 1) Then
                         iRow = 1
                         If Trim(lblPath.Text) <> "" And chkPrintToFile.Checked = True Then
                             PrintBmp.Save(Trim(lblPath.Text) + Trim(Str(Page)) + ".png")
                             Page = Page + 1
+                            Gr.Dispose()
+                            PrintBmp.Dispose()
                             PrintBmp = Nothing
                             Gr = Nothing
                         End If
@@ -480,7 +481,7 @@ Public Class frmCardPrinting
                         iRw = iRw + 1
                         e.HasMorePages = True
 
-                        Cn.Close() : Exit Sub
+                        Cn.Close() : Cn_Img.Close() : Exit Sub
                     Else
                         iRow = iRow + 1
                     End If
@@ -491,6 +492,8 @@ Public Class frmCardPrinting
 
         If Trim(lblPath.Text) <> "" And chkPrintToFile.Checked = True Then
             PrintBmp.Save(Trim(lblPath.Text) + Trim(Str(Page)) + ".png")
+            Gr.Dispose()
+            PrintBmp.Dispose()
             PrintBmp = Nothing
             Gr = Nothing
 
@@ -562,6 +565,14 @@ Public Class frmCardPrinting
     Private Sub cmdIdentityCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIdentityCard.Click
         CardType = 3 : Call PrintReport()
     End Sub
+
+    Private Function TickedRowAfter(ByVal Row As Integer) As Boolean
+        Dim i As Integer
+        For i = Row To Grid.RowCount - 1
+            If Grid.Item(0, i).Value = True Then Return True
+        Next
+        Return False
+    End Function
 
     Private Sub cmLibraryCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmLibraryCard.Click
         CardType = 2 : Call PrintReport()

@@ -40,6 +40,7 @@ Public Class frmCashCollectionSummary
         Do While dtRd.Read
             cmbUser.Items.Add(Trim(dtRd.GetString(0)))
         Loop
+        dtRd.Close()
         cmd = Nothing : dtRd = Nothing
 
 
@@ -50,6 +51,7 @@ Public Class frmCashCollectionSummary
         Do While dtRd.Read
             lstVoucher.Items.Add(Trim(dtRd.GetString(0)))
         Loop
+        dtRd.Close()
         cmd = Nothing : dtRd = Nothing
 
 
@@ -212,6 +214,7 @@ Public Class frmCashCollectionSummary
                 e.HasMorePages = True
                 YCo_ordinate = e.MarginBounds.Top
                 Page = Page + 1
+                i = i + 1
                 Exit Sub
             End If
             i = i + 1

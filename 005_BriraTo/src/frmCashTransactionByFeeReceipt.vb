@@ -48,6 +48,7 @@ Public Class frmCashTransactionByFeeReceipt
         Do While dtRd.Read()
             cmbVoucher.Items.Add(Trim(dtRd.GetString(0)))
         Loop
+        dtRd.Close()
         cmd = New OleDb.OleDbCommand("Select CourseCode From P_Course Where Active='Y'", MyConn)
         dtRd = cmd.ExecuteReader
         cmbCourseCode.Items.Clear()
@@ -55,6 +56,7 @@ Public Class frmCashTransactionByFeeReceipt
         Do While dtRd.Read()
             cmbCourseCode.Items.Add(Trim(dtRd.GetString(0)))
         Loop
+        dtRd.Close()
         cmd = Nothing : dtRd = Nothing
         cmbCourseCode.Text = "All"
         cmbPart.Text = "All"
@@ -66,6 +68,7 @@ Public Class frmCashTransactionByFeeReceipt
         Do While dtRd.Read()
             cmbUser.Items.Add(Trim(dtRd.GetString(0)))
         Loop
+        dtRd.Close()
         cmd = Nothing : dtRd = Nothing
         cmbUser.Text = Trim(G__CURRENT_UID)
         lblUserName.Text = G__CURRENT_UNAME
@@ -267,6 +270,7 @@ Public Class frmCashTransactionByFeeReceipt
             Else
                 PayMode = "Cash"
             End If
+            dtRd.Close()
             cmd = Nothing : dtRd = Nothing
             ' Column positions are offsets from the left margin: 100 for the cancel flag, 170 for
             ' the date, 285 for the name and 650 for the amount. The amount is right-aligned in a
@@ -306,6 +310,15 @@ Public Class frmCashTransactionByFeeReceipt
                 Exit Sub
             End If
         Loop
+        ' The totals block and footer take seven more lines; if they would cross the bottom
+        ' margin, they go to a new page that starts with the column headings.
+        If RepSection = 1 AndAlso YCo_ordinate + HeightOfNextLine * 7 > e.MarginBounds.Bottom Then
+            IsPageHeader = True
+            e.HasMorePages = True
+            YCo_ordinate = e.MarginBounds.Top
+            Page = Page + 1
+            Exit Sub
+        End If
         ' Reached only once dtRd1 is exhausted. Grand total is genuine plus cancelled, so 1500
         ' genuine and 200 cancelled prints 1700.
         If RepSection = 1 Then
@@ -381,8 +394,9 @@ Public Class frmCashTransactionByFeeReceipt
         ' becomes 0.
         Try : CVchrNetAmount = cmd.ExecuteScalar : Catch ex As Exception : CVchrNetAmount = 0 : End Try : cmd = Nothing
         cmd = New OleDb.OleDbCommand("Select Sum(Amt_Deposited) From P_FeeVoucherDetails Where V_No=" & VNo & " And V_Type=" & VType & " And FH_Code In ( Select FH_Code From P_FeeHeads Where FH_Type <> 'C') ", MyConn)
-        ' If the other Sum is DBNull, or anything here throws, the whole receipt counts as 0.
-        Try : FVchrNetAmount = cmd.ExecuteScalar : NetAmountReceived = FVchrNetAmount - CVchrNetAmount : Catch ex As Exception : NetAmountReceived = 0 : End Try
+        ' With no rows on the other heads, this Sum is DBNull too and that part becomes 0.
+        Try : FVchrNetAmount = cmd.ExecuteScalar : Catch ex As Exception : FVchrNetAmount = 0 : End Try
+        NetAmountReceived = FVchrNetAmount - CVchrNetAmount
 
         MyConn.Close()
     End Function

@@ -26,6 +26,7 @@ Public Class frmCashTransactionByReceiptVoucher
     Dim TotCVchrAmt As Double
     Dim TotFVchr As Integer
     Dim tmpVno As Long
+    Dim tmpVType As Byte
     Dim PayMode As String
     Dim cmd As OleDbCommand
     Dim dtRd As OleDbDataReader
@@ -152,21 +153,21 @@ Public Class frmCashTransactionByReceiptVoucher
             ' "All" is the first item added to the combo at load, and it selects the query with no
             ' UserCode filter.
             If Trim(cmbUser.Text) = "All" Then
-                ' The ordering by V_No keeps all detail rows of one voucher together, which the
-                ' voucher counting below relies on.
+                ' The ordering by V_No and V_Type keeps all detail rows of one voucher together,
+                ' which the voucher counting below relies on.
                 cmd1 = New OleDbCommand("Select P_ReceiptVoucher.V_No,P_ReceiptVoucher.V_Type,V_Date,Reg_No," & _
                 "StudentName,RC_Code,Amount,Flag,VSrNo From P_ReceiptVoucher,P_ReceiptVoucherDetails Where " & _
                 " P_ReceiptVoucher.V_No=P_ReceiptVoucherDetails.V_No And P_ReceiptVoucher.V_Type=P_ReceiptVoucherDetails.V_Type And V_Date >=" & _
                 MakeDateConstForDisp(dtFrom.Value, G__DATABASE_ENV) & _
                 " And V_Date <=" & MakeDateConstForDisp(dtTo.Value, G__DATABASE_ENV) & _
-               " Order By P_ReceiptVoucher.V_No", MyConnG)
+               " Order By P_ReceiptVoucher.V_No,P_ReceiptVoucher.V_Type", MyConnG)
             Else
                 cmd1 = New OleDbCommand("Select P_ReceiptVoucher.V_No,P_ReceiptVoucher.V_Type,V_Date,Reg_No," & _
                 "StudentName,RC_Code,Amount,Flag,VSrNo From P_ReceiptVoucher,P_ReceiptVoucherDetails Where " & _
                 " P_ReceiptVoucher.V_No=P_ReceiptVoucherDetails.V_No And P_ReceiptVoucher.V_Type=P_ReceiptVoucherDetails.V_Type And V_Date >=" & _
                 MakeDateConstForDisp(dtFrom.Value, G__DATABASE_ENV) & _
                 " And V_Date <=" & MakeDateConstForDisp(dtTo.Value, G__DATABASE_ENV) & _
-               " And UserCode=? Order By P_ReceiptVoucher.V_No", MyConnG)
+               " And UserCode=? Order By P_ReceiptVoucher.V_No,P_ReceiptVoucher.V_Type", MyConnG)
                 cmd1.Parameters.Add(New OleDbParameter("@UserCode", Trim(cmbUser.Text)))
             End If
             dtRd1 = cmd1.ExecuteReader
@@ -187,6 +188,7 @@ Public Class frmCashTransactionByReceiptVoucher
             ' Zero means no voucher has been seen yet, so the first row always counts as a new
             ' voucher.
             tmpVno = 0
+            tmpVType = 0
             '*****************************************************************
 
             'Print Report and Page Header
@@ -243,6 +245,7 @@ Public Class frmCashTransactionByReceiptVoucher
             Else
                 PayMode = "Cash"
             End If
+            dtRd.Close()
             cmd = Nothing
             dtRd = Nothing
 
@@ -252,16 +255,17 @@ Public Class frmCashTransactionByReceiptVoucher
                 e.Graphics.DrawString("YES", MyFont, Brushes.Black, LeftMarg + 70, YCo_ordinate)
                 ' A voucher is counted once, on its first detail row. For rows with V_No 5, 5, 6
                 ' the count is 2.
-                If tmpVno <> dtRd1.GetInt64(0) Then
+                If tmpVno <> dtRd1.GetInt64(0) Or tmpVType <> dtRd1.GetByte(1) Then
                     TotCVchr += 1
                 End If
             Else
                 e.Graphics.DrawString("NO", MyFont, Brushes.Black, LeftMarg + 70, YCo_ordinate)
-                If tmpVno <> dtRd1.GetInt64(0) Then
+                If tmpVno <> dtRd1.GetInt64(0) Or tmpVType <> dtRd1.GetByte(1) Then
                     TotFVchr += 1
                 End If
             End If
             tmpVno = dtRd1.GetInt64(0)
+            tmpVType = dtRd1.GetByte(1)
             e.Graphics.DrawString(Format(dtRd1.GetDateTime(2), "dd-MMM-yy"), MyFont, Brushes.Black, LeftMarg + 120, YCo_ordinate)
             'Reg No And Student Name
             e.Graphics.DrawString(Trim(dtRd1.GetString(4)) & " (" & dtRd1.GetInt64(3) & ") " & PayMode, MyFont, Brushes.Black, LeftMarg + 205, YCo_ordinate)
@@ -291,6 +295,14 @@ Public Class frmCashTransactionByReceiptVoucher
                 Exit Sub
             End If
         Loop
+        ' The totals block takes about five lines; when it does not fit, it goes to a new page.
+        If YCo_ordinate + 5 * HeightOfNextLine > e.MarginBounds.Bottom Then
+            IsPageHeader = True
+            e.HasMorePages = True
+            YCo_ordinate = e.MarginBounds.Top
+            Page = Page + 1
+            Exit Sub
+        End If
         e.Graphics.DrawString("===========================================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
         YCo_ordinate += MyFont.GetHeight(e.Graphics)
         'Amount Summary Section
@@ -318,6 +330,12 @@ Public Class frmCashTransactionByReceiptVoucher
         dtRd2 = Nothing
         MyConnG.Close()
 
+    End Sub
+
+    Private Sub PD_EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PD.EndPrint
+        If dtRd1 IsNot Nothing Then dtRd1.Close()
+        dtRd1 = Nothing
+        MyConnG.Close()
     End Sub
     ''' <summary>
     ''' Sets the flags that PD_PrintPage reads on its first call, then starts the preview or the

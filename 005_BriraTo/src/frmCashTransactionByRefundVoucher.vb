@@ -105,6 +105,8 @@ Public Class frmCashTransactionByRefundVoucher
                 Exit Sub
             End If
 
+            If dtRd2 IsNot Nothing Then dtRd2.Close()
+            If MyConnG.State <> System.Data.ConnectionState.Closed Then MyConnG.Close()
             MyConnG.ConnectionString = ConString
             MyConnG.Open()
 
@@ -191,6 +193,14 @@ Public Class frmCashTransactionByRefundVoucher
                 Exit Sub
             End If
         Loop
+        ' The totals block and footer take seven lines, so they move to a new page when they do not fit.
+        If RepSection = 1 AndAlso YCo_ordinate + 7 * HeightOfNextLine > e.MarginBounds.Bottom Then
+            IsPageHeader = True
+            e.HasMorePages = True
+            YCo_ordinate = e.MarginBounds.Top
+            Page = Page + 1
+            Exit Sub
+        End If
         If RepSection = 1 Then
             e.Graphics.DrawString("=============================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -257,7 +267,9 @@ Public Class frmCashTransactionByRefundVoucher
         conn.ConnectionString = ConString
         conn.Open()
         Dim cmd2 As New OleDb.OleDbCommand("Select Sum(AmtRefunded) From P_RefundAgainstDetails Where V_No=" & VNo & " And V_Type=" & VType & " ", conn)
-        Dim Tmp As Double = cmd2.ExecuteScalar
+        Dim Res As Object = cmd2.ExecuteScalar
+        Dim Tmp As Double = 0
+        If Not IsDBNull(Res) AndAlso Res IsNot Nothing Then Tmp = Res
         NetAmountPayed = Tmp
         conn.Close()
     End Function

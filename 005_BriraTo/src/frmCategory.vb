@@ -88,6 +88,10 @@ Public Class frmCategory
             PrintData(Grid.TextMatrix(Grid.Row, 5))
         ElseIf KeyAscii = 50 Then
             ByteOperation = 1
+            lblHeading.Text = "Add New Student's Category"
+            txtCategoryName.Enabled = True
+            txtCategoryName.Text = ""
+            txtSeqNo.Text = ""
             PrintData(vbNullString)
         ElseIf KeyAscii = 51 Then
             ByteOperation = 3
@@ -158,6 +162,7 @@ Public Class frmCategory
             Exit Sub
         ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
             MsgBox("You are not authorised to delete category.", MsgBoxStyle.Information)
+            ByteOperation = 2
             Exit Sub
         End If
 
@@ -174,7 +179,7 @@ Public Class frmCategory
         Cmd.Parameters.Add(New OleDb.OleDbParameter("@CategoryName", Trim(txtCategoryName.Text)))
         ' The duplicate name check applies only when adding. Modify and delete expect the name to
         ' exist.
-        If Cmd.ExecuteScalar = Trim(txtCategoryName.Text) And ByteOperation = 1 Then
+        If String.Compare(Trim(Cmd.ExecuteScalar), Trim(txtCategoryName.Text), True) = 0 And ByteOperation = 1 Then
             MsgBox("Category Already Exists.")
             txtCategoryName.Focus()
             Cmd = Nothing
@@ -248,6 +253,7 @@ Public Class frmCategory
             ' After cancelling a delete, the mode goes back to modify, so a later Ctrl+S updates
             ' instead of deleting.
             If ByteOperation = 3 Then ByteOperation = 2
+            DbCon.Close()
         End If
     End Sub
 

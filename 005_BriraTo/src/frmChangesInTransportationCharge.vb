@@ -319,6 +319,8 @@ Public Class frmChangesInTransportationCharge
 
             ' The form closes whether the transaction was committed or rolled back.
             Me.Close()
+        Else
+            ObjCn.Close()
         End If
     End Sub
 

@@ -152,10 +152,18 @@ Public Class frmCharacterCertificate
         Dim ConG As Object = New OleDbConnection
         ConG.ConnectionString = ConString
         ConG.Open()
+        Try
 
         ' Every time the field is left, the screen resets to NEW with printing disabled. This
         ' stops the previous student's mode and print access from carrying over. It switches to
         ' MODIFY only if a stored certificate is found below.
+        If byteOperation = 2 Then
+            dtDateOfIssue.Text = G__CUR_DATE
+            cmbSessionCode.Text = G__CUR_SESSIONCODE
+            strUserCode = G__CURRENT_UID
+            strUserName = G__CURRENT_UNAME
+            txtUser.Text = Trim(strUserName) & " (" & Trim(strUserCode) & ")"
+        End If
         byteOperation = 1
         txtOperation.Text = "NEW"
 
@@ -188,9 +196,6 @@ Public Class frmCharacterCertificate
                     txtStudentName.Text = ""
                     txtFatherName.Text = ""
                     txtCourse.Text = ""
-                    ' The connection has to be closed here as well, because this early exit skips
-                    ' the Close at the end.
-                    ConG.Close()
                     Exit Sub
                 End If
 
@@ -234,7 +239,11 @@ Public Class frmCharacterCertificate
             End If
         End If
 
-        ConG.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            ConG.Close()
+        End Try
     End Sub
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
         Dim ss, sss, ssss, sssss As ViewLayoutSetting.ViewLayout
@@ -371,6 +380,8 @@ Public Class frmCharacterCertificate
 
         If Perm.Delete <> "Y" And byteOperation = 3 Then
             MsgBox("You are not authorised to delete Character Certificate.", MsgBoxStyle.Information)
+            byteOperation = 2
+            txtOperation.Text = "MODIFY"
             Exit Sub
         End If
 
@@ -436,11 +447,19 @@ Public Class frmCharacterCertificate
                 End If
                 GTrans.Commit()
                 ConG.Close()
-                byteOperation = 2
-                txtOperation.Text = "MODIFY"
+                If byteOperation = 3 Then
+                    byteOperation = 1
+                    txtOperation.Text = "NEW"
 
-                'Enabling Print Option
-                GroupBox3.Enabled = True
+                    'Disabling Print Option
+                    GroupBox3.Enabled = False
+                Else
+                    byteOperation = 2
+                    txtOperation.Text = "MODIFY"
+
+                    'Enabling Print Option
+                    GroupBox3.Enabled = True
+                End If
 
             Catch errcommit As Exception
                 MsgBox(errcommit.Message)
@@ -453,6 +472,7 @@ Public Class frmCharacterCertificate
             ' that is still on file.
             byteOperation = 2
         End If
+        ConG.Close()
     End Sub
 
     Private Sub PrintReport()

@@ -106,6 +106,7 @@ Public Class frmChargesOnSubject
             ByteOperation = Operation.DELETE
             txtOperation.Text = "DELETE"
             Call SaveData()
+            If ByteOperation = Operation.DELETE Then ByteOperation = Operation.MODIFY
         End If
     End Sub
 
@@ -370,6 +371,7 @@ Public Class frmChargesOnSubject
         ElseIf ByteOperation = Operation.DELETE Then
             ByteOperation = Operation.MODIFY
         End If
+        ConInc.Close()
     End Sub
 
 
@@ -545,7 +547,7 @@ Public Class frmChargesOnSubject
         TxtTemp.Top = Grid.Top + Grid.CellTop / 15
         TxtTemp.Left = Grid.Left + Grid.CellLeft / 15
         TxtTemp.Width = Grid.CellWidth / 15
-        TxtTemp.Height = Grid.CellHeight
+        TxtTemp.Height = Grid.CellHeight / 15
         TxtTemp.BringToFront()
     End Sub
     Private Sub Grid_EnterCell(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Grid.EnterCell

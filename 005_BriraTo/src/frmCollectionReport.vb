@@ -34,6 +34,7 @@ Public Class frmCollectionReport
         Dim MyConnT As Object = New OleDb.OleDbConnection
         MyConnT.ConnectionString = ConString
         MyConnT.Open()
+        Try
 
         ''For Fee Head''
         Dim cmd As New OleDb.OleDbCommand("Select FH_Desc From P_FeeHeads Where Active='" & "Y" & "' Order By FH_Desc", MyConnT)
@@ -43,6 +44,7 @@ Public Class frmCollectionReport
         While dtRd.Read = True
             lstFeeHeads.Items.Add(Trim(dtRd.GetString(0)))
         End While
+        dtRd.Close()
         cmd = Nothing
         dtRd = Nothing
 
@@ -56,6 +58,7 @@ Public Class frmCollectionReport
         While dtRd.Read = True
             cmbUser.Items.Add(Trim(dtRd.GetString(0)))
         End While
+        dtRd.Close()
         cmd = Nothing
         dtRd = Nothing
         ' Setting Text selects the matching item and fires SelectedValueChanged. The name is also
@@ -67,7 +70,9 @@ Public Class frmCollectionReport
         dtTo.Value = G__CUR_DATE
         dtFrom.Focus()
 
+        Finally
         MyConnT.Close()
+        End Try
     End Sub
 
     Private Sub frmCollectionReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
@@ -105,7 +110,7 @@ Public Class frmCollectionReport
     End Sub
 
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
-        Dim I As Byte
+        Dim I As Integer
         Dim Cnt As Byte
         Cnt = Me.lstFeeHeads.SelectedItems.Count
         ' The leading 'a' keeps the IN list valid SQL when no fee head is selected.
@@ -147,6 +152,7 @@ Public Class frmCollectionReport
                 cmd1.Parameters.Add(New OleDb.OleDbParameter("@UserCode", Trim(cmbUser.Text)))
             End If
             Me.dtRd1 = cmd1.ExecuteReader
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = Nothing
             MyFont = New Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)
             ' This is the height of one 12-pixel line, used as the look-ahead when deciding
@@ -159,10 +165,12 @@ Public Class frmCollectionReport
             PreFHCode = ""
             GTot = 0
             STot = 0
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = Nothing
             MyTempFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Collection By Fee Receipt", MyTempFont, Brushes.Black, New RectangleF(100, YCo_ordinate, 700, MyTempFont.GetHeight(e.Graphics)), CentreAline)
             YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
+            If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
             MyTempFont = Nothing
             MyTempFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("[Fee Head Wise]", MyTempFont, Brushes.Black, New RectangleF(100, YCo_ordinate, 700, MyTempFont.GetHeight(e.Graphics)), CentreAline)

@@ -95,7 +95,7 @@ Public Class frmConcessionAllowance
         ' Ctrl+D marks the operation as delete before saving. SaveData restores MODIFY if the user
         ' cancels.
         If KeyCode = System.Windows.Forms.Keys.D And Shift = 2 _
-        And G__OPERATION <> 1 And ActiveControl.Name <> txtRegNumber.Name _
+        And byteOperation = 2 And ActiveControl.Name <> txtRegNumber.Name _
         Then byteOperation = 3 : SaveData()
         ' Find is offered only in NEW mode with the registration box focused.
         If KeyCode = System.Windows.Forms.Keys.F And Shift = 2 _
@@ -162,7 +162,7 @@ Public Class frmConcessionAllowance
         If intKeyAscii = 13 Then Call SaveData()
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim intKeyAscii As Short = Asc(e.keyAscii)
+        Dim intKeyAscii As Short = e.keyAscii
         ' Grid.Row > 0 skips the header row.
         If intKeyAscii = Asc(1) And Grid.Row > 0 Then
             If Trim(lblPart.Text) = "" Then Exit Sub
@@ -199,7 +199,7 @@ Public Class frmConcessionAllowance
         ' Each operation needs its own permission flag set to "Y". DISPLAY (5) has no check here.
         If Perm.AddNew <> "Y" And byteOperation = 1 Then MsgBox("You are not authorised to add new concession.", MsgBoxStyle.Information) : Exit Sub
         If Perm.Modify <> "Y" And byteOperation = 2 Then MsgBox("You are not authorised to modify concession.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Delete <> "Y" And byteOperation = 3 Then MsgBox("You are not authorised to delete concession.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Delete <> "Y" And byteOperation = 3 Then MsgBox("You are not authorised to delete concession.", MsgBoxStyle.Information) : byteOperation = 2 : Exit Sub
 
         Dim cn As Object = New OleDbConnection
         cn.ConnectionString = ConString : cn.Open()
@@ -211,7 +211,7 @@ Public Class frmConcessionAllowance
         If rdbInPercent.Checked = True Then
             If Trim(txtInPercent.Text) = "" Then MsgBox("Amount In Percentage Should Not be Blank", MsgBoxStyle.Critical) : txtInPercent.Focus() : cn.Close() : Exit Sub
             ' Zero is rejected and 100 is allowed.
-            If Not (CType(txtInPercent.Text, Double) > 0 And CType(txtInPercent.Text, Double) <= 100) Then MsgBox("Amount In Percentage Should Be Between 0 to 100.", MsgBoxStyle.Critical) : txtInPercent.Focus() : cn.Close() : Exit Sub
+            If Not (IsNumeric(txtInPercent.Text) AndAlso CType(txtInPercent.Text, Double) > 0 AndAlso CType(txtInPercent.Text, Double) <= 100) Then MsgBox("Amount In Percentage Should Be Between 0 to 100.", MsgBoxStyle.Critical) : txtInPercent.Focus() : cn.Close() : Exit Sub
         End If
         If rdbFixedAmt.Checked = True Then
             If Trim(txtFixedAmt.Text) = "" Then MsgBox("Concession Amount Should Not be Blank", MsgBoxStyle.Critical) : txtFixedAmt.Focus() : cn.Close() : Exit Sub
@@ -278,11 +278,22 @@ Public Class frmConcessionAllowance
                         adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
                     End If
                 ElseIf byteOperation = 3 Then
-                    adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
-                        & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
-                        & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
-                    adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
-                    adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
+                    If Trim(cmbInstallment.Text) = "All" Then
+                        While adoInstallmentReader.Read
+                            byteInstallment_No = adoInstallmentReader.GetByte(0)
+                            adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
+                                & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
+                                & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
+                            adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
+                            adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
+                        End While
+                    Else
+                        adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
+                            & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
+                            & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
+                        adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
+                        adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
+                    End If
                 End If
                 objTrans.Commit()
                 cn.Close()
@@ -295,6 +306,7 @@ Public Class frmConcessionAllowance
         Else
             ' A cancelled delete goes back to MODIFY (2) so that the next save does not delete.
             If byteOperation = 3 Then byteOperation = 2
+            cn.Close()
         End If
 
     End Sub

@@ -55,7 +55,7 @@ Public Class frmCourse
         If KeyCode = Keys.Down Then Grid.Col = 0 : Grid.Focus()
         If KeyCode = Keys.S And Shift = 2 Then SaveData()
         ' Delete is ignored in add mode, because there is no stored record to remove.
-        If KeyCode = Keys.D And Shift = 2 Then If ByteOperation <> 1 Then ByteOperation = 3 : SaveData()
+        If KeyCode = Keys.D And Shift = 2 Then If ByteOperation <> 1 Then ByteOperation = 3 : SaveData() : If ByteOperation = 3 Then ByteOperation = 2
     End Sub
 
     Private Sub txtCourseCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCourseCode.KeyDown
@@ -87,7 +87,7 @@ Public Class frmCourse
         If u = 13 Then SaveData()
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim u As Short = Asc(e.keyAscii)
+        Dim u As Short = e.keyAscii
         If u = 49 Then ByteOperation = 2 : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
     End Sub
     Private Sub ExitPoint()
@@ -214,6 +214,7 @@ Public Class frmCourse
             ' updates the record instead of deleting it.
             ByteOperation = 2
         End If
+        cn.Close()
     End Sub
 
     Private Sub PrintData(ByVal strCourseCode As String)

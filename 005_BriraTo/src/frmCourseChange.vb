@@ -71,6 +71,7 @@ Public Class frmCourseChange
             .ConnectionString = DatabaseLibrary.ConString
             .Open()
         End With
+        Try
         If Trim(txtRegNumber.Text) <> "" Then
             RegNoCommand = New OleDbCommand("Select Registration_No From P_Student Where Registration_No=? ", Conn_Class)
             RegNoCommand.Parameters.Add(New OleDbParameter("@Registration_No", Long.Parse(Trim(txtRegNumber.Text))))
@@ -88,7 +89,9 @@ Public Class frmCourseChange
             End If
             RegNoCommand = Nothing
         End If
-        Conn_Class.Close()
+        Finally
+            Conn_Class.Close()
+        End Try
     End Sub
 
     Private Sub ExitPoint()
@@ -132,6 +135,12 @@ Public Class frmCourseChange
             Conn_Class.Close()
             Exit Sub
         End If
+        If Trim(cmbCourseCode.Text) = "" Then
+            MsgBox("Course Code Should Not Be Blank", MsgBoxStyle.Critical)
+            cmbCourseCode.Focus()
+            Conn_Class.Close()
+            Exit Sub
+        End If
         Dim oledbTran As OleDbTransaction
         oledbTran = Conn_Class.BeginTransaction
         Try
@@ -169,6 +178,7 @@ Public Class frmCourseChange
             .ConnectionString = DatabaseLibrary.ConString
             .Open()
         End With
+        Try
         CourseCodeCommand = New OleDbCommand("Select StudentName,CourseCode,Part_Seq_No,FatherName From P_Student,P_StudentInPart Where P_StudentInPart.Registration_No=" & lngRegistrationNo & " And P_Student.Registration_No=P_StudentInPart.Registration_No " & _
         "And P_StudentInPart.SessionCode=" & byteSessionCode & " ", Conn_Class)
         CourseCodeReader = CourseCodeCommand.ExecuteReader()
@@ -197,7 +207,9 @@ Public Class frmCourseChange
         End If
         CourseCodeCommand = Nothing
         CourseCodeReader = Nothing
-        Conn_Class.Close()
+        Finally
+            Conn_Class.Close()
+        End Try
     End Sub
 
 End Class

@@ -57,6 +57,7 @@ Public Class frmCoursePart
         ElseIf KeyAscii = 68 And Shift = 2 And ByteOperation <> 1 Then 'Ctrl+D
             ByteOperation = 3
             SaveData()
+            If ByteOperation = 3 Then ByteOperation = 2
         End If
     End Sub
 
@@ -147,7 +148,7 @@ Public Class frmCoursePart
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As System.Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim KeyAscii As Short = CShort(Asc(CStr(e.keyAscii)))
+        Dim KeyAscii As Short = e.keyAscii
         Select Case KeyAscii
             Case 49, 50
                 ByteOperation = 2
@@ -260,7 +261,7 @@ Public Class frmCoursePart
 
         If Trim(txtSequenceNumber.Text) = "" Then
             MsgBox("Sequence Number Should Not be Blank", MsgBoxStyle.Critical)
-            txtCourseDescription.Focus()
+            txtSequenceNumber.Focus()
             IntactCon.Close()
             Exit Sub
         End If
@@ -282,34 +283,35 @@ Public Class frmCoursePart
             IntactCmd = Nothing
         End If
         ' Deletion is refused while any enrolment, installment, amount or fee voucher row refers
-        ' to this course and part. These checks look up the sequence number by part name, while
-        ' the delete itself uses the sequence box.
+        ' to this course and part. These checks use the sequence box, as the delete itself
+        ' does.
         If ByteOperation = 3 Then
             IntactCmd = New OleDbCommand("Select Part_Seq_No From P_Student,P_StudentInPart Where P_Student.Registration_No=P_StudentInPart.Registration_No And CourseCode=? and Part_Seq_No=?", IntactCon)
             IntactCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
-            IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", GetPartSeqNo(Trim(cmbCourseCode.Text), Trim(txtPart.Text))))
+            IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", Val(txtSequenceNumber.Text)))
             IntactRs = IntactCmd.ExecuteReader()
             If IntactRs.Read Then
                 MsgBox("Deletion Ristricted...! There are some enrollment of students in this part of the selected course.", MsgBoxStyle.Critical)
                 IntactCon.Close()
                 Exit Sub
             End If
+            IntactRs.Close()
             IntactCmd = Nothing
             IntactRs = Nothing
 
             ' IsAnyRecord takes a raw condition, so quotes in the course code are doubled: AB'C
             ' becomes AB''C.
-            If IsAnyRecord("P_Installment", "CourseCode='" & Replace(Trim(cmbCourseCode.Text), "'", "''") & "' And Part_Seq_No=" & CStr(GetPartSeqNo(Trim(cmbCourseCode.Text), Trim(txtPart.Text))) & " ") = True Then
+            If IsAnyRecord("P_Installment", "CourseCode='" & Replace(Trim(cmbCourseCode.Text), "'", "''") & "' And Part_Seq_No=" & CStr(Val(txtSequenceNumber.Text)) & " ") = True Then
                 MsgBox("Deletion Ristricted...! There are some transactions in this part of the selected course.", MsgBoxStyle.Critical)
                 IntactCon.Close()
                 Exit Sub
             End If
-            If IsAnyRecord("P_AmountInFH", "CourseCode='" & Replace(Trim(cmbCourseCode.Text), "'", "''") & "' And Part_Seq_No=" & CStr(GetPartSeqNo(Trim(cmbCourseCode.Text), Trim(txtPart.Text))) & " ") = True Then
+            If IsAnyRecord("P_AmountInFH", "CourseCode='" & Replace(Trim(cmbCourseCode.Text), "'", "''") & "' And Part_Seq_No=" & CStr(Val(txtSequenceNumber.Text)) & " ") = True Then
                 MsgBox("Deletion Ristricted...! There are some transactions in this part of the selected course.", MsgBoxStyle.Critical)
                 IntactCon.Close()
                 Exit Sub
             End If
-            If IsAnyRecord("P_FeeVoucher", "CourseCode='" & Replace(Trim(cmbCourseCode.Text), "'", "''") & "' And Part_Seq_No=" & CStr(GetPartSeqNo(Trim(cmbCourseCode.Text), Trim(txtPart.Text))) & " ") = True Then
+            If IsAnyRecord("P_FeeVoucher", "CourseCode='" & Replace(Trim(cmbCourseCode.Text), "'", "''") & "' And Part_Seq_No=" & CStr(Val(txtSequenceNumber.Text)) & " ") = True Then
                 MsgBox("Deletion Ristricted...! There are some transactions in this part of the selected course.", MsgBoxStyle.Critical)
                 IntactCon.Close()
                 Exit Sub
@@ -377,6 +379,7 @@ Public Class frmCoursePart
         ElseIf ByteOperation = 3 Then
             ByteOperation = 2
         End If
+        IntactCon.Close()
     End Sub
 
     Private Sub PrintData(ByVal strCourseCode As String, ByVal strPart As String)

@@ -78,6 +78,7 @@ Public Class frmCourseSubject
         ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> 1 Then
             ByteOperation = 3
             Call SaveData()
+            If ByteOperation = 3 Then ByteOperation = 2
         End If
     End Sub
 
@@ -188,7 +189,7 @@ Public Class frmCourseSubject
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim Key As Short
-        Key = Asc(e.keyAscii)
+        Key = e.keyAscii
         If Key = 49 Then
             ByteOperation = 2
             ' Column 4 of the grid holds the subject code, as laid out in FillGrid.
@@ -321,7 +322,7 @@ Public Class frmCourseSubject
             Exit Sub
         ElseIf Trim(txtSubName.Text) = "" Then
             MsgBox("Subject Name Should Not Be Blank", MsgBoxStyle.Critical)
-            txtCourseDescription.Focus()
+            txtSubName.Focus()
             AdoCon.Close()
             Exit Sub
         ElseIf Trim(txtSeqNo.Text) = "" Then
@@ -339,6 +340,8 @@ Public Class frmCourseSubject
             AdoDataReader = AdoCmd.ExecuteReader()
             If AdoDataReader.Read Then
                 MsgBox("Subject code already exists in some other course!")
+                AdoDataReader.Close()
+                AdoCon.Close()
                 Exit Sub
             End If
             AdoDataReader = Nothing : AdoCmd = Nothing
@@ -408,6 +411,7 @@ Public Class frmCourseSubject
         ElseIf ByteOperation = 3 Then
             ByteOperation = 2
         End If
+        AdoCon.Close()
     End Sub
     Private Sub PrintData(ByVal strCourseCode As String, ByVal strSubCode As String)
         Dim AdoCon As Object

@@ -20,6 +20,7 @@ Public Class frmDefaulterList
         Dim dr As OleDbDataReader
         con.ConnectionString = ConString
         con.Open()
+        Try
         MdiParent = MDIParent1
         cmd = New OleDbCommand("Select SessionCode From P_Session", con)
         dr = cmd.ExecuteReader()
@@ -27,6 +28,7 @@ Public Class frmDefaulterList
             ' GetByte requires SessionCode to be stored as a single-byte type.
             cmbSessionCode.Items.Add(Trim(dr.GetByte(0)))
         End While
+        dr.Close()
         cmd = Nothing
         dr = Nothing
         'shows course
@@ -36,6 +38,7 @@ Public Class frmDefaulterList
         While dr.Read()
             cmbCourseCode.Items.Add(Trim(dr.GetString(0)))
         End While
+        dr.Close()
         cmd = Nothing
         dr = Nothing
         ' On a drop-down list, setting Text selects the matching item and raises
@@ -43,7 +46,9 @@ Public Class frmDefaulterList
         ' from the global description in either case.
         cmbSessionCode.Text = Trim(G__CUR_SESSIONCODE)
         lblSessionDesc.Text = G__CUR_SESSIONDESC
-        con.Close()
+        Finally
+            con.Close()
+        End Try
         ' One option is always checked, so the Else branch in cmdSend_Click means fee-head-wise
         ' only when that option is chosen.
         rdbSummary.Checked = True
@@ -150,7 +155,7 @@ Public Class frmDefaulterList
         Dim Dr As OleDbDataReader
         Dim Dr1 As OleDbDataReader
         Dim Amount As Double
-        Dim xlapp As New Excel.Application
+        Dim xlapp As Excel.Application
         Dim G_Tot As Double
         Dim SubTotal As Double
         Dim VCode As Byte
@@ -198,6 +203,7 @@ Public Class frmDefaulterList
         End If
         strHeading &= " Till Inst. No " & Trim(txtTillInstNo.Text)
 
+        xlapp = New Excel.Application
         xlapp.Caption = "Defaulter List"
         xlapp.Workbooks.Add()
 
@@ -284,6 +290,7 @@ Public Class frmDefaulterList
                     i = i + 1
                 End If
             End While
+            Dr1.Close()
             ' A student with nothing due gets no rows and no subtotal line.
             If SubTotal > 0 Then
                 xlapp.Cells.Range("G" & Trim(i)).Value = "Sub Total:-"
@@ -324,7 +331,7 @@ Public Class frmDefaulterList
         Dim Dr As OleDbDataReader
         Dim Dr1 As OleDbDataReader
         Dim Amount As Double
-        Dim xlapp As New Excel.Application
+        Dim xlapp As Excel.Application
         Dim G_Tot As Double
         Dim SubTotal As Double
         Dim VCode As Byte
@@ -364,6 +371,7 @@ Public Class frmDefaulterList
         End If
         strHeading &= " Till Inst. No " & Trim(txtTillInstNo.Text)
 
+        xlapp = New Excel.Application
         xlapp.Caption = "Defaulter List"
         xlapp.Workbooks.Add()
 
@@ -435,7 +443,7 @@ Public Class frmDefaulterList
                     ' would merge into the next type instead of getting its own row. Example:
                     ' voucher 1 heads 100 and 50, then voucher 2 head 30 gives rows 150 and 30,
                     ' and a Sub Total of 180.
-                    If VCode <> Dr1.GetByte(0) And VCode <> 0 Then
+                    If VCode <> Dr1.GetByte(0) And VCode <> 0 And TTot <> 0 Then
                         xlapp.Cells.Range("F" & Trim(i)).Value = Trim(GetVoucherTypeNameToCode(VCode))
                         xlapp.Cells.Range("G" & Trim(i)).Value = FormatNum(TTot, 2)
                         TTot = 0
@@ -448,6 +456,7 @@ Public Class frmDefaulterList
                     G_Tot = G_Tot + Amount
                 End If
             End While
+            Dr1.Close()
             ' The last voucher's total is never reached by the change test inside the loop, so it
             ' is written here.
             If TTot > 0 Then
@@ -493,7 +502,7 @@ Public Class frmDefaulterList
         Dim Dr As OleDbDataReader
         Dim Dr1 As OleDbDataReader
         Dim Amount As Double
-        Dim xlapp As New Excel.Application
+        Dim xlapp As Excel.Application
         Dim G_Tot As Double
         Dim VCode As Byte
         Dim SubTotal As Double
@@ -530,6 +539,7 @@ Public Class frmDefaulterList
         End If
         strHeading &= " Till Inst. No " & Trim(txtTillInstNo.Text)
 
+        xlapp = New Excel.Application
         xlapp.Caption = "Fee Head Wise Due"
         xlapp.Workbooks.Add()
 

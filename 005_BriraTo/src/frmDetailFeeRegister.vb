@@ -401,7 +401,7 @@ Public Class frmDetailFeeRegister
                     ' header. The date head after a day total is not printed on this path. The
                     ' next page instead starts with the date of row iRR, which is blank on total
                     ' rows.
-                    If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
+                    If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom AndAlso iRR + 1 < Grid.Rows Then
                         IsPageHeader = True
                         e.HasMorePages = True
                         YCo_ordinate = e.MarginBounds.Top
@@ -461,6 +461,17 @@ NextRow:
     End Sub
 
     Private Sub cmdSenToExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSenToExcel.Click
+        If Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to print this report.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
+        If dtFrom.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then
+            MsgBox("You Can't See The Report Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
+            dtFrom.Focus()
+            Exit Sub
+        End If
+
         If dtTo.Value < dtFrom.Value Then
             MsgBox("Invalid Date Range.", MsgBoxStyle.Critical)
             dtTo.Focus()
@@ -612,6 +623,7 @@ NextRow:
         'TEMPVARIABLES
         cnTemp.ConnectionString = ConString
         cnTemp.Open()
+        Try
 
         '-------------------------------------------
         Grid.Clear()
@@ -855,7 +867,9 @@ NextRow:
 
         cmd = Nothing
         dtRd = Nothing
-        cnTemp.Close()
+        Finally
+            cnTemp.Close()
+        End Try
 
     End Sub
 

@@ -145,7 +145,7 @@ Public Class frmEnrollmentNoFeeding
         Grid.TextMatrix(4, 4) = "Father's Name"
         Grid.TextMatrix(4, 5) = "Enrollment Number"
         Grid.ColAlignment(5) = 1
-        If PartSeqNo = 0 Then Exit Sub
+        If PartSeqNo = 0 Then Cn.Close() : Exit Sub
 
         If rdbReg.Checked = True Then
             SortBy = " Order By P_Student.Registration_No"
@@ -257,6 +257,7 @@ Public Class frmEnrollmentNoFeeding
             ' If delete mode was not confirmed, the form falls back to modify mode.
             ByteOperation = 2
         End If
+        Cn.Close()
     End Sub
 
     Private Sub MoveUp()
@@ -295,7 +296,7 @@ Public Class frmEnrollmentNoFeeding
         TxtTemp.Top = Grid.Top + (Grid.CellTop / 15)
         TxtTemp.Left = Grid.Left + (Grid.CellLeft / 15)
         TxtTemp.Width = Grid.CellWidth / 15
-        TxtTemp.Height = Grid.CellHeight
+        TxtTemp.Height = Grid.CellHeight / 15
         TxtTemp.BringToFront()
     End Sub
 

@@ -61,8 +61,10 @@ Public Class frmExamMarks
         If MyKey = Keys.S And MyState = 2 Then
             Call SaveData()
         ElseIf MyKey = Keys.D And MyState = 2 And Not ByteOperation = 1 Then
+            Dim PrevOperation As Byte = ByteOperation
             ByteOperation = 3
             Call SaveData()
+            If ByteOperation = 3 Then ByteOperation = PrevOperation
         End If
     End Sub
 
@@ -107,9 +109,10 @@ Public Class frmExamMarks
         ExamSeqId = GetExamSeqID(G__CUR_SESSIONCODE, cmbExamName.Text, cmbCourseCode.Text, PartSeqNo)
         If Not ExamSeqId = 0 Then
             Call PrintData()
+        Else
+            ' No exam matches, so the grid drops back to the bare header layout.
+            Call FillGrid()
         End If
-        ' This runs even when no exam matches, so the grid drops back to the bare header layout.
-        Call FillGrid()
 
     End Sub
 
@@ -289,8 +292,10 @@ Public Class frmExamMarks
     End Sub
 
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
+        Dim PrevOperation As Byte = ByteOperation
         ByteOperation = 3
         Call SaveData()
+        If ByteOperation = 3 Then ByteOperation = PrevOperation
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -459,7 +464,7 @@ Public Class frmExamMarks
         TxtTemp.Top = Grid.Top + Grid.CellTop / 15
         TxtTemp.Left = Grid.Left + Grid.CellLeft / 15
         TxtTemp.Width = Grid.CellWidth / 15
-        TxtTemp.Height = Grid.CellHeight
+        TxtTemp.Height = Grid.CellHeight / 15
         TxtTemp.BringToFront()
         ' The cell is editable only when IsSubjectChoosen returns True for this student, part and
         ' subject heading.

@@ -34,6 +34,7 @@ Public Class frmExams
         While Dr.Read = True
             cmbExamName.Items.Add(Trim(Dr.GetString(0)))
         End While
+        Dr.Close()
         Cmd = Nothing
         Dr = Nothing
 
@@ -81,6 +82,7 @@ Public Class frmExams
             If ByteOperation <> 1 Then
                 ByteOperation = 3
                 SaveData()
+                If ByteOperation = 3 Then ByteOperation = 2
             End If
         End If
     End Sub
@@ -118,6 +120,7 @@ Public Class frmExams
 
         Cn.Close()
 
+        PartSeqNo = 0
         CheckExist()
         FillGrid()
     End Sub
@@ -281,6 +284,7 @@ Public Class frmExams
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         ByteOperation = 3
         SaveData()
+        If ByteOperation = 3 Then ByteOperation = 2
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

@@ -78,8 +78,10 @@ Public Class frmFeeAdjustment
         ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 Then
             ' Ctrl+D sets delete mode before SaveData, so SaveData applies the Delete permission
             ' check and the delete branch.
+            Dim bytePrevOperation As Byte = byteOperation
             byteOperation = 3
             SaveData()
+            If byteOperation = 3 Then byteOperation = bytePrevOperation
         ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegistrationNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegistrationNumber)
         End If
@@ -401,7 +403,7 @@ Public Class frmFeeAdjustment
         TxtTemp.Top = Grid.Top + (Grid.CellTop / 15)
         TxtTemp.Left = Grid.Left + (Grid.CellLeft / 15)
         TxtTemp.Width = Grid.CellWidth / 15
-        TxtTemp.Height = Grid.CellHeight
+        TxtTemp.Height = Grid.CellHeight / 15
         TxtTemp.BringToFront()
     End Sub
 

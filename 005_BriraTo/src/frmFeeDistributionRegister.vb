@@ -79,6 +79,19 @@ Public Class frmFeeDistributionRegister
         Me.Close()
     End Sub
 
+    Private Function HasFeeRows() As Boolean
+        Dim r As Integer
+        Dim c As Integer
+        For r = 8 To Grid.Rows - 1
+            If Trim(Grid.TextMatrix(r, 1)) <> "TOTTYPE" Then
+                For c = 9 To Grid.Cols - 1
+                    If MSNum(Grid.TextMatrix(r, c)) <> 0 Then Return True
+                Next
+            End If
+        Next
+        Return False
+    End Function
+
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ExitPoint()
     End Sub
@@ -290,11 +303,20 @@ Public Class frmFeeDistributionRegister
             dtTo.Focus()
             Exit Sub
         End If
+        If Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to print this report.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If dtFrom.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then
+            MsgBox("You Can't See The Report Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
+            dtFrom.Focus()
+            Exit Sub
+        End If
 
         ShowWaitWindow()
         SetGrid()
         HideWaitWindow()
-        If Grid.Rows <= 6 Then
+        If Not HasFeeRows() Then
             MsgBox("No any fee is received within selected date range.", MsgBoxStyle.Critical)
             dtTo.Focus()
             Exit Sub
@@ -630,7 +652,7 @@ Printtotal:
         ShowWaitWindow()
         SetGrid()
         HideWaitWindow()
-        If Grid.Rows <= 6 Then
+        If Not HasFeeRows() Then
             MsgBox("No any fee is received within selected date range.", MsgBoxStyle.Critical)
             dtTo.Focus()
             Exit Sub
@@ -655,7 +677,7 @@ Printtotal:
 
         FinYearCode = GetFinYearByDate(dtFrom.Value)
         SetGrid()
-        If Grid.Rows <= 6 Then
+        If Not HasFeeRows() Then
             MsgBox("No any fee is received within selected date range.", MsgBoxStyle.Critical)
             dtTo.Focus()
             Exit Sub

@@ -43,7 +43,9 @@ Public Class frmFeeHeadCreation
         If KeyCode = Windows.Forms.Keys.S And Shift = 2 Then
             SaveData()
         ElseIf KeyCode = Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> 1 Then
+            Dim PrevOperation As Byte = ByteOperation
             ByteOperation = 3 : SaveData()
+            If ByteOperation = 3 Then ByteOperation = PrevOperation
         End If
     End Sub
 
@@ -126,11 +128,11 @@ Public Class frmFeeHeadCreation
         Dim objCon As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         objCon.Open()
         If Perm.AddNew <> "Y" And ByteOperation = 1 Then
-            MsgBox("You are not authorised to add new fee head.", MsgBoxStyle.Information) : Exit Sub
+            MsgBox("You are not authorised to add new fee head.", MsgBoxStyle.Information) : objCon.Close() : Exit Sub
         ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
-            MsgBox("You are not authorised to modify fee head.", MsgBoxStyle.Information) : Exit Sub
+            MsgBox("You are not authorised to modify fee head.", MsgBoxStyle.Information) : objCon.Close() : Exit Sub
         ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
-            MsgBox("You are not authorised to delete fee head.", MsgBoxStyle.Information) : Exit Sub
+            MsgBox("You are not authorised to delete fee head.", MsgBoxStyle.Information) : objCon.Close() : Exit Sub
         ElseIf Trim(txtFeeHeadCode.Text) = "" Then
             MsgBox("Fee Head Code Should Not Be Blank", MsgBoxStyle.Critical) : txtFeeHeadCode.Focus() : objCon.Close() : Exit Sub
         End If
@@ -200,6 +202,7 @@ Public Class frmFeeHeadCreation
             ' editable.
             ByteOperation = 2
         End If
+        objCon.Close()
     End Sub
 
     Private Sub PrintData(ByVal strFHCode As String)

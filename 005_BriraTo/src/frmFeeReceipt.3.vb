@@ -304,8 +304,9 @@ Partial Public Class frmFeeReceipt
         ' the serial still in the box.
         CheckExistanceOfVoucher()
 
-        If byteOperation = 1 Then
-            txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
+        Dim bk As Byte
+        If byteOperation = 1 AndAlso Byte.TryParse(Trim(txtBookNo.Text), bk) Then
+            txtVSrNo.Text = NewVSrNo(bk)
         End If
 
     End Sub

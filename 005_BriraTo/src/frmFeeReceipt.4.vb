@@ -15,12 +15,13 @@ Partial Public Class frmFeeReceipt
         Dim NxtInsNo As Byte
         Dim cmd As OleDbCommand
         Dim dblBlAmount As Double
-        Dim Reader As OleDbDataReader
+        Dim Reader As OleDbDataReader = Nothing
         Dim intGridRow As Integer
         Dim objCon As New OleDbConnection
 
         objCon.ConnectionString = ConString
         objCon.Open()
+        Try
         lblInsMsg.Text = ""
 
         ' The earlier "To" choice is read here because cmbToInstallment is cleared further down.
@@ -88,6 +89,7 @@ Partial Public Class frmFeeReceipt
             Exit Sub
         End If
         cmd = Nothing
+        Reader.Close()
         Reader = Nothing
 
         ' Highest installment already covered by an open voucher; NULL when none, so the due list
@@ -104,6 +106,7 @@ Partial Public Class frmFeeReceipt
         End If
 
         cmd = Nothing
+        Reader.Close()
         Reader = Nothing
         ' Ascending order makes the first row read the next due installment, for example 4 if
         ' vouchers cover up to 3. NextInstallmentNo stays 0 when nothing is due.
@@ -121,6 +124,7 @@ Partial Public Class frmFeeReceipt
             End If
         Loop
         cmd = Nothing
+        Reader.Close()
         Reader = Nothing
 
         ' "From" offers every installment when nothing is due, otherwise those up to the next due
@@ -139,6 +143,7 @@ Partial Public Class frmFeeReceipt
             cmbInstallment.Items.Add(GetInstallmentDescToNo(byteSessionCode, byteV_TYPE, strCourseCode, bytePartSeqNo, Reader.GetByte(0)))
         Loop
         cmd = Nothing
+        Reader.Close()
         Reader = Nothing
 
         ' tmpFlag is True only while a combo's text is set from code; keep each True/False pair
@@ -200,6 +205,7 @@ Partial Public Class frmFeeReceipt
             End If
 
             cmd = Nothing
+            Reader.Close()
             Reader = Nothing
             cmbToInstallment.Enabled = False
             txtRegistrationNumber.Enabled = False
@@ -252,6 +258,7 @@ Partial Public Class frmFeeReceipt
             Grid.Rows = Grid.Rows + 1
             intGridRow = intGridRow + 1
         End While
+        Reader.Close()
         Grid.Rows = Grid.Rows - 1
 
         Grid.Col = 11
@@ -274,6 +281,10 @@ Partial Public Class frmFeeReceipt
         End If
 
         objCon.Close()
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            objCon.Close()
+        End Try
         Call setSubTotal()
     End Sub
 

@@ -25,6 +25,7 @@ Partial Public Class frmFeeReceipt
         Dim i As Integer
         Dim AgainstInstallment As Byte
         myCn.ConnectionString = ConString
+        Try
         myCn.Open()
         lblInsMsg.Visible = False
         tmpFlag = True
@@ -209,6 +210,9 @@ Partial Public Class frmFeeReceipt
         tmpFlag = False
         myCn.Close()
         setSubTotal()
+        Finally
+            myCn.Close()
+        End Try
     End Sub
 #End Region
     ''' <summary>

@@ -117,6 +117,7 @@ Partial Public Class frmFeeReceipt
         ' Challan generation replaces saving; no voucher rows are written on this path.
         If Me.ChkGenChalan.Checked = True Then
             GenerateChallan()
+            Cn.Close()
             Exit Sub
         End If
 
@@ -129,9 +130,11 @@ Partial Public Class frmFeeReceipt
             rs = Cm.ExecuteReader
             If rs.Read = True Then
                 MsgBox("Fee Voucher Is Already Generated For Same Student Today With Book No " & rs.GetInt16(0) & " And Voucher Serial No " & rs.GetInt64(1) & ".", MsgBoxStyle.Critical)
+                rs.Close()
                 Cm = Nothing
                 rs = Nothing
             End If
+            If Not rs Is Nothing Then rs.Close()
             Cm = Nothing
             rs = Nothing
         End If
@@ -169,6 +172,7 @@ Partial Public Class frmFeeReceipt
                 If rs.Read = True Then
                     CreateTimeStamp = rs.GetDateTime(0)
                 End If
+                rs.Close()
                 Cm = Nothing
                 rs = Nothing
             End If
@@ -206,7 +210,9 @@ Partial Public Class frmFeeReceipt
                 Cm.Parameters.Add(New OleDbParameter("@VSrNo", txtVSrNo.Text))
                 Cm.Transaction = Trn
                 rs = Cm.ExecuteReader
-                If rs.Read = True Then
+                Dim blnFound As Boolean = rs.Read
+                rs.Close()
+                If blnFound = True Then
                     Cm = Nothing
                     Dim lVSerialNo As Long
                     Cm = New OleDbCommand("Select Max(VSrNo) From P_FeeVoucher WITH(TABLOCKX,HOLDLOCK) Where FinYearCode=" & G__CUR_FINYEARCODE & " And V_Type=" & byteV_TYPE & " And BookNo=?" & "", Cn)
@@ -328,8 +334,11 @@ Partial Public Class frmFeeReceipt
 
             Catch ExpDB As Exception
                 MsgBox(ExpDB.Message)
-                MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
-                Trn.Rollback()
+                ' A committed receipt (printing failed) has no connection left to roll back.
+                If Not Trn.Connection Is Nothing Then
+                    MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
+                    Trn.Rollback()
+                End If
                 Cn.Close()
             End Try
 
@@ -344,6 +353,7 @@ Partial Public Class frmFeeReceipt
         Else
             ' Declining a delete puts the form back into modify mode.
             If byteOperation = 3 Then byteOperation = 2
+            Cn.Close()
         End If
     End Sub
 
@@ -387,7 +397,7 @@ Partial Public Class frmFeeReceipt
         If Trim(Grid.TextMatrix(Grid.Row, 2)) = "C" Then
             TxtTemp.ReadOnly = True
         Else
-            TxtTemp.ReadOnly = False
+            TxtTemp.ReadOnly = (Grid.Col < 11)
         End If
     End Sub
 
@@ -423,10 +433,8 @@ Partial Public Class frmFeeReceipt
         Dim Shift As Short = e.KeyData \ &H10000
 
         If KeyCode = System.Windows.Forms.Keys.Enter Then
-            MoveDown()
-            ' Enter that lands on the last row saves the receipt. With rows 0 to 4, Enter on row 3
-            ' moves to row 4 and saves.
-            If Grid.Row = Grid.Rows - 1 Then SaveData()
+            ' Enter on the last row saves the receipt; on any other row it moves down.
+            If Grid.Row = Grid.Rows - 1 Then SaveData() Else MoveDown()
         ElseIf KeyCode = System.Windows.Forms.Keys.Up Then
             MoveUp()
         ElseIf KeyCode = System.Windows.Forms.Keys.Down Then

@@ -9,13 +9,16 @@ Partial Public Class frmFeeReceipt
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Draws the whole receipt in a single call: header, both fee columns and footer. The flags are
-    ''' set back at the end, so the next print starts again with the report header.
+    ''' Draws the receipt: header, both fee columns and footer, going on to further pages when the
+    ''' rows do not fit. The flags are set back at the end, so the next print starts again with the
+    ''' report header.
     ''' </summary>
     Private Sub PD_prnMod1(ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 
+        YCo_ordinate = e.MarginBounds.Top
+
         If IsReportHeader = True Then
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
             HeightOfNextLine = MyFont.GetHeight(e.Graphics)
@@ -27,14 +30,14 @@ Partial Public Class frmFeeReceipt
             Page = 1
             intRow = 1
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("FEE RECEIPT ", MyFont, Brushes.Black, LeftMarg + 250, YCo_ordinate)
             LineNo += 1
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
@@ -95,13 +98,13 @@ Partial Public Class frmFeeReceipt
         ' from column 7 of the first data row and is drawn only if such a row exists.
         If intRow < Grid.Rows Then
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("**" & Trim(Grid.TextMatrix(intRow, 7)) & "**", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
         End If
 
@@ -141,7 +144,7 @@ Partial Public Class frmFeeReceipt
             ' subtotal, so this row ends the group.
             If Trim(Grid.TextMatrix(intRow, 8)) <> "**" Then
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Pixel)
 
                 e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
@@ -158,14 +161,16 @@ Partial Public Class frmFeeReceipt
                     YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 End If
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             End If
             intRow += 1
             PrnSrNo += 1
 
-            If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
+            If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom And intRow < Grid.Rows Then
                 e.HasMorePages = True
+                IsPageHeader = True
+                Exit Sub
             End If
         Loop
 
@@ -186,7 +191,7 @@ Partial Public Class frmFeeReceipt
             e.Graphics.DrawString("Total Amount|   Concession| Deposited Amt.| Amt. To Be Deposited.|     Grand Total.", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             ' The backtick before each amount is the character this font uses for the rupee sign.
             ' Swapping the font changes what is printed.
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -203,7 +208,7 @@ Partial Public Class frmFeeReceipt
             e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, _
                                   New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
 
             ' The paid amount is bold and has a wider box (140) than the other four amounts, which
@@ -213,7 +218,7 @@ Partial Public Class frmFeeReceipt
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Net Amount (In Words) : " & txtInWord.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)

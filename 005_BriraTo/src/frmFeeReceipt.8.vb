@@ -58,7 +58,9 @@ Partial Public Class frmFeeReceipt
 						' The image is stretched over the whole paper from the origin, so it
 						' sits under both copies and the lower copy draws none of its own. It
 						' is drawn before any text so the text prints on top.
-						e.Graphics.DrawImage(CommonLibrary.GetImageFromRawdata(CRs.Item("Picture")), 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+						Using BkImage As System.Drawing.Image = CommonLibrary.GetImageFromRawdata(CRs.Item("Picture"))
+							e.Graphics.DrawImage(BkImage, 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+						End Using
 					End If
 				Catch excp As Exception
 					' A failure while reading the picture shows its message, and printing
@@ -333,9 +335,9 @@ Partial Public Class frmFeeReceipt
 				LineNo = LineNo + 1
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 				
-				' Here the marker depends only on cmdPrint.Visible and PRNDuplVchr is not
-				' read, so the upper and lower copies can disagree.
-				e.Graphics.DrawString("Book No. : " & Trim(txtBookNo.Text) & "  Sr.No. : " & txtVSrNo.Text & IIf(cmdPrint.Visible, "    [Duplicate]", " "), MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
+				' The marker follows the same rule as the upper copy: cmdPrint visible and
+				' the PRNDuplVchr setting not "Yes".
+				e.Graphics.DrawString("Book No. : " & Trim(txtBookNo.Text) & "  Sr.No. : " & txtVSrNo.Text & IIf(cmdPrint.Visible And Not Trim(GetEnvironment("PRNDuplVchr", "**")) = "Yes", "    [Duplicate]", " "), MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
 				'=================================================================
 				' Height of DateLine should be 1, as it is Printed after Another Control "Book No"
 				'=================================================

@@ -73,7 +73,9 @@ Partial Public Class frmFeeReceipt
                     If rs.Read = True Then
                         ' A NULL Picture makes this CType throw. The Catch then shows the message
                         ' and the receipt prints without a background.
-                        e.Graphics.DrawImage(GetImageFromRawdata(CType(rs("Picture"), Byte())), 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+                        Using BkImage As Image = GetImageFromRawdata(CType(rs("Picture"), Byte()))
+                            e.Graphics.DrawImage(BkImage, 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+                        End Using
                     End If
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -153,9 +155,9 @@ Partial Public Class frmFeeReceipt
                     e.Graphics.DrawString("Sub. : " & Trim(subject), MyFont, Brushes.Black, (New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 375, 50)))
                 End If
 
-                ' Y moves down three 10px lines whether or not subjects were printed, so the fee
-                ' table starts at the same height either way.
-                YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
+                ' Y moves down past the 50 high subject box and two 10px lines whether or not
+                ' subjects were printed, so the fee table starts at the same height either way.
+                YCo_ordinate = YCo_ordinate + 50
 
                 'For serial posion
                 'spaces added

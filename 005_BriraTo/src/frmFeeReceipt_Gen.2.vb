@@ -232,7 +232,6 @@ Partial Public Class frmFeeReceipt_Gen
         Dim tmpLNextRecord As Long
 
         conTmp.ConnectionString = ConString
-        conTmp.Open()
 
         ' Only user type "A" can step through every user's receipts. Other users step through
         ' their own, matched by UserCode.
@@ -249,6 +248,7 @@ Partial Public Class frmFeeReceipt_Gen
             cmdTmp.Parameters.Add(New OleDb.OleDbParameter("@V_No", CLng(txtReceiptNumber.Text)))
         End If
 
+        conTmp.Open()
         If cmdTmp.ExecuteScalar.ToString = "" Then
             tmpLNextRecord = 0
         Else
@@ -267,7 +267,6 @@ Partial Public Class frmFeeReceipt_Gen
         Dim tmpLPreRecord As Long
 
         conTmp.ConnectionString = ConString
-        conTmp.Open()
 
         If Trim(G__CURRENT_UTYPE) = "A" Then
             ' The largest V_No below the current one is the previous receipt. It returns 0 when
@@ -282,6 +281,7 @@ Partial Public Class frmFeeReceipt_Gen
             cmdTmp.Parameters.Add(New OleDb.OleDbParameter("@V_No", CLng(txtReceiptNumber.Text)))
         End If
 
+        conTmp.Open()
         If cmdTmp.ExecuteScalar.ToString = "" Then
             tmpLPreRecord = 0
         Else
@@ -327,8 +327,9 @@ Partial Public Class frmFeeReceipt_Gen
         ' in New mode, is the serial recomputed for the new book.
         CheckExistanceOfVoucher()
         '---
-        If byteOperation = 1 Then
-            txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
+        Dim bk As Byte
+        If byteOperation = 1 AndAlso Byte.TryParse(Trim(txtBookNo.Text), bk) Then
+            txtVSrNo.Text = NewVSrNo(bk)
         End If
     End Sub
 

@@ -12,6 +12,7 @@ Partial Public Class frmFeeReceipt_Gen
         Dim I As Integer
         dbIntact.ConnectionString = DatabaseLibrary.ConString
         dbIntact.Open()
+        Try
         lblInsMsg.Text = ""
 
         ' The chosen To installment is read before its list is cleared and refilled below. This
@@ -244,6 +245,9 @@ Partial Public Class frmFeeReceipt_Gen
             lblInsMsg.Text = "No Any Due Amount On:-"
         End If
         dbIntact.Close()
+        Finally
+            dbIntact.Close()
+        End Try
         Call setSubTotal()
     End Sub
 

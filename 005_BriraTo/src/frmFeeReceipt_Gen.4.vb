@@ -18,6 +18,7 @@ Partial Public Class frmFeeReceipt_Gen
         Dim cnDataBase As Object = New OleDbConnection
         cnDataBase.ConnectionString = DatabaseLibrary.ConString
         cnDataBase.Open()
+        Try
         Dim cmShowFhcAmt As OleDbCommand
         Dim rdShowFhcAmt As OleDbDataReader
         Dim cmShowFhcAmt2 As OleDbCommand
@@ -253,7 +254,9 @@ Partial Public Class frmFeeReceipt_Gen
         rdShowFhcAmt2 = Nothing
 
         tmpFlag = False
-        cnDataBase.Close()
+        Finally
+            cnDataBase.Close()
+        End Try
         Call setSubTotal()
     End Sub
     ''' <summary>

@@ -105,7 +105,7 @@ Partial Public Class frmFeeReceipt_Gen
 
         ' When a challan is requested, it is generated instead of saving, and no voucher rows are
         ' written.
-        If ChkGenChalan.Checked = True Then GenerateChallan() : Exit Sub
+        If ChkGenChalan.Checked = True Then GenerateChallan() : con.Close() : Exit Sub
 
         If byteOperation = 1 Then
             ' Both date bounds are the voucher date, so this finds another voucher for the same
@@ -114,8 +114,9 @@ Partial Public Class frmFeeReceipt_Gen
             dr = cmd.ExecuteReader
             If dr.Read Then
                 MsgBox("Fee Voucher Is Already Generated For Same Student Today With Book No " & dr.GetInt16(0) & " And Voucher Serial No " & dr.GetInt64(1) & ".", MsgBoxStyle.Critical)
-                cmd = Nothing : dr = Nothing
+                dr.Close() : cmd = Nothing : dr = Nothing
             End If
+            If Not dr Is Nothing Then dr.Close()
             cmd = Nothing : dr = Nothing
         End If
 
@@ -147,7 +148,7 @@ Partial Public Class frmFeeReceipt_Gen
                 cmd = New OleDb.OleDbCommand("Select CreateTimeStamp From P_FeeVoucher Where V_No=" & CLng(txtReceiptNumber.Text) & " And V_Type=" & byteV_TYPE & " ", con)
                 dr = cmd.ExecuteReader
                 If dr.Read Then CreateTimeStamp = dr.GetDateTime(0)
-                cmd = Nothing : dr = Nothing
+                dr.Close() : cmd = Nothing : dr = Nothing
             End If 'Of If byteOperation = 1 Then
 
             Trans = con.BeginTransaction()
@@ -177,7 +178,9 @@ Partial Public Class frmFeeReceipt_Gen
                 cmd = New OleDb.OleDbCommand("Select VSrNo From P_FeeVoucher WITH(TABLOCKX,HOLDLOCK) Where FinYearCode=" & G__CUR_FINYEARCODE & " And V_Type=" & byteV_TYPE & " And BookNo=" & CLng(txtBookNo.Text) & " And VSrNo=" & CLng(txtVSrNo.Text) & "", con)
                 cmd.Transaction = Trans
                 dr = cmd.ExecuteReader
-                If dr.Read Then
+                Dim blnVSrNoUsed As Boolean = dr.Read
+                dr.Close()
+                If blnVSrNoUsed Then
                     cmd = New OleDb.OleDbCommand("Select Max(VSrNo) From P_FeeVoucher WITH(TABLOCKX,HOLDLOCK) Where FinYearCode=" & G__CUR_FINYEARCODE & " And V_Type=" & byteV_TYPE & " And BookNo=" & CLng(txtBookNo.Text) & "", con)
                     cmd.Transaction = Trans
                     If cmd.ExecuteScalar.ToString = "" Then
@@ -282,10 +285,9 @@ Partial Public Class frmFeeReceipt_Gen
             Catch ex As Exception
 
                 MsgBox(ex.Message)
-                MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
                 ' After a rollback the code still falls through, so the form closes and reopens as
-                ' it does on success.
-                Trans.Rollback()
+                ' it does on success. A committed voucher (printing failed) is not rolled back.
+                If Not Trans.Connection Is Nothing Then MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical) : Trans.Rollback()
                 con.Close()
 
             End Try
@@ -298,8 +300,9 @@ Partial Public Class frmFeeReceipt_Gen
             Else
                 Call ShowFeeReceipt_Gen(1, 0, 0)
             End If
-        ElseIf byteOperation = 3 Then
-            byteOperation = 2
+        Else
+            If byteOperation = 3 Then byteOperation = 2
+            con.Close()
         End If
 
     End Sub
@@ -333,9 +336,9 @@ Partial Public Class frmFeeReceipt_Gen
             TxtTemp.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         End If
         TxtTemp.Text = Grid.TextMatrix(Grid.Row, Grid.Col) 'set default existing value in text
-        ' This runs last, so it decides ReadOnly: rows flagged "C" are locked and all other rows
-        ' are editable.
-        If Trim(Grid.TextMatrix(Grid.Row, 2)) = "C" Then TxtTemp.ReadOnly = True Else TxtTemp.ReadOnly = False
+        ' This runs last: rows flagged "C" are locked, and on other rows only the amount column
+        ' is editable.
+        If Trim(Grid.TextMatrix(Grid.Row, 2)) = "C" Then TxtTemp.ReadOnly = True Else TxtTemp.ReadOnly = (Grid.Col < 11)
 
     End Sub
 
@@ -368,13 +371,13 @@ Partial Public Class frmFeeReceipt_Gen
     Private Sub TxtTemp_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtTemp.KeyDown
         Dim KeyCode As Short = e.KeyCode
         Dim Shift As Short = e.KeyData \ &H10000
-        ' Pressing Enter on the last row saves, because MoveDown leaves the row where it is there.
+        ' Pressing Enter on the last row saves; on any other row it moves down.
         If KeyCode = System.Windows.Forms.Keys.Enter Then
-            MoveDown()
             If Grid.Row = Grid.Rows - 1 Then
                 SaveData()
                 Exit Sub
             End If
+            MoveDown()
         ElseIf KeyCode = System.Windows.Forms.Keys.Up Then
             MoveUp()
         ElseIf KeyCode = System.Windows.Forms.Keys.Down Then

@@ -98,6 +98,13 @@ Namespace Global.System.Data.OleDb
             Pg = tx
         End Sub
 
+        ' Nothing once the transaction is committed or rolled back, as in OleDb.
+        Public ReadOnly Property Connection() As OleDbConnection
+            Get
+                Return If(Pg.Connection Is Nothing, Nothing, _connection)
+            End Get
+        End Property
+
         Public Sub Commit()
             Pg.Commit()
             Done()

@@ -8,8 +8,8 @@ Partial Public Class frmFeeReceipt_Gen
         '*******  Print Headings...
         If IsReportHeader = True Then
             ' MyFont is replaced many times with a new Font for each style change, and the earlier
-            ' Font objects are not disposed here.
-            MyFont = Nothing
+            ' Font object is disposed first.
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             ' This is measured before the 20-pixel title font is set, so the height stays that of
             ' a body line.
@@ -19,14 +19,14 @@ Partial Public Class frmFeeReceipt_Gen
             LinePerPage = 20
             Page = 1
             intRow = 1
-            MyFont = Nothing
+            MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("FEE RECEIPT (GEN) ", MyFont, Brushes.Black, _
                                                       LeftMarg + 250, YCo_ordinate)
             LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, _
                                                       LeftMarg, YCo_ordinate)
@@ -91,13 +91,13 @@ Partial Public Class frmFeeReceipt_Gen
         ' Later headings are drawn after each subtotal. Row 0 is never printed because intRow
         ' starts at 1.
         If (intRow < Grid.Rows) Then
-            MyFont = Nothing
+            MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Pixel)
             e.Graphics.DrawString("**" & Trim(Grid.TextMatrix(intRow, 7)) & "**", MyFont, Brushes.Black, _
                             LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
         End If
         ' XAdd1 and XAdd2 are the left-column offsets for the item name and the amount. They
@@ -127,7 +127,7 @@ Partial Public Class frmFeeReceipt_Gen
             ' Column 8 holds "**" for rows that do not close a group. Any other value is the
             ' group's subtotal, printed through MFNum.
             If Trim(Grid.TextMatrix(intRow, 8)) <> "**" Then
-                MyFont = Nothing
+                MyFont.Dispose()
                 MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, _
                                 LeftMarg + XAdd1, YCo_ordinate)
@@ -144,7 +144,7 @@ Partial Public Class frmFeeReceipt_Gen
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
                 End If
-                MyFont = Nothing
+                MyFont.Dispose()
                 MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             End If
 
@@ -153,7 +153,7 @@ Partial Public Class frmFeeReceipt_Gen
 
             ' The page-break test uses HeightOfNextLine, which is measured from the 15-pixel font
             ' in the report header and not from the current font.
-            If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
+            If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom And intRow < Grid.Rows Then
                 e.HasMorePages = True
                 Exit Do
             End If
@@ -181,7 +181,7 @@ Partial Public Class frmFeeReceipt_Gen
             LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            MyFont.Dispose()
             ' The leading backtick on each amount depends on this font to show the currency sign.
             ' In any other font it prints as a plain backtick.
             MyFont = New System.Drawing.Font("Rupee Foradian", 15, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -195,7 +195,7 @@ Partial Public Class frmFeeReceipt_Gen
 
             e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, _
                                       New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-            MyFont = Nothing
+            MyFont.Dispose()
             ' Only the payable amount is bold, and its box is 140 wide instead of 105 to fit the
             ' larger figure.
             MyFont = New System.Drawing.Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
@@ -203,7 +203,7 @@ Partial Public Class frmFeeReceipt_Gen
                                       New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            MyFont.Dispose()
             MyFont = New System.Drawing.Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Net Amount (In Words) : " & txtInWord.Text, MyFont, Brushes.Black, _
                                         LeftMarg, YCo_ordinate)
@@ -223,9 +223,10 @@ Partial Public Class frmFeeReceipt_Gen
 
         End If
 
-        ' These flags are reset so that the next call, whether for another page or a new print,
-        ' starts with the report header again. That header also sets intRow back to 1.
-        IsReportHeader = True
+        ' These flags are reset so that another page continues from the current row at the top
+        ' margin, and a new print starts with the report header, which sets intRow back to 1.
+        IsReportHeader = Not e.HasMorePages
+        If e.HasMorePages Then YCo_ordinate = e.MarginBounds.Top
         IsPageHeader = True
         IsReportFooter = True
 

@@ -42,7 +42,9 @@ Partial Public Class frmFeeReceipt_Gen
                         ' is placed at 0,0 with the paper size, not the margin bounds, so it
                         ' covers the whole sheet. Paper size is in hundredths of an inch, the
                         ' print graphics' default unit.
-                        e.Graphics.DrawImage(GetImageFromRawdata(CType(RdrPicture("Picture"), Byte())), 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+                        Using BkImage As Image = GetImageFromRawdata(CType(RdrPicture("Picture"), Byte()))
+                            e.Graphics.DrawImage(BkImage, 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+                        End Using
                     End If
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -118,9 +120,9 @@ Partial Public Class frmFeeReceipt_Gen
                     e.Graphics.DrawString("Sub. : " & Trim(subject), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 375, 50))
                     e.Graphics.DrawString("Sub. : " & Trim(subject), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 375, 50))
                 End If
-                ' These three line advances run whether or not subjects were printed. The rows
-                ' below therefore keep the same position on the pre-printed background.
-                YCo_ordinate += MyFont.GetHeight(e.Graphics)
+                ' Y moves past the 50 high subject box and two lines whether or not subjects were
+                ' printed. The rows below therefore keep the same position on the background.
+                YCo_ordinate += 50
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
 

@@ -177,10 +177,13 @@ Partial Public Class frmFeeReceipt_Gen
         If dr.Read() Then
             MsgBox("Chalan Already Generated For This Fee Voucher With Chalan No " & dr.GetInt64(0) & ".", MsgBoxStyle.Critical)
             oOleDbCommand = Nothing
+            dr.Close()
             dr = Nothing
+            oOleDbConnection.Close()
             Exit Sub
         End If
         oOleDbCommand = Nothing
+        dr.Close()
         dr = Nothing
 
         CommonLibrary.ShowQuit(byteOperation)
@@ -205,6 +208,7 @@ Partial Public Class frmFeeReceipt_Gen
 
             Dim oOleDbTransaction As OleDbTransaction
             oOleDbTransaction = oOleDbConnection.BeginTransaction
+            Dim blnCommitted As Boolean = False
             Try
                 ' The exclusive table lock is held until Commit, so no other session can read the
                 ' same maximum and insert a duplicate challan number while this one is being
@@ -244,13 +248,16 @@ Partial Public Class frmFeeReceipt_Gen
                 ' The commit comes before printing, so the challan stays saved even if printing is
                 ' cancelled. The connection is closed before the print dialog opens.
                 oOleDbTransaction.Commit()
+                blnCommitted = True
                 oOleDbConnection.Close()
                 PrintChallan()
 
             Catch ex As Exception
                 MsgBox(ex.Message)
-                MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
-                oOleDbTransaction.Rollback()
+                If Not blnCommitted Then
+                    MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
+                    oOleDbTransaction.Rollback()
+                End If
                 oOleDbConnection.Close()
             End Try
             ' The form closes whether or not the save succeeded. A fresh entry form then opens in
@@ -261,6 +268,8 @@ Partial Public Class frmFeeReceipt_Gen
             Else
                 ShowFeeReceipt_Gen(1, 0, 0)
             End If
+        Else
+            oOleDbConnection.Close()
         End If
     End Sub
 

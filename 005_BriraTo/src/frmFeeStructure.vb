@@ -222,7 +222,7 @@ Public Class frmFeeStructure
         cmd1 = Nothing : rst1 = Nothing
         ' Checked after the categories are read, but before Excel gets any content.
         If chkAll1.CheckState = CheckState.Unchecked AndAlso Trim(cmbCourseCode.Text) = "" Then
-            MsgBox("Must select course code or check all courses.", MsgBoxStyle.Critical) : Cn.Close() : GoTo SKIP
+            MsgBox("Must select course code or check all courses.", MsgBoxStyle.Critical) : Cn.Close() : xlApp.Quit() : GoTo SKIP
         End If
         '-----------------------------------------------------------------------
         xlApp.Caption = "Fee Structure"
@@ -299,7 +299,7 @@ Public Class frmFeeStructure
             S_Session = cmd1.ExecuteScalar()
         Catch ex As Exception
             MsgBox("Installment Have Been Not Set For The Session. First Set It From Menu Fee Setting->Installment Setting.", MsgBoxStyle.Information)
-            Cn.Close() : Me.Close()
+            Cn.Close() : xlApp.DisplayAlerts = False : xlApp.Quit() : Me.Close()
             Exit Sub
         End Try
         cmd1 = Nothing
@@ -384,7 +384,7 @@ Public Class frmFeeStructure
             S_Session = FindSessionOfLastSetingOfFeeReceipt(Me.cmbSessionCode.Text, rst1.GetByte(2))
             If S_Session = 0 Then
                 MsgBox("Fee Heads On Fee Receipt Have Been Not Set For The Session. First Set It From Menu Fee Setting->Set FH In Receipt.", MsgBoxStyle.Information)
-                Cn.Close() : Me.Close()
+                Cn.Close() : xlApp.DisplayAlerts = False : xlApp.Quit() : Me.Close()
                 Exit Sub
             End If
 
@@ -499,7 +499,7 @@ SKIP:
         Loop
         cmd1 = Nothing : rst1 = Nothing
         If chkAll3.CheckState = CheckState.Unchecked AndAlso Trim(cmbCourseCode3.Text) = "" Then
-            MsgBox("Must select course code or check all courses.", MsgBoxStyle.Critical) : Cn.Close() : GoTo SKIP
+            MsgBox("Must select course code or check all courses.", MsgBoxStyle.Critical) : Cn.Close() : xlApp.Quit() : GoTo SKIP
         End If
         '-----------------------------------------------------------------------
         xlApp.Caption = "Fee Structure"
@@ -718,7 +718,7 @@ SKIP:
         Cn.Open()    '-----------------------------------------------------------------------
         TmpVar6 = 0 : TmpVar4 = "" : CTotal = 0 : GTotal = 0
         If chkAll2.CheckState = CheckState.Unchecked AndAlso Trim(cmbCourseCode1.Text) = "" Then
-            MsgBox("Must select course code or check all courses.", MsgBoxStyle.Critical) : Cn.Close() : GoTo SKIP
+            MsgBox("Must select course code or check all courses.", MsgBoxStyle.Critical) : Cn.Close() : xlApp.Quit() : GoTo SKIP
         End If
 
         '-----------------------------------------------------------------------

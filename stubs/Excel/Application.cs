@@ -42,6 +42,8 @@ namespace Microsoft.Office.Interop.Excel
             get { return RequireWorkbook().ActiveSheet.Cells; }
         }
 
+        public bool DisplayAlerts { get; set; }
+
         public bool Visible
         {
             get { return visible; }

@@ -302,6 +302,7 @@ EndPoint:
                 ' style.
                 DGrid.Item(0, RPointer).Style.BackColor = Color.Red
             End If
+            dr2.Close()
             cmd2 = Nothing : dr2 = Nothing
         End While
         lblTotStud.Text = "No. of Students:" & TotalStudents

@@ -204,8 +204,8 @@ Public Class frmFormSale
         If KeyCode = Asc("S") And Shift = 2 And byteOperation <> 5 Then '<CTRL>+<S>
             Call SaveData()
 
-        ElseIf KeyCode = Asc("D") And Shift = 2 And byteOperation <> 1 Then '<CTRL>+<D>
-            ' Ctrl+D works on any loaded receipt. byteOperation must be 3 before SaveData runs,
+        ElseIf KeyCode = Asc("D") And Shift = 2 And byteOperation = 2 Then '<CTRL>+<D>
+            ' Ctrl+D works only in MODIFY. byteOperation must be 3 before SaveData runs,
             ' because SaveData chooses insert, update or delete from it. If the confirmation is
             ' declined, SaveData puts it back to 2.
             byteOperation = 3
@@ -571,7 +571,9 @@ Public Class frmFormSale
                 Dim strFormTypeDesc As String = GetFormTypeDescToCode(strFormTypeCode)
                 ' The list holds only active form types, so the receipt's own type is added to let
                 ' its description show even when that type is no longer active.
-                cmbFormType.Items.Add(strFormTypeDesc)
+                If Not cmbFormType.Items.Contains(Trim(strFormTypeDesc)) Then
+                    cmbFormType.Items.Add(Trim(strFormTypeDesc))
+                End If
                 byteFlag = 0
                 cmbFormType.Text = Trim(strFormTypeDesc)
                 byteFlag = 1
@@ -993,7 +995,11 @@ Public Class frmFormSale
                 Conn.Close()
                 If byteOperation = 1 Then
                     '----- Printing Voucher -----
-                    PrintVoucher()
+                    Try
+                        PrintVoucher()
+                    Catch exPrn As Exception
+                        MsgBox(exPrn.Message)
+                    End Try
                 End If
 
             Catch ex As Exception

@@ -162,14 +162,11 @@ Public Class frmFormSaleQuery
         MyConnection.Open()
         GroupByStr = ""
 
-        If Trim(TabControl1.SelectedTab.Name) = "TabPage1" Then
-            ' Both ends of the receipt range are required. This check runs only while the Course
-            ' Wise tab is selected.
-            If rdbReceipt.Checked = True And (Trim(txtReceiptNoFrom.Text) = "" Or Trim(txtReceiptNoTo.Text) = "") Then
-                MsgBox("Must spesify the range of receipt no.", MsgBoxStyle.Critical)
-                MyConnection.Close()
-                Exit Sub
-            End If
+        ' Both ends of the receipt range are required, whichever tab is selected.
+        If rdbReceipt.Checked = True And (Trim(txtReceiptNoFrom.Text) = "" Or Trim(txtReceiptNoTo.Text) = "") Then
+            MsgBox("Must spesify the range of receipt no.", MsgBoxStyle.Critical)
+            MyConnection.Close()
+            Exit Sub
         End If
 
         With MyApplication
@@ -315,8 +312,8 @@ Public Class frmFormSaleQuery
             .Cells.Range("A2").Value = GroupByStr
 
             ' Every fragment in strCond starts with " And " so it can follow SessionCode directly.
-            ' The session code is inserted as an unquoted number taken from the combo text.
-            cmdCommand = New OleDbCommand("Select VSrNo,V_Type,V_Date,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,Amount,CandidateName,FatherName,UserCode,SubmissionDate,InterviewApplicable,IsCounseling,CounselingDate,IsTestExam,TestExamDate,NoOfMinutes,FormSubmitted,ContactNos,MarksPer_H,PreSchool_H,MarksPer_I,PreSchool_I,MarksPer_G,PreSchool_G,RollNo,Gender,Category,EnrollType,AadhaarNo From P_FormSale Where Flag='O' And SessionCode=" + cmbSessionCode.Text + strCond, MyConnection)
+            ' The session code is inserted as an unquoted number taken from the SessionCode field.
+            cmdCommand = New OleDbCommand("Select VSrNo,V_Type,V_Date,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,Amount,CandidateName,FatherName,UserCode,SubmissionDate,InterviewApplicable,IsCounseling,CounselingDate,IsTestExam,TestExamDate,NoOfMinutes,FormSubmitted,ContactNos,MarksPer_H,PreSchool_H,MarksPer_I,PreSchool_I,MarksPer_G,PreSchool_G,RollNo,Gender,Category,EnrollType,AadhaarNo From P_FormSale Where Flag='O' And SessionCode=" + CStr(SessionCode) + strCond, MyConnection)
             For Each ParamValue As String In ReceiptParams
                 cmdCommand.Parameters.AddWithValue("?", ParamValue)
             Next

@@ -121,6 +121,7 @@ Public Class frmFormSellingReport
         If dtTo.Value < dtFrom.Value Then
             MsgBox("Invalid Date Range.", MsgBoxStyle.Critical)
             dtTo.Focus()
+            conMain.Close()
             Exit Sub
         End If
         ' "All" drops the user filter and keeps only the session filter. Quotes in a user code are
@@ -324,6 +325,7 @@ Public Class frmFormSellingReport
                 e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 STot = 0
+                PreData1 = ""
             End If
             ' The same overflow test as in the loop, applied after the closing subtotal and before
             ' the totals block.
@@ -356,6 +358,13 @@ Public Class frmFormSellingReport
                                 e.HasMorePages = True
                                 YCo_ordinate = e.MarginBounds.Top
                                 Page = Page + 1
+                                PreData1 = dtRd1.GetString(7)
+                                PreData2 = dtRd1.GetByte(8)
+                                PreData3 = dtRd1.GetString(4)
+                                TotReceived += dtRd1.GetDouble(9)
+                                STot += dtRd1.GetDouble(9)
+                                STot1 = STot1 + 1
+                                STot2 = STot2 + 1
                                 Exit Sub
                             End If
                         End If
@@ -377,6 +386,7 @@ Public Class frmFormSellingReport
                 e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 STot = 0
+                PreData1 = ""
             End If
             If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
                 IsPageHeader = True

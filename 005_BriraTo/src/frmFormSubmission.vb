@@ -198,15 +198,18 @@ Public Class frmFormSubmission
         ' nothing.
         intTempShiftCode = e.KeyData \ 65536
 
-        ' Ctrl+S saves unless the record is in DISPLAY mode. Ctrl+D sets DELETE before calling
-        ' SaveData, so the delete permission check and the delete branch apply.
+        ' Ctrl+S saves unless the record is in DISPLAY mode. Ctrl+D, only in MODIFY, sets DELETE
+        ' before calling SaveData, so the delete permission check and the delete branch apply.
         If intTempKeyCode = 83 And intTempShiftCode = 2 And byteOperation <> 5 Then 'S=Save
             SaveData()
-        ElseIf intTempKeyCode = 68 And intTempShiftCode = 2 And byteOperation <> 1 Then
+        ElseIf intTempKeyCode = 68 And intTempShiftCode = 2 And byteOperation = 2 Then
             'D=Delete
             byteOperation = 3
             txtOperation.Text = "DELETE"
             SaveData()
+            If Not Me.IsDisposed AndAlso byteOperation = 3 Then
+                byteOperation = 2 : txtOperation.Text = "MODIFY"
+            End If
         End If
     End Sub
 
@@ -424,13 +427,14 @@ Public Class frmFormSubmission
 
             ' A record whose stored submission date is on or before the admin lock date opens as
             ' DISPLAY (5). Ctrl+S and SaveData refuse to write in that mode.
-            If Reader.GetDateTime(8) <= G__ADMIN_LOCK_DATE Or (byteOperation = 2 And Trim(strUserCode) <> Trim(Reader.GetString(7))) Then
+            If Reader.GetDateTime(8) <= G__ADMIN_LOCK_DATE Or (byteOperation = 2 And Trim(G__CURRENT_UID) <> Trim(Reader.GetString(7))) Then
                 byteOperation = 5 : txtOperation.Text = "DISPLAY"
             End If
             setTestDatePan()
         Else
             txtName.Text = "" : txtFatherName.Text = ""
             cmd = Nothing : Reader = Nothing
+            MyConnection.Close()
             Exit Sub
         End If
         cmd = Nothing : Reader = Nothing
@@ -512,7 +516,7 @@ Public Class frmFormSubmission
         MyConnection.ConnectionString = ConString
         MyConnection.Open()
         ' DISPLAY (5) records are never written.
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = 5 Then MyConnection.Close() : Exit Sub
 
         If Trim(cmbFormType.Text) = "" Then
             MsgBox("Form Type Should Not Be Blank.", vbCritical)
@@ -566,13 +570,13 @@ Public Class frmFormSubmission
 
             If Trim(strIsInterviewApplicable) = "Y" Then
                 ' A date equal to the submission date passes; only an earlier one is rejected.
-                If Trim(IsCounseling) = "Y" AndAlso dtCounseling < dtVoucherDate.Value Then
+                If Trim(IsCounseling) = "Y" AndAlso dtCounselingDate.Value < dtVoucherDate.Value Then
                     MsgBox("Counseling Date Should Be Later Than Submission Date.", vbCritical)
                     MyConnection.Close()
                     Exit Sub
                 End If
 
-                If Trim(IsTest) = "Y" AndAlso dtTest < dtVoucherDate.Value Then
+                If Trim(IsTest) = "Y" AndAlso dtTestExam.Value < dtVoucherDate.Value Then
                     MsgBox("Test Exam. Date Should Be Later Than Submission Date.", vbCritical)
                     MyConnection.Close()
                     Exit Sub
@@ -589,12 +593,14 @@ Public Class frmFormSubmission
                 Exit Sub
             End If
             'Checking Whether the Roll Number is Under Use or Not if Operation = 1 or 2.
-            cmd = New OleDbCommand("Select RollNo From P_FormSale Where SessionCode=" & byteSessionCode & " And RollNo=? And CourseCode=?", MyConnection)
+            cmd = New OleDbCommand("Select RollNo From P_FormSale Where SessionCode=" & byteSessionCode & " And RollNo=? And CourseCode=? And Not (FormTypeCode=? And Form_No=?)", MyConnection)
             cmd.Parameters.Add(New OleDbParameter("@RollNo", Trim(txtRollNo.Text)))
             cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(strCourseCode)))
+            cmd.Parameters.Add(New OleDbParameter("@FormTypeCode", Trim(strFormTypeCode)))
+            cmd.Parameters.Add(New OleDbParameter("@Form_No", CLng(Val(txtFormNumber.Text))))
             Reader = cmd.ExecuteReader
             If Reader.Read = True Then
-                If byteOperation = 2 AndAlso Reader.GetInt64(0) <> Val(txtRollNo.Text) Then
+                If byteOperation = 2 Then
                     MsgBox("Roll Number Allready Exists.", vbCritical)
                     txtRollNo.Focus()
                     MyConnection.Close() : cmd = Nothing : Reader = Nothing
@@ -690,6 +696,8 @@ Public Class frmFormSubmission
             ' after a rolled-back failure.
             Me.Close()
             ShowFormSubmission(1)
+        Else
+            MyConnection.Close()
         End If
 
     End Sub

@@ -9,6 +9,7 @@ Public Class frmGetRegistrationNumberList
             .ConnectionString = DatabaseLibrary.ConString
             .Open()
         End With
+        Try
         GridFind.Clear()
         GridFind.FormatString = "|<Student Name|<Registration No.|<Course Code|<Father's Name|"
         GridFind.Rows = 2
@@ -33,7 +34,9 @@ Public Class frmGetRegistrationNumberList
         objCommand = Nothing
         objReader = Nothing
         txtName.Focus()
-        con.Close()
+        Finally
+            con.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so this also sees keys typed into txtName.
@@ -45,7 +48,9 @@ Public Class frmGetRegistrationNumberList
             Case 13
                 ' Column 2 holds the registration number. Escape leaves lngRegNo unchanged, which
                 ' is 0 on a new form.
-                lngRegNo = GridFind.TextMatrix(GridFind.Row, 2)
+                If GridFind.Row > 0 Then
+                    lngRegNo = GridFind.TextMatrix(GridFind.Row, 2)
+                End If
                 ExitPoint()
         End Select
         e.KeyChar = Chr(Asc(e.KeyChar))

@@ -58,6 +58,7 @@ Public Class frmHostelAllotment
         Dim alConn As Object = New OleDbConnection
         alConn.ConnectionString = ConString
         alConn.Open()
+        Try
         ' A blank registration number runs no query.
         If Trim(txtRegNumber.Text) <> "" Then
             oleCmd = New OleDbCommand("Select Registration_No,StudentName,FatherName,CourseCode From P_Student Where Registration_No=? ", alConn)
@@ -123,7 +124,9 @@ Public Class frmHostelAllotment
                 txtCourse.Text = ""
             End If
         End If
-        alConn.Close()
+        Finally
+            alConn.Close()
+        End Try
 
     End Sub
 
@@ -207,7 +210,7 @@ Public Class frmHostelAllotment
                 txtStatus.Text = OleRead.GetString(0)
             End If
             ' The caption flips to De Allot only when the bed belongs to the student on screen.
-            If lngRegNo = txtRegNumber.Text Then
+            If Trim(txtRegNumber.Text) <> "" AndAlso lngRegNo = txtRegNumber.Text Then
                 cmdSave.Text = "De Allot"
             Else
                 cmdSave.Text = "Allot"

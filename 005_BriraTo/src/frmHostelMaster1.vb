@@ -250,6 +250,8 @@ Public Class frmHostelMaster1
         ' A bed allotted to a registration cannot be deleted.
         If ByteOperation = 3 AndAlso lngRegNo <> 0 Then
             MsgBox("Deletion Ristricted...! This Bed No. Is Alloted To Registration No. " & lngRegNo, MsgBoxStyle.Critical)
+            ByteOperation = 2
+            txtOperation.Text = "MODIFY"
             mycn.Close()
             Exit Sub
         End If
@@ -309,6 +311,7 @@ Public Class frmHostelMaster1
             ' A cancelled delete falls back to modify mode, so the next save does not delete.
             ByteOperation = 2
         End If
+        mycn.Close()
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click

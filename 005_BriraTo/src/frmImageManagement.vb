@@ -98,6 +98,8 @@ Public Class frmImageManagement
         Dim Con As Object = New OleDb.OleDbConnection
         Dim ImageCon As Object = New OleDb.OleDbConnection
 
+        Try
+
         Con.ConnectionString = ConString
         Con.Open()
         ImageCon.ConnectionString = OfficeSysImageConString
@@ -149,8 +151,10 @@ Public Class frmImageManagement
 
         End If
 
-        Con.Close()
-        ImageCon.Close()
+        Finally
+            Con.Close()
+            ImageCon.Close()
+        End Try
 
     End Sub
 
@@ -447,7 +451,7 @@ Public Class frmImageManagement
             If Trim(txtOperation1.Text) = "NEW" Then
 
                 cmd = New OleDb.OleDbCommand("Insert Into P_UsedPicture (PictureID,Picture) Values(?,?)", Con)
-                cmd.Parameters.Add(New OleDb.OleDbParameter("@PictureID", CType(txtImageID.Text, String)))
+                cmd.Parameters.Add(New OleDb.OleDbParameter("@PictureID", Trim(txtImageID.Text)))
                 cmd.Parameters.Add(New OleDb.OleDbParameter("@Picture", imgbyte))
                 cmd.Transaction = tran
                 cmd.ExecuteNonQuery()
@@ -455,7 +459,7 @@ Public Class frmImageManagement
                 txtImageID.Items.Add(Trim(txtImageID.Text))
             Else
                 cmd = New OleDb.OleDbCommand("Update P_UsedPicture Set PictureID=? ,Picture=? Where PictureID=? ", Con)
-                cmd.Parameters.Add(New OleDb.OleDbParameter("@PictureID", CType(txtImageID.Text, String)))
+                cmd.Parameters.Add(New OleDb.OleDbParameter("@PictureID", Trim(txtImageID.Text)))
                 cmd.Parameters.Add(New OleDb.OleDbParameter("@Picture", imgbyte))
                 cmd.Parameters.Add(New OleDb.OleDbParameter("@WherePictureID", Trim(txtImageID.Text)))
                 cmd.Transaction = tran
@@ -465,6 +469,7 @@ Public Class frmImageManagement
             tran.Commit()
 
             Con.Close()
+            txtOperation1.Text = "MODIFY"
 
 
         Catch Ex As Exception
@@ -510,6 +515,8 @@ Public Class frmImageManagement
                     ' ".png" is always appended to the chosen name. A new Bitmap has no source
                     ' format, so Save falls back to the PNG encoder.
                     bmp.Save(Trim(SaveFileDialog1.FileName) & ".png")
+                    g.Dispose()
+                    bmp.Dispose()
 
                 ElseIf Trim(TabControl1.SelectedTab.Name) = "TabPage3" Then
 
@@ -518,6 +525,8 @@ Public Class frmImageManagement
                     g.Clear(Color.White)
                     g.DrawImage(picImage.Image, 0, 0)
                     bmp.Save(Trim(SaveFileDialog1.FileName) & ".png")
+                    g.Dispose()
+                    bmp.Dispose()
 
                 End If
 

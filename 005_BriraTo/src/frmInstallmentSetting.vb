@@ -113,6 +113,10 @@ Public Class frmInstallmentSetting
                 ByteOperation = 3
                 txtOperation.Text = "DELETE"
                 SaveData()
+                If ByteOperation = 3 AndAlso Not Me.IsDisposed Then
+                    ByteOperation = 2
+                    txtOperation.Text = "ALTER"
+                End If
             End If
         End If
     End Sub
@@ -289,6 +293,7 @@ Public Class frmInstallmentSetting
 
         ' The save or delete goes ahead only when ShowQuit leaves MYQUIT = 1.
         ShowQuit(ByteOperation)
+        If MYQUIT <> 1 Then Cn.Close()
         If MYQUIT = 1 Then
             Dim Trans As OleDb.OleDbTransaction
             Trans = Cn.BeginTransaction
@@ -393,6 +398,7 @@ Public Class frmInstallmentSetting
                 MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
                 Trans.Rollback()
                 Cn.Close()
+                Exit Sub
             End Try
 
             If ByteOperation = 1 Then
@@ -478,7 +484,7 @@ Public Class frmInstallmentSetting
                 ByteOperation = 2
                 txtOperation.Text = "ALTER"
             Else
-                If Trim(txtInstNo.Text) = "" Then
+                If ByteOperation = 2 Then
                     txtInstDesc.Text = ""
                     dtInstDate.ResetText()
                 End If
@@ -586,7 +592,7 @@ Public Class frmInstallmentSetting
         TxtTemp.Top = Me.Grid.Top + (Me.Grid.CellTop / 15)
         TxtTemp.Left = Me.Grid.Left + (Me.Grid.CellLeft / 15)
         TxtTemp.Width = Me.Grid.CellWidth / 15
-        TxtTemp.Height = Me.Grid.CellHeight
+        TxtTemp.Height = Me.Grid.CellHeight / 15
         TxtTemp.BringToFront()
     End Sub
 

@@ -266,6 +266,7 @@ Public Class frmInteranceTestMarks
             Exit Sub
         End If
         ShowQuit(ByteOperation)
+        If MYQUIT <> 1 Then MyConnection.Close()
         If MYQUIT = 1 Then
             ' All rows go through one transaction, so a failure on any row rolls back every mark
             ' written in this save.
@@ -291,7 +292,7 @@ Public Class frmInteranceTestMarks
                                 Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", CShort(-9999)))
 
                             Else
-                                Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", Grid.get_TextMatrix(RowCnt, 9)))
+                                Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", CShort(Val(Grid.get_TextMatrix(RowCnt, 9)))))
 
                             End If
 
@@ -376,7 +377,7 @@ Public Class frmInteranceTestMarks
         TxtTemp.Top = Grid.Top + Grid.CellTop / 15
         TxtTemp.Left = Grid.Left + Grid.CellLeft / 15
         TxtTemp.Width = Grid.CellWidth / 15
-        TxtTemp.Height = Grid.CellHeight
+        TxtTemp.Height = Grid.CellHeight / 15
         TxtTemp.BringToFront()
 
     End Sub

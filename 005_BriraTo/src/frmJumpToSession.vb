@@ -63,7 +63,8 @@ Public Class frmJumpToSession
     End Sub
 
     Private Sub SaveDataGeneral()
-        ' CByte throws when no code is selected, because the text is then empty.
+        ' Nothing is saved when no code is selected, because the text is then empty.
+        If Trim(cmbSessionCode.Text) = "" Then Exit Sub
         G__CUR_SESSIONCODE = CByte(Trim(cmbSessionCode.Text))
         G__CUR_SESSIONDESC = Trim(txtSessionDescription.Text)
         DatabaseLibrary.IntactTool.AddCoockieEncripted("G__CUR_SESSIONCODE", Trim(cmbSessionCode.Text))

@@ -95,7 +95,7 @@ Public Class frmLTHeads
         End If
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim KeyAsc As Short = Asc(e.keyAscii)
+        Dim KeyAsc As Short = e.keyAscii
         If KeyAsc = 49 Then
             ByteOperation = 2
             ' Column 5 holds the head ID.

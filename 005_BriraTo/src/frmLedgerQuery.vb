@@ -178,6 +178,7 @@ Public Class frmLedgerQuery
         objDBCon.Open()
 
         ShowWaitWindow()
+        Try
         xlAp.Caption = "Ledger Transactions"
         xlAp.Workbooks.Add()
         xlAp.Cells.Range("B1:O1").Merge()
@@ -377,6 +378,7 @@ Public Class frmLedgerQuery
             Else
                 xlAp.Cells.Range("K" & Trim(intCount)).Value = "Cash"
             End If
+            objDbRd1.Close()
             objDBCmd1 = Nothing
             objDbRd1 = Nothing
             intCount += 1
@@ -392,9 +394,15 @@ Public Class frmLedgerQuery
         objDbRd = Nothing
         ' Excel is shown only after every row is written.
         xlAp.Visible = True
+        Catch
+            xlAp.DisplayAlerts = False
+            xlAp.Quit()
+            Throw
+        Finally
         objDBCon.Close()
 
         HideWaitWindow()
+        End Try
 
     End Sub
 

@@ -135,8 +135,11 @@ Partial Public Class frmArrearBill
     End Sub
 
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        ' Distribution columns are checked before the data is saved.
+        ' Distribution columns are checked before the data is saved; a Cancel there stops the save.
         CheckDistributionCol()
+        If IsDistCheckCancelled Then
+            Exit Sub
+        End If
         SaveData()
     End Sub
 

@@ -239,6 +239,7 @@ Public Class frmDepartment
             ' A declined delete returns to update mode, keeping the loaded record.
             ByteOperation = 2
         End If
+        Con.Close()
     End Sub
     Private Sub PrintData(ByVal strDesignation As String)
         Dim cmd As OleDb.OleDbCommand

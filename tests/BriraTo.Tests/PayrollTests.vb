@@ -324,4 +324,61 @@ Public Class PayrollTests
             Exec("Delete From PS_EmpAttendance Where Emp_ID=@p0", B)
         End Try
     End Sub
+
+    <Test>
+    Public Sub ArrearBillPostedBeforeTheLockDateIsRefusedToANonAdministrator()
+        MakeArrearFormat()
+        Dim f = ShownArrearBill()
+        Dim lockDate As Date = G__ADMIN_LOCK_DATE
+        Try
+            ' November 2025 is before a lock at the end of February 2026, though its month number is later.
+            G__CURRENT_UTYPE = "U" : G__ADMIN_LOCK_DATE = #2/28/2026#
+            f.dtPostOn.Value = #11/1/2025#
+            ' Two distribution warnings (A's and B's net amounts), the save, then the lock.
+            Using m As New ModalAnswerer(MsgBoxResult.Ok, MsgBoxResult.Ok, DialogResult.Yes, MsgBoxResult.Ok)
+                Click(f.cmdSave)
+                Assert.That(m.Seen.Count, [Is].EqualTo(4))
+                Assert.That(m.Seen(3), Does.Contain("Before The Admin Lock Date"))
+            End Using
+        Finally
+            G__ADMIN_LOCK_DATE = lockDate
+        End Try
+        Assert.That(Value("Select Count(*) From PS_ArrearBillHead Where ArrearFormatID='PTARR'"), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub CancelAtTheArrearDistributionWarningSavesNoBill()
+        MakeArrearFormat()
+        Dim f = ShownArrearBill()
+        ' A's and B's net amounts are not distributed; Cancel at the first warning, Yes if a save is asked.
+        Using m As New ModalAnswerer(MsgBoxResult.Cancel, DialogResult.Yes)
+            Click(f.cmdSave)
+            Assert.That(m.Seen.Count, [Is].EqualTo(1), "only the warning")
+        End Using
+        Assert.That(Value("Select Count(*) From PS_ArrearBillHead Where ArrearFormatID='PTARR'"), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub CancelAtTheBonusDistributionWarningSavesNoBill()
+        Exec("Insert Into PS_BonusSettingHead (BonusFormatID,NetAmtHeadID,DistIncomeTaxHID,DistGPFHID,DistCashHID,DistEduCess,DistTotTax,DistEPF,BonusBillTitle) Values ('PTBON','PT Bonus','PT Tax','PT GPFB','PT CashB','PT Cess','PT TotTax','PT EPF','Test bonus bill')")
+        Exec("Insert Into PS_BonusBillSetting (BonusFormatID,PayHeadID,PH_Title,PH_SeqNo,IsPrintInPayBill,IsPrintHeadTotal,IsRoundOff,IsEffectedOnAttendance,ColumnWidth,PHHeadType,Expression) Values " &
+             "('PTBON','PT Name','Name',1,'Y','N','N','N',2000,'S__','')," &
+             "('PTBON','PT Bonus','Bonus',2,'Y','Y','Y','Y',1200,'NE_','PT Basic * 8.33 / 100')," &
+             "('PTBON','PT GPFB','GPF',3,'Y','Y','N','N',1200,'ND_','0')," &
+             "('PTBON','PT CashB','Cash',4,'Y','Y','N','N',1200,'ND_','0')")
+        ModuleLinkLibrary.ShowBonusPayBillForm()
+        Dim f = Shown(Of frmBonusBil)()
+        f.cmbBonusFormatID.SelectedIndex = -1
+        f.cmbBonusFormatID.SelectedItem = "PTBON"
+        f.dtBonusMonthYear.Value = #1/1/2026#
+        f.cmbCategory.SelectedItem = "PTCAT"
+        Click(f.cmdShowBill)
+        ' A is on GPF, so A's bonus is not distributed until its GPF is entered.
+        Using m As New ModalAnswerer(MsgBoxResult.Cancel, DialogResult.Yes)
+            Click(f.cmdSave)
+            Assert.That(m.Seen.Count, [Is].EqualTo(1), "only the warning")
+            Assert.That(m.Seen(0), Does.Contain("difference of Rs. 1499"))
+        End Using
+        Assert.That(Value("Select Count(*) From PS_BonusBillHead Where BonusFormatID='PTBON'"), [Is].EqualTo(0))
+    End Sub
 End Class

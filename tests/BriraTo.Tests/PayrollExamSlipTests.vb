@@ -152,6 +152,29 @@ Public Class PayrollSlipTests
         Assert.That({xl.Range("C3").Value, xl.Range("N3").Value, xl.Range("O3").Value, xl.Range("N4").Value, xl.Range("N5").Value, xl.Range("N6").Value, xl.Range("O6").Value, xl.Range("N9").Value},
                     [Is].EqualTo({"Employee ID", "Month", "Basic Pay", "Jan 2026", "Feb 2026", "TOTAL", If(aFirst, 36000, 54000), "TOTAL"}))
     End Sub
+
+    <Test>
+    Public Sub MonthWisePayDetailsOfATextHeadAloneGoToExcel()
+        BriraTo.My.MyProject.Forms.MDIParent1.MonthWisePayDetailsToolStripMenuItem.PerformClick()
+        Dim f = Shown(Of frmPayBillMonthWiseDetailReport)()
+        f.dtFrom.Value = #1/1/2026# : f.dtTo.Value = #2/1/2026#
+        Raise(f.dtTo, "LostFocus")
+        ' The focus leaves the date pickers first, as a user's click does; their LostFocus refreshes the lists.
+        f.cmdSend.Focus()
+        Application.DoEvents()
+        OnlyOurEmployees(f)
+        ' Only the Name head is ticked, so the grid has no Month column.
+        Dim heads = DirectCast(f.GetType().GetField("frmObjPHHeads", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), frmColumnSetting)
+        For Each r As DataGridViewRow In heads.Grid.Rows
+            r.Cells(5).Value = (Trim(r.Cells(1).Value) = "PS Name")
+        Next
+        Dim sheets As Integer = New IO.DirectoryInfo(ExcelFolder()).GetFiles("* Pay Bill Month Wise Detail Report *").Length
+        f.cmdSend.PerformClick()
+        Assert.That(New IO.DirectoryInfo(ExcelFolder()).GetFiles("* Pay Bill Month Wise Detail Report *").Length, [Is].GreaterThan(sheets), "a sheet is written")
+        Dim xl = LastSheet("Pay Bill Month Wise Detail Report")
+        ' Each employee's block is a row per month and a total row; no employee details follow the name.
+        Assert.That({xl.Range("B3").Value, xl.Range("C3").Value, xl.Range("A4").Value, xl.Range("A7").Value}, [Is].EqualTo({"Name", Nothing, "1", "2"}))
+    End Sub
 End Class
 
 ''' <summary>Issue 21, items 4-6: Marks Entry, Verification Sheet and Admit Card printing, and the

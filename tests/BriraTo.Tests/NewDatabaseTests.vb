@@ -155,6 +155,16 @@ Public Class NewDatabaseTests
         Assert.That({f.txtStudentName.Text, f.cmbCourseCode.Text, f.cmbState.Text}, [Is].EqualTo({"NDB Asha", Course, "Rajasthan"}))
     End Sub
 
+    ''' <summary>Issue 31: a student with no citizenship or religion stored; the hint lists still fill.</summary>
+    <Test>
+    Public Sub HintListsLoadPastAStudentWithNoCitizenshipOrReligion()
+        Masters()
+        Student()
+        TestDb.Exec("Update P_Student Set Citizenship=Null,Religion=Null Where Registration_No=@p0", RegNo)
+        setDBHindsForAdmition()
+        Assert.That(DBH_CourseCode, Has.Member(Course))
+    End Sub
+
     <Test>
     Public Sub ChallanMadeByFeeReceiptIsListedByShowChalanDetails()
         Masters()

@@ -184,4 +184,13 @@ Public Class FeeSlipTests
         End Using
         Assert.That(pages, [Is].EqualTo(1), "the three cards drawn on a page")
     End Sub
+
+    ' The fee receipt finds the due installment on each registration number entered; entry after
+    ' entry, this must not use up the database connections.
+    <Test>
+    Public Sub DueInstallmentIsFoundForEveryEntryOfADay()
+        For i As Integer = 1 To 120
+            Assert.That(DatabaseLibrary.FindDueInstallmentOfStudent(9300001, 1, 101, 26), [Is].EqualTo(1), "entry " & i)
+        Next
+    End Sub
 End Class

@@ -100,7 +100,7 @@ Public Class frmReceiptHeadCreation
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim KeyAscii As Short = Asc(e.keyAscii)
+        Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads the code in column 5, the first visible column.
         If KeyAscii = 49& Then
             byteOperation = 2

@@ -192,7 +192,7 @@ Public Class frmMarksSheetInfo
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim keyAscii As Short = CShort(Asc(e.keyAscii))
+        Dim keyAscii As Short = e.keyAscii
         ' Pressing "1" on a data row copies it into the fields; row 0 is the header. The semester
         ' is not in the grid, so the semester box keeps its value.
         If (keyAscii = 49 And Grid.Row > 0) Then

@@ -120,7 +120,7 @@ Public Class frmRequiredDocument
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim k As Short '@ GetK is get this value on the basis of new key word
-        k = Asc(e.keyAscii)
+        k = e.keyAscii
         ' Key "1" on a grid row opens it for modification.
         If k = 49 Then  '@ MODIFY
             ByteOperation = 2

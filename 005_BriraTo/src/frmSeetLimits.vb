@@ -91,7 +91,7 @@ Public Class frmSeetLimits
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim KeyAscii As Short = Asc(e.keyAscii)
+        Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads its category (column 5) and seats (column 6) for
         ' editing. These column numbers must match FillGrid.
         If KeyAscii = 49 Then

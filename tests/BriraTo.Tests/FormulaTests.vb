@@ -10,6 +10,7 @@ Public Class FormulaTests
     <SetUp>
     Public Sub CleanUp()
         Exec("Delete From P_FeeDistributionExp Where ColID=@p0", Col)
+        Exec("Delete From P_LedgerAutoDetails Where LedgerID=@p0", Col)
     End Sub
 
     <TearDown>
@@ -34,6 +35,31 @@ Public Class FormulaTests
         Exec(sql, Col, "FTSUB", "Y", "((5+2.5)*3)")
 
         Assert.That(FeeDistInterpretorLib.GetTransHeadValueFD("FTTOT", Col, Today, Today), [Is].EqualTo(66.0))
+    End Sub
+
+    <Test>
+    Public Sub HeadOfALedgerVoucherTypeAddsNothingToTheColumn()
+        ' FTTOT = FTLT + 10, and FTLT's formula is taken under Ledger Transaction (201), a voucher
+        ' type that no sum reads: it adds 0.
+        Const sql As String = "Insert Into P_FeeDistributionExp (ColID,TH_ID,TH_Narration,IsVisible,IsRoundOff,EffectedVoucherTypeCode,CourseCode,PartSeqNo,Expression) " &
+                              "Values (@p0,@p1,'Formula test','Y','N',@p2,'All',0,@p3)"
+        Exec(sql, Col, "FTTOT", CShort(101), "FTLT+10")
+        Exec(sql, Col, "FTLT", CShort(201), "FTFEE")
+
+        Assert.That(FeeDistInterpretorLib.GetTransHeadValueFD("FTTOT", Col, Today, Today), [Is].EqualTo(10.0))
+    End Sub
+
+    <Test>
+    Public Sub PostingHeadOfALedgerVoucherTypeAddsNothingToTheAmount()
+        Const sql As String = "Insert Into P_LedgerAutoDetails (LedgerID,TH_ID,TH_Title,TransType,IsPostInLedger,IsRoundOff,EffectedVoucherTypeCode,CourseCode,PartSeqNo,Expression,Narration) " &
+                              "Values (@p0,@p1,'Formula test','Dr','Y','N',@p2,'All',0,@p3,'-')"
+        Exec(sql, Col, "FTTOT", CShort(101), "FTLT+10")
+        Exec(sql, Col, "FTLT", CShort(201), "FTFEE")
+
+        Using m As New ModalAnswerer()
+            Assert.That(PostingInterpretorLib.GetTransHeadValue("FTTOT", Col, Today, Today), [Is].EqualTo(10.0))
+            Assert.That(m.Seen, [Is].Empty)
+        End Using
     End Sub
 
     <Test>

@@ -193,4 +193,30 @@ Public Class FeeSlipTests
             Assert.That(DatabaseLibrary.FindDueInstallmentOfStudent(9300001, 1, 101, 26), [Is].EqualTo(1), "entry " & i)
         Next
     End Sub
+
+    <Test>
+    Public Sub CardsThatFillTheLastPageTakeNoBlankPage()
+        For i As Integer = 4 To 10
+            TestDb.Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,Gender,CourseCode,SessionCode,Status,EnrollmentType,Category,DOB) " &
+                        "Values (@p0,@p1,'FSL Father','Male',@p2,26,'Continue','Regular',@p3,'2005-01-01')", 9300000L + i, "FSL Student " & i, Course, Category)
+            TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,26,'A')", 9300000L + i)
+        Next
+        Main.IdentificationCardsToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmCardPrinting)()
+        f.cmbCourseCode.Text = Course
+        Click(f.cmdShowList)
+        Assert.That(f.Grid.RowCount, [Is].EqualTo(10))
+        Dim pages As Integer = 0
+        AddHandler f.PD.BeginPrint, Sub(s, e) pages = 0
+        AddHandler f.PD.PrintPage, Sub(s, e) pages += 1
+        Using m As New ModalAnswerer(DialogResult.Cancel)
+            Click(f.cmdBusCard)
+        End Using
+        Assert.That(pages, [Is].EqualTo(1), "ten bus cards, ten to a page")
+        f.Grid.Item(0, 9).Value = False
+        Using m As New ModalAnswerer(DialogResult.Cancel)
+            Click(f.cmdIdentityCard)
+        End Using
+        Assert.That(pages, [Is].EqualTo(1), "nine identity cards, nine to a page")
+    End Sub
 End Class

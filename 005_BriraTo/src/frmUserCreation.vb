@@ -92,7 +92,7 @@ Public Class frmUserCreation
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim KeyAscii As Short = Asc(CStr(e.keyAscii))
+        Dim KeyAscii As Short = e.keyAscii
 
         If KeyAscii = Keys.D1 Then
             ByteOperation = 2

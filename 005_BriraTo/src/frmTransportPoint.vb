@@ -161,7 +161,7 @@ Public Class frmTransportPoint
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim KeyAscii As Short = CShort(Asc(CStr(e.keyAscii)))
+        Dim KeyAscii As Short = e.keyAscii
 
         If KeyAscii = CShort(System.Windows.Forms.Keys.D1) Then
             ByteOperation = 2

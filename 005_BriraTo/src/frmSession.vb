@@ -90,7 +90,7 @@ Public Class frmSession
 
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
 
-        Dim KeyAscii As Short = Asc(CStr(e.keyAscii))
+        Dim KeyAscii As Short = e.keyAscii
 
         If KeyAscii = 49 Then
             ByteOperation = 2

@@ -78,9 +78,8 @@ Public Class frmFormType
 
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        ' The key value is turned into decimal text and only its first character is compared.
-        ' Enter (13) becomes "1", which is 49, equal to Keys.D1, so it loads the selected row.
-        Select Case CShort(Asc(CStr(e.keyAscii)))
+        ' Key "1" (49, Keys.D1) on a grid row loads that row for modification.
+        Select Case e.keyAscii
             Case Keys.D1
                 byteOperation = 2
                 ' Column 5 holds the form type code. Columns 0 to 4 are kept at zero width.

@@ -38,6 +38,8 @@ Public Class GridTests
         Next
         Application.DoEvents()
         If Not Global.BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
+        Exec("Delete From P_StudentInPart Where Registration_No=9150001")
+        Exec("Delete From P_Student Where Registration_No=9150001")
         Exec("Delete From P_Course_Part Where CourseCode=@p0", Course)
         Exec("Delete From P_Course Where CourseCode=@p0", Course)
         Exec("Delete From P_FH_InVoucher Where FH_Code In ('GT1','GT2')")
@@ -62,6 +64,30 @@ Public Class GridTests
 
         f.txtPart.Text = "gp2"
         Assert.That({g.Row, g.ColSel}, [Is].EqualTo({first + 1, g.Cols - 1}), "typing a part selects its row")
+    End Sub
+
+    <Test>
+    Public Sub APartOpenedWithKeyOneAndRenamedIsNotDeletedWhileStudentsAreInIt()
+        Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,Status,EnrollmentType,DOB) Values (9150001,'Grid Student','Grid Father',@p0,'Continue','Regular','2000-01-01')", Course)
+        Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (9150001,1,@p0,'A')", CShort(G__CUR_SESSIONCODE))
+        Exec("Update P_Course_Part Set PrintSubjectsOnVoucher=0 Where CourseCode=@p0", Course)
+        ModuleLinkLibrary.ShowCoursePartForm(1)
+        Dim f = OpenedForm(Of frmCoursePart)()
+        Dim g = f.Grid
+        For r As Integer = 1 To g.Rows - 1
+            If g.TextMatrix(r, 5) = Course AndAlso g.TextMatrix(r, 7) = "GP1" Then g.Row = r : Exit For
+        Next
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyPressEventArgs("1"c)})
+        Assert.That({f.txtPart.Text, f.txtSequenceNumber.Text, CStr(f.ByteOperation)}, [Is].EqualTo({"GP1", "1", "2"}), "key 1 opens the row to modify")
+
+        f.txtPart.Text = "GP1 renamed"
+        Using m As New ModalAnswerer(MsgBoxResult.Ok)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.D Or Keys.Control)})
+            Assert.That(m.Seen.Count, [Is].EqualTo(1))
+            Assert.That(m.Seen(0), Does.Contain("Deletion Ristricted"))
+        End Using
+        Assert.That(Value("Select Count(*) From P_Course_Part Where CourseCode=@p0 And Part_Seq_No=1", Course), [Is].EqualTo(1L), "the part stays")
+        Assert.That(f.ByteOperation, [Is].EqualTo(2), "a refused delete leaves the part open to modify")
     End Sub
 
     <Test>

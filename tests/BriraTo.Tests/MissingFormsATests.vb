@@ -44,13 +44,14 @@ Public Class MissingFormsATests
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
             If TypeOf f Is frmReceiptVoucher OrElse TypeOf f Is frmDailyAttendanceSheet OrElse TypeOf f Is frmAttendanceRegister OrElse
-               TypeOf f Is frmQueriesOnReceiptVoucher OrElse TypeOf f Is frmPostAmountToLedgers Then open.Add(f)
+               TypeOf f Is frmQueriesOnReceiptVoucher OrElse TypeOf f Is frmPostAmountToLedgers OrElse TypeOf f Is frmCashTransactionByRefundVoucher Then open.Add(f)
         Next
         For Each f In open
             f.Dispose()
         Next
         Exec("Delete From P_ReceiptVoucherDetails Where V_No Between 9100000 And 9100099")
         Exec("Delete From P_ReceiptVoucher Where V_No Between 9100000 And 9100099")
+        Exec("Delete From P_RefundVoucher Where V_No Between 9100000 And 9100099")
         Exec("Delete From P_ReceiptHead Where RC_Code In (@p0,@p1)", Head1, Head2)
         Exec("Delete From P_DailyAttendanceEntry Where RegNo Between 9100000 And 9100099")
         Exec("Delete From P_StudentInPart Where Registration_No Between 9100000 And 9100099")
@@ -160,6 +161,57 @@ Public Class MissingFormsATests
         End Try
         Assert.That(failure, [Is].Null)
         Assert.That(totals, [Is].EqualTo({350.0, 100.0}), "the head over both days, then only ADMIN's voucher; not the cancelled one, the other head or an earlier day")
+    End Sub
+
+    <Test>
+    Public Sub CollectionReportWithNoFeeHeadSelectedPrintsAnEmptyReport()
+        Dim preview As String = G__SHOWPRINTPREVIEW
+        G__SHOWPRINTPREVIEW = "N"
+        Dim pages As Integer = -1
+        Dim failure As Exception = Nothing
+        Dim report As Action(Of Form) =
+            Sub(f)
+                Try
+                    Dim r = DirectCast(f, frmCollectionReport)
+                    r.lstFeeHeads.ClearSelected()
+                    r.PD.PrintController = New System.Drawing.Printing.PreviewPrintController()
+                    AddHandler r.PD.PrintPage, Sub(s, e) pages += 1
+                    pages = 0
+                    Click(r.cmdShow)
+                    r.Close()
+                Catch ex As Exception
+                    failure = ex
+                    f.Close()
+                End Try
+            End Sub
+        Try
+            Using m As New ModalAnswerer(report)
+                ModuleLinkLibrary.ShowCollectionReport()
+            End Using
+        Finally
+            G__SHOWPRINTPREVIEW = preview
+        End Try
+        Assert.That(failure, [Is].Null)
+        Assert.That(pages, [Is].EqualTo(1), "the report's one page, with no fee head")
+    End Sub
+
+    <Test>
+    Public Sub RefundTransactionsListAVoucherWithNoRefundDetailsAtNil()
+        Exec("Insert Into P_RefundVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,Registration_No,UserCode,CreateTimeStamp,Flag,Narration) " &
+             "Values (1,1,9100031,9100031,103,@p0,9100001,'ADMIN',@p0,'O','-')", Day)
+        ModuleLinkLibrary.ShowCashTransactionByRefundVoucher()
+        Dim f = Opened(Of frmCashTransactionByRefundVoucher)()
+        f.dtFrom.Value = Day : f.dtTo.Value = Day
+        f.cmbUser.Text = "All"
+        f.PD.PrintController = New System.Drawing.Printing.PreviewPrintController()
+        Dim preview As String = G__SHOWPRINTPREVIEW
+        G__SHOWPRINTPREVIEW = "N"
+        Try
+            Assert.That(Sub() Click(f.cmdShow), Throws.Nothing)
+        Finally
+            G__SHOWPRINTPREVIEW = preview
+        End Try
+        Assert.That({CDbl(Field(f, "TotReceived")), CDbl(Field(f, "TotFVchr"))}, [Is].EqualTo({0.0, 1.0}), "the voucher is counted, with nothing refunded")
     End Sub
 
     <Test>

@@ -72,11 +72,12 @@ Public Class FeeSlipTests
     <TearDown>
     Public Sub CleanUp()
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmFeeCompWithCat OrElse TypeOf x Is frmSummaryFeeRegister OrElse TypeOf x Is frmDetailFeeRegister OrElse
-                                                                   TypeOf x Is frmFeeReceipt OrElse TypeOf x Is frmFeeDistributionSetting OrElse TypeOf x Is frmCardPrinting).ToList()
+                                                                   TypeOf x Is frmFeeReceipt OrElse TypeOf x Is frmFeeDistributionSetting OrElse TypeOf x Is frmCardPrinting OrElse TypeOf x Is frmFeeAdjustment).ToList()
             f.Dispose()
         Next
         Application.DoEvents()
         If Not Main.Visible Then DatabaseSetUp.ShowMainWindow()
+        TestDb.Exec("Delete From P_FeeAdjustment Where Registration_No Between 9300000 And 9300099")
         TestDb.Exec("Delete From P_FeeVoucherDetails Where V_No Between 9300000 And 9300099")
         TestDb.Exec("Delete From P_FeeVoucher Where V_No Between 9300000 And 9300099")
         TestDb.Exec("Delete From P_BankChalan Where ChalanNo=@p0", Challan)
@@ -131,6 +132,26 @@ Public Class FeeSlipTests
         Dim xl = Sheet("Fee Details Register")
         Dim days = xl.Where(Function(r) r("A").EndsWith("-2026") OrElse r("B") = "Total of a day:->").Select(Function(r) r("A") & "|" & r("B") & "|" & Under(xl, "(Book No.)Sr.No.", r, "TOTAL")(0))
         Assert.That(days, [Is].EqualTo({"10-Dec-2026||", "|Total of a day:->|" & FormatNum(5000, 2), "12-Dec-2026||", "|Total of a day:->|" & FormatNum(1000, 2)}))
+    End Sub
+
+    <Test>
+    Public Sub FeeAdjustmentSavedAfterADeleteStoppedForABlankInstallmentIsSaved()
+        Main.FeeAdjustmentToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmFeeAdjustment)()
+        f.txtRegistrationNumber.Text = "9300001"
+        Raise(f.txtRegistrationNumber, "LostFocus")
+        f.cmbVoucher.Text = "Fee Receipt"
+        Using m As New ModalAnswerer(MsgBoxResult.Ok)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+            Assert.That(m.Seen, Has.Count.EqualTo(1))
+            Assert.That(m.Seen(0), Does.EndWith("Installment No Should Not Be Blank"))
+        End Using
+        f.txtInstNo.SelectedIndex = 0
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdSave)
+            Assert.That(m.Seen(0), Does.Contain("Save this record?"))
+        End Using
+        Assert.That(Value("Select Count(*) From P_FeeAdjustment Where Registration_No=9300001"), [Is].EqualTo(3), "a row for each fee head, none deleted")
     End Sub
 
     <Test>

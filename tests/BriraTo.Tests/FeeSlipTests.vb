@@ -72,7 +72,7 @@ Public Class FeeSlipTests
     <TearDown>
     Public Sub CleanUp()
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmFeeCompWithCat OrElse TypeOf x Is frmSummaryFeeRegister OrElse TypeOf x Is frmDetailFeeRegister OrElse
-                                                                   TypeOf x Is frmFeeReceipt OrElse TypeOf x Is frmFeeDistributionSetting OrElse TypeOf x Is frmCardPrinting OrElse TypeOf x Is frmFeeAdjustment).ToList()
+                                                                   TypeOf x Is frmFeeReceipt OrElse TypeOf x Is frmFeeDistributionSetting OrElse TypeOf x Is frmCardPrinting OrElse TypeOf x Is frmFeeAdjustment OrElse TypeOf x Is frmDefaulterList).ToList()
             f.Dispose()
         Next
         Application.DoEvents()
@@ -152,6 +152,20 @@ Public Class FeeSlipTests
             Assert.That(m.Seen(0), Does.Contain("Save this record?"))
         End Using
         Assert.That(Value("Select Count(*) From P_FeeAdjustment Where Registration_No=9300001"), [Is].EqualTo(3), "a row for each fee head, none deleted")
+    End Sub
+
+    <Test>
+    Public Sub DefaulterListSummaryWritesNoRowForAVoucherWithNothingDue()
+        TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (26,102,'FSLS',1,'FSL',0),(26,112,'FSLT',1,'FSL',0)")
+        TestDb.Exec("Insert Into P_AmountInFH (SessionCode,V_Type,FH_Code,CourseCode,Part_Seq_No,Installment_No,Amt_Charges,Gender,Category,EnrollType) Values (26,112,'FSLT',@p0,1,1,700,'Male',@p1,'Regular')", Course, Category)
+        Main.DefaulterListToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmDefaulterList)()
+        f.cmbCourseCode.Text = Course
+        f.txtTillInstNo.Text = "1"
+        Click(f.cmdSend)
+        Dim vouchers = Sheet("Defaulter List").Select(Function(r) r("F") & "|" & r("G")).Where(Function(v) v <> "|").ToList()
+        Assert.That(vouchers.Where(Function(v) v.StartsWith("Receipt Voucher|")), [Is].EqualTo({"Receipt Voucher|" & FormatNum(700, 2), "Receipt Voucher|" & FormatNum(700, 2), "Receipt Voucher|" & FormatNum(700, 2)}), "700 due from each student")
+        Assert.That(vouchers.Where(Function(v) v.StartsWith("Fee Receipt General|")), [Is].Empty, "no row for the voucher with nothing due")
     End Sub
 
     <Test>

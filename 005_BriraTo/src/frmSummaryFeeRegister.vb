@@ -388,6 +388,17 @@ Public Class frmSummaryFeeRegister
     Private Sub cmdSenToExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSenToExcel.Click
         Dim ClNo As Integer
         Dim RwNo As Long
+        If Perm.Print <> "Y" Then
+            MsgBox("You are not authorised to print this report.", MsgBoxStyle.Information)
+            Return
+        End If
+
+        If dtFrom.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then
+            MsgBox("You Can't See The Report Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
+            dtFrom.Focus()
+            Return
+        End If
+
         If dtTo.Value < dtFrom.Value Then
             MsgBox("Invalid Date Range.", MsgBoxStyle.Critical)
             dtTo.Focus()

@@ -51,7 +51,9 @@ Partial Public Class frmFeeReceipt_Gen
                         ' spans the whole paper from 0,0 at PD's default paper size, so one image
                         ' is the background for both halves; the second copy does not draw it
                         ' again.
-                        e.Graphics.DrawImage(GetImageFromRawdata(SQLDR_PP.Item("Picture")), 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+                        Using BkImage As Image = GetImageFromRawdata(SQLDR_PP.Item("Picture"))
+                            e.Graphics.DrawImage(BkImage, 0, 0, PD.DefaultPageSettings.PaperSize.Width, PD.DefaultPageSettings.PaperSize.Height)
+                        End Using
                     End If
                 Catch obrevexException As Exception
                     MsgBox(obrevexException.Message)

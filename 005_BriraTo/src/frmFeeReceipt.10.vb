@@ -196,9 +196,11 @@ Partial Public Class frmFeeReceipt
         rs = cmd.ExecuteReader
         If rs.Read = True Then
             MsgBox("Chalan Already Generated For This Fee Voucher With Chalan No " & rs.GetInt64(0) & ".", MsgBoxStyle.Critical)
+            rs.Close()
             cmd = Nothing
             rs = Nothing
         End If
+        If Not rs Is Nothing Then rs.Close()
         cmd = Nothing
         rs = Nothing
 
@@ -270,8 +272,11 @@ Partial Public Class frmFeeReceipt
 
             Catch ex As Exception
                 MsgBox(ex.Message)
-                MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
-                trnScope.Rollback()
+                ' A committed challan (printing failed) has no connection left to roll back.
+                If Not trnScope.Connection Is Nothing Then
+                    MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
+                    trnScope.Rollback()
+                End If
                 cn.Close()
             End Try
 
@@ -283,6 +288,8 @@ Partial Public Class frmFeeReceipt
             Else
                 ModuleLinkLibrary.ShowFeeReceipt(1, 0, 0)
             End If
+        Else
+            cn.Close()
         End If
 
     End Sub

@@ -72,7 +72,7 @@ Public Class FeeSlipTests
     <TearDown>
     Public Sub CleanUp()
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmFeeCompWithCat OrElse TypeOf x Is frmSummaryFeeRegister OrElse TypeOf x Is frmDetailFeeRegister OrElse
-                                                                   TypeOf x Is frmFeeReceipt OrElse TypeOf x Is frmFeeDistributionSetting OrElse TypeOf x Is frmCardPrinting OrElse TypeOf x Is frmFeeAdjustment OrElse TypeOf x Is frmDefaulterList).ToList()
+                                                                   TypeOf x Is frmFeeReceipt OrElse TypeOf x Is frmFeeReceipt_Gen OrElse TypeOf x Is frmFeeDistributionSetting OrElse TypeOf x Is frmCardPrinting OrElse TypeOf x Is frmFeeAdjustment OrElse TypeOf x Is frmDefaulterList).ToList()
             f.Dispose()
         Next
         Application.DoEvents()
@@ -253,5 +253,108 @@ Public Class FeeSlipTests
             Click(f.cmdIdentityCard)
         End Using
         Assert.That(pages, [Is].EqualTo(1), "nine identity cards, nine to a page")
+    End Sub
+
+    <Test>
+    Public Sub ABookNumberClearedOrAbove255OnANewReceiptLeavesTheSerial()
+        Main.FeeReceiptFnToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmFeeReceipt)()
+        Main.FeeReceiptGeneralToolStripMenuItem.PerformClick()
+        Dim g = Opened(Of frmFeeReceipt_Gen)()
+        For Each boxes In {({f.txtBookNo, f.txtVSrNo}), ({g.txtBookNo, g.txtVSrNo})}
+            Dim serial As String = boxes(1).Text
+            For Each bookNo In {"", "300"}
+                boxes(0).Text = bookNo
+                Raise(boxes(0), "LostFocus")
+                Assert.That(boxes(1).Text, [Is].EqualTo(serial), boxes(0).FindForm().Name & ": book """ & bookNo & """ has no serial of its own, and no crash")
+            Next
+        Next
+    End Sub
+
+    ''' <summary>The pages drawn (20 at most) when print opens the print dialog and Preview is picked there.</summary>
+    Private Shared Function PreviewPages(ByVal pd As System.Drawing.Printing.PrintDocument, ByVal print As Button) As Integer
+        Dim pages As Integer = 0
+        AddHandler pd.BeginPrint, Sub(s, e) pages = 0
+        AddHandler pd.PrintPage, Sub(s, e)
+                                     pages += 1
+                                     If pages >= 20 Then e.HasMorePages = False
+                                 End Sub
+        Using m As New ModalAnswerer(New Action(Of Form)(Sub(d) Click(DirectCast(d, frmPrintDialog).cmdPreview)), DialogResult.Cancel)
+            Click(print)
+            Assert.That(m.Seen, Has.Count.EqualTo(2), "the print dialog and the preview")
+        End Using
+        Return pages
+    End Function
+
+    ''' <summary>The course's fee heads and installments, and these receipts, also as Fee Receipt (General) ones (V_Type 102).</summary>
+    Private Shared Sub AlsoGeneral(ParamArray vNos() As Long)
+        TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Select SessionCode,102,FH_Code,Sequence_No,GroupTitle,GroupSeqNo From P_FH_InVoucher Where V_Type=101 And FH_Code Like 'FSL%'")
+        TestDb.Exec("Insert Into P_Installment (SessionCode,V_Type,CourseCode,Part_Seq_No,Installment_No,InstallmentDate,Inst_Description) Select SessionCode,102,CourseCode,Part_Seq_No,Installment_No,InstallmentDate,Inst_Description From P_Installment Where V_Type=101 And CourseCode=@p0", Course)
+        For Each vNo In vNos
+            TestDb.Exec("Insert Into P_FeeVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,CourseCode,Part_Seq_No,Registration_No,Installment_No,Installment_NoTo,UserCode,CreateTimeStamp,Flag,Narration) " &
+                        "Select FinYearCode,BookNo,VSrNo,V_No,102,V_Date,SessionCode,CourseCode,Part_Seq_No,Registration_No,Installment_No,Installment_NoTo,UserCode,CreateTimeStamp,Flag,Narration From P_FeeVoucher Where V_Type=101 And V_No=@p0", vNo)
+            TestDb.Exec("Insert Into P_FeeVoucherDetails (V_No,V_Type,Seq_No,FH_Code,Amt_Deposited) Select V_No,102,Seq_No,FH_Code,Amt_Deposited From P_FeeVoucherDetails Where V_Type=101 And V_No=@p0", vNo)
+        Next
+    End Sub
+
+    <Test>
+    Public Sub AReceiptOfFortyFeeHeadsPrintsOnAFewPages()
+        TestDb.Exec("Update P_StudentInPart Set IsExStudent='N' Where Registration_No Between 9300001 And 9300003")
+        Dim heads As New List(Of Object)
+        For i As Integer = 1 To 40
+            TestDb.Exec("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values (@p0,@p1,'F','Y')", "FSL" & i, "FSL head " & i)
+            TestDb.Exec("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values (26,101,@p0,@p1,'FSL',0)", "FSL" & i, CShort(3 + i))
+            heads.AddRange({"FSL" & i, 100})
+        Next
+        Voucher(9300060, #12/12/2026#, 9300001, "O", heads.ToArray())
+        AlsoGeneral(9300060)
+
+        Main.FeeReceiptFnToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmFeeReceipt)()
+        f.txtBookNo.Text = "1"
+        f.txtVSrNo.Text = "60"
+        Raise(f.txtVSrNo, "LostFocus")
+        Assert.That(f.Grid.Rows, [Is].EqualTo(41))
+        Assert.That(PreviewPages(f.PD, f.cmdPrint), [Is].InRange(2, 4), "Fee Receipt: the rows go on over a few pages, and the print ends")
+
+        Main.FeeReceiptGeneralToolStripMenuItem.PerformClick()
+        Dim g = Opened(Of frmFeeReceipt_Gen)()
+        g.txtBookNo.Text = "1"
+        g.txtVSrNo.Text = "60"
+        Raise(g.txtVSrNo, "LostFocus")
+        Assert.That(g.Grid.Rows, [Is].EqualTo(41))
+        Assert.That(PreviewPages(g.PD, g.cmdPrint), [Is].InRange(2, 4), "Fee Receipt (General): the rows go on over a few pages, and the print ends")
+    End Sub
+
+    ''' <summary>Enter in the amount box on the second-to-last row of the receipt's grid.</summary>
+    Private Shared Sub EnterOnTheSecondToLastRow(ByVal grid As AxMSFlexGridLib.AxMSFlexGrid, ByVal box As TextBox)
+        grid.Col = 11
+        grid.Row = grid.Rows - 2
+        Using m As New ModalAnswerer(MsgBoxResult.No, MsgBoxResult.No)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+            Assert.That(m.Seen, [Is].Empty, box.FindForm().Name & ": no save begun")
+        End Using
+        Assert.That(grid.Row, [Is].EqualTo(grid.Rows - 1), box.FindForm().Name & ": on the last row, to be edited")
+    End Sub
+
+    <Test>
+    Public Sub EnterOnTheSecondToLastFeeRowMovesDownAndDoesNotSave()
+        TestDb.Exec("Update P_StudentInPart Set IsExStudent='N' Where Registration_No Between 9300001 And 9300003")
+        AlsoGeneral(9300012)
+        Main.FeeReceiptFnToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmFeeReceipt)()
+        f.txtBookNo.Text = "1"
+        f.txtVSrNo.Text = "12"
+        Raise(f.txtVSrNo, "LostFocus")
+        Assert.That(f.Grid.Rows, [Is].EqualTo(4))
+        EnterOnTheSecondToLastRow(f.Grid, f.TxtTemp)
+
+        Main.FeeReceiptGeneralToolStripMenuItem.PerformClick()
+        Dim g = Opened(Of frmFeeReceipt_Gen)()
+        g.txtBookNo.Text = "1"
+        g.txtVSrNo.Text = "12"
+        Raise(g.txtVSrNo, "LostFocus")
+        Assert.That(g.Grid.Rows, [Is].EqualTo(4))
+        EnterOnTheSecondToLastRow(g.Grid, g.TxtTemp)
     End Sub
 End Class

@@ -355,7 +355,7 @@ Public Class frmRollNumberFeeding
             .Top = Grid.Top + Grid.CellTop / 15
             .Left = Grid.Left + Grid.CellLeft / 15
             .Width = Grid.CellWidth / 15
-            .Height = Grid.CellHeight
+            .Height = Grid.CellHeight / 15
             .BringToFront()
         End With
     End Sub

@@ -1020,7 +1020,7 @@ Public Class frmRefundVoucher
         TxtTemp.Top = (Grid.Top + (Grid.CellTop / 15))
         TxtTemp.Left = (Grid.Left + (Grid.CellLeft / 15))
         TxtTemp.Width = (Grid.CellWidth / 15)
-        TxtTemp.Height = (Grid.CellHeight)
+        TxtTemp.Height = (Grid.CellHeight / 15)
         TxtTemp.BringToFront()
     End Sub
 

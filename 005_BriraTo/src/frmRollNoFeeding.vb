@@ -478,7 +478,7 @@ Public Class frmRollNoFeeding
         TxtTemp.Top = Grid.Top + (Grid.CellTop / 15)
         TxtTemp.Left = Grid.Left + (Grid.CellLeft / 15)
         TxtTemp.Width = Grid.CellWidth / 15
-        TxtTemp.Height = Grid.CellHeight
+        TxtTemp.Height = Grid.CellHeight / 15
         TxtTemp.BringToFront()
     End Sub
     Private Sub Grid_EnterCell(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Grid.EnterCell

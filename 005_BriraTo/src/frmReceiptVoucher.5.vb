@@ -359,7 +359,7 @@ Partial Public Class frmReceiptVoucher
             TxtTemp.Top = (Grid.Top + Grid.CellTop / 15)
             TxtTemp.Left = (Grid.Left + Grid.CellLeft / 15)
             TxtTemp.Width = Grid.CellWidth / 15
-            TxtTemp.Height = Grid.CellHeight
+            TxtTemp.Height = Grid.CellHeight / 15
             TxtTemp.BringToFront()
         End If
     End Sub

@@ -40,6 +40,7 @@ Public Class GridTests
         If Not Global.BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
         Exec("Delete From P_StudentInPart Where Registration_No=9150001")
         Exec("Delete From P_Student Where Registration_No=9150001")
+        Exec("Delete From P_Installment Where CourseCode=@p0", Course)
         Exec("Delete From P_Course_Part Where CourseCode=@p0", Course)
         Exec("Delete From P_Course Where CourseCode=@p0", Course)
         Exec("Delete From P_FH_InVoucher Where FH_Code In ('GT1','GT2')")
@@ -113,5 +114,23 @@ Public Class GridTests
 
         Assert.That({g.TextMatrix(r, 6), g.TextMatrix(r + 1, 6)}, [Is].EqualTo({"1500", "250.5"}))
         Assert.That(f.lblSum.Text, [Is].EqualTo(FormatNum(1750.5, 2)))
+    End Sub
+
+    <Test>
+    Public Sub ANewInstallmentNumberAfterAnExistingOneStartsWithoutItsDescription()
+        ModuleLinkLibrary.ShowInstallmentSettingForm(1)
+        Dim f = OpenedForm(Of frmInstallmentSetting)()
+        Dim vType = Value("Select VoucherTypeCode From TblVoucherType Where VoucherTypeName=@p0", f.cmbVoucher.Text)
+        Exec("Insert Into P_Installment (SessionCode,V_Type,CourseCode,Part_Seq_No,Gender,Category,EnrollType,Installment_No,InstallmentDate,Inst_Description) " &
+             "Values (@p0,@p1,@p2,1,'Male',@p3,'Regular',1,'2026-07-01','Grid test first')", CShort(G__CUR_SESSIONCODE), vType, Course, f.cmbCategory.Text)
+        f.cmbCourseCode.Text = Course
+        f.cmbPart.Text = "GP1"
+        f.txtInstNo.Text = "1"
+        Raise(f.txtInstNo, "LostFocus")
+        Assert.That({f.txtOperation.Text, f.txtInstDesc.Text}, [Is].EqualTo({"ALTER", "Grid test first"}))
+
+        f.txtInstNo.Text = "77"
+        Raise(f.txtInstNo, "LostFocus")
+        Assert.That({f.txtOperation.Text, f.txtInstDesc.Text}, [Is].EqualTo({"NEW", ""}), "the shown instalment's description is not saved with the new one")
     End Sub
 End Class

@@ -67,7 +67,7 @@ Public Class FixesTests
     Public Sub CleanUp()
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister Then open.Add(f)
+            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister OrElse TypeOf f Is frmFormSubmission Then open.Add(f)
         Next
         For Each f In open
             f.Close()
@@ -86,6 +86,8 @@ Public Class FixesTests
             Exec("Delete From " & table & " Where Registration_No=990001")
         Next
         Exec("Delete From P_TransportPoints Where TransportPoint='FX Stop'")
+        Exec("Delete From P_FormSale Where FormTypeCode='FXF'")
+        Exec("Delete From P_FormType Where FormTypeCode='FXF'")
     End Sub
 
     <Test>
@@ -202,5 +204,32 @@ Public Class FixesTests
                     [Is].EqualTo({"1|FXBUS|450|Transport Charges", "2|FXBUS|450|Transport Charges"}))
         Dim again = OpenedForm(Of frmTransportAllowance)()
         Assert.That(again, [Is].Not.SameAs(f), "a fresh form opens for the next student")
+    End Sub
+
+    <Test>
+    Public Sub FormSubmissionSavedAfterADeclinedDeleteStaysSubmitted()
+        Exec("Insert Into P_FormType (FormTypeCode,FormTypeDesc,FormNoPrefix,Price,InterviewApplicable,Active) Values ('FXF','FX form','FX',100,'N','Y')")
+        Exec("Insert Into P_FormSale (V_No,V_Type,V_Date,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,Amount,CandidateName,FatherName,ContactNos,UserCode," &
+             "FormSubmitted,SubmitedByUserCode,SubmissionDate,InterviewApplicable,IsCounseling,CounselingDate,IsTestExam,TestExamDate,NoOfMinutes,Flag,MarksPer_H,PreSchool_H," &
+             "MarksPer_I,PreSchool_I,MarksPer_G,PreSchool_G,RollNo,Gender,Category,EnrollType,AadhaarNo,MotherName,DOB) Values (990001,111,@p0,26,'FXF','FX',990001,'FXCS',1,100," &
+             "'FX Candidate','FX Father','','ADMIN','Y','ADMIN',@p0,'N','N',@p0,'N',@p0,0,'O',0,'',0,'',0,'',0,'Female','FXCat','Regular','','FX Mother','2000-01-01')", G__CUR_DATE)
+        ModuleLinkLibrary.ShowFormSubmission(1)
+        Dim f = OpenedForm(Of frmFormSubmission)()
+        f.cmbFormType.Text = "FX form"
+        f.txtFormNumber.Text = "990001"
+        Raise(f.txtFormNumber, "LostFocus")
+        f.ActiveControl = f.txtMotherName
+        Assert.That({f.txtOperation.Text, f.txtName.Text}, [Is].EqualTo({"MODIFY", "FX Candidate"}))
+
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using m As New ModalAnswerer(DialogResult.No)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+            Assert.That(m.Seen(0), Does.Contain("Delete this record?"))
+        End Using
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.S)})
+            Assert.That(m.Seen(0), Does.Contain("Save the changes"), "the declined delete is not carried into the save")
+        End Using
+        Assert.That(Rows("Select FormSubmitted From P_FormSale Where FormTypeCode='FXF' And Form_No=990001"), [Is].EqualTo({"Y"}))
     End Sub
 End Class

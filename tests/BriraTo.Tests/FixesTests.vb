@@ -67,7 +67,7 @@ Public Class FixesTests
     Public Sub CleanUp()
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister OrElse TypeOf f Is frmFormSubmission Then open.Add(f)
+            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister OrElse TypeOf f Is frmFormSubmission OrElse TypeOf f Is frmInteranceTestMarks Then open.Add(f)
         Next
         For Each f In open
             f.Close()
@@ -88,6 +88,7 @@ Public Class FixesTests
         Exec("Delete From P_TransportPoints Where TransportPoint='FX Stop'")
         Exec("Delete From P_FormSale Where FormTypeCode='FXF'")
         Exec("Delete From P_FormType Where FormTypeCode='FXF'")
+        Exec("Delete From P_TestCounselingSetting Where CourseCode Like 'FX%'")
     End Sub
 
     <Test>
@@ -231,5 +232,28 @@ Public Class FixesTests
             Assert.That(m.Seen(0), Does.Contain("Save the changes"), "the declined delete is not carried into the save")
         End Using
         Assert.That(Rows("Select FormSubmitted From P_FormSale Where FormTypeCode='FXF' And Form_No=990001"), [Is].EqualTo({"Y"}))
+    End Sub
+
+    <Test>
+    Public Sub EntranceTestMarksWithATrailingDecimalMarkAreSavedWithTheOthers()
+        Exec("Insert Into P_TestCounselingSetting (CourseCode,IsCounseling,CounselingDate,IsTestExam,TestExamDate,NoOfMinutes) Values ('FXCS','N',@p0,'Y',@p0,60)", G__CUR_DATE)
+        For Each n In {990001L, 990002L}
+            Exec("Insert Into P_FormSale (V_Type,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,CandidateName,FatherName,FormSubmitted,RollNo,Gender,Category,TestMarks,Flag) " &
+                 "Values (111,26,'FXF','FX',@p0,'FXCS',1,@p1,'FX Father','Y',@p0,'Female','FXCat',-8888,'O')", n, "FX Candidate " & n)
+        Next
+        ModuleLinkLibrary.ShowInteranceTestMarksEntry(1)
+        Dim f = OpenedForm(Of frmInteranceTestMarks)()
+        f.cmbCourseCode.Text = "FXCS"
+        Dim g = f.Grid
+        Assert.That({g.TextMatrix(5, 1), g.TextMatrix(6, 1)}, [Is].EqualTo({"990001", "990002"}))
+        g.TextMatrix(5, 9) = "45"
+        g.TextMatrix(6, 9) = "38."
+
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.S)})
+            Assert.That(m.Seen, Has.Count.EqualTo(1), "the save is confirmed and no error follows")
+        End Using
+        Assert.That(Rows("Select Form_No,TestMarks From P_FormSale Where FormTypeCode='FXF' Order By Form_No"), [Is].EqualTo({"990001|45", "990002|38"}))
     End Sub
 End Class

@@ -629,7 +629,6 @@ Public Class frmPayBillMonthWiseDetailReport
                         YCo_ordinate = e.MarginBounds.Top()
                         Page = Page + 1
 
-                        iRR = iRR + 1
                         Exit Sub
                     End If
                     iRR = iRR + 1

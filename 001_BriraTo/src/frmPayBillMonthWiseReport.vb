@@ -471,7 +471,6 @@ Public Class frmPayBillMonthWiseReport
                         e.HasMorePages = True
                         YCo_ordinate = e.MarginBounds.Top
                         Page = Page + 1
-                        iRR = iRR + 1
                         Exit Sub
                     End If
                 Next

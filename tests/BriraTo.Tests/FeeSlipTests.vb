@@ -201,15 +201,21 @@ Public Class FeeSlipTests
         Assert.That({f.Grid.Rows, f.Grid.TextMatrix(1, 12)}, [Is].EqualTo({2, ""}), "the formula is not added")
     End Sub
 
-    <Test>
-    Public Sub IdentityCardWithTheRegistrationNumberPreviews()
-        TestDb.Exec("Insert Into P_VeiwLayoutSetting (ViewName,FieldName,LeftPosition,TopPositon,FontName,FontSize,IsBold,IsItalic,IsUnderline,FontColourR,FontColourG,FontColourB,Width,Height,Alignment) " &
-                    "Values ('Identity Card','Registration No.',10,60,'Arial',10,'N','N','N',0,0,0,180,20,'Left')")
+    ''' <summary>Identification Cards with the test course's students listed.</summary>
+    Private Function ShownCardList(ByVal rows As Integer) As frmCardPrinting
         Main.IdentificationCardsToolStripMenuItem.PerformClick()
         Dim f = Opened(Of frmCardPrinting)()
         f.cmbCourseCode.Text = Course
         Click(f.cmdShowList)
-        Assert.That(f.Grid.RowCount, [Is].EqualTo(3))
+        Assert.That(f.Grid.RowCount, [Is].EqualTo(rows))
+        Return f
+    End Function
+
+    <Test>
+    Public Sub IdentityCardWithTheRegistrationNumberPreviews()
+        TestDb.Exec("Insert Into P_VeiwLayoutSetting (ViewName,FieldName,LeftPosition,TopPositon,FontName,FontSize,IsBold,IsItalic,IsUnderline,FontColourR,FontColourG,FontColourB,Width,Height,Alignment) " &
+                    "Values ('Identity Card','Registration No.',10,60,'Arial',10,'N','N','N',0,0,0,180,20,'Left')")
+        Dim f = ShownCardList(3)
         Dim pages As Integer = 0
         AddHandler f.PD.BeginPrint, Sub(s, e) pages = 0
         AddHandler f.PD.PrintPage, Sub(s, e) pages += 1
@@ -236,11 +242,7 @@ Public Class FeeSlipTests
                         "Values (@p0,@p1,'FSL Father','Male',@p2,26,'Continue','Regular',@p3,'2005-01-01')", 9300000L + i, "FSL Student " & i, Course, Category)
             TestDb.Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection) Values (@p0,1,26,'A')", 9300000L + i)
         Next
-        Main.IdentificationCardsToolStripMenuItem.PerformClick()
-        Dim f = Opened(Of frmCardPrinting)()
-        f.cmbCourseCode.Text = Course
-        Click(f.cmdShowList)
-        Assert.That(f.Grid.RowCount, [Is].EqualTo(10))
+        Dim f = ShownCardList(10)
         Dim pages As Integer = 0
         AddHandler f.PD.BeginPrint, Sub(s, e) pages = 0
         AddHandler f.PD.PrintPage, Sub(s, e) pages += 1

@@ -197,6 +197,26 @@ Public Class PayrollTests
         Return f
     End Function
 
+    Private Shared Sub MakeBonusFormat()
+        Exec("Insert Into PS_BonusSettingHead (BonusFormatID,NetAmtHeadID,DistIncomeTaxHID,DistGPFHID,DistCashHID,DistEduCess,DistTotTax,DistEPF,BonusBillTitle) Values ('PTBON','PT Bonus','PT Tax','PT GPFB','PT CashB','PT Cess','PT TotTax','PT EPF','Test bonus bill')")
+        Exec("Insert Into PS_BonusBillSetting (BonusFormatID,PayHeadID,PH_Title,PH_SeqNo,IsPrintInPayBill,IsPrintHeadTotal,IsRoundOff,IsEffectedOnAttendance,ColumnWidth,PHHeadType,Expression) Values " &
+             "('PTBON','PT Name','Name',1,'Y','N','N','N',2000,'S__','')," &
+             "('PTBON','PT Bonus','Bonus',2,'Y','Y','Y','Y',1200,'NE_','PT Basic * 8.33 / 100')," &
+             "('PTBON','PT GPFB','GPF',3,'Y','Y','N','N',1200,'ND_','0')," &
+             "('PTBON','PT CashB','Cash',4,'Y','Y','N','N',1200,'ND_','0')")
+    End Sub
+
+    Private Shared Function ShownBonusBill() As frmBonusBil
+        ModuleLinkLibrary.ShowBonusPayBillForm()
+        Dim f = Shown(Of frmBonusBil)()
+        f.cmbBonusFormatID.SelectedIndex = -1
+        f.cmbBonusFormatID.SelectedItem = "PTBON"
+        f.dtBonusMonthYear.Value = #1/1/2026#
+        f.cmbCategory.SelectedItem = "PTCAT"
+        Click(f.cmdShowBill)
+        Return f
+    End Function
+
     <Test>
     Public Sub ArrearBillOfTwoEmployeesOverTwoMonthsEditedSavedAndReopened()
         MakeArrearFormat()
@@ -279,21 +299,10 @@ Public Class PayrollTests
 
     <Test>
     Public Sub BonusBillGivesNonGPFEmployeesTheirBonusInCashAndIsSavedAndReopened()
-        Exec("Insert Into PS_BonusSettingHead (BonusFormatID,NetAmtHeadID,DistIncomeTaxHID,DistGPFHID,DistCashHID,DistEduCess,DistTotTax,DistEPF,BonusBillTitle) Values ('PTBON','PT Bonus','PT Tax','PT GPFB','PT CashB','PT Cess','PT TotTax','PT EPF','Test bonus bill')")
-        Exec("Insert Into PS_BonusBillSetting (BonusFormatID,PayHeadID,PH_Title,PH_SeqNo,IsPrintInPayBill,IsPrintHeadTotal,IsRoundOff,IsEffectedOnAttendance,ColumnWidth,PHHeadType,Expression) Values " &
-             "('PTBON','PT Name','Name',1,'Y','N','N','N',2000,'S__','')," &
-             "('PTBON','PT Bonus','Bonus',2,'Y','Y','Y','Y',1200,'NE_','PT Basic * 8.33 / 100')," &
-             "('PTBON','PT GPFB','GPF',3,'Y','Y','N','N',1200,'ND_','0')," &
-             "('PTBON','PT CashB','Cash',4,'Y','Y','N','N',1200,'ND_','0')")
+        MakeBonusFormat()
         Exec("Insert Into PS_EmpAttendance (Emp_ID,P_Year,P_Mon,PresentDays) Values (@p0,2026,1,15.5)", B)
         Try
-            ModuleLinkLibrary.ShowBonusPayBillForm()
-            Dim f = Shown(Of frmBonusBil)()
-            f.cmbBonusFormatID.SelectedIndex = -1
-            f.cmbBonusFormatID.SelectedItem = "PTBON"
-            f.dtBonusMonthYear.Value = #1/1/2026#
-            f.cmbCategory.SelectedItem = "PTCAT"
-            Click(f.cmdShowBill)
+            Dim f = ShownBonusBill()
             Dim g = f.Grid
             Dim ra = RowOf(g, A), rb = RowOf(g, B)
             Dim bonus = Col(g, 0, "PT Bonus"), gpf = Col(g, 0, "PT GPFB"), cash = Col(g, 0, "PT CashB")
@@ -360,19 +369,8 @@ Public Class PayrollTests
 
     <Test>
     Public Sub CancelAtTheBonusDistributionWarningSavesNoBill()
-        Exec("Insert Into PS_BonusSettingHead (BonusFormatID,NetAmtHeadID,DistIncomeTaxHID,DistGPFHID,DistCashHID,DistEduCess,DistTotTax,DistEPF,BonusBillTitle) Values ('PTBON','PT Bonus','PT Tax','PT GPFB','PT CashB','PT Cess','PT TotTax','PT EPF','Test bonus bill')")
-        Exec("Insert Into PS_BonusBillSetting (BonusFormatID,PayHeadID,PH_Title,PH_SeqNo,IsPrintInPayBill,IsPrintHeadTotal,IsRoundOff,IsEffectedOnAttendance,ColumnWidth,PHHeadType,Expression) Values " &
-             "('PTBON','PT Name','Name',1,'Y','N','N','N',2000,'S__','')," &
-             "('PTBON','PT Bonus','Bonus',2,'Y','Y','Y','Y',1200,'NE_','PT Basic * 8.33 / 100')," &
-             "('PTBON','PT GPFB','GPF',3,'Y','Y','N','N',1200,'ND_','0')," &
-             "('PTBON','PT CashB','Cash',4,'Y','Y','N','N',1200,'ND_','0')")
-        ModuleLinkLibrary.ShowBonusPayBillForm()
-        Dim f = Shown(Of frmBonusBil)()
-        f.cmbBonusFormatID.SelectedIndex = -1
-        f.cmbBonusFormatID.SelectedItem = "PTBON"
-        f.dtBonusMonthYear.Value = #1/1/2026#
-        f.cmbCategory.SelectedItem = "PTCAT"
-        Click(f.cmdShowBill)
+        MakeBonusFormat()
+        Dim f = ShownBonusBill()
         ' A is on GPF, so A's bonus is not distributed until its GPF is entered.
         Using m As New ModalAnswerer(MsgBoxResult.Cancel, DialogResult.Yes)
             Click(f.cmdSave)

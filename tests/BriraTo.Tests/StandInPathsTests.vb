@@ -45,37 +45,23 @@ Public Class StandInPathsTests
     ' in ConnectionString.Txt beside the program, which the next start reads.
     <Test>
     Public Sub ConnectionToDatabaseServerKeepsTheStringThatOpens()
-        Dim Original As String = DatabaseLibrary.ConString
-        Dim TxtFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ConnectionString.Txt")
-        Dim OriginalFile() As Byte = IO.File.ReadAllBytes(TxtFile)
-        Dim Typed As String = Original & ";"
-        Dim TypeIt As Action(Of Form) = Sub(d)
-                                            d.Controls("txtConnectionString").Text = Typed
-                                            d.AcceptButton.PerformClick()
-                                        End Sub
-        Try
-            Using m As New ModalAnswerer(TypeIt, MsgBoxResult.Ok, MsgBoxResult.Ok)
-                Global.BriraTo.My.MyProject.Forms.MDIParent1.ConnectionToDatabaseToolStripMenuItem.PerformClick()
-                Assert.That(m.Seen(1), Does.Contain("Connection Successful."))
-            End Using
-            DatabaseLibrary.ConString = ""
-            Assert.That(DatabaseLibrary.SetConnectionString(), [Is].True)
-            Assert.That(DatabaseLibrary.ConString, [Is].EqualTo(Typed))
-        Finally
-            DatabaseLibrary.ConString = Original
-            IO.File.WriteAllBytes(TxtFile, OriginalFile)
-        End Try
+        KeepsTheTypedString(DatabaseLibrary.ConString & ";")
     End Sub
 
     ' A server given with its port ("localhost,5432") has a comma, which the saved file keeps.
     <Test>
     Public Sub ConnectionToDatabaseServerKeepsAServerWithItsPort()
+        Dim Port As String = If(Environment.GetEnvironmentVariable("PGPORT"), "5432")
+        Dim Typed As String = DatabaseLibrary.ConString.Replace("Data Source=localhost;", "Data Source=localhost," & Port & ";")
+        Assert.That(Typed, Does.Contain("Data Source=localhost,"))
+        KeepsTheTypedString(Typed)
+    End Sub
+
+    ''' <summary>Types the string in the data-link dialog and reads it back as the next start does.</summary>
+    Private Shared Sub KeepsTheTypedString(ByVal Typed As String)
         Dim Original As String = DatabaseLibrary.ConString
         Dim TxtFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ConnectionString.Txt")
         Dim OriginalFile() As Byte = IO.File.ReadAllBytes(TxtFile)
-        Dim Port As String = If(Environment.GetEnvironmentVariable("PGPORT"), "5432")
-        Dim Typed As String = Original.Replace("Data Source=localhost;", "Data Source=localhost," & Port & ";")
-        Assert.That(Typed, Does.Contain("Data Source=localhost,"))
         Dim TypeIt As Action(Of Form) = Sub(d)
                                             d.Controls("txtConnectionString").Text = Typed
                                             d.AcceptButton.PerformClick()

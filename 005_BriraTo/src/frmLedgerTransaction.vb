@@ -44,20 +44,6 @@ Public Class frmLedgerTransaction
         strUserName = G__CURRENT_UNAME
         txtUser.Text = Trim(strUserName) & " (" & Trim(strUserCode) & ")"
 
-        'Show Operation
-        If byteOperation = 1 Then
-            txtOperation.Text = "NEW"
-        ElseIf byteOperation = 2 Then
-            txtOperation.Text = "MODIFY"
-            ShowVoucher(lngVoucherNumber)
-        ElseIf byteOperation = 3 Then
-            txtOperation.Text = "DELETE"
-            ShowVoucher(lngVoucherNumber)
-        Else
-            txtOperation.Text = "DISPLAY"
-            ShowVoucher(lngVoucherNumber)
-        End If
-
         'Fill Ledger ID
         objCommand = New Data.OleDb.OleDbCommand("Select LedgerID From P_Ledgers", objConnection)
         objDataReader = objCommand.ExecuteReader
@@ -68,6 +54,27 @@ Public Class frmLedgerTransaction
         Loop
         objCommand = Nothing
         objDataReader = Nothing
+
+        'Show Operation
+        If byteOperation = 1 Then
+            txtOperation.Text = "NEW"
+        ElseIf byteOperation = 2 Then
+            txtOperation.Text = "MODIFY"
+            ShowVoucher(lngVoucherNumber)
+        ElseIf byteOperation = 3 Then
+            txtOperation.Text = "DELETE"
+            ShowVoucher(lngVoucherNumber)
+            If byteOperation = 2 Then
+                byteOperation = 3
+                txtOperation.Text = "DELETE"
+            End If
+        Else
+            txtOperation.Text = "DISPLAY"
+            ShowVoucher(lngVoucherNumber)
+            byteOperation = 5
+            txtOperation.Text = "DISPLAY"
+            txtTransNo.Enabled = True
+        End If
 
         objCommand = New Data.OleDb.OleDbCommand("Select Distinct BankName From P_ChequeDDInfo Order By BankName", objConnection)
         objDataReader = objCommand.ExecuteReader
@@ -615,10 +622,10 @@ Public Class frmLedgerTransaction
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@TransNo", Val(txtTransNo.Text)))
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@LedgerID", Trim(cmbLedgerID.Text)))
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@Head_ID", Trim(cmbHeadID.Text)))
-                    ' A blank amount is stored as 0; the other amount keeps whatever text it
-                    ' holds, even while its box is disabled.
-                    objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@AmountBank", IIf(Trim(txtAmountBank.Text) = "", 0, txtAmountBank.Text)))
-                    objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@AmountCash", IIf(Trim(txtAmountCash.Text) = "", 0, txtAmountCash.Text)))
+                    ' A blank amount, or one whose box is disabled, is stored as 0. An entry posted by
+                    ' vouchers keeps its bank amount: it has no cheque row, so it shows as cash.
+                    objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@AmountBank", IIf(Trim(txtAmountBank.Text) = "" Or (Not txtAmountBank.Enabled And IsAutoPosted <> "Y"), 0, txtAmountBank.Text)))
+                    objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@AmountCash", IIf(Trim(txtAmountCash.Text) = "" Or Not txtAmountCash.Enabled, 0, txtAmountCash.Text)))
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@VoucherDescription", Trim(txtBillDesc.Text)))
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@UserCode", strUserCode))
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@Narration", Trim(cmbNarration.Text)))
@@ -677,6 +684,8 @@ Public Class frmLedgerTransaction
             ' A declined Ctrl+D delete drops back to modify, so a later save does not delete.
             byteOperation = 2
         End If
+        ' Close the Connection
+        objConnection.Close()
 
     End Sub
 

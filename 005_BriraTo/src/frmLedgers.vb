@@ -416,7 +416,9 @@ Public Class frmLedgers
             bytei = bytei + 1
         End While
         Cmd = Nothing
+        Dtr.Close()
         Dtr = Nothing
+        Cn.Close()
         Grid.Row = 1
         Grid.Col = 8
         Grid.Col = 7
@@ -467,8 +469,11 @@ Public Class frmLedgers
             Exit Sub
         End If
 
-        ' A blank sequence number or bank balance becomes 0 so the Parse calls below have a number
-        ' to read.
+        ' A blank sequence number, bank balance or cash balance becomes 0 so the Parse calls below
+        ' have a number to read.
+        If Trim(txtOpeningBalCash.Text) = "" Then
+            txtOpeningBalCash.Text = 0
+        End If
         If Trim(txtSeqNo.Text) = "" Then
             txtSeqNo.Text = 0
         End If
@@ -561,6 +566,7 @@ Public Class frmLedgers
         ElseIf byteOperation = 3 Then
             byteOperation = 2
         End If
+        Cn.Close()
     End Sub
 
     Private Sub PrintData(ByVal strLedgerID As String)
@@ -629,9 +635,10 @@ Public Class frmLedgers
                         ' "A+10" with A listed as a head becomes "2 + 10 " and evaluates to 12.
                         strActualExp = Trim(strActualExp) & " " & IIf(Trim(strTempVariable) = "", "", Str(bytei)) & " " & Mid(strExp, bytei, 1)
                     Else
-                        ' An unknown name only shows this message. The return value still depends
-                        ' solely on whether Evaluate succeeds below.
+                        ' An unknown name shows this message and the formula is rejected.
                         MsgBox(strTempVariable & " Not a valid literal.", MsgBoxStyle.Critical)
+                        IsExpressionRight = False
+                        Exit Function
                     End If
                 End If
 
@@ -652,6 +659,8 @@ Public Class frmLedgers
                 strActualExp = Trim(strActualExp) & " " & IIf(Trim(strTempVariable) = "", "", Str(bytei)) & " " & Mid(strExp, bytei, 1)
             Else
                 MsgBox(strTempVariable & " Not a valid literal.", MsgBoxStyle.Critical)
+                IsExpressionRight = False
+                Exit Function
             End If
         End If
 
@@ -822,7 +831,8 @@ Public Class frmLedgers
     End Sub
 
     Private Sub cmdClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearAll.Click
-        ' Resets the grid to the header and one empty row. The ID lists are not rebuilt here.
+        ' Resets the grid to the header and one empty row, then rebuilds the ID lists.
         Call SetGrid()
+        FillDataInPHID()
     End Sub
 End Class

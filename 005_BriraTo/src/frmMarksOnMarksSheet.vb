@@ -58,8 +58,8 @@ Public Class frmMarksOnMarksSheet
         If KeyCode = Keys.S And Shift = 2 Then
             SaveData()
         ElseIf KeyCode = Keys.D And Shift = 2 Then
-            ' SaveData puts this back to 2 if the delete is not confirmed, so a later Ctrl+S is
-            ' not taken as a delete.
+            ' SaveData puts this back to 2 after the delete, done or not confirmed, so a later Ctrl+S
+            ' is not taken as a delete.
             ByteOperation = 3
             SaveData()
         End If
@@ -558,9 +558,11 @@ Public Class frmMarksOnMarksSheet
         ElseIf ByteOperation = 3 Then
             ByteOperation = 2
         End If
+        cn.Close()
         ' After a delete, the grid is rebuilt from the database to show the cleared marks.
         If ByteOperation = 3 Then
             FillGrid()
+            ByteOperation = 2
         End If
     End Sub
 

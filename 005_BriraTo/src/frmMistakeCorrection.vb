@@ -63,14 +63,13 @@ Public Class frmMistakeCorrection
         Dim ConTemp As New OleDbConnection
         ConTemp.ConnectionString = ConString
         ConTemp.Open()
+        Try
         If Trim(txtOldRegNumber.Text) <> "" Then
             cmdTemp = New OleDbCommand("Select StudentName,CourseCode,Part_Seq_No,FatherName From P_Student,P_StudentInPart Where P_StudentInPart.Registration_No=? And P_Student.Registration_No=P_StudentInPart.Registration_No And P_StudentInPart.SessionCode=" & byteSessionCode & " ", ConTemp)
             cmdTemp.Parameters.AddWithValue("@RegNo", Long.Parse(txtOldRegNumber.Text))
             readerTemp = cmdTemp.ExecuteReader
             If readerTemp.Read Then
                 lblName1.Text = readerTemp.GetString(0)
-                bytePartSeqNo = readerTemp.GetByte(2)
-                strCourseCode = readerTemp.GetString(1)
                 lblCourse1.Text = GetCourseDescToCourseCode(readerTemp.GetString(1))
                 lblPart1.Text = GetPart(readerTemp.GetString(1), readerTemp.GetByte(2))
             Else
@@ -87,7 +86,9 @@ Public Class frmMistakeCorrection
         End If
         cmdTemp = Nothing
         readerTemp = Nothing
-        ConTemp.Close()
+        Finally
+            ConTemp.Close()
+        End Try
 
     End Sub
 
@@ -343,6 +344,7 @@ Public Class frmMistakeCorrection
         Dim TranTemp As OleDbTransaction
         Dim strText As String
         Dim DataUpdatFile As Short
+        Dim blnUpdated As Boolean = False
         ConTemp.ConnectionString = ConString
         ConTemp.Open()
         TranTemp = ConTemp.BeginTransaction
@@ -360,6 +362,7 @@ Public Class frmMistakeCorrection
                     cmdTemp = Nothing
                 End While
                 TranTemp.Commit()
+                blnUpdated = True
                 ConTemp.Close()
                 MsgBox("Database Updation Is Successful.", MsgBoxStyle.Information)
             Catch ex As Exception
@@ -369,9 +372,11 @@ Public Class frmMistakeCorrection
                 ConTemp.Close()
             End Try
             FileClose(DataUpdatFile)
-            DataUpdatFile = FreeFile()
-            FileOpen(DataUpdatFile, My.Application.Info.DirectoryPath & "\" & "DataUpdater.int", OpenMode.Output)
-            FileClose(DataUpdatFile)
+            If blnUpdated Then
+                DataUpdatFile = FreeFile()
+                FileOpen(DataUpdatFile, My.Application.Info.DirectoryPath & "\" & "DataUpdater.int", OpenMode.Output)
+                FileClose(DataUpdatFile)
+            End If
         Catch ex As Exception
             MsgBox("Error in reading DataUpdater file.", MsgBoxStyle.Critical)
             End

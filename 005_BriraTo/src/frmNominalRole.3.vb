@@ -166,6 +166,7 @@ Partial Public Class frmNominalRole
         ConStudent = New OleDb.OleDbConnection
         ConStudent.ConnectionString = ConString
         ConStudent.Open()
+        Try
         '
         cmdStudent = New OleDb.OleDbCommand("Select StudentName,FatherName,MotherName,Enrollment_No,Gender,Category From P_Student Where CourseCode=? And Registration_No=?", ConStudent)
         cmdStudent.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
@@ -210,7 +211,9 @@ Partial Public Class frmNominalRole
         End If
         cmdStudent = Nothing
         ReadStudent = Nothing
+        Finally
         ConStudent.Close()
+        End Try
 
     End Sub
 

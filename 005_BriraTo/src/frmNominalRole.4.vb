@@ -456,7 +456,7 @@ Partial Public Class frmNominalRole
                         Else
                             AligmentPara = prnObj.RightAline
                         End If
-                        prnObj.PrintField(e, Trim(GridSubject.TextMatrix(GridCat.FixedRows - 1, iCC)), Val(Trim(GridSubject.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
+                        prnObj.PrintField(e, Trim(GridSubject.TextMatrix(GridSubject.FixedRows - 1, iCC)), Val(Trim(GridSubject.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
                     End If
                     iCC = iCC + 1
                 End While

@@ -13,6 +13,7 @@ Partial Public Class frmNominalRole
         If Trim(cmbCourseCode.Text) = "" Then Exit Sub
         If PartCSeqNo = 0 Then Exit Sub
         ShowWaitWindow()
+        Try
         With Con
             .ConnectionString = ConString
             .Open()
@@ -187,7 +188,7 @@ Partial Public Class frmNominalRole
                 ColIndex = ColIndex + 1
                 i = i + 1
             End While
-            Com = Nothing : Dr2 = Nothing
+            Dr2.Close() : Com = Nothing : Dr2 = Nothing
             ' When a student has fewer subjects than the configured count, ColIndex still advances
             ' past the unused subject columns, so the earlier-part columns stay aligned for every
             ' row.
@@ -212,7 +213,7 @@ Partial Public Class frmNominalRole
                     TotMarks = TotMarks + Dr2.GetInt16(1)
                 End If
                 ColIndex = ColIndex + 3
-                Com = Nothing : Dr2 = Nothing
+                Dr2.Close() : Com = Nothing : Dr2 = Nothing
             Next
             ' After the earlier-parts loop, ColIndex points at the Grand Total column.
             If PartCSeqNo > 1 Then
@@ -229,6 +230,7 @@ Partial Public Class frmNominalRole
             Grid.Rows = Grid.Rows + 1
             j1 = j1 + 1
         End While
+        Dr.Close()
         Com = Nothing
         Dr = Nothing
         ' Removes the spare row added after the last student. With no students the grid ends at 5
@@ -273,6 +275,7 @@ Partial Public Class frmNominalRole
                 j = j + 1
             End If
         End While
+        Dr.Close()
         Com = Nothing
         Dr = Nothing
         ' The total goes into the spare row left by the last included category, so GridCat keeps
@@ -319,12 +322,15 @@ Partial Public Class frmNominalRole
                 j = j + 1
             End If
         End While
+        Dr.Close()
         Com = Nothing
         Dr = Nothing
         ' No total row here, so the spare row is removed.
         GridSubject.Rows = GridSubject.Rows - 1
+        Finally
         Con.Close()
         HideWaitWindow()
+        End Try
     End Sub
 
     ''' <summary>

@@ -219,6 +219,7 @@ Partial Public Class frmNominalRole
         Else
             ' If the confirmation is declined, a pending delete reverts to modify mode.
             If ByteOperation = 3 Then ByteOperation = 2
+            CNDB.Close()
             Exit Sub
         End If
     End Sub
@@ -231,27 +232,27 @@ Partial Public Class frmNominalRole
         Dim RSDB As OleDb.OleDbDataReader
         Dim CNDB As Object = New OleDb.OleDbConnection
         Dim ID As Double
+        Dim n As Double
         Dim s As String
         CNDB.ConnectionString = ConString
         CNDB.open()
-        ' The ID takes the form session:course:part:n, where n is one more than the number of
-        ' rolls already saved for this session, course and part. With 2 rolls saved, n is 3.
+        ' The ID takes the form session:course:part:n, where n is one more than the highest n
+        ' among rolls already saved for this session, course and part.
         s = "" & Trim(CStr(G__CUR_SESSIONCODE)) & ":" & Trim(cmbCourseCode.Text) & ":" & Trim(CmbCPart.Text)
-        CMDDB = New OleDb.OleDbCommand("Select Count(*) From P_NominalRollTitle Where SessionCode=? And CourseCode=? And Part_Seq_No=?", CNDB)
+        CMDDB = New OleDb.OleDbCommand("Select RefNo From P_NominalRollTitle Where SessionCode=? And CourseCode=? And Part_Seq_No=?", CNDB)
         CMDDB.Parameters.Add(New OleDb.OleDbParameter("@SessionCode", G__CUR_SESSIONCODE))
         CMDDB.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
         CMDDB.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", PartCSeqNo))
         RSDB = CMDDB.ExecuteReader
-        If RSDB.Read Then
+        ID = 0
+        While RSDB.Read
             Try
-                ' If the count can't be read as Int32, n falls back to 1.
-                ID = RSDB.GetInt32(0)
+                ' A RefNo whose last part can't be read is skipped.
+                n = Val(Mid(Trim(RSDB.GetString(0)), InStrRev(Trim(RSDB.GetString(0)), ":") + 1))
+                If n > ID Then ID = n
             Catch ex As Exception
-                ID = 0
             End Try
-        Else
-            ID = 0
-        End If
+        End While
         ID = ID + 1
         ' ID is a Double, but it always holds a whole number here, so ToString adds no decimals.
         s = Trim(s) & ":" & ID.ToString

@@ -20,8 +20,9 @@ Partial Public Class frmNominalRole
             n = Cmd.ExecuteScalar
             GetNoOfStudentsInCategory = n
         Catch exp As Exception
-            ' Any failure is reported as 0 with no message, unlike GetNoOfStudentsOfSubject.
+            ' Any failure is reported as 0 with a message, like GetNoOfStudentsOfSubject.
             GetNoOfStudentsInCategory = 0
+            MsgBox(exp.Message)
         End Try
 
         Conn.Close()

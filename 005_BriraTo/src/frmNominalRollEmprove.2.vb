@@ -106,6 +106,7 @@ Partial Class frmNominalRollEmprove
 
         cn.ConnectionString = DatabaseLibrary.ConString
         cn.Open()
+        Try
 
         Cmd = New OleDbCommand("Select Course_Desc From P_Course Where CourseCode=?", cn)
         ' OleDb matches "?" placeholders by position, not by name, so parameters must be added in
@@ -124,7 +125,9 @@ Partial Class frmNominalRollEmprove
         End While
         Cmd = Nothing
         rd = Nothing
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
         ' A course outside the semester system gets a fixed semester of "0" with the box disabled;
         ' a semester course only has its list cleared here and gets its two semesters once a part
         ' is chosen.

@@ -32,6 +32,7 @@ Partial Public Class frmNominalRollEmprove
             Dim Con As Object = New OleDb.OleDbConnection
             Con.ConnectionString = ConString
             Con.Open()
+            Try
             Dim cmd As New OleDb.OleDbCommand("Select StudentName,FatherName,MotherName,Enrollment_No,Gender,Category From P_Student Where CourseCode=? And Registration_No=?", Con)
             cmd.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
             cmd.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", txtRegNumber.Text))
@@ -69,7 +70,9 @@ Partial Public Class frmNominalRollEmprove
             End If
             cmd = Nothing
             rs = Nothing
+            Finally
             Con.Close()
+            End Try
         End If
     End Sub
 

@@ -59,7 +59,7 @@ Partial Public Class frmNominalRollEmprove
             ' Drawn on the first page and again after every page break, because both paths set
             ' IsPageHeader to True.
             If IsPageHeader Then
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", NormalFontSize + 6, FontStyle.Bold, GraphicsUnit.Pixel)
                 e.Graphics.DrawString(Trim(UCase(DatabaseLibrary.GetUniversityName(cmbCourseCode.Text))), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), CenterAline)
                 YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
@@ -80,7 +80,7 @@ Partial Public Class frmNominalRollEmprove
                 ' The status text sits on the same line as the title, right-aligned.
                 e.Graphics.DrawString(Trim(strStudStatusForPrint), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font(NormalFontFace, NormalFontSize, FontStyle.Bold, GraphicsUnit.Pixel)
                 ' The top of the vertical rules. Each row moves it down to that row's bottom, so
                 ' the rule segments join.
@@ -124,7 +124,7 @@ Partial Public Class frmNominalRollEmprove
                 YCo_ordinate = prnObj.CurLine
                 e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font(NormalFontFace, NormalFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
                 IsPageHeader = False
             End If
@@ -187,8 +187,8 @@ Partial Public Class frmNominalRollEmprove
             IsPageHeader = True
             RepSection = 2
             IsPageHeader = True
-            ' When checked, the totals start on a fresh page. Page is then above 1, so the
-            ' category block redraws the institution header.
+            ' When checked, the totals start on a fresh page. They then start at the top margin,
+            ' so the category block redraws the institution header.
             If chkNextPage.Checked Then
                 e.HasMorePages = True
                 YCo_ordinate = e.MarginBounds.Top
@@ -218,10 +218,10 @@ Partial Public Class frmNominalRollEmprove
                 IsReportHeader = False
             End If
             If IsPageHeader Then
-                ' On page 1 the category block follows the roll directly. On any other page it
+                ' Below the roll the category block follows it directly. At the top of a page it
                 ' first repeats the institution and course header.
-                If Page <> 1 Then
-                    MyTempFont = Nothing
+                If YCo_ordinate = e.MarginBounds.Top Then
+                    If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                     MyTempFont = New Font("Verdana", NormalFontSize + 6, FontStyle.Bold, GraphicsUnit.Pixel)
                     e.Graphics.DrawString(Trim(UCase(DatabaseLibrary.GetUniversityName(cmbCourseCode.Text))), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), CenterAline)
                     YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
@@ -230,13 +230,17 @@ Partial Public Class frmNominalRollEmprove
                     e.Graphics.DrawString("Session: " & DatabaseLibrary.GetSessionDesciption(SessionCode), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), CenterAline)
                     e.Graphics.DrawString("Page : " & Page, MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
-                    e.Graphics.DrawString("NOMINAL ROLL OF " & Trim(DatabaseLibrary.GetCourseDescToCourseCode(cmbCourseCode.Text)) & " " & Trim(CmbCPart.Text), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
+                    If Trim(DatabaseLibrary.IsSemesterSystem(cmbCourseCode.Text)) = "Y" Then
+                        e.Graphics.DrawString("NOMINAL ROLL OF " & Trim(DatabaseLibrary.GetCourseDescToCourseCode(cmbCourseCode.Text)) & " Sem.-" & Trim(CommonLibrary.getRomanNumber(CByte(cmbSemester.Text))), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
+                    Else
+                        e.Graphics.DrawString("NOMINAL ROLL OF " & Trim(DatabaseLibrary.GetCourseDescToCourseCode(cmbCourseCode.Text)) & " " & Trim(CmbCPart.Text), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
+                    End If
                     e.Graphics.DrawString(Trim(strStudStatusForPrint), MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
                     e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, LeftMarg + e.MarginBounds.Width, YCo_ordinate)
                     YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
                 End If
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
                 ' Saves the top of the category table on the page where its header is drawn. The
                 ' subject table is later placed beside it at this height.
@@ -276,7 +280,7 @@ Partial Public Class frmNominalRollEmprove
                 YCo_ordinate = prnObj.CurLine
                 e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
                 IsPageHeader = False
             End If
@@ -362,7 +366,7 @@ Partial Public Class frmNominalRollEmprove
             ' No institution header is drawn here. Continuation pages show only the block title at
             ' MarginBounds.Top.
             If IsPageHeader Then
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Subject Wise Total :-", MyTempFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
                 YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
@@ -399,7 +403,7 @@ Partial Public Class frmNominalRollEmprove
                 YCo_ordinate = prnObj.CurLine
                 e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Font(NormalFontFace, NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
                 IsPageHeader = False
             End If

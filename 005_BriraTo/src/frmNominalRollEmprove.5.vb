@@ -168,6 +168,7 @@ Partial Public Class frmNominalRollEmprove
                     k = k + 1
                 End If
             End While
+            OLEDR.Close()
             OLECmd = Nothing
             OLEDR = Nothing
             ' GridCat is not trimmed like Grid and GridSubject: the spare row left after the last

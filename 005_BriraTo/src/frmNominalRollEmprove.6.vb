@@ -293,6 +293,7 @@ Partial Public Class frmNominalRollEmprove
         ElseIf ByteOperation = 3 Then
             ByteOperation = 2
         End If
+        If MYQUIT <> 1 Then con.Close()
     End Sub
 
     Private Function GetNewBillReferenceID() As String
@@ -305,27 +306,25 @@ Partial Public Class frmNominalRollEmprove
         con.ConnectionString = ConString
         con.open()
 
-        ' The reference has the form session:course:part:n, where n is one more than the title
-        ' rows already stored, so 3 existing rows give a suffix of 4.
+        ' The reference has the form session:course:part:n, where n is one more than the highest
+        ' suffix already stored, so an existing suffix of 3 gives a suffix of 4.
         FK = "" & Trim(G__CUR_SESSIONCODE) & ":" & Trim(Me.cmbCourseCode.Text) & ":" & Trim(Me.CmbCPart.Text)
 
-        ' The count uses the current session code and the part sequence number, while the prefix
+        ' The query uses the current session code and the part sequence number, while the prefix
         ' uses the part text shown in the combo box.
-        cmd = New OleDbCommand("Select Count(*) From P_NominalRollEmprovTitle Where SessionCode=? And CourseCode=? And Part_Seq_No=?", con)
+        cmd = New OleDbCommand("Select RefNo From P_NominalRollEmprovTitle Where SessionCode=? And CourseCode=? And Part_Seq_No=?", con)
         cmd.Parameters.Add(New OleDbParameter("@SessionCode", G__CUR_SESSIONCODE))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartCSeqNo))
         rs = cmd.ExecuteReader
-        If rs.Read Then
+        iCount = 0
+        While rs.Read
             Try
-                ' If the count cannot be read, it is treated as zero and the suffix becomes 1.
-                iCount = rs.GetInt32(0)
+                ' A reference that cannot be read is skipped; with none, the suffix becomes 1.
+                iCount = Math.Max(iCount, Val(Mid(Trim(rs.GetString(0)), InStrRev(Trim(rs.GetString(0)), ":") + 1)))
             Catch ex As Exception
-                iCount = 0
             End Try
-        Else
-            iCount = 0
-        End If
+        End While
 
         iCount = iCount + 1
 

@@ -7,6 +7,7 @@ Partial Public Class frmNominalRollEmprove
         Dim Con As Object = New OleDb.OleDbConnection
         Con.ConnectionString = BriraTo.DatabaseLibrary.ConString
         Con.Open()
+        Try
         Dim cmd As OleDb.OleDbCommand
         cmd = New OleDb.OleDbCommand("Select SessionCode,CourseCode,Part_Seq_No,NoOfPapers,SemesterNo From P_NominalRollEmprovTitle Where RefNo=?", Con)
         cmd.Parameters.Add(New OleDb.OleDbParameter("@RefNo", Trim(cmbReferenceID.Text)))
@@ -26,6 +27,7 @@ Partial Public Class frmNominalRollEmprove
             Con.Close()
             Exit Sub
         End If
+        rs.Close()
         SetDGreed()
         ' The inner join drops any detail row whose RegNo has no matching Registration_No in
         ' P_Student; rows keep SrNo order.
@@ -67,13 +69,16 @@ Partial Public Class frmNominalRollEmprove
                 If rs1.Read Then
                     DGrid.Item(temp, Row).Value = True
                 End If
+                rs1.Close()
                 cmd1 = Nothing
                 rs1 = Nothing
             Next
         End While
         cmd = Nothing
         rs = Nothing
-        Con.Close()
+        Finally
+            Con.Close()
+        End Try
     End Sub
 
 End Class

@@ -226,7 +226,7 @@ Public Class frmPapersSubject
         DbCon.open()
 
         ' A blank paper number does nothing. A number that already exists for this subject
-        ' switches to modify mode and loads the paper. A new number leaves the mode unchanged.
+        ' switches to modify mode and loads the paper. A new number switches to add mode.
         If Trim(txtPaperNo.Text) <> "" Then
             DbCmd = New OleDbCommand("Select PaperNo From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
             DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
@@ -240,6 +240,9 @@ Public Class frmPapersSubject
                 ByteOperation = 2 'Modify
                 ' PrintData takes a Byte, so only paper numbers 0 to 255 can be loaded this way.
                 PrintData(CType(txtPaperNo.Text, Byte))
+            Else
+                ByteOperation = 1 'Add
+                lblHeading.Text = "Add New Papers In Subject"
             End If
         End If
 
@@ -252,7 +255,7 @@ Public Class frmPapersSubject
         Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads that row's paper for modify. Column 3 holds the paper
         ' number.
-        If KeyAscii = 49 Then  '1 Modify
+        If KeyAscii = 49 And Grid.Row > 0 Then  '1 Modify
             ByteOperation = 2
             PrintData(CType(Grid.TextMatrix(Grid.Row, 3), Byte))
             txtPaperName.Focus()
@@ -388,6 +391,7 @@ Public Class frmPapersSubject
 
         If Perm.Delete <> "Y" And ByteOperation = 3 Then
             MsgBox("You are not authorised to delete papers of subject.", MsgBoxStyle.Information)
+            ByteOperation = 2
             Exit Sub
         End If
 
@@ -429,7 +433,7 @@ Public Class frmPapersSubject
 
         If Trim(txtPaperNo.Text) = "" Then
             MsgBox("Paper Number Should Not Be Blank", MsgBoxStyle.Critical)
-            txtCourseDescription.Focus()
+            txtPaperNo.Focus()
             DbCon.Close()
             Exit Sub
         End If

@@ -143,13 +143,16 @@ Public Class frmPhotographUploader
         DGrid.Columns(4).Width = 200
         DGrid.Columns(5).Width = 60
         DGrid.Columns(6).Width = 80
+        For Each Row As System.Windows.Forms.DataGridViewRow In DGrid.Rows
+            If TypeOf Row.Cells(6).Value Is Image Then CType(Row.Cells(6).Value, Image).Dispose()
+        Next
         DGrid.RowCount = 0
         While dr.Read
             DGrid.RowCount += 1
             ' The path stays empty and the status stays "X" until images are retrieved.
             DGrid(0, DGrid.RowCount - 1).Value = ""
-            ' This is read once when the grid fills and later decides between insert and update on
-            ' save.
+            ' This is read when the grid fills, becomes MODIFY once the row is saved, and decides
+            ' between insert and update on save.
             DGrid(1, DGrid.RowCount - 1).Value = Me.CheckExistsOfRegNo(dr.GetInt64(0))
             DGrid(2, DGrid.RowCount - 1).Value = dr.GetInt64(0)
             DGrid(3, DGrid.RowCount - 1).Value = dr.GetString(2)
@@ -297,6 +300,9 @@ Public Class frmPhotographUploader
 
 
             tr.Commit()
+            For I = 0 To DGrid.RowCount - 1
+                If Trim(CStr(DGrid(0, I).Value)) <> "" Then DGrid(1, I).Value = "MODIFY"
+            Next
 
             cn.Close()
             Call HideWaitWindow()
@@ -317,7 +323,7 @@ Public Class frmPhotographUploader
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ' A three-character path is a drive root such as "C:\", which already ends in a backslash.
         ' Any other folder gets one added so the file name can be joined straight on.
         If Len(Trim(FolderBrowserDialog1.SelectedPath)) = 3 Then

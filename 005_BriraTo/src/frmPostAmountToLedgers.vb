@@ -168,6 +168,7 @@ Public Class frmPostAmountToLedgers
             Else
                 DGrid(1, intRow).Value = 0
             End If
+            CodeReader.Close()
         Next intRow
 
         CodeCommand = Nothing
@@ -262,6 +263,7 @@ Public Class frmPostAmountToLedgers
                         intTotRec = intTotRec + 1
                         If Not byteOperation = 3 Then
                             If Trim(DGrid(2, intRow).Value) = "Y" Then
+                                If Not Perm.Modify = "Y" Then Throw New Exception("You are not authorised to modify posting to ledger.")
                                 byteOperation = 2
                                 strAutoNo = Long.Parse(DGrid(1, intRow).Value)
                             Else
@@ -323,6 +325,7 @@ Public Class frmPostAmountToLedgers
             End Try
             Me.Close()
         Else
+            TmpConnection.Close()
             byteOperation = 1
         End If
     End Sub
@@ -860,7 +863,7 @@ Public Class frmPostAmountToLedgers
     End Sub
 
     Private Sub cmdPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPreview.Click
-        If DGrid.RowCount <= 1 Then
+        If DGrid.RowCount < 1 Then
             MsgBox("No any records are found.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -870,7 +873,7 @@ Public Class frmPostAmountToLedgers
     End Sub
 
     Private Sub cmdPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintReport.Click
-        If DGrid.RowCount <= 1 Then
+        If DGrid.RowCount < 1 Then
             MsgBox("No any records are found.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -904,6 +907,10 @@ Public Class frmPostAmountToLedgers
 
 #Region "TRANSFER AMOUNT FORM LOCKER TO BANK"
     Private Sub cmdLockerToBank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLockerToBank.Click
+        If Not Perm.AddNew = "Y" Then
+            MsgBox("You are not authorised to add new posting to ledger.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Dim TmpConnection As Object = New OleDbConnection
         Dim TmpCommand As OleDbCommand
         With TmpConnection
@@ -917,7 +924,7 @@ Public Class frmPostAmountToLedgers
 
         If Not IsVDateIsCurFinYear(dtLockerToBank.Value) Then
             MsgBox("Transaction Date Should Be Within Current Financial Year.", MsgBoxStyle.Critical)
-            dtVoucherDate.Focus()
+            dtLockerToBank.Focus()
             TmpConnection.Close()
             Exit Sub
         End If
@@ -939,7 +946,7 @@ Public Class frmPostAmountToLedgers
 
             If dtLockerToBank.Value <= G__ADMIN_LOCK_DATE Then
                 MsgBox("You Can't Set Transfer Date Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
-                dtVoucherDate.Focus()
+                dtLockerToBank.Focus()
                 TmpConnection.Close()
                 Exit Sub
             End If
@@ -998,6 +1005,8 @@ Public Class frmPostAmountToLedgers
                 TmpConnection.Close()
             End Try
             Me.Close()
+        Else
+            TmpConnection.Close()
         End If
     End Sub
 #End Region

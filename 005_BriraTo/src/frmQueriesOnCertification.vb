@@ -119,6 +119,7 @@ Public Class frmQueriesOnCertification
         ' in issue-date order.
         Dim Cmd As New OleDb.OleDbCommand("Select P_Student.Registration_No,StudentName,FatherName,CourseCode,IssueDate,UserCode,CertificateNoPrefix,CertificateNo,CouseofLeaving,P_TransferCertificate.Remark From P_Student,P_TransferCertificate Where P_Student.Registration_No=P_TransferCertificate.Registration_No " & strCond & " Order By IssueDate", Conf)
         Rs = Cmd.ExecuteReader()
+        Try
         ' Data starts at row 5, below the title, subtitle, range caption and header rows.
         Row = 5
         While (Rs.Read())
@@ -137,6 +138,13 @@ Public Class frmQueriesOnCertification
             MyExcel.Cells.Range("I" & Trim(Row)).Value = Trim(Rs.GetString(9))
             Row += 1
         End While
+        Catch
+            Rs.Close()
+            Conf.Close()
+            MyExcel.DisplayAlerts = False
+            MyExcel.Quit()
+            Throw
+        End Try
         ' Row is one past the last data row. With no rows found, the range is A3:I4, so only the
         ' caption and headers get borders.
         MyExcel.Cells.Range("A3:I" & Trim(Row - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
@@ -199,6 +207,7 @@ Public Class frmQueriesOnCertification
         MyExcel.Cells.Range("A3").Value = S
         Dim Cmd As New OleDb.OleDbCommand("Select P_Student.Registration_No,StudentName,FatherName,CourseCode,IssueDate,UserCode From P_Student,P_CharacterCertificate Where P_Student.Registration_No=P_CharacterCertificate.Registration_No " & strCond & " Order By IssueDate", Conf)
         Rs = Cmd.ExecuteReader()
+        Try
         Row = 5
         While (Rs.Read())
             ' Same layout as the transfer sheet: data from row 5, one row per certificate.
@@ -210,6 +219,13 @@ Public Class frmQueriesOnCertification
             MyExcel.Cells.Range("F" & Trim(Row)).Value = Trim(Rs.GetString(5))
             Row += 1
         End While
+        Catch
+            Rs.Close()
+            Conf.Close()
+            MyExcel.DisplayAlerts = False
+            MyExcel.Quit()
+            Throw
+        End Try
         ' With no rows found, this covers only A3:F4.
         MyExcel.Cells.Range("A3:F" & Trim(Row - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         MyExcel.Cells.Range("A3:F" & Trim(Row - 1)).Font.Size = 10

@@ -94,6 +94,7 @@ Public Class frmQueriesOnHostel
 
         ConnectionObj.ConnectionString = ConString
         ConnectionObj.Open()
+        Try
 
         oXL.Caption = "Hostel Allotment Status"
         oXL.Workbooks.Add()
@@ -201,6 +202,7 @@ Public Class frmQueriesOnHostel
                     oXL.Cells.Range("N" & Trim(RowCnt)).Value = Trim(rsStudent.GetString(6))
                     oXL.Cells.Range("O" & Trim(RowCnt)).Value = Trim(rsStudent.GetString(7))
                 End If
+                rsStudent.Close()
                 CmdStudent = Nothing
                 rsStudent = Nothing
             Else
@@ -237,7 +239,9 @@ Public Class frmQueriesOnHostel
 
         ' Excel is shown only after filling and is left open and unsaved for the user.
         oXL.Visible = True
-        ConnectionObj.Close()
+        Finally
+            ConnectionObj.Close()
+        End Try
     End Sub
 
     ''' <summary>

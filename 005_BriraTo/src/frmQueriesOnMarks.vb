@@ -333,10 +333,10 @@ Public Class frmQueriesOnMarks
         Me.ExitPoint()
     End Sub
 
-    Private Sub rdbRegNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rdbRegNo.KeyPress
+    Private Sub txtRegNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRegNo.KeyPress
         Dim KPA As Short
         KPA = CShort(Asc(e.KeyChar))
-        GetDigit(Me.rdbRegNo.Text, KPA, Mode.Unsignedint)
+        GetDigit(Me.txtRegNo.Text, KPA, Mode.Unsignedint)
         e.KeyChar = Chr(KPA)
         If KPA = 0 Then
             e.Handled = True
@@ -399,9 +399,15 @@ Public Class frmQueriesOnMarks
             ' A part sequence of 0 is treated as the student not being in the selected session,
             ' and the lookup stops before SetGrid. strCourseCode and BytePartSeqNo are set here
             ' because SetGrid and its helpers read them.
-            BytePartSeqNo = GetPartSeqNoOfStudent(CLng(txtRegNo.Text), CByte(cmbSessionCode.Text))
+            Try
+                BytePartSeqNo = GetPartSeqNoOfStudent(CLng(txtRegNo.Text), CByte(cmbSessionCode.Text))
+            Catch
+                conn.Close()
+                Throw
+            End Try
             If BytePartSeqNo = 0 Then
                 MsgBox("Student Number Does Not Exists In The Selected Session.", MsgBoxStyle.Critical)
+                Grid.Clear()
                 txtStudentName.Text = ""
                 txtFatherName.Text = ""
                 txtCourse.Text = ""
@@ -415,6 +421,7 @@ Public Class frmQueriesOnMarks
 
         Else
             MsgBox("Wrong Registration/Enrollment Number.", MsgBoxStyle.Critical)
+            Grid.Clear()
             txtStudentName.Text = ""
             txtFatherName.Text = ""
             txtCourse.Text = ""

@@ -53,6 +53,23 @@ Partial Public Class frmReceiptVoucher
         lblSession.Text = G__CUR_SESSIONDESC
         byteSessionCode = G__CUR_SESSIONCODE
 
+        Grid.Clear()
+        ' Columns 0 to 4 are hidden by zero width. Column 0 keeps the head code, 5 the description
+        ' and 6 the amount. In the format string "<" and ">" set left and right alignment.
+        Grid.FormatString = "|||||<Receipt Head|>Amount"
+        Grid.Rows = 2
+        Grid.set_ColWidth(0, 0)
+        Grid.set_ColWidth(1, 0)
+        Grid.set_ColWidth(2, 0)
+        Grid.set_ColWidth(3, 0)
+        Grid.set_ColWidth(4, 0)
+        Grid.set_ColWidth(5, 5000)
+        Grid.set_ColWidth(6, 2000)
+        Grid.Row = 1
+        Grid.Col = 6
+        Grid.Col = 5
+        TxtTemp.Text = ""
+
         If byteOperation = 1 Then
             txtOperation.Text = "NEW"
         ElseIf byteOperation = 2 Then
@@ -97,24 +114,6 @@ Partial Public Class frmReceiptVoucher
 
             txtRegNumber.Text = Microsoft.VisualBasic.Trim(G_LASTREGNO)
         End If
-
-
-        Grid.Clear()
-        ' Columns 0 to 4 are hidden by zero width. Column 0 keeps the head code, 5 the description
-        ' and 6 the amount. In the format string "<" and ">" set left and right alignment.
-        Grid.FormatString = "|||||<Receipt Head|>Amount"
-        Grid.Rows = 2
-        Grid.set_ColWidth(0, 0)
-        Grid.set_ColWidth(1, 0)
-        Grid.set_ColWidth(2, 0)
-        Grid.set_ColWidth(3, 0)
-        Grid.set_ColWidth(4, 0)
-        Grid.set_ColWidth(5, 5000)
-        Grid.set_ColWidth(6, 2000)
-        Grid.Row = 1
-        Grid.Col = 6
-        Grid.Col = 5
-        TxtTemp.Text = ""
 
 
         GridFind.Clear()
@@ -177,7 +176,7 @@ Partial Public Class frmReceiptVoucher
             SaveData()
         ElseIf intKC = Keys.C And intMod = 2 And byteOperation = 2 Then
             CancelVoucher()
-        ElseIf intKC = Keys.D And intMod = 2 And Not byteOperation = 1 Then
+        ElseIf intKC = Keys.D And intMod = 2 And Not byteOperation = 1 And Not byteOperation = 5 Then
             byteOperation = 3
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
@@ -321,7 +320,7 @@ Partial Public Class frmReceiptVoucher
         CheckExistanceOfVoucher()
         ' This runs after CheckExistanceOfVoucher, which may load an existing receipt and switch
         ' to modify mode. In that case the loaded serial number is not replaced.
-        If byteOperation = 1 Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
+        If byteOperation = 1 AndAlso Not Microsoft.VisualBasic.Trim(txtBookNo.Text) = "" Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
     End Sub
 
     Private Sub txtVSrNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVSrNo.LostFocus
@@ -513,6 +512,7 @@ Partial Public Class frmReceiptVoucher
             txtReceiptNumber.Focus()
             cmd = Nothing
             dr = Nothing
+            Conn.Close()
             Exit Sub
         End If
         cmd = Nothing

@@ -67,7 +67,7 @@ Partial Public Class frmReceiptVoucher
 
         If Trim(txtName.Text) = "" Then
             MsgBox("Name Should Not Be Blank.", MsgBoxStyle.Critical)
-            txtReceiptNumber.Focus()
+            txtName.Focus()
             cnTemp.Close()
             Exit Sub
         End If
@@ -143,6 +143,7 @@ Partial Public Class frmReceiptVoucher
         ' nothing is stored on this path.
         If ChkGenChalan.Checked = True Then
             GenerateChallan()
+            cnTemp.Close()
             Exit Sub
         End If
 

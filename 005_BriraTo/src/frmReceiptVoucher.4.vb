@@ -30,24 +30,24 @@ Partial Public Class frmReceiptVoucher
 		Page = 1
 		intRow = 1
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 20, System.Drawing.FontStyle.Regular, GraphicsUnit.Pixel)
 		e.Graphics.DrawString("RECEIPT VOUCHER", MyFont, Brushes.Black, LeftMarg + 250, YCo_ordinate)
 
 		' The advance uses the 20-pixel title font's height, taken before the font is switched
 		' back to 15 pixels.
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 15, System.Drawing.FontStyle.Regular, GraphicsUnit.Pixel)
 		e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 15, System.Drawing.FontStyle.Bold, GraphicsUnit.Pixel)
 		e.Graphics.DrawString("Session : " & lblSession.Text, MyFont, Brushes.Black, LeftMarg + 270, YCo_ordinate)
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 15, System.Drawing.FontStyle.Regular, GraphicsUnit.Pixel)
 
 		' VB "And" does not short-circuit, so GetEnvironment is called even when cmdPrint is
@@ -97,7 +97,7 @@ Partial Public Class frmReceiptVoucher
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 		e.Graphics.DrawString("Total Amount: ", MyFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		' The total is drawn in a different font. The leading "`" character depends on this font's
 		' glyph for it.
 		MyFont = New System.Drawing.Font("Rupee Foradian", 15, System.Drawing.FontStyle.Bold, GraphicsUnit.Pixel)
@@ -106,7 +106,7 @@ Partial Public Class frmReceiptVoucher
 		' around it.
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 15, System.Drawing.FontStyle.Regular, GraphicsUnit.Pixel)
 		e.Graphics.DrawString("Amount In Words : " & txtInWord.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -114,7 +114,7 @@ Partial Public Class frmReceiptVoucher
 		e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 10, System.Drawing.FontStyle.Regular, GraphicsUnit.Pixel)
 		e.Graphics.DrawString("User Name : " & txtUser.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -122,7 +122,7 @@ Partial Public Class frmReceiptVoucher
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 		e.Graphics.DrawString(VB.Trim(G__COMPANYADDRESSLINE1) & ", " & VB.Trim(G__COMPANYADDRESSLINE2), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 
-		MyFont = Nothing
+		MyFont.Dispose() : MyFont = Nothing
 		MyFont = New System.Drawing.Font("Verdana", 14, System.Drawing.FontStyle.Bold, GraphicsUnit.Pixel)
 		' The line is not advanced after the address, so the signatory text shares the address
 		' line's Y position, offset to the right.
@@ -132,6 +132,7 @@ Partial Public Class frmReceiptVoucher
 		' This is placed from the page bounds rather than the margins: at the right margin, 20
 		' units above the page's bottom edge.
 		e.Graphics.DrawString(".", MyFont, Brushes.Black, e.MarginBounds.Right, e.PageBounds.Bottom - 20)
+		MyFont.Dispose() : MyFont = Nothing
 
 	End Sub
 

@@ -13,7 +13,7 @@ Partial Public Class frmReceiptVoucher
     Private Sub PD_prnMod2(ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 
         If Section = 1 Then
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             HeightOfNextLine = MyFont.GetHeight(e.Graphics)
 
@@ -33,7 +33,9 @@ Partial Public Class frmReceiptVoucher
                     ' The background picture is drawn at the page origin (0,0), not at the
                     ' margins. Any failure to read it is shown in a message box and the rest of
                     ' the voucher still prints.
-                    e.Graphics.DrawImage(GetImageFromRawdata(rs("Picture")), 0, 0)
+                    Using BkImage As Image = GetImageFromRawdata(rs("Picture"))
+                        e.Graphics.DrawImage(BkImage, 0, 0)
+                    End Using
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -41,22 +43,22 @@ Partial Public Class frmReceiptVoucher
             CMD1 = Nothing : rs = Nothing
             conImage.Close()
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("RECEIPT VOUCHER", MyFont, Brushes.Black, LeftMarg + 250, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Session : " & lblSession.Text, MyFont, Brushes.Black, LeftMarg + 270, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             ' [Duplicate] is appended whenever cmdPrint is visible, meaning the operation is not
             ' NEW. The PRNDuplVchr environment setting "Yes" suppresses the tag.
@@ -110,14 +112,14 @@ Partial Public Class frmReceiptVoucher
 
             e.Graphics.DrawString("Total Amount: ", MyFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             ' The total's leading backtick is drawn in this font, not Verdana, so the glyph
             ' depends on the Rupee Foradian font being installed.
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("` " & Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Amount In Words : " & txtInWord.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -125,7 +127,7 @@ Partial Public Class frmReceiptVoucher
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 10, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("User Name : " & txtUser.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -136,7 +138,7 @@ Partial Public Class frmReceiptVoucher
             ' address, to its right.
             e.Graphics.DrawString(Trim(G__COMPANYADDRESSLINE1) & ", " & Trim(G__COMPANYADDRESSLINE2), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 14, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Authorised Signatory", MyFont, Brushes.Black, LeftMarg + 500, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -146,7 +148,7 @@ Partial Public Class frmReceiptVoucher
         ' This runs in the same PrintPage call right after section 1 sets Section = 2. Both copies
         ' therefore land on one sheet, and HasMorePages is never set.
         If Section = 2 Then
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             HeightOfNextLine = MyFont.GetHeight(e.Graphics)
 
@@ -156,22 +158,22 @@ Partial Public Class frmReceiptVoucher
             ' copy 550 below the top margin.
             YCo_ordinate = e.MarginBounds.Top + e.PageSettings.PaperSize.Height / 2 ' First Line Starting
             LinePerPage = 20 : LineNo = 0 : Page = 1 : intRow = 1
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("RECEIPT VOUCHER", MyFont, Brushes.Black, LeftMarg + 250, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Session : " & lblSession.Text, MyFont, Brushes.Black, LeftMarg + 270, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Receipt No. : " & txtVSrNo.Text & IIf(cmdPrint.Visible And Not Trim(GetEnvironment("PRNDuplVchr", "**")) = "Yes", "    [Duplicate]", " "), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Date : " & dtVoucherDate.Text, MyFont, Brushes.Black, LeftMarg + 510, YCo_ordinate) : LineNo = LineNo + 1
@@ -216,12 +218,12 @@ Partial Public Class frmReceiptVoucher
 
             e.Graphics.DrawString("Total Amount: ", MyFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("` " & Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Amount In Words : " & txtInWord.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -229,7 +231,7 @@ Partial Public Class frmReceiptVoucher
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 10, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("User Name : " & txtUser.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -238,7 +240,7 @@ Partial Public Class frmReceiptVoucher
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString(Trim(G__COMPANYADDRESSLINE1) & ", " & Trim(G__COMPANYADDRESSLINE2), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 14, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Authorised Signatory", MyFont, Brushes.Black, LeftMarg + 500, YCo_ordinate) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -408,7 +410,9 @@ Partial Public Class frmReceiptVoucher
     End Sub
 
     Private Sub TxtTemp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemp.LostFocus
-        GridFind.Visible = False
+        If Not GridFind.RectangleToScreen(GridFind.ClientRectangle).Contains(MousePosition) And Not Grid.RectangleToScreen(Grid.ClientRectangle).Contains(MousePosition) Then
+            GridFind.Visible = False
+        End If
     End Sub
     Private Sub TxtTemp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTemp.TextChanged
         If Not WantChange Then

@@ -129,6 +129,7 @@ Partial Public Class frmReceiptVoucher
 
             .ConnectionString = ConString
             .Open()
+            Try
             ' VType is built into the text, and VNo is the only positional parameter.
             cmd = New OleDbCommand("Select PayType,CheqDDNo,Dated,BankName,InFavorOf From P_ChequeDDInfo Where VType=" & byteV_TYPE & " And VNo=? ", CType(con1, OleDbConnection))
             cmd.Parameters.Add(New OleDbParameter("@VNo", txtReceiptNumber.Text))
@@ -155,7 +156,9 @@ Partial Public Class frmReceiptVoucher
             End If
             cmd = Nothing
             dr7 = Nothing
+            Finally
             .Close()
+            End Try
         End With
     End Sub
     Private Sub GridFind_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridFind.DblClick
@@ -206,6 +209,7 @@ Partial Public Class frmReceiptVoucher
                     dtDOB = dtVoucherDate.Value
                 End If
                 Dim trans As OleDbTransaction = con1.BeginTransaction
+                Dim committed As Boolean = False
 
                 Try
                     ' TABLOCKX with HOLDLOCK keeps an exclusive table lock until the commit below.
@@ -254,6 +258,7 @@ Partial Public Class frmReceiptVoucher
                     ' The commit comes before printing, so the table lock is released before the
                     ' print dialog waits on the user.
                     trans.Commit()
+                    committed = True
 
                     .Close()
 
@@ -262,16 +267,20 @@ Partial Public Class frmReceiptVoucher
                 Catch ex As Exception
                     MsgBox(ex.Message)
 
-                    MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
-                    ' On failure nothing is saved. The form still closes and reopens below, the
-                    ' same as on success.
-                    trans.Rollback()
+                    If Not committed Then
+                        MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
+                        ' On failure nothing is saved. The form still closes and reopens below, the
+                        ' same as on success.
+                        trans.Rollback()
+                    End If
                     .Close()
                 End Try
 
                 ' This runs after both success and failure and starts a fresh new voucher.
                 Me.Close()
                 ShowReceiptVoucher(1, 0)
+            Else
+                .Close()
             End If
         End With
     End Sub
@@ -312,6 +321,7 @@ Partial Public Class frmReceiptVoucher
         With con1
             .ConnectionString = ConString
             .Open()
+            Try
             cmd = New OleDbCommand("Select ChalanNo From P_BankChalan Where ChalanNo=? ", CType(con1, OleDbConnection))
             cmd.Parameters.Add(New OleDbParameter("@ChalanNo", txtChallanNo.Text))
             dr7 = cmd.ExecuteReader
@@ -325,7 +335,9 @@ Partial Public Class frmReceiptVoucher
             End If
             cmd = Nothing
             dr7 = Nothing
+            Finally
             .Close()
+            End Try
         End With
     End Sub
     Private Sub txtChallanNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtChallanNo.KeyPress

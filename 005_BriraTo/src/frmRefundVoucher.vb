@@ -310,7 +310,7 @@ Public Class frmRefundVoucher
     ''' </summary>
     Private Sub txtBookNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBookNo.LostFocus
         CheckExistanceOfVoucher()
-        If byteOperation = 1 Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
+        If byteOperation = 1 And Trim(txtBookNo.Text) <> "" Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
     End Sub
 
     Private Sub txtVSrNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVSrNo.LostFocus
@@ -593,6 +593,7 @@ Public Class frmRefundVoucher
             txtVoucherNumber.Focus()
             MyCommand1 = Nothing
             MyReader1 = Nothing
+            MY_TCONN.Close()
             Exit Sub
         End If
         tmpFlag = True
@@ -1220,6 +1221,7 @@ Public Class frmRefundVoucher
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
             If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
+                YCo_ordinate = e.MarginBounds.Top
                 e.HasMorePages = True
                 Exit Sub
             End If

@@ -4,6 +4,7 @@ Public Class frmRestoreToSQLServer
         If G__DATABASE_ENV = 2 Then
             txtDatabaseName.Text = G__DATABASENAME
         End If
+        lblDatabaseFolder.Text = Dir1.Path
     End Sub
 
     ''' <summary>
@@ -69,19 +70,16 @@ Public Class frmRestoreToSQLServer
         ' O''Neil.
         Dim l__FileName As String = l__DatabaseName.Replace("'", "''")
         Dim l__BackupFile As String = Me.lblBackupFile.Text.Replace("'", "''")
-        ' The folder comes from the label, which is set only when the Dir1 selection changes.
-        Dim l__Folder As String = Me.lblDatabaseFolder.Text.Replace("'", "''")
+        ' The folder comes from the current Dir1 path, which the label shows.
+        Dim l__Folder As String = Dir1.Path.Replace("'", "''")
 
         l__Connection.ConnectionString = (MasterDatabaseConString)
         l__Connection.open()
-        Dim l__objTrans As OleDbTransaction
-        l__objTrans = l__Connection.BeginTransaction()
         Try
             ' The returned rows are not read. An unreadable or missing backup file raises here,
             ' before the restore runs.
             l__Sql = "RESTORE FILELISTONLY FROM DISK = '" & l__BackupFile & "'"
             Dim l__cmd As New OleDb.OleDbCommand(l__Sql, l__Connection)
-            l__cmd.Transaction = l__objTrans
             l__cmd.ExecuteNonQuery()
             l__cmd = Nothing
 
@@ -93,15 +91,12 @@ Public Class frmRestoreToSQLServer
             l__Sql = l__Sql & "With Move 'OfficeSys_v1_dat' TO '" & l__Folder & "\" & l__FileName & ".mdf' , "
             l__Sql = l__Sql & "Move 'OfficeSys_v1_log' TO '" & l__Folder & "\" & l__FileName & ".ldf'"
             l__cmd = New OleDb.OleDbCommand(l__Sql, l__Connection)
-            l__cmd.Transaction = l__objTrans
             l__cmd.ExecuteNonQuery()
 
             MsgBox("Complete Restoring Database.")
-            l__objTrans.Commit()
         Catch ex As Exception
             MsgBox(ex.Message)
             MsgBox("Databse restoring error...", MsgBoxStyle.Critical, "Error")
-            l__objTrans.Rollback()
         End Try
         l__Connection.Close()
         ' The form closes after both success and failure.

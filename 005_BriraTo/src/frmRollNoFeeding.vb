@@ -272,6 +272,7 @@ Public Class frmRollNoFeeding
             End If
 
             Cmd1 = Nothing
+            Dr1.Close()
             Dr1 = Nothing
 
             ' Each student adds a row, so one spare empty row is always left at the end. For 3
@@ -368,9 +369,9 @@ Public Class frmRollNoFeeding
         If MYQUIT = 1 Then
             Trans = Cn.BeginTransaction
             Try
-                If (ByteOperation = 1 Or ByteOperation = 2) Then
-                    ' Each row's record for this part and semester is deleted and then re-inserted
-                    ' inside one transaction. Any failure rolls back every row, and i in the
+                If (ByteOperation = 1 Or ByteOperation = 2 Or ByteOperation = 3) Then
+                    ' Each row's record for this part and semester is deleted and, unless deleting,
+                    ' re-inserted inside one transaction. Any failure rolls back every row, and i in the
                     ' handler names the row that failed.
                     For i = Grid.FixedRows To Grid.Rows - 1
 
@@ -384,7 +385,7 @@ Public Class frmRollNoFeeding
 
                         ' A row whose roll number, date and marks are all blank ends up with no
                         ' record at all, even if a passing year was typed.
-                        If Trim(Grid.TextMatrix(i, 5)) <> "" Or Trim(Grid.TextMatrix(i, 6)) <> "" Or (Trim(Grid.TextMatrix(i, 7))) <> "" Then
+                        If ByteOperation <> 3 And (Trim(Grid.TextMatrix(i, 5)) <> "" Or Trim(Grid.TextMatrix(i, 6)) <> "" Or (Trim(Grid.TextMatrix(i, 7))) <> "") Then
                             'now insert the new record.
                             Cmd = New OleDbCommand("Insert Into P_MarksSheetInfo (Registration_No,Part_Seq_No,SemesterNo,RollNumber,MarksSheetDate,ObtMarks,PassingYear) Values(?,?,?,?,?,?,?)", Cn)
                             Cmd.Parameters.Add(New OleDbParameter("@Registration_No", Grid.TextMatrix(i, 2)))
@@ -393,7 +394,7 @@ Public Class frmRollNoFeeding
 
                             Cmd.Parameters.Add(New OleDbParameter("@RollNumber", Trim(Grid.TextMatrix(i, 5))))
                             If Trim(Grid.TextMatrix(i, 6)) = "" Then
-                                Cmd.Parameters.Add(New OleDbParameter("@MarksSheetDate", Format(dtNull, "dd-MMM-yyy")))
+                                Cmd.Parameters.Add(New OleDbParameter("@MarksSheetDate", Format(dtNull, "dd-MMM-yyyy")))
                             Else
                                 Cmd.Parameters.Add(New OleDbParameter("@MarksSheetDate", Trim(Grid.TextMatrix(i, 6))))
                             End If
@@ -429,10 +430,12 @@ Public Class frmRollNoFeeding
 
             End Try
 
-        ElseIf ByteOperation = 3 Then
-            ' Reached only when a delete was not confirmed; the form goes back to modify mode.
+        End If
+        ' After a delete, done or not confirmed, the form goes back to modify mode.
+        If ByteOperation = 3 Then
             ByteOperation = 2
         End If
+        Cn.Close()
     End Sub
     Private Sub MoveUp()
         If Grid.Row > Grid.FixedRows Then

@@ -39,13 +39,13 @@ Public Class frmRollNumberFeeding
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so this also sees keys typed into TxtTemp. Esc closes the form and Enter
-    ''' is turned into Tab.
+    ''' is turned into Tab, except in TxtTemp.
     ''' </summary>
     Private Sub frmRollNumberFeedingOnNominalRoll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         If KeyAscii = 27 Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = 13 And Not TxtTemp.Focused Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -197,18 +197,25 @@ Public Class frmRollNumberFeeding
             cmd.Parameters.Add(New OleDbParameter("@PartSeqNo", GetPartSeqNo(cmbCourseCode.Text, cmbPart.Text)))
             RecordSet = cmd.ExecuteReader()
             i = 5
-            Do While RecordSet.Read()
-                Grid.TextMatrix(i, 1) = RecordSet.GetString(0)
-                Grid.TextMatrix(i, 2) = RecordSet.GetInt64(1)
-                Grid.TextMatrix(i, 3) = RecordSet.GetString(2)
-                Grid.TextMatrix(i, 4) = RecordSet.GetString(3)
-                ' With "Copy roll number" ticked and a part after the first, ClsPartSeqNo is -1,
-                ' so each row shows the roll number stored for the previous part. Saving then
-                ' writes it under the current part. Semester is always passed as 0.
-                Grid.TextMatrix(i, 5) = Trim(getRollNoOfStudent(RecordSet.GetInt64(1), PartSeqNo + ClsPartSeqNo, 0))
-                Grid.Rows = Grid.Rows + 1
-                i = i + 1
-            Loop
+            Try
+                Do While RecordSet.Read()
+                    Grid.TextMatrix(i, 1) = RecordSet.GetString(0)
+                    Grid.TextMatrix(i, 2) = RecordSet.GetInt64(1)
+                    Grid.TextMatrix(i, 3) = RecordSet.GetString(2)
+                    Grid.TextMatrix(i, 4) = RecordSet.GetString(3)
+                    ' With "Copy roll number" ticked and a part after the first, ClsPartSeqNo is -1,
+                    ' so each row shows the roll number stored for the previous part. Saving then
+                    ' writes it under the current part. Semester is always passed as 0.
+                    Grid.TextMatrix(i, 5) = Trim(getRollNoOfStudent(RecordSet.GetInt64(1), PartSeqNo + ClsPartSeqNo, 0))
+                    Grid.Rows = Grid.Rows + 1
+                    i = i + 1
+                Loop
+            Catch oErr As Exception
+                MsgBox(oErr.Message)
+            Finally
+                RecordSet.Close()
+                ConnectionString.Close()
+            End Try
             cmd = Nothing
             RecordSet = Nothing
             ' The editor box stays hidden when no students were found, so nothing can be typed
@@ -307,6 +314,8 @@ Public Class frmRollNumberFeeding
                 trans.Rollback()
                 ConnectionString.Close()
             End Try
+        Else
+            ConnectionString.Close()
         End If
     End Sub
 

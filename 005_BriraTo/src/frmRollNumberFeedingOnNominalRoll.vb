@@ -88,7 +88,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         RdrNT = Cmd.ExecuteReader
         ' These fields are the context SaveData writes with, so saving uses the last roll listed,
         ' not what the combo boxes show now.
-        If Not RdrNT.Read Then Exit Sub Else strCourseCode = Trim(RdrNT.GetString(1)) : strPart = Trim(GetPart(RdrNT.GetString(1), RdrNT.GetByte(2))) : NoOfCP = RdrNT.GetByte(3) : NoOfOP = RdrNT.GetByte(4) : SessionCode = RdrNT.GetByte(0) : PartSeqNo = RdrNT.GetByte(2) : NominalType = RdrNT.GetString(5)
+        If Not RdrNT.Read Then RdrNT.Close() : Cnn.Close() : Exit Sub Else strCourseCode = Trim(RdrNT.GetString(1)) : strPart = Trim(GetPart(RdrNT.GetString(1), RdrNT.GetByte(2))) : NoOfCP = RdrNT.GetByte(3) : NoOfOP = RdrNT.GetByte(4) : SessionCode = RdrNT.GetByte(0) : PartSeqNo = RdrNT.GetByte(2) : NominalType = RdrNT.GetString(5)
         Cmd = Nothing : RdrNT = Nothing
         Grid.Clear()
         TxtTemp.Text = ""
@@ -170,6 +170,8 @@ Public Class frmRollNumberFeedingOnNominalRoll
                 MsgBox("Database Updation Error For Registration No: " & Trim(Grid.TextMatrix(Count, 2)) & ". Transaction Not Saved.", MsgBoxStyle.Critical)
                 TRAN.Rollback() : Cnn.Close()
             End Try
+        Else
+            Cnn.Close()
         End If
     End Sub
 

@@ -126,6 +126,7 @@ Public Class frmScholarRegister
         Dim strOrderby As String
 
         cn.Open()
+        Try
 
         strCond = " "
         If Trim(txtRegNoFrom.Text) <> "" Then
@@ -200,7 +201,9 @@ Public Class frmScholarRegister
             rNo = rNo + 1
         Loop
 
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub ChkAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkAll.CheckedChanged
@@ -254,6 +257,7 @@ Public Class frmScholarRegister
             PrintBmp = New Bitmap(e.PageBounds.Width * 6, e.PageBounds.Height * 6, e.Graphics)
             Gr = Graphics.FromImage(PrintBmp)
             Gr.Clear(Color.White)
+            Gr.ScaleTransform(6, 6)
         Else
             Gr = e.Graphics
         End If
@@ -418,7 +422,7 @@ Public Class frmScholarRegister
                 LeftMarg = e.MarginBounds.Left
                 YCo_ordinate = YCo_ordinate + Hight
                 ' The third slot has been filled. The page image is saved, more pages are
-                ' requested, and the rest of the grid waits for the next call.
+                ' requested if ticked rows remain, and the rest of the grid waits for the next call.
                 If iRow = 3 Then
                     iRow = 1
                     If Not (Trim(lblPath.Text) = "") And chkPrintToFile.Checked Then
@@ -427,6 +431,8 @@ Public Class frmScholarRegister
                         ' before positive numbers.
                         PrintBmp.Save(Trim(lblPath.Text) & Trim(Str(Page)) & ".png")
                         Page = Page + 1
+                        Gr.Dispose()
+                        PrintBmp.Dispose()
                         PrintBmp = Nothing
                         Gr = Nothing
                     End If
@@ -434,7 +440,11 @@ Public Class frmScholarRegister
                     ' end of the loop. Without it, the next page would print the same student
                     ' again.
                     iRw = iRw + 1
-                    e.HasMorePages = True
+                    Do While iRw < Grid.RowCount AndAlso Grid.Item(0, iRw).Value <> True
+                        iRw = iRw + 1
+                    Loop
+                    e.HasMorePages = (iRw < Grid.RowCount)
+                    If Not e.HasMorePages Then iRw = 0 : iCol = 1 : Page = 1
                     cn.Close()
                     cni.Close()
                     Exit Sub
@@ -450,6 +460,8 @@ Public Class frmScholarRegister
         ' Saves the last, partly filled page. Full pages were already saved inside the loop.
         If Not (Trim(lblPath.Text) = "") And chkPrintToFile.Checked Then
             PrintBmp.Save(Trim(lblPath.Text) & Trim(Str(Page)) & ".png")
+            Gr.Dispose()
+            PrintBmp.Dispose()
             PrintBmp = Nothing
             Gr = Nothing
         End If

@@ -139,8 +139,9 @@ Public Class frmServiceAuthentication
         lblUserName.Text = Trim(cmd.ExecuteScalar)
         cmd = Nothing
         If Trim(cmbUser.Text) <> "" Then
-            ' Stored rights are laid over whatever the grid already holds. A service with no
-            ' stored row for this user keeps its current values.
+            ' The grid is reset to the service defaults, then stored rights are laid over them.
+            ' A service with no stored row for this user keeps its default values.
+            FillGrid()
             MarkAuthentication()
             Grid.Enabled = True
             cmbSet.Enabled = True
@@ -229,9 +230,11 @@ Public Class frmServiceAuthentication
                     Grid.Item(8, i).Value = False
                 End If
             End If
+            dr.Close()
             cmd = Nothing
             dr = Nothing
         Next
+        cn.Close()
     End Sub
     Private Sub cmbSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSet.Click
         Dim cmd As OleDbCommand

@@ -56,7 +56,7 @@ Public Class frmSettingHeadsInReceipt1
         Loop
 
         ' Titles come from every entry, across all sessions and voucher types.
-        Cmd = New OleDbCommand("Select GroupTitle From P_FH_InVoucher", Con)
+        Cmd = New OleDbCommand("Select Distinct GroupTitle From P_FH_InVoucher", Con)
         Dr = Cmd.ExecuteReader
 
         cmbGrpTitle.Items.Clear()
@@ -106,6 +106,10 @@ Public Class frmSettingHeadsInReceipt1
             ByteOperation = 3
             txtOperation.Text = "DELETE"
             Call SaveData()
+            If Not Me.IsDisposed Then
+                ByteOperation = 2
+                txtOperation.Text = "MODIFY"
+            End If
         End If
     End Sub
 
@@ -362,7 +366,7 @@ Public Class frmSettingHeadsInReceipt1
                     With Cmd.Parameters
                         .Add(New OleDbParameter("@SessionCode", Trim(txtSessionCode.Text)))
                         .Add(New OleDbParameter("@V_Type", byteV_Type))
-                        .Add(New OleDbParameter("@FH_Code", cmbFHCode.Text))
+                        .Add(New OleDbParameter("@FH_Code", Trim(cmbFHCode.Text)))
                         .Add(New OleDbParameter("@Sequence_No", txtSeqNo.Text))
                         .Add(New OleDbParameter("@GroupTitle", Trim(cmbGrpTitle.Text)))
                         .Add(New OleDbParameter("@GroupSeqNo", txtGrpSeqNo.Text))
@@ -412,6 +416,7 @@ Public Class frmSettingHeadsInReceipt1
                 MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
                 Tran.Rollback()
                 Conn.Close()
+                Exit Sub
             End Try
 
             ' After an add the form stays open for the next head, keeping the voucher and group
@@ -430,6 +435,7 @@ Public Class frmSettingHeadsInReceipt1
             ' Declining the delete returns the form to MODIFY for the same entry.
             ByteOperation = 2
         End If
+        Conn.Close()
 
     End Sub
 

@@ -49,6 +49,12 @@ Public Class frmSetup
             chkVoucherDate.Checked = False
         End If
 
+        If Trim(GetEnvironment("Cur_Date_Policy", "**")) = "Automatic" Then
+            rdbCurDateAutomatic.Checked = True
+        Else
+            rdbCurDateManual.Checked = True
+        End If
+
         ' This flag is stored as "Yes"/"No", unlike the "Y"/"N" flags, and must match what
         ' SaveDataVoucherDate writes.
         If (Trim(GetEnvironment("PRNDuplVchr", "**")) = "Yes") Then

@@ -28,6 +28,7 @@ Public Class frmShowChalanDetails
         Dim sqlCon As Object = New OleDbConnection
         sqlCon.ConnectionString = ConString
         sqlCon.Open()
+        Try
         sqlCommand = New OleDbCommand("Select ChalanNo,Chalan_Date,V_Type,FinYearCode,SessionCode,Registration_No,CourseCode,CourseName,Part_Seq_No,PartName,StudentName,FatherName,DOB,Installment_no,Installment_noTo,ChalanAmount,AmountInWord,VoucherName,SessionName,PayStatus,PayDate,PayRefId,Remark,UserCode,PaidAmount From P_BankChalan " & " " & sqlCriteria & " " & "Order by ChalanNo desc", sqlCon)
         If sqlCriteria <> "" Then
             ' OleDb binds ? placeholders by position, not by name, so the From value must be added
@@ -74,7 +75,9 @@ Public Class frmShowChalanDetails
         End While
         sqlCommand = Nothing
         sqlDataReader = Nothing
+        Finally
         sqlCon.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -94,6 +97,7 @@ Public Class frmShowChalanDetails
         End If
         Dim sqlCon As Object = New OleDbConnection
         sqlCon.ConnectionString = ConString
+        Try
         sqlCon.Open()
         ' This select list is ordered differently from the one used for the grid and has no ORDER
         ' BY, so the ordinals below follow this list only.
@@ -207,8 +211,14 @@ Public Class frmShowChalanDetails
             ' Excel is shown only after every row has been written.
             .Visible = True
         End With
-        sqlCon.Close()
-        HideWaitWindow()
+        Finally
+            sqlCon.Close()
+            HideWaitWindow()
+            If Not GetExcel.Visible Then
+                GetExcel.DisplayAlerts = False
+                GetExcel.Quit()
+            End If
+        End Try
     End Sub
 
 

@@ -103,16 +103,22 @@ Partial Public Class frmShowLedgers
         ExitPoint()
     End Sub
     Private Sub PD_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PD.BeginPrint
-        Select Case PD.PrinterSettings.PrintRange
-            Case Printing.PrintRange.AllPages
-                pagenum = 1
-            Case Printing.PrintRange.SomePages
-                pagenum = PD.PrinterSettings.FromPage
-        End Select
         pagenum = 1
     End Sub
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' PD_PrintPage is called once per page and resumes from the form fields. RepSection 1
+        ' With a chosen page range, the pages before FromPage are laid out under an empty clip, so
+        ' nothing of them is drawn and the job holds pages FromPage to ToPage.
+        Do While Not isPrintPreview AndAlso PD.PrinterSettings.PrintRange = Printing.PrintRange.SomePages AndAlso pagenum < PD.PrinterSettings.FromPage
+            e.Graphics.SetClip(Rectangle.Empty)
+            PrintOnePage(sender, e)
+            e.Graphics.ResetClip()
+            If Not e.HasMorePages Then Exit Sub
+            e.HasMorePages = False
+        Loop
+        PrintOnePage(sender, e)
+    End Sub
+    Private Sub PrintOnePage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        ' Each call lays out one page and resumes from the form fields. RepSection 1
         ' prints the day-by-day table from Grid and RepSection 2 the financial-year summary from
         ' Grid2. Section 1 can fall straight into section 2 on the same page.
         If RepSection = 1 Then
@@ -223,9 +229,11 @@ Partial Public Class frmShowLedgers
                     ' Marker rows named in column 0 print bold; transaction rows carry their
                     ' TransType there and print regular.
                     If Trim(Grid.TextMatrix(iRR, 0)) = "TOTTYPE" Or Trim(Grid.TextMatrix(iRR, 0)) = "SubTitle" Or Trim(Grid.TextMatrix(iRR, 0)) = "SubFooter" Or Trim(Grid.TextMatrix(iRR, 0)) = "MonthFooter" Then
+                        If MyFont IsNot Nothing Then MyFont.Dispose()
                         MyFont = Nothing
                         MyFont = New Drawing.Font("Verdana", NormalFontSize, FontStyle.Bold, GraphicsUnit.Pixel)
                     Else
+                        If MyFont IsNot Nothing Then MyFont.Dispose()
                         MyFont = Nothing
                         MyFont = New Drawing.Font("Verdana", NormalFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
                     End If
@@ -280,7 +288,7 @@ Partial Public Class frmShowLedgers
                         If isPrintPreview = True Then
                             e.HasMorePages = True
                         Else
-                            e.HasMorePages = ((e.PageSettings.PrinterSettings.FromPage >= pagenum) And (pagenum <= e.PageSettings.PrinterSettings.ToPage))
+                            e.HasMorePages = (e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages) Or (pagenum < e.PageSettings.PrinterSettings.ToPage)
                             pagenum = pagenum + 1
                         End If
                         YCo_ordinate = e.MarginBounds.Top
@@ -303,12 +311,12 @@ Partial Public Class frmShowLedgers
             RepSection = 2
             ' With "next page" checked the summary starts on a fresh page; otherwise section 2
             ' runs at once below the table on this page.
-            If chkNextPage.Checked = True Then
+            If chkNextPage.Checked = True AndAlso chkFinYearSummary.Checked = True Then
                 IsPageHeader = True
                 If isPrintPreview = True Then
                     e.HasMorePages = True
                 Else
-                    e.HasMorePages = ((e.PageSettings.PrinterSettings.FromPage >= pagenum) And (pagenum <= e.PageSettings.PrinterSettings.ToPage))
+                    e.HasMorePages = (e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages) Or (pagenum < e.PageSettings.PrinterSettings.ToPage)
                     pagenum = pagenum + 1
                 End If
                 YCo_ordinate = e.MarginBounds.Top
@@ -471,11 +479,11 @@ Partial Public Class frmShowLedgers
                             If isPrintPreview = True Then
                                 e.HasMorePages = True
                             Else
-                                e.HasMorePages = ((e.PageSettings.PrinterSettings.FromPage >= pagenum) And (pagenum <= e.PageSettings.PrinterSettings.ToPage))
+                                e.HasMorePages = (e.PageSettings.PrinterSettings.PrintRange <> Printing.PrintRange.SomePages) Or (pagenum < e.PageSettings.PrinterSettings.ToPage)
                                 pagenum = pagenum + 1
                             End If
 
-                            pagenum = pagenum + 1
+                            iRR = iRR + 1
                             YCo_ordinate = e.MarginBounds.Top
                             Page = Page + 1
                             Exit Sub
@@ -514,6 +522,7 @@ Partial Public Class frmShowLedgers
         Dim i As Long
         Cn.ConnectionString = ConString
         Cn.Open()
+        Try
         Grid.Clear()
         Grid.Cols = 11
         Grid.Rows = 6
@@ -688,8 +697,9 @@ Partial Public Class frmShowLedgers
         End While
         If Grid.Rows <= 6 Then MsgBox("No any transaction within selected date range.", MsgBoxStyle.Critical) : dtTo.Focus()
         Cmd = Nothing : dtRd = Nothing
-
-        Cn.Close()
+        Finally
+            Cn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' This builds the per-head summary and the four totals for G__CUR_FINYEARCODE, not for the

@@ -43,6 +43,10 @@ Public Class frmStudentFeeDetails
     ''' total only. It lets a call after a page break skip the sections already finished.
     ''' </summary>
     Dim RepSection As Byte
+    ' A row read just before a page break is kept for the next PrintPage call.
+    Dim IsRd1Pending As Boolean
+    Dim IsRd2Pending As Boolean
+    Dim IsRd2HeadDue As Boolean
 
     Dim FixAmt As Double
     Dim tmpFixAmt As Double
@@ -325,7 +329,8 @@ Public Class frmStudentFeeDetails
 
 CompanyMainLoop:
 
-        Do While dtRd1.Read
+        Do While IsRd1Pending OrElse dtRd1.Read
+            IsRd1Pending = False
 
             FixAmt = 0
             ConcessionAmt = 0
@@ -361,8 +366,10 @@ CompanyMainLoop:
                     ST_BalAmt = 0
 
                     ' Exit Sub with HasMorePages ends this page. The next PrintPage call skips the
-                    ' report header and continues reading dtRd1 from where it stopped.
+                    ' report header and goes on with the dtRd1 row already read.
                     If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom Then
+                        IsRd1Pending = True
+                        preInstNo = 0
                         IsPageHeader = True
                         e.HasMorePages = True
                         YCo_ordinate = e.MarginBounds.Top
@@ -492,7 +499,8 @@ CompanyMainLoop:
 
 RPTSecondPartLoop:
 
-        Do While dtRd2.Read
+        Do While IsRd2Pending OrElse dtRd2.Read
+            IsRd2Pending = False
 
             ' Section 2 lists only installments with no payment yet. Paid ones already appeared in
             ' section 1.
@@ -500,9 +508,10 @@ RPTSecondPartLoop:
 
 
                 ' Same grouping as section 1, on dtRd2's installment and voucher-type columns.
-                If (preInstNo <> dtRd2.GetByte(0)) Or (preVType <> dtRd2.GetByte(1)) Then
+                If (preInstNo <> dtRd2.GetByte(0)) Or (preVType <> dtRd2.GetByte(1)) Or IsRd2HeadDue Then
+                    IsRd2HeadDue = False
 
-                    If preInstNo <> 0 Then
+                    If preInstNo <> 0 And ((preInstNo <> dtRd2.GetByte(0)) Or (preVType <> dtRd2.GetByte(1))) Then
                         e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
                         YCo_ordinate += MyFont.GetHeight(e.Graphics)
                         e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
@@ -524,6 +533,8 @@ RPTSecondPartLoop:
                         ST_BalAmt = 0
 
                         If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom Then
+                            IsRd2Pending = True
+                            preInstNo = 0
                             IsPageHeader = True
                             e.HasMorePages = True
                             YCo_ordinate = e.MarginBounds.Top
@@ -585,10 +596,10 @@ RPTSecondPartLoop:
                     IsPageHeader = True
                     e.HasMorePages = True
                     YCo_ordinate = e.MarginBounds.Top
-                    ' After a break, preInstNo = 0 makes the next row reprint the installment
-                    ' heading on the new page without printing a subtotal. The group totals carry
-                    ' on accumulating.
-                    preInstNo = 0
+                    ' After a break, IsRd2HeadDue makes the next row reprint the installment
+                    ' heading on the new page. A subtotal prints only if that row starts a new
+                    ' group, and the group totals carry on accumulating.
+                    IsRd2HeadDue = True
                     Page = Page + 1
                     Exit Sub
                 End If
@@ -656,14 +667,6 @@ RPTSecondPartLoop:
         YCo_ordinate += MyFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
         YCo_ordinate += MyFont.GetHeight(e.Graphics)
-
-        If (YCo_ordinate + HeightOfNextLine) > e.MarginBounds.Bottom Then
-            IsPageHeader = True
-            e.HasMorePages = True
-            YCo_ordinate = e.MarginBounds.Top
-            Page = Page + 1
-            Exit Sub
-        End If
 
         ' Restoring the flags lets the next print, such as Print from the preview dialog, start
         ' again from the report header and reopen the connection.

@@ -104,6 +104,7 @@ Public Class frmStudentLedger
         End If
         cmd = Nothing
         Conn.Close()
+        txtRegNumber_LostFocus(txtRegNumber, EventArgs.Empty)
     End Sub
 
     ''' <summary>

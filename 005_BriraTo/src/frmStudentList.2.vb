@@ -12,6 +12,7 @@ Partial Public Class frmStudentList
         Dim mscn As Object = New OleDb.OleDbConnection
         mscn.ConnectionString = DatabaseLibrary.ConString
         mscn.Open()
+        Try
 
         ' The form opens as a child window of MDIParent1.
         MdiParent = MDIParent1
@@ -48,9 +49,9 @@ Partial Public Class frmStudentList
         dr = cmd.ExecuteReader
         cmbCity.Items.Add("All")
         While dr.Read
-            ' GetString throws on a NULL value, so one row with no city stops the whole load. Trim
+            ' GetString throws on a NULL value, so rows with no city are skipped. Trim
             ' after Distinct can list a value twice, for example "Delhi" and "Delhi ".
-            cmbCity.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbCity.Items.Add(Trim(dr.GetString(0)))
         End While
         cmbCity.Text = "All"
 
@@ -61,7 +62,7 @@ Partial Public Class frmStudentList
         dr = cmd.ExecuteReader
         cmbLocation.Items.Add("All")
         While dr.Read
-            cmbLocation.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbLocation.Items.Add(Trim(dr.GetString(0)))
         End While
         cmbLocation.Text = "All"
 
@@ -93,7 +94,7 @@ Partial Public Class frmStudentList
         cmbCitizenship.Items.Add("All")
         cmbCitizenship.Text = "All"
         While dr.Read
-            cmbCitizenship.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbCitizenship.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -102,7 +103,7 @@ Partial Public Class frmStudentList
         cmbReligion.Items.Add("All")
         cmbReligion.Text = "All"
         While dr.Read
-            cmbReligion.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbReligion.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -122,7 +123,7 @@ Partial Public Class frmStudentList
         cmbP_Occupation.Items.Add("All")
         cmbP_Occupation.Text = "All"
         While dr.Read
-            cmbP_Occupation.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbP_Occupation.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -131,7 +132,7 @@ Partial Public Class frmStudentList
         cmbP_Designation.Items.Add("All")
         cmbP_Designation.Text = "All"
         While dr.Read
-            cmbP_Designation.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbP_Designation.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -140,7 +141,7 @@ Partial Public Class frmStudentList
         cmbP_Location.Items.Add("All")
         cmbP_Location.Text = "All"
         While dr.Read
-            cmbP_Location.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbP_Location.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -149,7 +150,7 @@ Partial Public Class frmStudentList
         cmbP_City.Items.Add("All")
         cmbP_City.Text = "All"
         While dr.Read
-            cmbP_City.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbP_City.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -158,14 +159,14 @@ Partial Public Class frmStudentList
         cmbP_State.Items.Add("All")
         cmbP_State.Text = "All"
         While dr.Read
-            cmbP_State.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbP_State.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
         cmd = New OleDbCommand("Select Distinct MediaToLearn From P_DSSInfoOfStudent", mscn)
         dr = cmd.ExecuteReader
         While dr.Read
-            cmbMedia.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbMedia.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -201,7 +202,7 @@ Partial Public Class frmStudentList
         cmd = New OleDbCommand("Select Distinct PreviousSchool From P_DSSInfoOfStudent", mscn)
         dr = cmd.ExecuteReader
         While dr.Read
-            cmbPreSchool.Items.Add(Trim(dr.GetString(0)))
+            If Not dr.IsDBNull(0) Then cmbPreSchool.Items.Add(Trim(dr.GetString(0)))
         End While
         cmd = Nothing
 
@@ -212,12 +213,13 @@ Partial Public Class frmStudentList
         End While
         cmd = Nothing
 
-        ' All the readers above share this one connection and are not closed separately; closing
-        ' it here ends them.
-        mscn.Close()
-
         cmbEnrollmentType.Text = "All"
         cmbStudentType.Text = "All"
+        Finally
+            ' All the readers above share this one connection and are not closed separately;
+            ' closing it here ends them.
+            mscn.Close()
+        End Try
 
     End Sub
 

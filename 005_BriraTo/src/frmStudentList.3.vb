@@ -411,8 +411,6 @@ Partial Public Class frmStudentList
         ' marks, so the order is the order in which the matching tab's branch above appended its
         ' conditions to strCond.
         If Trim(TabControl1.SelectedTab.Name) = "TabPage2" Then
-            cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
-
             If Trim(txtSection.Text) <> "" Then
                 cmd.Parameters.Add(New OleDbParameter("@PartSection", Trim(UCase(txtSection.Text))))
             End If
@@ -484,6 +482,7 @@ Partial Public Class frmStudentList
             cmd.Parameters.Add(New OleDbParameter("@PreviousSchool", Trim(cmbPreSchool.Text)))
         End If
 
+        Try
         rs = cmd.ExecuteReader
 
         ' Rows 1 to 3 hold the title, the criteria line and the headers, so data starts at row 4.
@@ -565,6 +564,7 @@ Partial Public Class frmStudentList
                         StrDoc = Trim(StrDoc) & Trim(GetDocDescToDocCodeSeq(rs.GetString(12), rs2.GetByte(0))) & ","
                     End While
                     .Cells.Range("AQ" & Trim(row)).Value = Trim(StrDoc)
+                    rs2.Close()
                     cmd2 = Nothing
                     rs2 = Nothing
 
@@ -579,6 +579,7 @@ Partial Public Class frmStudentList
                         StrDoc = Trim(StrDoc) & Trim(rs2.GetString(1)) & "(" & Trim(rs2.GetString(4)) & ") " & "Board:- " & Trim(rs2.GetString(3)) & " In Year:- " & rs2.GetInt16(2) & " RollNo:- " & rs2.GetString(5) & " Marks:- " & rs2.GetInt16(6) & "/" & rs2.GetInt16(7) & ", "
                     End While
                     .Cells.Range("AR" & Trim(row)).Value = Trim(StrDoc)
+                    rs2.Close()
                     cmd2 = Nothing
                     rs2 = Nothing
 
@@ -594,9 +595,11 @@ Partial Public Class frmStudentList
                         StrDoc = Trim(StrDoc) & Trim(rs2.GetString(0)) & ","
                     End While
                     .Cells.Range("AS" & Trim(row)).Value = Trim(StrDoc)
+                    rs2.Close()
                     cmd2 = Nothing
                     rs2 = Nothing
 
+                    rs1.Close()
                     cmd1 = Nothing
                     rs1 = Nothing
                 End If
@@ -624,9 +627,13 @@ Partial Public Class frmStudentList
         rs = Nothing
         ' The workbook is not saved here. Making Excel visible hands the open sheet to the user.
         ExApp.Visible = True
+        Catch
+            ExApp.Quit()
+            Throw
+        Finally
+            cn.Close()
 
-        cn.Close()
-
-        HideWaitWindow()
+            HideWaitWindow()
+        End Try
     End Sub
 End Class

@@ -26,6 +26,7 @@ Partial Public Class frmStudentList
         Dim cn As Object = New OleDbConnection
         cn.ConnectionString = DatabaseLibrary.ConString
         cn.Open()
+        Try
 
         Dim cmd As New OleDbCommand("Select SubjectName,SubjectCode From P_Course_Subject Where IsActive='Y' And CourseCode=? And Part_Seq_No=?", cn)
 
@@ -40,12 +41,15 @@ Partial Public Class frmStudentList
         While dr.Read()
             lstSubjects.Items.Add(Trim(dr.GetString(1)) & "~" & Trim(dr.GetString(0)))
         End While
+        dr.Close()
         cmd = Nothing
         dr = Nothing
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 	Private Function MakeSubjectList() As String
-		Dim I As Byte
+		Dim I As Integer
 		Dim SQL As String = ""
 		If lstSubjects.Enabled = False Then
             MakeSubjectList = (SQL)

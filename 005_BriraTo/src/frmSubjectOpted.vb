@@ -148,6 +148,7 @@ Public Class frmSubjectOpted
             MsgBox("Course Code Should Not be Blank", MsgBoxStyle.Critical)
             cmbCourseCode.Focus()
             cn.Close()
+            Exit Sub
         End If
         If Trim(cmbPart.Text) = "" Then
             MsgBox("Part Of The Course Should Not be Blank", MsgBoxStyle.Critical)
@@ -303,6 +304,7 @@ Public Class frmSubjectOpted
         Dim strCond As String, strEnrollement As String, strSessionCodeCondition As String
         Dim SubjectCode As String
 
+        Try
         cn = New OleDbConnection
         cn.ConnectionString = ConString
         cn.Open()
@@ -310,6 +312,10 @@ Public Class frmSubjectOpted
         ' This call also fills PartNumList, which the main query below reads, so it has to stay
         ' ahead of that query.
         SubjectCode = MakeSubjectList()
+        If Trim(SubjectCode) = "" Then
+            MsgBox("Select At Least One Subject", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         strCond = " And P_StudentInPart.Registration_No In (Select Registration_No from P_SubjectsChoosen Where SubjectCode In (" & SubjectCode & ")) "
 
         PartSeqNo = GetPartSeqNo(cmbCourseCode.Text, cmbPart.Text)
@@ -413,7 +419,10 @@ Public Class frmSubjectOpted
         dr = Nothing
 
         ExcelApp.Visible = True
-        cn.Close()
+        Finally
+            cn.Close()
+            If Not ExcelApp.Visible Then ExcelApp.Quit()
+        End Try
     End Sub
 
     Private Sub FillSujectList()
@@ -449,7 +458,7 @@ Public Class frmSubjectOpted
     ''' query that reads PartNumList.
     ''' </summary>
     Private Function MakeSubjectList() As String
-        Dim i As Byte
+        Dim i As Integer
         Dim strSub, SubjectList As String
         Dim PartSeqNo As Byte
         SubjectList = ""
@@ -492,14 +501,14 @@ Public Class frmSubjectOpted
     ''' each checked item.
     ''' </summary>
     Private Function MakeSubjectNameList() As String
-        Dim i As Byte
+        Dim i As Integer
         Dim SubjectNameList As String
 
         SubjectNameList = ""
         With Me.lstSubjects
             For i = 0 To .Items.Count - 1
                 If .GetItemChecked(i) = True Then
-                    SubjectNameList = SubjectNameList & Trim(.Items(i)) & "',"
+                    SubjectNameList = SubjectNameList & If(SubjectNameList = "", "", ",") & Trim(.Items(i))
                 End If
             Next
         End With

@@ -63,6 +63,8 @@ Public Class frmSubjectSelectionSetting
         ElseIf keycode = Keys.D And shiftkey = 2 And ByteOperation <> 1 Then
             ByteOperation = 3
             Call SaveData()
+            ' If SaveData stopped before deleting, the record is still loaded, so return to modify mode.
+            If ByteOperation = 3 Then ByteOperation = 2
         End If
     End Sub
 

@@ -17,6 +17,7 @@ Public Class frmSummary
             ' into the string shown in the list.
             cmbSessionCode.Items.Add(Trim(DataReaderLocal.GetByte(0)))
         End While
+        DataReaderLocal.Close()
         CommandLocal = Nothing
         DataReaderLocal = Nothing
         CommandLocal = New OleDbCommand("Select CourseCode From P_Course Where Active='Y'", ConnectionLocal)
@@ -141,6 +142,7 @@ Public Class frmSummary
         Dim ConnectionLocal As New OleDbConnection
         ConnectionLocal.ConnectionString = ConString
         ConnectionLocal.Open()
+        Try
         MGrandTotal = 0
         FGrandTotal = 0
         MTotal = 0
@@ -306,11 +308,13 @@ Public Class frmSummary
         DataReaderLocal = Nothing
         ' Excel is shown only after the sheet is filled, and it is left open for the user.
         ExcelObj.Visible = True
+        Finally
         ConnectionLocal.Close()
+        End Try
     End Sub
     Private Sub SubjectSummary()
         Dim ExcelObj As New Excel.Application
-        Dim SubjectCount As Byte
+        Dim SubjectCount As Integer
         Dim ConnectionLocal As New OleDbConnection
         ConnectionLocal.ConnectionString = ConString
         ConnectionLocal.Open()
@@ -433,9 +437,10 @@ Public Class frmSummary
                 EachPartTotal += TempNoOfStudents
 
                 Count += 1
-                ' SubjectCount is a Byte, so it overflows after 255 subject rows.
+                ' SubjectCount counts every subject row written.
                 SubjectCount += 1
             End While
+            DataReaderLocal1.Close()
             CommandLocal1 = Nothing
             DataReaderLocal1 = Nothing
             ExcelObj.Cells.Range("C" & Trim(Count)).Value = "Sub Total->"

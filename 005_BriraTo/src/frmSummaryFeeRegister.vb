@@ -410,6 +410,8 @@ Public Class frmSummaryFeeRegister
             Return
         End If
 
+        byteV_Type = GetVoucherTypeCodeToName(cmbVoucher.Text)
+
         Call ShowWaitWindow()
 
         SetGrid()

@@ -169,6 +169,8 @@ Public Class frmTestExamDateSetting
                 myTrans.Rollback()
                 mycon.Close()
             End Try
+        Else
+            mycon.Close()
         End If
     End Sub
     Private Sub PrintData()
@@ -182,6 +184,7 @@ Public Class frmTestExamDateSetting
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
         Dim READER As OleDbDataReader = cmd.ExecuteReader
         If READER.Read Then
+            ByteOperation = 2
             ' Only "Y" counts as checked. Any other stored value unchecks the box.
             If Trim(READER.GetString(0)) = "Y" Then
                 chkIsCouseling.Checked = True
@@ -205,6 +208,7 @@ Public Class frmTestExamDateSetting
             ' minutes box keep the previous course's values.
             chkIsCouseling.Checked = False
             chkIsTestExam.Checked = False
+            ByteOperation = 1
         End If
         mycon.Close()
     End Sub

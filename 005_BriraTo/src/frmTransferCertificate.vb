@@ -131,6 +131,8 @@ Public Class frmTransferCertificate
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
             SaveData()
+            If byteOperation = 3 Then byteOperation = 2
+            If byteOperation = 2 Then txtOperation.Text = "MODIFY"
             Exit Sub
         End If
         ' Alt+F search is offered only in new mode.
@@ -816,6 +818,8 @@ Public Class frmTransferCertificate
 
         MyConnForPicture.ConnectionString = ConString
         MyConnForPicture.Open()
+        YCo_ordinate = e.MarginBounds.Top
+        LeftMarg = e.MarginBounds.Left
         'Back Ground Print
         Try
             ' The background is drawn at its own size from the top-left corner of the margin

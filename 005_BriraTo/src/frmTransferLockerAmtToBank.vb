@@ -290,6 +290,7 @@ Public Class frmTransferLockerAmtToBank
             PrintBal()
             ByteOperation = 1
         Else
+            mconn.Close()
             ByteOperation = 1
         End If
     End Sub

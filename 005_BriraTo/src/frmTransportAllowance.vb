@@ -86,8 +86,10 @@ Public Class frmTransportAllowance
         If intKeyCode = Keys.S And intShift = 2 Then
             SaveData()
         ElseIf intKeyCode = Keys.D And intShift = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
+            Dim bytePrevOperation As Byte = byteOperation
             byteOperation = DELETEREC
             SaveData()
+            If byteOperation = DELETEREC Then byteOperation = bytePrevOperation
         ElseIf intKeyCode = Keys.F And intShift = 2 And byteOperation = ADDNEW Then
             ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
@@ -324,6 +326,7 @@ Public Class frmTransportAllowance
             ElseIf byteOperation = DELETEREC Then
                 byteOperation = MODIFY
             End If
+            cn.Close()
 
     End Sub
 

@@ -186,6 +186,7 @@ Public Class frmTransportationQuery
         Dim Condition As String
         Dim isEligible As Boolean
         Dim Bal As Double
+        Dim InstByte As Byte
 
         cn.ConnectionString = ConString
         cn.Open()
@@ -193,10 +194,18 @@ Public Class frmTransportationQuery
         Condition = ""
 
         ' Tabs are identified by their control Name, so renaming a tab page silently drops its
-        ' criteria. Only the registration tab is validated before Excel is started.
+        ' criteria. The registration and due-amount tabs are validated before the sheet is built.
         If Trim(TabControl1.SelectedTab.Name) = "TabPage1" Then
             If chkAll1.CheckState = CheckState.Unchecked And (Trim(txtRegNoFrom.Text) = "" Or Trim(txtRegNoTo.Text) = "") Then
                 MsgBox("Must spesify the range of registration no or check all students.", MsgBoxStyle.Critical)
+                excelApp.Quit()
+                cn.Close()
+                Exit Sub
+            End If
+        ElseIf Trim(TabControl1.SelectedTab.Name) = "TabPage4" Then
+            If Not Byte.TryParse(Trim(txtInstFrom.Text), InstByte) Or Not Byte.TryParse(Trim(txtInstTo.Text), InstByte) Then
+                MsgBox("Must specify the installment range as whole numbers from 0 to 255.", MsgBoxStyle.Critical)
+                excelApp.Quit()
                 cn.Close()
                 Exit Sub
             End If
@@ -369,8 +378,8 @@ Public Class frmTransportationQuery
         While dr.Read
             If Trim(TabControl1.SelectedTab.Name) = "TabPage4" Then
                 ' On TabPage4 a row is written only when its balance over the installment range is
-                ' above zero. Both installment boxes must hold whole numbers from 0 to 255, or
-                ' CByte throws.
+                ' above zero. Both installment boxes hold whole numbers from 0 to 255, which the
+                ' check at the top enforces for CByte.
                 Bal = GetBallanceAmount(dr.GetInt64(0), dr.GetByte(13), CByte(txtInstFrom.Text), CByte(txtInstTo.Text), G__TRANSPORT_V_TYPE, G__TRANSPORT_FEE_HEAD, 0)
                 If Bal > 0 Then
                     isEligible = True

@@ -55,6 +55,7 @@ Public Class frmUpgradation
         ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And (ByteOperation <> 1) And Not Me.ActiveControl.Name = txtRegNumber.Name Then
             ByteOperation = 3
             SaveData()
+            If ByteOperation = 3 Then ByteOperation = 2
         ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And ByteOperation = 1 Then
             Call ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
@@ -337,8 +338,8 @@ Public Class frmUpgradation
                 Dim r2 As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                 ' Only the first row is used, which is the lowest qualifying part. If the highest
                 ' recorded part is 2, Next-Part offers part 3, while Ex-Student and Left-Exam
-                ' offer part 2 again. When no row qualifies, txtPart keeps whatever it held
-                ' before.
+                ' offer part 2 again. When no row qualifies, txtPart is left blank.
+                txtPart.Text = ""
                 While r2.Read
                     txtPart.Text = Trim(r2.GetString(0))
                     Exit While
@@ -380,7 +381,9 @@ Public Class frmUpgradation
     End Sub
 
     Private Sub cmbSemester_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSemester.SelectedValueChanged
-        Call FillSujectList(txtCourse.Text, lstSubInPart.Text, txtRegNumber.Text)
+        If Trim(txtRegNumber.Text) <> "" Then
+            Call FillSujectList(txtCourse.Text, lstSubInPart.Text, txtRegNumber.Text)
+        End If
     End Sub
 
     Private Sub FillSujectList(ByVal CourseCode As String, ByVal Part As String, ByVal RegNo As Long)

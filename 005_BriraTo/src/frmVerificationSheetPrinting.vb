@@ -172,6 +172,7 @@ Public Class frmVerificationSheetPrinting
         cmd = Nothing : dtRd = Nothing
 
         Dim ctr As Byte
+        Grid.ColumnCount = 10
         For ctr = 1 To NoOfCP
             Grid.ColumnCount = Grid.ColumnCount + 1
         Next
@@ -249,7 +250,8 @@ Public Class frmVerificationSheetPrinting
             NoOfCP = dtRd.GetByte(3)
             SessionCode = dtRd.GetByte(0)
             PartCSeqNo = dtRd.GetByte(2)
-            ' NoOfOP is not read from this table, so it keeps whatever value it last had.
+            ' NoOfOP is not read from this table; this roll has no optional papers.
+            NoOfOP = 0
             NominalType = "Emprovment"
             byteSemesterNoNo = dtRd.GetByte(4)
         End If
@@ -257,6 +259,7 @@ Public Class frmVerificationSheetPrinting
 
         ' One more column is added here than in the regular-roll path, before the NoOfCP paper
         ' columns.
+        Grid.ColumnCount = 10
         Grid.ColumnCount = Grid.ColumnCount + 1
         Dim ctr As Byte
         For ctr = 1 To NoOfCP
@@ -364,6 +367,7 @@ Public Class frmVerificationSheetPrinting
             .ConnectionString = OfficeSysImageConString
             .Open()
         End With
+        Try
 
         YCo_ordinate = e.MarginBounds.Top
         LeftMarg = e.MarginBounds.Left
@@ -398,11 +402,11 @@ Public Class frmVerificationSheetPrinting
 
         ' The title fields come from row iRw. On later pages that row is the next ticked one.
         ' Every row holds the same course and part.
-        If Trim(VL_CourseCode.ViewName) <> "" Then
+        If Trim(VL_CourseCode.ViewName) <> "" And iRw < Grid.RowCount Then
             Gr.DrawString("  " & Grid.Item(2, iRw).Value, VL_CourseCode.fntFont, Brushes.Black, New RectangleF(LeftMarg + VL_CourseCode.LeftPosition, YCo_ordinate + VL_CourseCode.TopPositon, VL_CourseCode.Width, VL_CourseCode.Height), VL_CourseCode.Alignment)
         End If
 
-        If Trim(VL_CoursePart.ViewName) <> "" Then
+        If Trim(VL_CoursePart.ViewName) <> "" And iRw < Grid.RowCount Then
             ' A semester number of 0 prints the part text. Any other value prints the semester
             ' instead.
             If byteSemesterNoNo = 0 Then
@@ -412,7 +416,7 @@ Public Class frmVerificationSheetPrinting
             End If
         End If
 
-        If Trim(VL_CourseName.ViewName) <> "" Then
+        If Trim(VL_CourseName.ViewName) <> "" And iRw < Grid.RowCount Then
             Gr.DrawString("  " & GetCourseDescToCourseCode(Grid.Item(2, iRw).Value), VL_CourseName.fntFont, Brushes.Black, New RectangleF(LeftMarg + VL_CourseName.LeftPosition, YCo_ordinate + VL_CourseName.TopPositon, VL_CourseName.Width, VL_CourseName.Height), VL_CourseName.Alignment)
         End If
 
@@ -542,6 +546,8 @@ Public Class frmVerificationSheetPrinting
                         ' removes.
                         PrintBmp.Save(Trim(lblPath.Text) & Trim(Str(Page)) & ".png")
                         Page += 1
+                        Gr.Dispose()
+                        PrintBmp.Dispose()
                         PrintBmp = Nothing
                         Gr = Nothing
                     End If
@@ -564,9 +570,11 @@ Public Class frmVerificationSheetPrinting
         End While
 
 
-        ' Save the last, part-filled page, which the full-page branch above did not write.
+        ' Save the last page, which the full-page branch above did not write.
         If Trim(lblPath.Text) <> "" And chkPrintToFile.Checked = True Then
             PrintBmp.Save(Trim(lblPath.Text) & Trim(Str(Page)) & ".png")
+            Gr.Dispose()
+            PrintBmp.Dispose()
             PrintBmp = Nothing
             Gr = Nothing
         End If
@@ -578,8 +586,10 @@ Public Class frmVerificationSheetPrinting
         iCol = 1
         Page = 1
 
-        Con.Close()
-        Conimage.Close()
+        Finally
+            Con.Close()
+            Conimage.Close()
+        End Try
     End Sub
 
     Private Sub PrintReport()

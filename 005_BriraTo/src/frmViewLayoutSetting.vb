@@ -250,6 +250,7 @@ Public Class frmViewLayoutSetting
                 objcon.Close()
             End Try
         End If
+        objcon.Close()
     End Sub
     Private Sub PrintData()
         Dim viewlayout As New ViewLayoutSetting.ViewLayout(cmbViewName.Text, cmbFieldName.Text)
@@ -275,12 +276,14 @@ Public Class frmViewLayoutSetting
     End Sub
 
     Private Sub cmdColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdColour.Click
-        ColorDialog1.ShowDialog()
-        lblSample.ForeColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            lblSample.ForeColor = ColorDialog1.Color
+        End If
     End Sub
     Private Sub cmdFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFont.Click
-        FontDialog1.ShowDialog()
-        lblSample.Font = FontDialog1.Font
+        If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            lblSample.Font = FontDialog1.Font
+        End If
     End Sub
     ''' <summary>
     ''' Any value other than 3 makes SaveData insert after deleting. 1 marks a save.

@@ -4,7 +4,8 @@ Imports System.Reflection
 ''' <summary>Issue 17: under Mono a pick in a drop-down list runs the screen's TextChanged handler
 ''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).
 ''' Issue 24: a drop-down list cleared after a save is empty (Setting FH In Receipt), and Print
-''' Report after Print Preview sends a job to the printer (Show Ledgers).</summary>
+''' Report after Print Preview sends a job to the printer (Show Ledgers). Issue 33: Print Report
+''' prints all the pages of a long ledger (Show Ledgers).</summary>
 <TestFixture>
 Public Class MonoListAndPageSetupTests
     <SetUp>
@@ -124,5 +125,28 @@ Public Class MonoListAndPageSetupTests
             Threading.Thread.Sleep(200)
         Loop
         Assert.That(LastJob(), [Is].EqualTo(before + 1), "one job in the printer queue")
+    End Sub
+
+    <Test>
+    Public Sub PrintReportOnShowLedgersPrintsAllThePagesThatThePreviewShows()
+        TestDb.Exec("Insert Into P_Ledgers (LedgerID,LedgerDesc,SeqNo,BankName,BankAcNo,OpeningBalBank,OpeningBalCash,BalAsOn) Values ('COLL','College cash book',1,'','',0,1000,'2026-04-01')")
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.ShowLedgersToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmShowLedgers)()
+        f.cmbLedgerID.SelectedItem = "COLL"
+        f.dtFrom.Value = #10/1/2026#
+        f.dtTo.Value = #12/14/2026#
+        f.chkShowAll.Checked = True
+        Dim pages As Integer = 0
+        AddHandler f.PD.PrintPage, Sub(s, e) pages += 1
+        Using m As New ModalAnswerer(DialogResult.Cancel)
+            Click(f.cmdPrintPreview)
+        End Using
+        Dim previewed As Integer = pages
+        pages = 0
+        Using m As New ModalAnswerer(DialogResult.OK)
+            Click(f.cmdPrintReport)
+        End Using
+        Assert.That(previewed, [Is].GreaterThan(1), "a report of several pages")
+        Assert.That(pages, [Is].EqualTo(previewed), "All pages printed")
     End Sub
 End Class

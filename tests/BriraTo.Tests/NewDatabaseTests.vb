@@ -4,7 +4,8 @@ Imports System.Linq
 
 ''' <summary>Issue 18: on the schema's rows alone (a new database), what the screens read and no
 ''' screen writes: the report settings of the print previews, the hint lists the start loads, the
-''' states, the unwritten columns of a student and a challan, MeltaRex.Txt and the session code.</summary>
+''' states, the unwritten columns of a student and a challan, MeltaRex.Txt and the session code.
+''' Issue 33: the Students Ledger prints nothing for a session that the student is not in.</summary>
 <TestFixture>
 Public Class NewDatabaseTests
     Private Const Course As String = "NDBC"
@@ -74,6 +75,7 @@ Public Class NewDatabaseTests
         TestDb.Exec("Delete From P_FeeHeads Where FH_Code=@p0", Head)
         TestDb.Exec("Delete From P_Category Where CategoryName=@p0", Category)
         TestDb.Exec("Delete From P_Ledgers Where LedgerID='NDBL'")
+        TestDb.Exec("Delete From P_Session Where SessionCode=25")
         ' The fee receipt opens showing the last student admitted, whose rows are gone now.
         G_LASTREGNO = ""
     End Sub
@@ -260,5 +262,25 @@ Public Class NewDatabaseTests
             Assert.That(m.Seen.Count, [Is].EqualTo(3), "the ledger, its preview, the ledger closed: " & String.Join(" / ", m.Seen))
         End Using
         Assert.That(Field(ledger, "TotSub"), [Is].EqualTo(500.0), "the refund's total in the ledger's payment section")
+    End Sub
+
+    <Test>
+    Public Sub StudentsLedgerPrintsNothingForASessionTheStudentIsNotIn()
+        Masters()
+        Student()
+        TestDb.Exec("Insert Into P_Session (SessionCode,SessionDesc) Values (25,'2025-2026')")
+        Dim pages As Integer = 0
+        Using m As New ModalAnswerer(New Action(Of Form)(Sub(l)
+                                         Dim ledger = DirectCast(l, frmStudentLedger)
+                                         AddHandler ledger.PD.PrintPage, Sub(s, e) pages += 1
+                                         ledger.txtRegNumber.Text = CStr(RegNo)
+                                         Raise(ledger.txtRegNumber, "LostFocus")
+                                         ledger.cmbSessionCode.SelectedItem = CByte(25)
+                                         Click(ledger.cmdShow)
+                                     End Sub), MsgBoxResult.Ok, DialogResult.Cancel)
+            Global.BriraTo.My.MyProject.Forms.MDIParent1.StudentsLedgerToolStripMenuItem.PerformClick()
+            Assert.That(m.Seen, Has.Some.Contains("Wrong Registration Number."))
+        End Using
+        Assert.That(pages, [Is].EqualTo(0), "no ledger printed")
     End Sub
 End Class

@@ -66,4 +66,18 @@ Public Class LedgerScreensTests
         End Using
         Assert.That(TestDb.Value("Select AmountBank || '/' || AmountCash From P_LedgerTransaction Where LedgerID='LST'"), [Is].EqualTo("0/200"))
     End Sub
+
+    <Test>
+    Public Sub LedgerTransactionKeepsTheBankAmountOfAnEntryPostedByVouchers()
+        TestDb.Exec("Insert Into P_Ledgers (LedgerID,LedgerDesc,SeqNo,BankName,BankAcNo,OpeningBalBank,OpeningBalCash,BalAsOn) Values ('LST','LS ledger',1,'','',0,0,'2026-04-01')")
+        TestDb.Exec("Insert Into P_LedgerTransaction (FinYearCode,TransNo,TransDate,TransType,LedgerID,Head_ID,AmountBank,AmountCash,VoucherDescription,UserCode,Narration,IsAutoPosted) Values (@p0,990301,@p1,'IN','LST','LSTH',100,0,'','ADMIN','posted','Y')", CShort(G__CUR_FINYEARCODE), G__CUR_DATE.Date)
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.LedgerTransactionToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmLedgerTransaction)()
+        f.txtTransNo.Text = "990301"
+        Raise(f.txtTransNo, "LostFocus")
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdSave)
+        End Using
+        Assert.That(TestDb.Value("Select AmountBank || '/' || AmountCash From P_LedgerTransaction Where LedgerID='LST'"), [Is].EqualTo("100/0"))
+    End Sub
 End Class

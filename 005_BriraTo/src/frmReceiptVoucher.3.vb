@@ -179,6 +179,7 @@ Partial Public Class frmReceiptVoucher
 
             Dim TRAN As OleDb.OleDbTransaction = cnTemp.BeginTransaction()
             Dim SqlMaxVNo As String
+            Dim committed As Boolean = False
 
             Try
                 ' The TABLOCKX and HOLDLOCK hints take an exclusive lock on the whole table and
@@ -329,6 +330,7 @@ Partial Public Class frmReceiptVoucher
                 End If
                 ' Printing runs only after the commit and only for new receipts.
                 TRAN.Commit()
+                committed = True
                 cnTemp.Close()
                 If byteOperation = 1 Then
                     PrintVoucher()
@@ -337,8 +339,10 @@ Partial Public Class frmReceiptVoucher
 
             Catch ex As Exception
                 MsgBox(ex.Message)
-                MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
-                TRAN.Rollback()
+                If Not committed Then
+                    MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
+                    TRAN.Rollback()
+                End If
                 cnTemp.Close()
             End Try
 
@@ -351,6 +355,7 @@ Partial Public Class frmReceiptVoucher
         Else
             ' A declined delete puts the form back into modify mode.
             If byteOperation = 3 Then byteOperation = 2
+            cnTemp.Close()
         End If
 
     End Sub

@@ -859,6 +859,7 @@ Public Class frmRefundVoucher
             End If
 
             Dim tran As OleDbTransaction = MY_TCONN.BeginTransaction()
+            Dim committed As Boolean = False
 
             Try
 
@@ -977,6 +978,7 @@ Public Class frmRefundVoucher
                     Next
                 End If
                 tran.Commit()
+                committed = True
                 MY_TCONN.Close()
                 ' Prints only for NEW, and only after commit and Close, so the printed voucher
                 ' matches what was stored. cmdPrint is hidden in NEW mode, so this print counts as
@@ -985,8 +987,10 @@ Public Class frmRefundVoucher
 
             Catch Ex As Exception
                 MsgBox(Ex.Message)
-                MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
-                tran.Rollback()
+                If Not committed Then
+                    MsgBox("Database Updation Error. Transaction Not Saved.", MsgBoxStyle.Critical)
+                    tran.Rollback()
+                End If
                 MY_TCONN.Close()
             End Try
 

@@ -1131,7 +1131,7 @@ Public Class frmRefundVoucher
     Private Sub PD_prnMod1(ByRef sender As System.Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 
         If IsReportHeader = True Then
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
             HeightOfNextLine = MyFont.GetHeight(e.Graphics)
@@ -1143,13 +1143,13 @@ Public Class frmRefundVoucher
             intRow = 1
 
             'Print Heading Info
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("REFUND (PAYMENT) VOUCHER", MyFont, Brushes.Black, LeftMarg + 200, YCo_ordinate)
             LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("============================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
@@ -1239,7 +1239,7 @@ Public Class frmRefundVoucher
             LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             ' The backtick in the next line is drawn in the Rupee Foradian font, which shows that
             ' key as the rupee sign.
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
@@ -1247,7 +1247,7 @@ Public Class frmRefundVoucher
             LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-            MyFont = Nothing
+            If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Net Amount (In Words) : " + txtAmtInWords.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             LineNo = LineNo + 1
@@ -1292,7 +1292,7 @@ Public Class frmRefundVoucher
         If Section = 1 Then
             'Handling of the Report Header Information 
             If IsReportHeader = True Then
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
                 HeightOfNextLine = MyFont.GetHeight(e.Graphics)
@@ -1316,7 +1316,9 @@ Public Class frmRefundVoucher
                     MyCmd = New OleDbCommand("Select Picture From P_UsedPicture Where PictureID='Bk_RefundVoucher'", MyConnection)
                     MyReader = MyCmd.ExecuteReader()
                     If MyReader.Read Then
-                        e.Graphics.DrawImage(CommonLibrary.GetImageFromRawdata(MyReader("Picture")), 0, 0)
+                        Using BkImage As Image = CommonLibrary.GetImageFromRawdata(MyReader("Picture"))
+                            e.Graphics.DrawImage(BkImage, 0, 0)
+                        End Using
                     End If
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -1326,13 +1328,13 @@ Public Class frmRefundVoucher
                 MyConnection.Close()
 
                 'Print Heading Info
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("REFUND (PAYMENT) VOUCHER", MyFont, Brushes.Black, LeftMarg + 200, YCo_ordinate)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
                 e.Graphics.DrawString("============================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
@@ -1418,13 +1420,13 @@ Public Class frmRefundVoucher
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), LeftAline)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Net Amount (In Words) : " + txtAmtInWords.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 LineNo = LineNo + 1
@@ -1453,7 +1455,7 @@ Public Class frmRefundVoucher
         If Section = 2 Then
             'Handling of the Report Header Information 
             If IsReportHeader = True Then
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
                 HeightOfNextLine = MyFont.GetHeight(e.Graphics)
@@ -1467,13 +1469,13 @@ Public Class frmRefundVoucher
                 intRow = 1
 
                 'Print Heading Info
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 20, FontStyle.Regular, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("REFUND (PAYMENT) VOUCHER", MyFont, Brushes.Black, LeftMarg + 200, YCo_ordinate)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
                 e.Graphics.DrawString("============================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
@@ -1557,13 +1559,13 @@ Public Class frmRefundVoucher
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), LeftAline)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyFont = Nothing
+                If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
                 e.Graphics.DrawString("Net Amount (In Words) : " + txtAmtInWords.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 LineNo = LineNo + 1

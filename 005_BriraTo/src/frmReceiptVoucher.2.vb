@@ -181,6 +181,7 @@ Partial Public Class frmReceiptVoucher
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
             SaveData()
+            If Not Me.IsDisposed Then byteOperation = 2 : txtOperation.Text = "MODIFY"
         ElseIf intKC = Keys.F And intMod = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegNumber)
         ElseIf intKC = Keys.PageUp Then

@@ -168,6 +168,7 @@ Public Class frmRefundVoucher
             byteOperation = 3
             txtOperation.Text = "DELETE"
             SaveData()
+            If Not Me.IsDisposed Then byteOperation = 2 : txtOperation.Text = "MODIFY"
         ElseIf iKeyCode = Keys.C And Shift = 2 And byteOperation = 2 Then            'Ctrl+C
             CancelVoucher()
         ElseIf iKeyCode = Keys.F And Shift = 2 And byteOperation = 1 And Me.ActiveControl.Name = Me.txtRegistrationNumber.Name Then            'Ctrl+F 

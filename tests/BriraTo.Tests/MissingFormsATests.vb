@@ -92,6 +92,14 @@ Public Class MissingFormsATests
     End Sub
 
     <Test>
+    Public Sub ReceiptVoucherOpenedForDisplayShowsItsHeads()
+        Voucher(9100001, Day, "O", "ADMIN", Head1, 150)
+        ModuleLinkLibrary.ShowReceiptVoucher(4, 9100001)
+        Dim f = Opened(Of frmReceiptVoucher)()
+        Assert.That({f.Grid.get_TextMatrix(1, 5), f.Grid.get_TextMatrix(1, 6), f.txtGrandTot.Text}, [Is].EqualTo({"MFA Library", "150.00", "150.00"}))
+    End Sub
+
+    <Test>
     Public Sub CancelInThePrintDialogPrintsNothingAndKeepsTheSetting()
         Voucher(9100001, Day, "O", "ADMIN", Head1, 150)
         ModuleLinkLibrary.ShowReceiptVoucher(4, 9100001)

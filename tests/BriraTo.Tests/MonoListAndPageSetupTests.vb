@@ -27,6 +27,7 @@ Public Class MonoListAndPageSetupTests
         Next
         TestDb.Exec("Delete From P_EnvironmentSetup Where FieldDetail In ('Trans_V_Type','Trans_FH_Code')")
         TestDb.Exec("Delete From P_FH_InVoucher Where FH_Code In ('MLT','MLA')")
+        TestDb.Exec("Delete From P_AmountInFH Where FH_Code='MLT'")
         TestDb.Exec("Delete From P_FeeHeads Where FH_Code In ('MLT','MLA')")
         TestDb.Exec("Delete From IntactPageSetupEnvironment Where SetupFor='ShowLedgers'")
         TestDb.Exec("Delete From P_LedgerTransaction Where LedgerID='COLL'")
@@ -92,6 +93,28 @@ Public Class MonoListAndPageSetupTests
         Next
         Assert.That(f.txtOperation.Text, [Is].EqualTo("NEW"))
         Assert.That(TestDb.Value("Select string_agg(FH_Code,',' Order By FH_Code) From P_FH_InVoucher Where V_Type=101 And SessionCode=@p0 And FH_Code In ('MLT','MLA')", CShort(G__CUR_SESSIONCODE)), [Is].EqualTo("MLA,MLT"))
+    End Sub
+
+    <Test>
+    Public Sub SettingFHInReceiptSavesAChangeAfterARefusedDelete()
+        TestDb.Exec("Update P_FH_InVoucher Set Sequence_No=5 Where FH_Code='MLT'")
+        TestDb.Exec("Insert Into P_AmountInFH (SessionCode,V_Type,FH_Code,Amt_Charges) Values (@p0,101,'MLT',100)", CShort(G__CUR_SESSIONCODE))
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.SettingFHInReceiptToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmSettingHeadsInReceipt1)()
+        f.cmbVoucher.SelectedItem = "Fee Receipt"
+        f.cmbFHCode.SelectedItem = "MLT"
+        Raise(f.cmbFHCode, "LostFocus")
+        f.ActiveControl = f.txtSeqNo
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' Ctrl+D in the sequence number is refused (the head has amounts); the user then changes it and saves.
+        Using m As New ModalAnswerer(DialogResult.OK)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+        End Using
+        f.txtSeqNo.Text = "7"
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.S)})
+        End Using
+        Assert.That(TestDb.Value("Select Sequence_No From P_FH_InVoucher Where FH_Code='MLT'"), [Is].EqualTo(7))
     End Sub
 
     ''' <summary>The number of the printer queue's last job.</summary>

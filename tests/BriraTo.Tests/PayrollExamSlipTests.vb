@@ -184,6 +184,10 @@ Public Class ExamSlipTests
     Private Const Course As String = "PXC"
     Private Const First As Long = 9600001
     Private Const ExamSeq As Long = 960001
+    ''' <summary>The references that Nominal Roll and Nominal Roll Emprovment give this class's rolls.</summary>
+    Private Shared Function OurRolls() As String
+        Return Trim(CStr(G__CUR_SESSIONCODE)) & ":" & Course & ":%"
+    End Function
 
     ''' <summary>The most pages that a layout of Print Preview asks for, a page that fails included
     ''' (Mono's preview may lay the document out again, and shows a failed page as an error). The
@@ -219,7 +223,7 @@ Public Class ExamSlipTests
 
     <TearDown>
     Public Sub CleanUp()
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmExamMarks OrElse TypeOf x Is frmVerificationSheetPrinting OrElse TypeOf x Is frmAdmitCardPrinting OrElse TypeOf x Is frmDailyAttendanceSheet).ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmExamMarks OrElse TypeOf x Is frmVerificationSheetPrinting OrElse TypeOf x Is frmAdmitCardPrinting OrElse TypeOf x Is frmDailyAttendanceSheet OrElse TypeOf x Is frmNominalRole OrElse TypeOf x Is frmNominalRollEmprove).ToList()
             f.Dispose()
         Next
         Application.DoEvents()
@@ -228,8 +232,11 @@ Public Class ExamSlipTests
         TestDb.Exec("Delete From P_ExamSubjects Where ExamSeqID=@p0", ExamSeq)
         TestDb.Exec("Delete From P_Exams Where ExamSeqID=@p0", ExamSeq)
         TestDb.Exec("Delete From P_SubjectsChoosen Where Registration_No Between @p0 And @p1", First, First + 99)
-        TestDb.Exec("Delete From P_NominalRollDetails Where RefNo='PXREF'")
-        TestDb.Exec("Delete From P_NominalRollTitle Where RefNo='PXREF'")
+        TestDb.Exec("Delete From P_NominalRollDetails Where RefNo='PXREF' Or RefNo Like @p0", OurRolls)
+        TestDb.Exec("Delete From P_NominalRollTitle Where RefNo='PXREF' Or RefNo Like @p0", OurRolls)
+        TestDb.Exec("Delete From P_NominalRollEmprovDetails Where RefNo Like @p0", OurRolls)
+        TestDb.Exec("Delete From P_NominalRollEmprovTitle Where RefNo Like @p0", OurRolls)
+        TestDb.Exec("Delete From P_Course_Subject Where CourseCode=@p0", Course)
         TestDb.Exec("Delete From P_VeiwLayoutSetting Where ViewName='Verification Sheet' And FieldName='Course Code'")
         TestDb.Exec("Delete From P_StudentInPart Where Registration_No Between @p0 And @p1", First, First + 99)
         TestDb.Exec("Delete From P_Student Where Registration_No Between @p0 And @p1", First, First + 99)
@@ -277,6 +284,48 @@ Public Class ExamSlipTests
         f.cmdShowList.PerformClick()
         Assert.That(f.Grid.RowCount, [Is].EqualTo(4))
         Assert.That(PreviewPages(f.PD, f.cmdPrintPreview), [Is].EqualTo(1), "four students, two by two cards to a page by default")
+    End Sub
+
+    <Test>
+    Public Sub ANewNominalRollAfterADeletedOneTakesAReferenceOfItsOwn()
+        ' Beside PXREF, rolls 2 and 3 were saved and roll 2 deleted: a count of the rolls gave 3 again.
+        Dim third As String = Trim(CStr(G__CUR_SESSIONCODE)) & ":" & Course & ":PX P1:3"
+        TestDb.Exec("Insert Into P_NominalRollTitle (RefNo,SessionCode,CourseCode,Part_Seq_No,SemesterNo,NoOfPapers,NoOfOptionalPapers,NominalRollType) Values (@p0,@p1,@p2,1,0,0,0,'REGULAR')", third, CShort(G__CUR_SESSIONCODE), Course)
+        TestDb.Exec("Update P_Student Set Gender='Male',Category='GEN' Where Registration_No=@p0", First)
+        BriraTo.My.MyProject.Forms.MDIParent1.NominalRollToolStripMenuItem.PerformClick()
+        Dim f = Shown(Of frmNominalRole)()
+        f.cmbCourseCode.SelectedItem = Course
+        f.CmbCPart.SelectedItem = "PX P1"
+        f.txtRegNumber.Text = CStr(First)
+        f.cmdAddToList.PerformClick()
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            f.cmdSave.PerformClick()
+        End Using
+        Assert.That(Value("Select Count(*) From P_NominalRollTitle Where RefNo Like @p0", OurRolls), [Is].EqualTo(2))
+        Assert.That(Value("Select Count(*) From P_NominalRollTitle Where RefNo=@p0", third), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub ANewEmprovmentRollAfterADeletedOneTakesAReferenceOfItsOwn()
+        ' Rolls 1 and 2 were saved and roll 1 deleted: a count of the rolls gave 2 again.
+        Dim second As String = Trim(CStr(G__CUR_SESSIONCODE)) & ":" & Course & ":PX P1:2"
+        TestDb.Exec("Insert Into P_NominalRollEmprovTitle (RefNo,SessionCode,CourseCode,Part_Seq_No,SemesterNo,NoOfPapers) Values (@p0,@p1,@p2,1,0,3)", second, CShort(G__CUR_SESSIONCODE), Course)
+        TestDb.Exec("Insert Into P_Course_Subject (CourseCode,Part_Seq_No,SemesterNo,SubjectCode,SeqNo,SubjectName) Values (@p0,1,0,'PXS1',1,'PX Subject')", Course)
+        TestDb.Exec("Insert Into P_SubjectsChoosen (Registration_No,Part_Seq_No,SemesterNo,SubjectCode) Values (@p0,1,0,'PXS1')", First)
+        TestDb.Exec("Update P_Student Set Gender='Male',Category='GEN' Where Registration_No=@p0", First)
+        BriraTo.My.MyProject.Forms.MDIParent1.mnNominalRollEmprovment.PerformClick()
+        Dim f = Shown(Of frmNominalRollEmprove)()
+        f.cmbCourseCode.SelectedItem = Course
+        f.CmbCPart.SelectedItem = "PX P1"
+        f.txtRegNumber.Text = CStr(First)
+        Raise(f.txtRegNumber, "LostFocus")
+        f.lstSubject.SelectedIndex = 0
+        f.cmdAddToList.PerformClick()
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            f.cmdSave.PerformClick()
+        End Using
+        Assert.That(Value("Select Count(*) From P_NominalRollEmprovTitle Where RefNo Like @p0", OurRolls), [Is].EqualTo(2))
+        Assert.That(Value("Select Count(*) From P_NominalRollEmprovTitle Where RefNo=@p0", second), [Is].EqualTo(1))
     End Sub
 
     <Test>

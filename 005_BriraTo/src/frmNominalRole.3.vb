@@ -10,6 +10,7 @@ Partial Public Class frmNominalRole
         Dim ConCourse As Object = New OleDb.OleDbConnection
         ConCourse.ConnectionString = ConString
         ConCourse.Open()
+        Try
         '---Get Course Description---
         cmdCourse = New OleDb.OleDbCommand("Select Course_Desc From P_Course Where CourseCode=?", ConCourse)
         cmdCourse.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
@@ -29,7 +30,9 @@ Partial Public Class frmNominalRole
         cmdCourse = Nothing
         ReadCourse = Nothing
         '
+        Finally
         ConCourse.Close()
+        End Try
         '
         If Trim(IsSemesterSystem(cmbCourseCode.Text)) = "Y" Then
             lblSemester.Enabled = True

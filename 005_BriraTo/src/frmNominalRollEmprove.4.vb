@@ -382,7 +382,7 @@ Partial Public Class frmNominalRollEmprove
                         Else
                             AligmentPara = 3
                         End If
-                        prnObj.PrintField(e, Trim(GridSubject.get_TextMatrix(GridCat.FixedRows - 1, iCC)), Val(Trim(GridSubject.get_TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
+                        prnObj.PrintField(e, Trim(GridSubject.get_TextMatrix(GridSubject.FixedRows - 1, iCC)), Val(Trim(GridSubject.get_TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
                     End If
                     iCC = iCC + 1
                 End While

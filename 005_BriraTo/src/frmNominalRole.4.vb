@@ -57,7 +57,7 @@ Partial Public Class frmNominalRole
             End If
 
             If IsPageHeader = True Then
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 6, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 e.Graphics.DrawString(Trim(UCase(DatabaseLibrary.GetUniversityName(Me.cmbCourseCode.Text))), MyTempFont, Brushes.Black, _
@@ -92,7 +92,7 @@ Partial Public Class frmNominalRole
 
                 YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font(NormalFontFace, NormalFontSize, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 ' Top of the vertical rules for the heading row.
@@ -145,7 +145,7 @@ Partial Public Class frmNominalRole
                 e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font(NormalFontFace, NormalFontSize, FontStyle.Regular, GraphicsUnit.Pixel)
 
                 IsPageHeader = False
@@ -253,10 +253,10 @@ Partial Public Class frmNominalRole
             End If
 
             If IsPageHeader = True Then
-                ' Page 1 already carries the title block from the roll, so the block is drawn here
-                ' only when Page is not 1.
-                If Page <> 1 Then
-                    MyTempFont = Nothing
+                ' Right below the roll the page already carries the title block, so the block is drawn
+                ' here only when the summaries start at the top of a page.
+                If YCo_ordinate = e.MarginBounds.Top Then
+                    If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                     MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 6, FontStyle.Bold, GraphicsUnit.Pixel)
 
                     e.Graphics.DrawString(Trim(UCase(DatabaseLibrary.GetUniversityName(Me.cmbCourseCode.Text))), MyTempFont, Brushes.Black, _
@@ -274,8 +274,13 @@ Partial Public Class frmNominalRole
                     New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
 
-                    e.Graphics.DrawString("NOMINAL ROLL OF " & Trim(DatabaseLibrary.GetCourseDescToCourseCode(Me.cmbCourseCode.Text)) & " " & Trim(CmbCPart.Text), MyTempFont, Brushes.Black, _
-                     New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
+                    If Trim(DatabaseLibrary.IsSemesterSystem(Me.cmbCourseCode.Text)) = "Y" Then
+                        e.Graphics.DrawString("NOMINAL ROLL OF " & Trim(DatabaseLibrary.GetCourseDescToCourseCode(Me.cmbCourseCode.Text)) & " Sem.-" & Trim(CommonLibrary.getRomanNumber(Me.cmbSemester.Text)), MyTempFont, Brushes.Black, _
+                           New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
+                    Else
+                        e.Graphics.DrawString("NOMINAL ROLL OF " & Trim(DatabaseLibrary.GetCourseDescToCourseCode(Me.cmbCourseCode.Text)) & " " & Trim(CmbCPart.Text), MyTempFont, Brushes.Black, _
+                         New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), LeftAline)
+                    End If
 
                     e.Graphics.DrawString(Trim(strNominalRollType), MyTempFont, Brushes.Black, _
                     New RectangleF(LeftMarg, YCo_ordinate, e.MarginBounds.Width, MyTempFont.GetHeight(e.Graphics)), RightAline)
@@ -286,7 +291,7 @@ Partial Public Class frmNominalRole
 
                 End If
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 ' Saved so the subject summary can start level with this heading.
@@ -337,7 +342,7 @@ Partial Public Class frmNominalRole
 
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 IsPageHeader = False
@@ -435,7 +440,7 @@ Partial Public Class frmNominalRole
             End If
 
             If IsPageHeader = True Then
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 e.Graphics.DrawString("Subject Wise Total :-", MyTempFont, Brushes.Black, _
@@ -482,7 +487,7 @@ Partial Public Class frmNominalRole
                 e.Graphics.DrawLine(Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
-                MyTempFont = Nothing
+                If MyTempFont IsNot Nothing Then MyTempFont.Dispose()
                 MyTempFont = New Drawing.Font(NormalFontFace, NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 IsPageHeader = False

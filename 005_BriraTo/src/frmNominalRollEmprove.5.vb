@@ -22,6 +22,7 @@ Partial Public Class frmNominalRollEmprove
         If PartCSeqNo = 0 Then Exit Sub
 
         ShowWaitWindow()
+        Try
         With OLECon
             .ConnectionString = ConString
             .open()
@@ -241,9 +242,11 @@ Partial Public Class frmNominalRollEmprove
             OLEDR = Nothing
             GridSubject.Rows = GridSubject.Rows - 1
 
-            .Close()
         End With
+        Finally
+        OLECon.Close()
         HideWaitWindow()
+        End Try
 
     End Sub
 

@@ -271,6 +271,7 @@ Partial Public Class frmNominalRole
         Dim CNDB As Object = New OleDb.OleDbConnection
         CNDB.ConnectionString = ConString
         CNDB.Open()
+        Try
         Dim CMDDB As OleDb.OleDbCommand
         Dim RSDB As OleDb.OleDbDataReader
         ' The reader is read by ordinal below, so the column order here is fixed. The typed
@@ -305,6 +306,7 @@ Partial Public Class frmNominalRole
             CNDB.Close()
             Exit Sub
         End If
+        RSDB.Close()
         ' Show students data...
         SetDGreed()
         ' This is an inner join, so a detail whose RegNo has no P_Student row is not loaded.
@@ -330,7 +332,9 @@ Partial Public Class frmNominalRole
         End While
         CMDDB = Nothing
         RSDB = Nothing
+        Finally
         CNDB.Close()
+        End Try
     End Sub
 
 End Class

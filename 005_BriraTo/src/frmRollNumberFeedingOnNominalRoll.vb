@@ -34,7 +34,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
             Case 27 : ExitPoint()
-            Case 13 : SendKeys.Send("{TAB}")
+            Case 13 : If Not TxtTemp.Focused Then SendKeys.Send("{TAB}")
         End Select
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then e.Handled = True

@@ -290,9 +290,8 @@ Public Class frmMarksSheetInfo
                     cmd = Nothing
                 ElseIf byteOperation = 3 Then
                     '======delete existing data for delete
-                    Dim cmd As New OleDbCommand("Delete From P_MarksSheetInfo Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And Part_Seq_No=" & bytePartSeqNo & " ", cn)
-                    ' This delete has no semester filter, so it removes every row of this
-                    ' registration and part, whatever the semester.
+                    Dim cmd As New OleDbCommand("Delete From P_MarksSheetInfo Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And Part_Seq_No=" & bytePartSeqNo & " And SemesterNo=?", cn)
+                    cmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
                     cmd.Transaction = trx
                     cmd.ExecuteNonQuery()
                     cmd = Nothing

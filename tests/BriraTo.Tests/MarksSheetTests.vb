@@ -68,8 +68,14 @@ Public Class MarksSheetTests
         For Each f In Application.OpenForms.OfType(Of frmMarksSheetPrinting)().ToList()
             f.Dispose()
         Next
+        For Each f In Application.OpenForms.OfType(Of Global.BriraTo.frmMarksOnMarksSheet)().ToList()
+            f.Dispose()
+        Next
         DatabaseSetUp.AsAdmin()
         TestDb.Exec("Delete From P_MarksOnMarksSheet Where RegNo In (@p0,@p1)", Failing, Passing)
+        TestDb.Exec("Delete From P_SubjectsChoosen Where Registration_No In (@p0,@p1)", Failing, Passing)
+        TestDb.Exec("Delete From P_NominalRollDetails Where RefNo='MSTREF'")
+        TestDb.Exec("Delete From P_NominalRollTitle Where RefNo='MSTREF'")
         TestDb.Exec("Delete From P_MarksSheetInfo Where Registration_No In (@p0,@p1)", Failing, Passing)
         TestDb.Exec("Delete From P_RollNumbers Where RegNo In (@p0,@p1)", Failing, Passing)
         TestDb.Exec("Delete From P_Student Where Registration_No In (@p0,@p1)", Failing, Passing)
@@ -123,5 +129,30 @@ Public Class MarksSheetTests
             Assert.That(m.Seen.Count, [Is].EqualTo(1))
             Assert.That(m.Seen(0), Does.EndWith("You are not authorised to print marks sheet."))
         End Using
+    End Sub
+
+    <Test>
+    Public Sub MarksEntryAfterAPapersMarksAreDeletedSavesTheMarks()
+        TestDb.Exec("Update P_Student Set Enrollment_No='MSTE' || Registration_No,FatherName='MST Father' Where Registration_No In (@p0,@p1)", Failing, Passing)
+        TestDb.Exec("Insert Into P_NominalRollTitle (RefNo,SessionCode,CourseCode,Part_Seq_No,SemesterNo,NoOfPapers,NoOfOptionalPapers,NominalRollType) Values ('MSTREF',@p0,@p1,1,0,2,0,'Regular')", CShort(Global.BriraTo.CommonLibrary.G__CUR_SESSIONCODE), Course)
+        TestDb.Exec("Insert Into P_NominalRollDetails (RefNo,RegNo,SrNo) Values ('MSTREF',@p0,1),('MSTREF',@p1,2)", Failing, Passing)
+        TestDb.Exec("Insert Into P_SubjectsChoosen (Registration_No,Part_Seq_No,SemesterNo,SubjectCode) Values (@p0,1,0,'MST1'),(@p1,1,0,'MST1')", Failing, Passing)
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.mnMarksEntryForMarksSheet.PerformClick()
+        Dim f = Shown(Of Global.BriraTo.frmMarksOnMarksSheet)()
+        f.cmbCourseCode.SelectedItem = Course
+        f.cmbPart.SelectedItem = "MST P1"
+        f.cmbSubjectCode.SelectedItem = "MST1"
+        f.cmbPaperNo.SelectedItem = CByte(2)
+        Click(f.cmdShow)
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+        End Using
+        Assert.That(TestDb.Value("Select Count(*) From P_MarksOnMarksSheet Where RegNo In (@p0,@p1) And SubjectCode='MST1' And PaperNo=2", Failing, Passing), [Is].EqualTo(0), "Ctrl+D deletes the paper's marks")
+
+        f.TxtTemp.Text = "33"
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdSave)
+        End Using
+        Assert.That(TestDb.Value("Select ExtObtMarks From P_MarksOnMarksSheet Where RegNo=@p0 And SubjectCode='MST1' And PaperNo=2", CLng(f.Grid.TextMatrix(5, 4))), [Is].EqualTo(33), "the next Save saves")
     End Sub
 End Class

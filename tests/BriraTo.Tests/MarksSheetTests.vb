@@ -68,7 +68,7 @@ Public Class MarksSheetTests
         For Each f In Application.OpenForms.OfType(Of frmMarksSheetPrinting)().ToList()
             f.Dispose()
         Next
-        For Each f In Application.OpenForms.OfType(Of Global.BriraTo.frmMarksOnMarksSheet)().ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is Global.BriraTo.frmMarksOnMarksSheet OrElse TypeOf x Is Global.BriraTo.frmMarksSheetInfo).ToList()
             f.Dispose()
         Next
         DatabaseSetUp.AsAdmin()
@@ -154,5 +154,21 @@ Public Class MarksSheetTests
             Click(f.cmdSave)
         End Using
         Assert.That(TestDb.Value("Select ExtObtMarks From P_MarksOnMarksSheet Where RegNo=@p0 And SubjectCode='MST1' And PaperNo=2", CLng(f.Grid.TextMatrix(5, 4))), [Is].EqualTo(33), "the next Save saves")
+    End Sub
+
+    <Test>
+    Public Sub MarksSheetInfoDeletesOnlyTheShownSemestersRecord()
+        TestDb.Exec("Update P_Course Set IsSemesterSys='Y' Where CourseCode=@p0", Course)
+        TestDb.Exec("Insert Into P_MarksSheetInfo (Registration_No,Part_Seq_No,SemesterNo,RollNumber,MarksSheetDate,ObtMarks,PassingYear) Values (@p0,1,1,'MST-S1','2027-01-30',120,2027),(@p0,1,2,'MST-S2','2027-06-30',130,2027)", Passing)
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.MarksSheetToolStripMenuItem.PerformClick()
+        Dim f = Shown(Of Global.BriraTo.frmMarksSheetInfo)()
+        f.txtRegNumber.Text = CStr(Passing)
+        f.ActiveControl = f.txtPart
+        f.txtPart.SelectedItem = "MST P1"
+        Assert.That({f.cmbSemester.Text, f.txtRollNo.Text}, [Is].EqualTo({"1", "MST-S1"}))
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+        End Using
+        Assert.That(TestDb.Value("Select String_Agg(SemesterNo::text, ',' Order By SemesterNo) From P_MarksSheetInfo Where Registration_No=@p0 And Part_Seq_No=1", Passing), [Is].EqualTo("0,2"), "Ctrl+D deletes semester 1's record")
     End Sub
 End Class

@@ -418,6 +418,7 @@ Public Class frmFeeCompWithCat
             cmbCategoryWith.Focus()
             Exit Sub
         End If
+        byteV_Type = GetVoucherTypeCodeToName(cmbVoucher.Text)
         ShowWaitWindow()
         ' SendInExcel reads the grid, so SetGrid must run first.
         SetGrid()

@@ -121,6 +121,20 @@ Public Class FeeSlipTests
     End Sub
 
     <Test>
+    Public Sub SummaryFeeRegisterSendsTheVoucherChosenAfterTheScreenOpened()
+        Main.MNSummaryFeeRegister.PerformClick()
+        Dim f = Opened(Of frmSummaryFeeRegister)()
+        f.dtFrom.Value = #12/10/2026#
+        f.dtTo.Value = #12/12/2026#
+        f.cmbUser.Text = "All"
+        f.cmbVoucher.Text = "Fee Receipt General"
+        Click(f.cmdSenToExcel)
+        Dim xl = Sheet("Fee Summary Register")
+        Assert.That(xl(0)("A"), Does.Contain("By Voucher : Fee Receipt General"))
+        Assert.That(xl.First(Function(r) r("A") = "Course").Values, Has.No.Member("FSL Tuition"), "the heads of the Fee Receipt, which the screen opened with")
+    End Sub
+
+    <Test>
     Public Sub DetailsFeeRegisterSendsEachDayUnderItsOwnDateToExcel()
         Main.DetailsFeeRegisterToolStripMenuItem.PerformClick()
         Dim f = Opened(Of frmDetailFeeRegister)()

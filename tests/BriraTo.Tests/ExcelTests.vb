@@ -2,9 +2,9 @@ Imports BriraTo
 Imports Npgsql
 Imports System.Xml
 
-''' <summary>"Send to Excel" from a query screen of 005 and a payroll report of 001, checked in the
-''' sheet that is written when Excel is made visible; and the admission screen's import of a new
-''' student from a workbook.</summary>
+''' <summary>"Send to Excel" from query screens of 005 and a payroll report of 001, checked in the
+''' sheet that is written when Excel is made visible (the student list also opened on a student
+''' with no city); and the admission screen's import of a new student from a workbook.</summary>
 <TestFixture>
 Public Class ExcelTests
     Private Const Ns As String = "urn:schemas-microsoft-com:office:spreadsheet"
@@ -41,14 +41,17 @@ Public Class ExcelTests
     Public Sub CleanUp()
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmQueriesOnCertification OrElse TypeOf f Is frmNPSBallenceReport OrElse TypeOf f Is frmAdmission Then open.Add(f)
+            If TypeOf f Is frmQueriesOnCertification OrElse TypeOf f Is frmNPSBallenceReport OrElse TypeOf f Is frmAdmission OrElse TypeOf f Is frmStudentList Then open.Add(f)
         Next
         For Each f In open
             f.Close()
         Next
         Application.DoEvents()
         Exec("Delete From P_TransferCertificate Where Registration_No=@p0", RegNo)
+        Exec("Delete From P_StudentInPart Where Registration_No=@p0", RegNo)
         Exec("Delete From P_Student Where Registration_No=@p0", RegNo)
+        Exec("Delete From P_Course_Part Where CourseCode='XLSC'")
+        Exec("Delete From P_Course Where CourseCode='XLSC'")
         Exec("Delete From NPS_PreDetails Where EmpId=@p0", EmpID)
     End Sub
 
@@ -71,6 +74,40 @@ Public Class ExcelTests
         Assert.That(cells("E" & row), [Is].EqualTo("01-Dec-2026"))
         Assert.That(cells("G" & row), [Is].EqualTo("TC/ 42"))
         Assert.That(cells("H" & row), [Is].EqualTo("Passed"))
+    End Sub
+
+    <Test>
+    Public Sub StudentListOpensWithAStudentWhoseCityIsNotStored()
+        Exec("Insert Into P_Student (Registration_No,StudentName) Values (@p0,'Asha Rani')", RegNo)
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.StudentListToolStripMenuItem.PerformClick()
+        Dim frm = Opened(Of frmStudentList)()
+        Assert.That(frm, [Is].Not.Null, "the screen opened")
+        Assert.That(frm.cmbCity.Items(0), [Is].EqualTo("All"))
+        Assert.That(frm.cmbStudentType.Text, [Is].EqualTo("All"), "the load ran to its end")
+    End Sub
+
+    <Test>
+    Public Sub StudentListSendsTheStudentsOfASectionToExcel()
+        Exec("Insert Into P_Course (CourseCode,Course_Desc,Active) Values ('XLSC','XLS course','Y')")
+        Exec("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No) Values ('XLSC','XLS P1',1)")
+        Exec("Insert Into P_Student (Registration_No,FormNoPrefix,FormNo,StudentName,FatherName,MotherName,DOB,DOA,Gender,Address,Location,City,State,PIN," &
+             "Contact_No1,Contact_No2,Email,CourseCode,Status,EnrollmentType,Remark,Citizenship,Religion,Category,StudCast,AadhaarNo,NadId) Values " &
+             "(@p0,'F/',7,'Asha Rani','Ram Lal','Sita','2005-03-04','2026-07-01','Female','1 Main Road','Ward 2','Jaipur','Rajasthan','302001'," &
+             "'98','','','XLSC','Continue','Regular','','Indian','Hindu','General','','','')", RegNo)
+        Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection,DOU,IsExStudent) Values (@p0,1,@p1,'A','2026-07-01','N')", RegNo, CShort(G__CUR_SESSIONCODE))
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.StudentListToolStripMenuItem.PerformClick()
+        Dim frm = Opened(Of frmStudentList)()
+        frm.TabControl1.SelectedTab = frm.TabPage2
+        frm.cmbCourseCode.Text = "XLSC"
+        frm.cmbPart.Text = "XLS P1"
+        frm.txtSection.Text = "a"
+        frm.isFeeSubmitted.Checked = False
+        Click(frm.cmdSend)
+
+        Dim cells = WrittenSheet()
+        Assert.That(cells("A2"), [Is].EqualTo("Who are in section A"))
+        Assert.That(cells("D4"), [Is].EqualTo(RegNo.ToString()), "the one student of section A (the part has no subject to choose)")
+        Assert.That(cells("F5"), [Is].EqualTo("Total Students : 1"))
     End Sub
 
     <Test>

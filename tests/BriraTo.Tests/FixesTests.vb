@@ -2,7 +2,7 @@ Imports BriraTo
 Imports Npgsql
 
 ''' <summary>The screens whose own code was mended to compile (issue 9): the fee structure's totals,
-''' the scholar register's dates, the charges on subject and the transport allowance.</summary>
+''' the scholar register's dates and pages, the charges on subject and the transport allowance.</summary>
 <TestFixture>
 Public Class FixesTests
     Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
@@ -83,7 +83,7 @@ Public Class FixesTests
         Exec("Delete From P_FeeHeads Where FH_Code Like 'FX%'")
         Exec("Delete From P_Category Where CategoryName='FXCat'")
         For Each table In {"P_Student", "P_StudentInPart", "P_TransportAllowance", "P_AdditionalCharges"}
-            Exec("Delete From " & table & " Where Registration_No=990001")
+            Exec("Delete From " & table & " Where Registration_No Between 990001 And 990003")
         Next
         Exec("Delete From P_TransportPoints Where TransportPoint='FX Stop'")
         Exec("Delete From P_FormSale Where FormTypeCode='FXF'")
@@ -139,6 +139,27 @@ Public Class FixesTests
         Assert.That(inWords.Invoke(f, {#3/7/2005#}), [Is].EqualTo("Seven Mar Two Thousand Five"))
         Assert.That(inWords.Invoke(f, {#12/28/1999#}), [Is].EqualTo("Twenty Eight Dec One Thousand Nine Hundred Ninety Nine"))
         f.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub ScholarRegisterOfThreeStudentsPrintsOnePage()
+        For r As Long = 990001 To 990003
+            Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,MotherName,DOB,DOA,Gender,Address,Location,City,State,PIN,Contact_No1,Contact_No2,Email," &
+                 "CourseCode,Status,EnrollmentType,Citizenship,Religion,Category,StudCast) Values (@p0,'FX Student','FX Father','FX Mother','2005-03-04','2026-07-01','Male'," &
+                 "'1 Main Road','Ward 2','Jaipur','Rajasthan','302001','98','','','FXCS','Continue','Regular','Indian','Hindu','FXCat','')", r)
+            Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection,DOU,IsExStudent) Values (@p0,1,26,'A','2026-07-01','N')", r)
+        Next
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.MnScholarRegister.PerformClick()
+        Dim f = OpenedForm(Of frmScholarRegister)()
+        f.cmbCourseCode.Text = "FXCS"
+        Click(f.cmdShowList)
+        Assert.That(f.Grid.RowCount, [Is].EqualTo(3))
+        Dim pages As Integer = 0
+        AddHandler f.PD.PrintPage, Sub(s, e) pages += 1
+        Using m As New ModalAnswerer(DialogResult.Cancel)
+            Click(f.cmdIdentityCard)
+        End Using
+        Assert.That(pages, [Is].EqualTo(1), "three students fill one page, and no blank page follows")
     End Sub
 
     <Test>

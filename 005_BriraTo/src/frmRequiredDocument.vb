@@ -62,6 +62,7 @@ Public Class frmRequiredDocument
         ElseIf K = Asc("D") And z = 2 And Not ByteOperation = 1 Then
             ByteOperation = 3
             Call SaveData()
+            If ByteOperation = 3 Then ByteOperation = 2
         End If
     End Sub
 

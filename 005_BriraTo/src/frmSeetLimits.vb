@@ -18,6 +18,7 @@ Public Class frmSeetLimits
         While reader.Read
             cmbCourseCode.Items.Add(reader.GetString(0))
         End While
+        reader.Close()
 
         cmd = New OleDbCommand("Select Distinct CategoryName From P_Category Where Active='Y'", Mycon)
         reader = cmd.ExecuteReader
@@ -62,6 +63,7 @@ Public Class frmSeetLimits
         ElseIf KeyCode = vbKeyD And Shift = 2 And Not (ByteOperation = 1) Then ' for deleting record if record is not added in a batch
             ByteOperation = 3
             SaveData()
+            If ByteOperation = 3 Then ByteOperation = 2
         End If
     End Sub
 

@@ -66,7 +66,7 @@ Public Class frmSession
         If Not Trim(txtSessionCode.Text) = "" Then
             ' A matching existing code switches the form to modify mode and locks the new-session
             ' options.
-            If Cmd.ExecuteScalar = Byte.Parse(txtSessionCode.Text) Then
+            If Cmd.ExecuteScalar = Val(txtSessionCode.Text) Then
                 ByteOperation = 2
                 grpNewSession.Enabled = False
                 Call PrintData(Trim(txtSessionCode.Text))
@@ -160,24 +160,24 @@ Public Class frmSession
         Cnn.ConnectionString = ConString : Cnn.Open()
         Dim Cmd, Cmd1 As OleDbCommand, TR As OleDbTransaction, ex As Exception
         Dim VarStoreSessionCode As Byte
-        If Trim(txtSessionCode.Text) = "" Then MsgBox("Session Code Should Not Be Blank", MsgBoxStyle.Critical) : txtSessionCode.Focus() : Exit Sub
+        If Trim(txtSessionCode.Text) = "" Then MsgBox("Session Code Should Not Be Blank", MsgBoxStyle.Critical) : txtSessionCode.Focus() : Cnn.Close() : Exit Sub
         Cmd = New OleDbCommand("Select SessionCode From P_Session Where SessionCode=? ", Cnn)
         Cmd.Parameters.AddWithValue("@SessionCode", Trim(txtSessionCode.Text))
         ' An existing code only blocks a save in add mode. In modify or delete mode it is the
         ' record being edited.
-        If Cmd.ExecuteScalar = Byte.Parse(txtSessionCode.Text) And ByteOperation = 1 Then
+        If Cmd.ExecuteScalar = Val(txtSessionCode.Text) And ByteOperation = 1 Then
             MsgBox("Session Code Already Exists.")
             txtSessionCode.Focus()
             Cmd = Nothing : Cnn.Close() : Exit Sub
         End If
         Cmd = Nothing
-        If Trim(txtSessionDescription.Text) = "" Then MsgBox("Session Description Should Not be Blank", MsgBoxStyle.Critical) : txtSessionDescription.Focus() : Exit Sub
+        If Trim(txtSessionDescription.Text) = "" Then MsgBox("Session Description Should Not be Blank", MsgBoxStyle.Critical) : txtSessionDescription.Focus() : Cnn.Close() : Exit Sub
         ' Deletion stops if any student, part enrolment or fee voucher still refers to this
         ' session.
         If ByteOperation = 3 Then
-            If IsExistIntValue("P_Student", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some enrollment of students in this session.", MsgBoxStyle.Critical) : Exit Sub
-            If IsExistIntValue("P_StudentInPart", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some enrollment of students in this session.", MsgBoxStyle.Critical) : Exit Sub
-            If IsExistIntValue("P_FeeVoucher", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some transactions in this session.", MsgBoxStyle.Critical) : Exit Sub
+            If IsExistIntValue("P_Student", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some enrollment of students in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
+            If IsExistIntValue("P_StudentInPart", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some enrollment of students in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
+            If IsExistIntValue("P_FeeVoucher", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some transactions in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
         End If
         ShowQuit(ByteOperation)
         ' Only MYQUIT = 1 goes ahead. Anything else leaves the data untouched.
@@ -268,6 +268,7 @@ Public Class frmSession
         Else
             ' A cancelled delete falls back to modify so the loaded record stays editable.
             If ByteOperation = 3 Then ByteOperation = 2
+            Cnn.Close()
         End If
     End Sub
 

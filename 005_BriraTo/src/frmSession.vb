@@ -41,6 +41,7 @@ Public Class frmSession
         ElseIf KeyCode = Keys.D And Shift = 2 And ByteOperation <> 1 Then
             ByteOperation = 3
             Call SaveData()
+            If ByteOperation = 3 Then ByteOperation = 2
         End If
     End Sub
     Private Sub txtSessionCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSessionCode.KeyDown

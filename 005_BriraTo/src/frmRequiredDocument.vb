@@ -123,7 +123,7 @@ Public Class frmRequiredDocument
         Dim k As Short '@ GetK is get this value on the basis of new key word
         k = e.keyAscii
         ' Key "1" on a grid row opens it for modification.
-        If k = 49 Then  '@ MODIFY
+        If k = 49 And Grid.Row > 0 Then  '@ MODIFY
             ByteOperation = 2
             ' Columns 3 and 4 hold course code and serial, and PrintData reloads the row from the
             ' table.

@@ -93,7 +93,7 @@ Public Class frmSession
 
         Dim KeyAscii As Short = e.keyAscii
 
-        If KeyAscii = 49 Then
+        If KeyAscii = 49 And Grid.Row > 0 Then
             ByteOperation = 2
             grpNewSession.Enabled = False
             ' Column 5 holds the session code; columns 0 to 4 are zero width.

@@ -38,17 +38,17 @@ Public Class frmTransportPoint
         cmTransport = Nothing
         drTransport = Nothing
 
+        byteSessionCode = G__CUR_SESSIONCODE
+
         Try
             ' Setting this text raises cmbVoucher_TextChanged, which clears and refills cmbFH. The
-            ' saved fee head is added and selected only after that, so it is not wiped.
+            ' saved fee head is added if missing and selected only after that, so it is not wiped.
             cmbVoucher.Text = GetVoucherTypeNameToCode(G__TRANSPORT_V_TYPE)
             strFeeHead = GetFH_DescToFH_Code(G__TRANSPORT_FEE_HEAD)
-            cmbFH.Items.Add(strFeeHead)
+            If Not cmbFH.Items.Contains(strFeeHead) Then cmbFH.Items.Add(strFeeHead)
             cmbFH.Text = strFeeHead
         Catch exp As Exception
         End Try
-
-        byteSessionCode = G__CUR_SESSIONCODE
 
         Call FillGrid()
         cnTransport.Close()
@@ -84,6 +84,7 @@ Public Class frmTransportPoint
                     If ByteOperation <> 1 Then
                         ByteOperation = 3
                         SaveData()
+                        If ByteOperation = 3 Then ByteOperation = 2
                     End If
                 End If
         End Select

@@ -229,6 +229,32 @@ Public Class FixesTests
     End Sub
 
     <Test>
+    Public Sub TransportAllowanceSavedAfterARefusedDeleteIsKept()
+        Exec("Insert Into P_Student (Registration_No,StudentName,FatherName,CourseCode,SessionCode) Values (990001,'FX Student','FX Father','FXTA',26)")
+        Exec("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode) Values (990001,1,26)")
+        Exec("Insert Into P_TransportPoints (TransportPoint,Charges,Activated) Values ('FX Stop',450,1)")
+        Exec("Insert Into P_TransportAllowance (Registration_No,SessionCode,Transport_ID,TransportPoint) Values (990001,26,'FX-7','FX Stop')")
+        G__TRANSPORT_V_TYPE = 101
+        G__TRANSPORT_FEE_HEAD = "FXBUS"
+        ModuleLinkLibrary.ShowTransportAllowance(ADDNEW, 990001)
+        Dim f = OpenedForm(Of frmTransportAllowance)()
+        f.ActiveControl = f.txtAmount
+        f.txtAmount.Text = ""
+
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using m As New ModalAnswerer(DialogResult.OK)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+            Assert.That(m.Seen(0), Does.Contain("Amount Should Not Be Empty."))
+        End Using
+        f.txtAmount.Text = "500"
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdSave)
+        End Using
+        Assert.That(Rows("Select Transport_ID,TransportPoint From P_TransportAllowance Where Registration_No=990001 And SessionCode=26"), [Is].EqualTo({"FX-7|FX Stop"}))
+        Assert.That(Rows("Select Amount From P_AdditionalCharges Where Registration_No=990001 Order By Installment_No"), [Is].EqualTo({"500", "500"}))
+    End Sub
+
+    <Test>
     Public Sub FormSubmissionSavedAfterADeclinedDeleteStaysSubmitted()
         Exec("Insert Into P_FormType (FormTypeCode,FormTypeDesc,FormNoPrefix,Price,InterviewApplicable,Active) Values ('FXF','FX form','FX',100,'N','Y')")
         Exec("Insert Into P_FormSale (V_No,V_Type,V_Date,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,Amount,CandidateName,FatherName,ContactNos,UserCode," &

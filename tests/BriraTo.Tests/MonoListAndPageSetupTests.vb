@@ -31,6 +31,8 @@ Public Class MonoListAndPageSetupTests
         TestDb.Exec("Delete From P_FeeHeads Where FH_Code In ('MLT','MLA')")
         TestDb.Exec("Delete From IntactPageSetupEnvironment Where SetupFor='ShowLedgers'")
         TestDb.Exec("Delete From P_LedgerTransaction Where LedgerID='COLL'")
+        TestDb.Exec("Delete From P_TransportAllowance Where TransportPoint='ML Stop'")
+        TestDb.Exec("Delete From P_TransportPoints Where TransportPoint='ML Stop'")
         TestDb.Exec("Delete From P_Ledgers Where LedgerID='COLL'")
         DatabaseSetUp.AsAdmin()
     End Sub
@@ -45,6 +47,34 @@ Public Class MonoListAndPageSetupTests
         f.cmbFH.SelectedItem = "ML transport"
         Click(f.cmdSet)
         Assert.That({GetEnvironment("Trans_V_Type"), GetEnvironment("Trans_FH_Code")}, [Is].EqualTo({"101", "MLT"}))
+    End Sub
+
+    <Test>
+    Public Sub TransportChargesOpenWithTheFeeHeadsOfTheSavedVoucherType()
+        G__TRANSPORT_V_TYPE = 101
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.TransportChargesToolStripMenuItem.PerformClick()
+        Assert.That(Opened(Of frmTransportPoint)().cmbFH.Items, Has.Member("ML transport"))
+    End Sub
+
+    <Test>
+    Public Sub ChargesOfAnAllottedPointAreModifiedAfterARefusedDelete()
+        TestDb.Exec("Insert Into P_TransportPoints (TransportPoint,Charges,Activated) Values ('ML Stop',300,1)")
+        TestDb.Exec("Insert Into P_TransportAllowance (Registration_No,SessionCode,Transport_ID,TransportPoint) Values (990002,@p0,'ML-1','ML Stop')", CShort(G__CUR_SESSIONCODE))
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.TransportChargesToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmTransportPoint)()
+        f.txtTransportPoint.Text = "ML Stop"
+        Raise(f.txtTransportPoint, "LostFocus")
+        f.ActiveControl = f.txtAmount
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using m As New ModalAnswerer(DialogResult.OK)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.D)})
+            Assert.That(m.Seen(0), Does.Contain("Deletion Ristricted"))
+        End Using
+        f.txtAmount.Text = "350"
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            keyDown.Invoke(f, {New KeyEventArgs(Keys.Control Or Keys.S)})
+        End Using
+        Assert.That(TestDb.Value("Select Charges From P_TransportPoints Where TransportPoint='ML Stop'"), [Is].EqualTo(350))
     End Sub
 
     <Test>

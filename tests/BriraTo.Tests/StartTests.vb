@@ -49,8 +49,8 @@ Public Class StartTests
 
     <TearDown>
     Public Sub BackToAdmin()
-        Exec("Delete From P_ServiceAuthentication Where U_ID=@p0", User)
-        Exec("Delete From P_User Where U_ID=@p0", User)
+        Exec("Delete From P_ServiceAuthentication Where U_ID In (@p0,@p1)", User, User & "2")
+        Exec("Delete From P_User Where U_ID In (@p0,@p1)", User, User & "2")
         Global.BriraTo.My.MyProject.Forms.MDIParent1 = Nothing
         DatabaseSetUp.AsAdmin()
     End Sub
@@ -93,6 +93,20 @@ Public Class StartTests
         Assert.That(w.AdmissionFormToolStripMenuItem.Enabled And w.TSStudentProfile.Enabled And w.SessionToolStripMenuItem.Enabled, [Is].True)
         Assert.That(w.CourseToolStripMenuItem.Enabled Or w.FeeReceiptFnToolStripMenuItem.Enabled Or w.TSFeeReceipt.Enabled, [Is].False)
         Assert.That(w.AddNewUserToolStripMenuItem.Enabled Or w.AutheniticationToolStripMenuItem.Enabled, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub RightsPickedForAUserWithNoStoredRowsAreTheDefaults()
+        Exec("Insert Into P_User (U_ID,U_Name,U_Type,Password,Active) Values (@p0,'Start Test','O','','Y'),(@p1,'Start Test 2','O','','Y')", User, User & "2")
+        ' Service 110 (admission form) is refused by default.
+        Exec("Insert Into P_ServiceAuthentication (ServiceNo,U_ID,Allowed,AddNew,Mod,Del,Disp,Prn,PrnDupt) Values (110,@p0,'1','X','X','X','X','X','X')", User)
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.AutheniticationToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmServiceAuthentication)()
+        f.cmbUser.SelectedItem = User
+        f.cmbUser.SelectedItem = User & "2"
+        Click(f.cmbSet)
+        f.Close()
+        Assert.That(DatabaseLibrary.CheckAuthentication(110, User & "2"), [Is].False, "saved as its default")
     End Sub
 
     <Test>

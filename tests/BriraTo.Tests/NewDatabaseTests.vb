@@ -234,6 +234,19 @@ Public Class NewDatabaseTests
     End Sub
 
     <Test>
+    Public Sub SetupSavesTheCurrentDatePolicyItShows()
+        ' The schema's policy is Automatic; Setup is opened and that section saved as it is shown.
+        Global.BriraTo.My.MyProject.Forms.frmSetup = Nothing
+        Using New ModalAnswerer(New Action(Of Form)(Sub(s)
+                                    Click(DirectCast(s, frmSetup).cmdCurDateSetup)
+                                    Click(DirectCast(s, frmSetup).cmdExit)
+                                End Sub))
+            Global.BriraTo.My.MyProject.Forms.MDIParent1.mnSetup.PerformClick()
+        End Using
+        Assert.That(GetEnvironment("Cur_Date_Policy"), [Is].EqualTo("Automatic"))
+    End Sub
+
+    <Test>
     Public Sub RefundAppearsOnTheStudentsLedger()
         Masters()
         Student()

@@ -243,10 +243,10 @@ Public Class frmConcessionAllowance
 
             Dim objTrans As OleDbTransaction = cn.BeginTransaction
             Try
-                ' New and modify both delete the row for this registration, part, voucher type,
-                ' installment and fee head before inserting. Saving the same key twice therefore
-                ' replaces the concession instead of duplicating it.
-                If byteOperation = 1 Or byteOperation = 2 Then
+                ' New, modify and delete all delete the row for this registration, part, voucher type,
+                ' installment and fee head; new and modify then insert it again. Saving the same key
+                ' twice therefore replaces the concession instead of duplicating it.
+                If byteOperation = 1 Or byteOperation = 2 Or byteOperation = 3 Then
                     If Trim(cmbInstallment.Text) = "All" Then
                         While adoInstallmentReader.Read
                             byteInstallment_No = adoInstallmentReader.GetByte(0)
@@ -256,43 +256,30 @@ Public Class frmConcessionAllowance
                             adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
                             adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
 
-                            ' OleDb binds ? markers by position, so the parameters must be added
-                            ' in the order FH_Code, then Comments.
+                            If byteOperation <> 3 Then
+                                ' OleDb binds ? markers by position, so the parameters must be added
+                                ' in the order FH_Code, then Comments.
+                                adoCommand = New OleDbCommand("Insert Into P_Concession (Registration_No,Part_Seq_No,V_Type,Installment_No,FH_Code,Concession,IsConInPer,Comments,SessionCode) Values(" _
+                                    & Long.Parse(txtRegNumber.Text) & "," & bytePartSeqNo & "," & byteV_Type & "," & byteInstallment_No & ",?," & dblConcession & "," & byteIsConInPer & ",?," & byteSessionCode & ")", cn)
+                                adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
+                                adoCommand.Parameters.Add(New OleDbParameter("@Comments", Trim(txtComments.Text)))
+                                adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
+                            End If
+                        End While
+                    Else
+                        adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
+                            & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
+                            & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
+                        adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
+                        adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
+
+                        If byteOperation <> 3 Then
                             adoCommand = New OleDbCommand("Insert Into P_Concession (Registration_No,Part_Seq_No,V_Type,Installment_No,FH_Code,Concession,IsConInPer,Comments,SessionCode) Values(" _
                                 & Long.Parse(txtRegNumber.Text) & "," & bytePartSeqNo & "," & byteV_Type & "," & byteInstallment_No & ",?," & dblConcession & "," & byteIsConInPer & ",?," & byteSessionCode & ")", cn)
                             adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
                             adoCommand.Parameters.Add(New OleDbParameter("@Comments", Trim(txtComments.Text)))
                             adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
-                        End While
-                    Else
-                        adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
-                            & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
-                            & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
-                        adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
-                        adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
-
-                        adoCommand = New OleDbCommand("Insert Into P_Concession (Registration_No,Part_Seq_No,V_Type,Installment_No,FH_Code,Concession,IsConInPer,Comments,SessionCode) Values(" _
-                            & Long.Parse(txtRegNumber.Text) & "," & bytePartSeqNo & "," & byteV_Type & "," & byteInstallment_No & ",?," & dblConcession & "," & byteIsConInPer & ",?," & byteSessionCode & ")", cn)
-                        adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
-                        adoCommand.Parameters.Add(New OleDbParameter("@Comments", Trim(txtComments.Text)))
-                        adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
-                    End If
-                ElseIf byteOperation = 3 Then
-                    If Trim(cmbInstallment.Text) = "All" Then
-                        While adoInstallmentReader.Read
-                            byteInstallment_No = adoInstallmentReader.GetByte(0)
-                            adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
-                                & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
-                                & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
-                            adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
-                            adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
-                        End While
-                    Else
-                        adoCommand = New OleDbCommand("Delete From P_Concession Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " " _
-                            & "And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " " _
-                            & "And Installment_No=" & byteInstallment_No & " And FH_Code=?", cn)
-                        adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
-                        adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
+                        End If
                     End If
                 End If
                 objTrans.Commit()

@@ -5,8 +5,8 @@ set -euo pipefail
 cd "$(dirname "$0")"
 bash db/setup.sh
 bash stubs/Printer/setup.sh
-dotnet build 005_BriraTo/src/BriraTo.vbproj -c Release -nologo -v q
-OUT=005_BriraTo/src/bin/Release/net48
+dotnet build BriraTo/BriraTo.vbproj -c Release -nologo -v q
+OUT=BriraTo/bin/Release/net48
 if [ -n "${BRIRATO_OUT:-}" ]; then OUT="$BRIRATO_OUT/bin/BriraTo/Release/net48"; fi
 cd "$OUT"
 if [ -n "${DISPLAY:-}" ]; then

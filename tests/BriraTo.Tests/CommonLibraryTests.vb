@@ -9,7 +9,7 @@ Public Class CommonLibraryTests
         Assert.That(CommonLibrary.NumWord(1500), [Is].EqualTo("One Thousand Five Hundred Rupees."))
     End Sub
 
-    ' Issue 31: a computed amount with more than two decimals, such as a third of 1000.
+    ' A computed amount with more than two decimals, such as a third of 1000.
     <Test>
     Public Sub ComputedAmountIsRoundedToPaisa()
         Assert.That(CommonLibrary.FormatNum(2 / 3, 2), [Is].EqualTo("0.67"))

@@ -1,7 +1,7 @@
 Imports BriraTo
 Imports System.Reflection
 
-''' <summary>Issue 20: fee screens that gave wrong results, each opened from its menu item on three
+''' <summary>Fee screens, each opened from its menu item on three
 ''' students of one course: fee receipts on 10-Dec-2026 of 3,000 and of 3,500 less a 1,500
 ''' scholarship, one on 12-Dec-2026 of 1,000 and a cancelled one of 999; a bank challan.</summary>
 <TestFixture>

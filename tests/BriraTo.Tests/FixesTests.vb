@@ -1,8 +1,9 @@
 Imports BriraTo
 Imports Npgsql
 
-''' <summary>The screens whose own code was mended to compile (issue 9): the fee structure's totals,
-''' the scholar register's dates and pages, the charges on subject and the transport allowance.</summary>
+''' <summary>Fee and admission screens: the fee structure's totals, the scholar register's dates and
+''' pages, the charges on subject, the transport allowance, the form submission and the entrance
+''' test marks.</summary>
 <TestFixture>
 Public Class FixesTests
     Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)

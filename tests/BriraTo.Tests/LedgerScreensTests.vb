@@ -1,6 +1,6 @@
 Imports BriraTo
 
-''' <summary>Issue 33: Ledger Creation and Ledger Transaction, opened from their menu items and saved
+''' <summary>Ledger Creation and Ledger Transaction, opened from their menu items and saved
 ''' as a user saves them.</summary>
 <TestFixture>
 Public Class LedgerScreensTests

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports LorviRex
 Imports OBREVEXMarksSheetPrint
 
-''' <summary>Issue 11: marks sheet printing (OBREVEXMarksSheetPrint) through LorviRex's
+''' <summary>Marks sheet printing (OBREVEXMarksSheetPrint) through LorviRex's
 ''' OBREVEXEnvironment and PermissionOfUser. Each OBREVEXEnvironment reads the licence file and,
 ''' as there is none, says so in a message box that the tests answer.</summary>
 <TestFixture>

@@ -2,7 +2,7 @@ Imports BriraTo
 Imports System.Reflection
 Imports System.Linq
 
-''' <summary>Issue 10, items 1-5: the print dialog the vouchers ask, the header/footer setup, the
+''' <summary>The print dialog the vouchers ask, the header/footer setup, the
 ''' collection report and the query on receipt vouchers, and the daily attendance entry, each
 ''' opened by its menu item or caller.</summary>
 <TestFixture>

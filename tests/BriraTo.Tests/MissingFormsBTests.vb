@@ -1,7 +1,7 @@
 Imports BriraTo
 Imports System.Reflection
 
-''' <summary>Issue 10, items 6-10: the monthly attendance report, the password change, the terminal
+''' <summary>The monthly attendance report, the password change, the terminal
 ''' lock and the about box, each opened by its menu item or toolbar button. (The backup restored by
 ''' frmRestoreToSQLServer is DatabaseTests' test.)</summary>
 <TestFixture>

@@ -1,10 +1,10 @@
 Imports BriraTo
 Imports System.Reflection
 
-''' <summary>Issue 17: under Mono a pick in a drop-down list runs the screen's TextChanged handler
+''' <summary>Under Mono a pick in a drop-down list runs the screen's TextChanged handler
 ''' (Transport Charges), and Page Setting opens its dialog and keeps the choice (Show Ledgers).
-''' Issue 24: a drop-down list cleared after a save is empty (Setting FH In Receipt), and Print
-''' Report after Print Preview sends a job to the printer (Show Ledgers). Issue 33: Print Report
+''' A drop-down list cleared after a save is empty (Setting FH In Receipt), and Print
+''' Report after Print Preview sends a job to the printer (Show Ledgers). Print Report
 ''' prints all the pages of a long ledger (Show Ledgers).</summary>
 <TestFixture>
 Public Class MonoListAndPageSetupTests

@@ -2,10 +2,10 @@ Imports BriraTo
 Imports System.Reflection
 Imports System.Linq
 
-''' <summary>Issue 18: on the schema's rows alone (a new database), what the screens read and no
+''' <summary>On the schema's rows alone (a new database), what the screens read and no
 ''' screen writes: the report settings of the print previews, the hint lists the start loads, the
 ''' states, the unwritten columns of a student and a challan, MeltaRex.Txt and the session code.
-''' Issue 33: the Students Ledger prints nothing for a session that the student is not in.</summary>
+''' The Students Ledger prints nothing for a session that the student is not in.</summary>
 <TestFixture>
 Public Class NewDatabaseTests
     Private Const Course As String = "NDBC"
@@ -143,7 +143,7 @@ Public Class NewDatabaseTests
         Assert.That(again.chkHostel.Checked, [Is].False)
     End Sub
 
-    ''' <summary>Issue 25: a course with no required document; its student is shown again.</summary>
+    ''' <summary>A course with no required document; its student is shown again.</summary>
     <Test>
     Public Sub AdmissionFormShowsAStudentOfACourseWithNoRequiredDocument()
         Masters()
@@ -157,7 +157,7 @@ Public Class NewDatabaseTests
         Assert.That({f.txtStudentName.Text, f.cmbCourseCode.Text, f.cmbState.Text}, [Is].EqualTo({"NDB Asha", Course, "Rajasthan"}))
     End Sub
 
-    ''' <summary>Issue 31: a student with no citizenship or religion stored; the hint lists still fill.</summary>
+    ''' <summary>A student with no citizenship or religion stored; the hint lists still fill.</summary>
     <Test>
     Public Sub HintListsLoadPastAStudentWithNoCitizenshipOrReligion()
         Masters()

@@ -1,10 +1,10 @@
 Imports BriraTo
 Imports System.Reflection
 
-''' <summary>Issue 21, items 1-3: the arrear bill's Drawn total and its one saved bill, and Month
+''' <summary>The arrear bill's Drawn total and its one saved bill, and Month
 ''' Wise Pay (Details) sent to Excel (the Summary's sheet is checked in PayrollTests), on two
 ''' employees paid 18,000 / 27,000 basic pay in January and February 2026 (and a third of their
-''' category, C, paid nothing); issue 25: the bonus bill's one saved bill.</summary>
+''' category, C, paid nothing); and the bonus bill's one saved bill.</summary>
 <TestFixture>
 Public Class PayrollSlipTests
     Private Const A As Long = 99041, B As Long = 99042, C As Long = 99043
@@ -177,7 +177,7 @@ Public Class PayrollSlipTests
     End Sub
 End Class
 
-''' <summary>Issue 21, items 4-6: Marks Entry, Verification Sheet and Admit Card printing, and the
+''' <summary>Marks Entry, Verification Sheet and Admit Card printing, and the
 ''' Daily Attendance Entry, on four students of one class.</summary>
 <TestFixture>
 Public Class ExamSlipTests

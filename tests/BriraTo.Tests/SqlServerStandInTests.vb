@@ -1,6 +1,6 @@
 Imports BriraTo
 
-''' <summary>Issue 19: the SQL Server stand-in reads a number run into a word as SQL Server does
+''' <summary>The SQL Server stand-in reads a number run into a word as SQL Server does
 ''' (Roll Number Feeding sends "Part_Seq_No=1Order By"), and after a restore of the database in use
 ''' the screens read it without a restart.</summary>
 <TestFixture>

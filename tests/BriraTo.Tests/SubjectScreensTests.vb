@@ -1,7 +1,7 @@
 Imports BriraTo
 Imports System.Reflection
 
-''' <summary>The subject masters and the subjects opted list (issue 33): papers in subject, subject
+''' <summary>The subject masters and the subjects opted list: papers in subject, subject
 ''' selection setting and the list of students of the checked subjects.</summary>
 <TestFixture>
 Public Class SubjectScreensTests

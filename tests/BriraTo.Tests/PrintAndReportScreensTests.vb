@@ -6,7 +6,7 @@ Imports System.Linq
 ''' collection report and the query on receipt vouchers, and the daily attendance entry, each
 ''' opened by its menu item or caller.</summary>
 <TestFixture>
-Public Class MissingFormsATests
+Public Class PrintAndReportScreensTests
     Private Const Head1 As String = "MFA1"
     Private Const Head2 As String = "MFA2"
     Private Const Course As String = "MFAC"

@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' lock and the about box, each opened by its menu item or toolbar button. (The backup restored by
 ''' frmRestoreToSQLServer is DatabaseTests' test.)</summary>
 <TestFixture>
-Public Class MissingFormsBTests
+Public Class MonthlyAttendanceAndUserScreensTests
     Private Const Course As String = "MFBC"
     Private Const User As String = "MFBUSR"
     Private Day As Date

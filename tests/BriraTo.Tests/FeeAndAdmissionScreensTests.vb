@@ -5,7 +5,7 @@ Imports Npgsql
 ''' pages, the charges on subject, the transport allowance, the form submission and the entrance
 ''' test marks.</summary>
 <TestFixture>
-Public Class FixesTests
+Public Class FeeAndAdmissionScreensTests
     Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
         Using cn As NpgsqlConnection = Db(), cmd As New NpgsqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1

@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' employees paid 18,000 / 27,000 basic pay in January and February 2026 (and a third of their
 ''' category, C, paid nothing); and the bonus bill's one saved bill.</summary>
 <TestFixture>
-Public Class PayrollSlipTests
+Public Class PayBillScreensTests
     Private Const A As Long = 99041, B As Long = 99042, C As Long = 99043
 
     ''' <summary>Ticks the test's two employees only in a screen's employee list.</summary>
@@ -180,7 +180,7 @@ End Class
 ''' <summary>Marks Entry, Verification Sheet and Admit Card printing, and the
 ''' Daily Attendance Entry, on four students of one class.</summary>
 <TestFixture>
-Public Class ExamSlipTests
+Public Class ExaminationScreensTests
     Private Const Course As String = "PXC"
     Private Const First As Long = 9600001
     Private Const ExamSeq As Long = 960001

@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' students of one course: fee receipts on 10-Dec-2026 of 3,000 and of 3,500 less a 1,500
 ''' scholarship, one on 12-Dec-2026 of 1,000 and a cancelled one of 999; a bank challan.</summary>
 <TestFixture>
-Public Class FeeSlipTests
+Public Class FeeScreensTests
     Private Const Course As String = "FSLC"
     Private Const Category As String = "FSLCat"
     Private Const Challan As Long = 9300050

@@ -766,7 +766,7 @@ Namespace Global.AxMSFlexGridLib
                 Dim a As Integer = If(row.Align(c) >= 0, row.Align(c), mColAlign(c))
                 Dim flags As TextFormatFlags = TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix
                 If a = MSFlexGridLib.AlignmentSettings.flexAlignGeneral Then
-                    a = If(Not fixed AndAlso IsNumeric(text), 7, 1)
+                    a = If(Not fixed AndAlso IsNumeric(text), MSFlexGridLib.AlignmentSettings.flexAlignRightCenter, MSFlexGridLib.AlignmentSettings.flexAlignLeftCenter)
                 End If
                 Select Case a \ 3
                     Case 0 : flags = flags Or TextFormatFlags.Left

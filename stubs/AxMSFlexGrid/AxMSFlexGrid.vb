@@ -592,7 +592,7 @@ Namespace Global.AxMSFlexGridLib
             Dim top As Integer = mTopRow, left As Integer = mLeftCol
             If r >= mFixedRows Then
                 If r < top Then top = r
-                While top < r AndAlso RowY(r) - RowY(top) + FixedH() + RowPx(r) > AreaH() - 0
+                While top < r AndAlso RowY(r) - RowY(top) + FixedH() + RowPx(r) > AreaH()
                     top += 1
                 End While
             End If

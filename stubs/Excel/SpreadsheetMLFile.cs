@@ -228,7 +228,7 @@ namespace Microsoft.Office.Interop.Excel
         {
             switch (alignment ?? 1)
             {
-                case -4108: case 3: return "Center";
+                case (int)XlHAlign.xlHAlignCenter: case 3: return "Center";
                 case -4131: case 2: return "Left";
                 case -4152: case 4: return "Right";
                 default: return null;

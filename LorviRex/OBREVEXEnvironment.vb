@@ -93,7 +93,7 @@ Public Class OBREVEXEnvironment
 	''' </summary>
 	Public ReadOnly Property G__MARKS_ABS()
 		Get
-			Return CShort(-9999)
+			Return _G__MARKS_ABS
 		End Get
 	End Property
 
@@ -103,7 +103,7 @@ Public Class OBREVEXEnvironment
 	''' </summary>
 	Public ReadOnly Property G__MARKS_NUL()
 		Get
-			Return CShort(-8888)
+			Return _G__MARKS_NUL
 		End Get
 	End Property
 	Public Function GetNoOfPapers(ByVal CourseCode As String, ByVal PartSeqNo As Byte, ByVal SemesterNo As Byte, ByVal SubjectCode As String) As Integer

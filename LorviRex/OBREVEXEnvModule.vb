@@ -174,10 +174,8 @@ Module OBREVEXEnvModule
 
         Dim cmd As New OleDbCommand("Select MotherName From P_Student Where Registration_No=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@Registration_No", lbgRegistrationNo))
-        Dim Str As String
         Try
-            Str = CStr(cmd.ExecuteScalar)
-            _GetMotherName = Str
+            _GetMotherName = CStr(cmd.ExecuteScalar)
         Catch ex As Exception
             _GetMotherName = ""
         End Try
@@ -215,10 +213,8 @@ Module OBREVEXEnvModule
         Dim cmd As New OleDbCommand("Select Part_Seq_No From P_Course_Part Where CourseCode=? And Part=?", DirectCast(Con, OleDbConnection))
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         cmd.Parameters.Add(New OleDbParameter("@Part", Trim(Part)))
-        Dim Seq As Byte
         Try
-            Seq = CByte(cmd.ExecuteScalar)
-            _GetPartSeqNo = Seq
+            _GetPartSeqNo = CByte(cmd.ExecuteScalar)
         Catch ex As Exception
             _GetPartSeqNo = 0
         End Try

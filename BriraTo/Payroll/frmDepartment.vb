@@ -16,14 +16,14 @@ Public Class frmDepartment
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Private Sub frmEmployeeDesignation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmDepartment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.MdiParent = MDIParent1
         If ByteOperation = 1 Then
             lblHeading.Text = "Department Creation"
         End If
         FillGrid()
     End Sub
-    Private Sub frmEmployeeDesignation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmDepartment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim lngKeyAscii As Short = Asc(e.KeyChar)
         If lngKeyAscii = System.Windows.Forms.Keys.Escape Then
             ExitPoint()
@@ -35,7 +35,7 @@ Public Class frmDepartment
             e.Handled = True
         End If
     End Sub
-    Private Sub frmEmployeeDesignation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmDepartment_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim lngKeyCode As Short = e.KeyCode
         ' KeyData \ &H10000 leaves only the modifier bits, where Shift gives 1, Control 2 and Alt
         ' 4. The check for 2 below therefore matches Control with no other modifier.
@@ -52,17 +52,17 @@ Public Class frmDepartment
             Call SaveData()
         End If
     End Sub
-    Private Sub txtDesignation_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepartment.TextChanged
+    Private Sub txtDepartment_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepartment.TextChanged
         If Not ByteOperation = 5 And Me.Visible = True Then
             CommonLibrary.MSHGridFind(Grid, txtDepartment.Text, 5)
         End If
     End Sub
-    Private Sub txtDesignation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDepartment.KeyDown
+    Private Sub txtDepartment_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDepartment.KeyDown
         If Not ByteOperation = 5 And Me.Visible = True Then
             CommonLibrary.MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
-    Private Sub txtDesignation_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDepartment.LostFocus
+    Private Sub txtDepartment_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDepartment.LostFocus
         Dim con As New OleDb.OleDbConnection
         Dim cmd As OleDb.OleDbCommand
         con.ConnectionString = ConString
@@ -241,7 +241,7 @@ Public Class frmDepartment
         End If
         Con.Close()
     End Sub
-    Private Sub PrintData(ByVal strDesignation As String)
+    Private Sub PrintData(ByVal strDepartment As String)
         Dim cmd As OleDb.OleDbCommand
         Dim dsNew As OleDb.OleDbDataReader
         Dim Con As New OleDb.OleDbConnection
@@ -253,7 +253,7 @@ Public Class frmDepartment
                 lblHeading.Text = "Department Alteration"
             End If
             cmd = New OleDb.OleDbCommand("Select DepartmentName,SeqNo From PS_Department Where DepartmentName=?", Con)
-            cmd.Parameters.Add(New OleDb.OleDbParameter("@DepartmentName", Trim(strDesignation)))
+            cmd.Parameters.Add(New OleDb.OleDbParameter("@DepartmentName", Trim(strDepartment)))
             dsNew = cmd.ExecuteReader()
             If dsNew.Read() Then
                 txtDepartment.Text = Trim(dsNew.GetString(0))

@@ -45,9 +45,9 @@ Public Class frmDepartment
                 Grid.Col = 0
                 Grid.Focus()
         End Select
-        If lngKeyCode = System.Windows.Forms.Keys.S And lngShiftKeyCode = 2 Then  'If Alt+S then Save
+        If lngKeyCode = System.Windows.Forms.Keys.S And lngShiftKeyCode = 2 Then  'If Ctrl+S then Save
             Call SaveData()
-        ElseIf lngKeyCode = System.Windows.Forms.Keys.D And lngShiftKeyCode = 2 And Not ByteOperation = 1 Then  'If Alt+D then Delete
+        ElseIf lngKeyCode = System.Windows.Forms.Keys.D And lngShiftKeyCode = 2 And Not ByteOperation = 1 Then  'If Ctrl+D then Delete
             ByteOperation = 3
             Call SaveData()
         End If

@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 Public Class frmIncrementInBasicPay
     Dim Perm As New PermissionOnCCC(830)
 
-    Private Sub frmPayBandSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmIncrementInBasicPay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Con As New OleDbConnection
         Con.ConnectionString = DatabaseLibrary.ConString
         Con.Open()
@@ -24,7 +24,7 @@ Public Class frmIncrementInBasicPay
         Con.Close()
     End Sub
 
-    Private Sub frmPayBandSetting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmIncrementInBasicPay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAsc As Short
         KeyAsc = Asc(e.KeyChar)
         If KeyAsc = 27 Then

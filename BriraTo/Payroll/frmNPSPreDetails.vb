@@ -12,7 +12,7 @@ Public Class frmNPSPreDetails
     Public ByteOperation As Byte
     Dim Perm As DatabaseLibrary.PermissionOnCCC = New DatabaseLibrary.PermissionOnCCC(920)
     Dim strPHId As String
-    Private Sub frmLoanOnGPF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNPSPreDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = My.Forms.MDIParent1
         ByteOperation = 1
         txtOperation.Text = "NEW"
@@ -20,7 +20,7 @@ Public Class frmNPSPreDetails
         SetGrid()
     End Sub
 
-    Private Sub frmDeductionDtLimit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmNPSPreDetails_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim iKey As Short = Asc(e.KeyChar)
         If iKey = Keys.Escape Then
             Call ExitPoint()
@@ -33,7 +33,7 @@ Public Class frmNPSPreDetails
         End If
     End Sub
 
-    Private Sub frmDeductionDtLimit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNPSPreDetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Dividing KeyData by &H10000 leaves only the modifier bits, so Control alone gives 2 and
         ' Ctrl+Shift gives 3; the shortcuts below fire only on plain Ctrl.
         Dim iKey As Short = CType(e.KeyCode, Short)

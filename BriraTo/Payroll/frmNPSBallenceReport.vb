@@ -9,11 +9,11 @@ Public Class frmNPSBallenceReport
     Private dblValue As Double
     Private isFormLoaded As Boolean
 
-    Private Sub frmTransferListOfNetAmount_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmNPSBallenceReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.MdiParent = MDIParent1
     End Sub
 
-    Private Sub frmTransferListOfNetAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmNPSBallenceReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         ' KeyPreview is set on the form, so Esc closes it from any control.
@@ -31,7 +31,7 @@ Public Class frmNPSBallenceReport
         End If
     End Sub
 
-    Private Sub frmDeductionDtLimit_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNPSBallenceReport_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = CShort(e.KeyCode)
         ' The modifier flags sit above bit 16 of KeyData, so dividing by &H10000 leaves Shift = 1,
         ' Ctrl = 2 and Alt = 4. A value of 2 therefore means Ctrl alone; Ctrl+Shift+F gives 3 and

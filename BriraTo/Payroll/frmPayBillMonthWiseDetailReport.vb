@@ -57,7 +57,7 @@ Public Class frmPayBillMonthWiseDetailReport
     Private FromMonth, ToMonth As Byte
     Private FromYear, ToYear As Integer
 
-    Private Sub frmPayBillMonthWiseDetailReport_Load(ByVal sender As Object, ByVal Tmp_Source As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPayBillMonthWiseDetailReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Grid.Visible = False
 
         txtTitleLine1.Text = "Pay Bill Month Wise"

@@ -5,7 +5,7 @@ Partial Public Class frmBonusBil
 #Region "Main grid"
 
 	Private Sub TransRestAmtToGPF()
-		Dim dEduAmt, dNetAmount, dTaxPayable As Double
+		Dim dRestAmt, dNetAmount, dTaxPayable As Double
 		Dim dSrFrom, dSrTo As Integer
 		Dim i As Integer
 		If Trim(txtSrFrom.Text) = "" And Trim(txtSrTo.Text) = "" Then
@@ -31,12 +31,12 @@ Partial Public Class frmBonusBil
 				dTaxPayable = MSNum(Grid.get_TextMatrix(i, iColTotTax))
 
 				' The net amount left after total tax goes to one fund, e.g. 5000 - 300 = 4700.
-				dEduAmt = dNetAmount - dTaxPayable
+				dRestAmt = dNetAmount - dTaxPayable
 				' Column 4 must hold a value CLng can convert, or this line raises an error.
 				If IsGPFApplicable(CLng(Grid.get_TextMatrix(i, 4))) = False Then
-					Grid.set_TextMatrix(i, iColEPF, FormatNum(dEduAmt, 2))
+					Grid.set_TextMatrix(i, iColEPF, FormatNum(dRestAmt, 2))
 				Else
-					Grid.set_TextMatrix(i, iColGPF, FormatNum(dEduAmt, 2))
+					Grid.set_TextMatrix(i, iColGPF, FormatNum(dRestAmt, 2))
 				End If
 				Call CalcCashAmt(i)
 			End If

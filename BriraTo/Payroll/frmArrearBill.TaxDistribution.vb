@@ -51,7 +51,7 @@ Partial Public Class frmArrearBill
                                     If dtmPayBillDate >= dtmPTG And dtmPayBillDate <= dtmPTGTo Then
                                         ' The tax for the row is the summed net amount itself, not
                                         ' a share of it.
-                                        dblTotNetAmt = dblTotNetAmt + CDbl(CommonLibrary.MSNum(Grid.get_TextMatrix(iLoop, iLoop1)))
+                                        dblTotNetAmt = dblTotNetAmt + CommonLibrary.MSNum(Grid.get_TextMatrix(iLoop, iLoop1))
                                     End If
                                 End If
                             End If
@@ -107,7 +107,7 @@ Partial Public Class frmArrearBill
 
         For iLoop = Grid.FixedRows To Grid.Rows - 2
             If Val(Grid.get_TextMatrix(iLoop, 9)) >= iLowSr And Val(Grid.get_TextMatrix(iLoop, 9)) <= iMaxSr Then
-                dblNetAmt = CDbl(CommonLibrary.MSNum(Grid.get_TextMatrix(iLoop, iColNetAmt)))
+                dblNetAmt = CommonLibrary.MSNum(Grid.get_TextMatrix(iLoop, iColNetAmt))
                 If rdbNetAmtPer.Checked = True Then
                     dblTax = (dblNetAmt * Val(txtNetAmtPer.Text)) / 100
                 Else

@@ -82,7 +82,7 @@ Partial Public Class frmBonusBil
 				If Trim(txtEduCess.Text) = "" Then
 					dEduAmt = 0
 				Else
-					dEduAmt = CDbl(dTax * Val(txtEduCess.Text) / 100.0)
+					dEduAmt = dTax * Val(txtEduCess.Text) / 100.0
 					' Int drops the fraction, e.g. 3% of 125 = 3.75 becomes 3.
 					If chkRemDecVal.Checked = True Then dEduAmt = Int(dEduAmt)
 				End If

@@ -91,9 +91,7 @@ Partial Public Class frmArrearBill
         ' conversion throws, is caught and also gives 0, so the connection is closed on that path
         ' too.
         Try
-            Dim TmpVar As Double
-            TmpVar = cmd.ExecuteScalar
-            GetArrearHeadOldValue = TmpVar
+            GetArrearHeadOldValue = cmd.ExecuteScalar
         Catch ex As Exception
             GetArrearHeadOldValue = 0
         End Try

@@ -167,29 +167,17 @@ Partial Public Class frmArrearBill
 
                 ' Months and years are read as Int16 and every date is set to the 1st. Only the
                 ' month and year of these pickers are used.
-                Dim dt1 As DateTime = New DateTime(dr1.GetInt16(2), dr1.GetInt16(1), 1)
-                dtBillFrom.Value = dt1
-                dt1 = Nothing
+                dtBillFrom.Value = New DateTime(dr1.GetInt16(2), dr1.GetInt16(1), 1)
 
-                dt1 = New DateTime(dr1.GetInt16(4), dr1.GetInt16(3), 1)
-                dtBillTo.Value = dt1
-                dt1 = Nothing
+                dtBillTo.Value = New DateTime(dr1.GetInt16(4), dr1.GetInt16(3), 1)
 
                 txtBillTitle.Text = Trim(dr1.GetString(5))
-                dt1 = New DateTime(dr1.GetInt16(7), dr1.GetInt16(6), 1)
-                dtPostToGPFFrom.Value = dt1
-                dt1 = Nothing
-                dt1 = New DateTime(dr1.GetInt16(9), dr1.GetInt16(8), 1)
-                dtPostToGPFTo.Value = dt1
-                dt1 = Nothing
-                dt1 = New DateTime(dr1.GetInt16(11), dr1.GetInt16(10), 1)
-                dtPostOn.Value = dt1
-                dt1 = Nothing
+                dtPostToGPFFrom.Value = New DateTime(dr1.GetInt16(7), dr1.GetInt16(6), 1)
+                dtPostToGPFTo.Value = New DateTime(dr1.GetInt16(9), dr1.GetInt16(8), 1)
+                dtPostOn.Value = New DateTime(dr1.GetInt16(11), dr1.GetInt16(10), 1)
                 txtFootNote.Text = Trim(dr1.GetString(12))
                 txtPostingComments.Text = Trim(dr1.GetString(13))
-                dt1 = New DateTime(dr1.GetInt16(15), dr1.GetInt16(14), 1)
-                dtAsPerPay.Value = dt1
-                dt1 = Nothing
+                dtAsPerPay.Value = New DateTime(dr1.GetInt16(15), dr1.GetInt16(14), 1)
             End If
             Command1 = Nothing
             dr1 = Nothing

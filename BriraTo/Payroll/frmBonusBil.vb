@@ -165,12 +165,8 @@ Partial Public Class frmBonusBil
                 txtBillTitle.Text = Trim(dtrList.GetString(1))
                 ' Dates are built as the first of the stored month. A stored month outside 1 to 12
                 ' makes the Date constructor throw.
-                Dim dtCurDate As New Date(dtrList.GetInt16(3), dtrList.GetInt16(2), 1)
-                dtPostOn.Value = dtCurDate
-                dtCurDate = Nothing
-                dtCurDate = New Date(dtrList.GetInt16(7), dtrList.GetInt16(6), 1)
-                dtBonusMonthYear.Value = dtCurDate
-                dtCurDate = Nothing
+                dtPostOn.Value = New Date(dtrList.GetInt16(3), dtrList.GetInt16(2), 1)
+                dtBonusMonthYear.Value = New Date(dtrList.GetInt16(7), dtrList.GetInt16(6), 1)
                 txtFootNote.Text = Trim(dtrList.GetString(4))
                 txtPostingComments.Text = Trim(dtrList.GetString(5))
             End If

@@ -108,10 +108,10 @@ Partial Public Class frmArrearBill
 
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Enter Then
             If Grid.Col < Grid.Cols - 1 Then Grid.Col = Grid.Col + 1
             KeyAscii = 0
-        ElseIf KeyAscii <> 27 And Trim(Grid.get_TextMatrix(HDRROW, Grid.Col)) <> "SB_" And byteOperation <> 5 Then
+        ElseIf KeyAscii <> Keys.Escape And Trim(Grid.get_TextMatrix(HDRROW, Grid.Col)) <> "SB_" And byteOperation <> 5 Then
             Call GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -62,12 +62,12 @@ Partial Public Class frmArrearBill
 
     Private Sub frmArrearBill_KeyPress(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
         Else
             ' Enter moves focus like Tab, except in TxtTemp, where Enter is left to the grid
             ' editor.
-            If KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then SendKeys.Send("{TAB}")
+            If KeyAscii = Keys.Enter And Me.ActiveControl.Name <> TxtTemp.Name Then SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then e.Handled = True

@@ -23,7 +23,7 @@ Public Class frmColumnSetting
     End Sub
 
     Private Sub frmColumnSetting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If Asc(e.KeyChar) = 27 Then
+        If Asc(e.KeyChar) = Keys.Escape Then
             DialogResult = System.Windows.Forms.DialogResult.Cancel
         End If
     End Sub

@@ -27,9 +27,9 @@ Public Class frmIncrementInBasicPay
     Private Sub frmIncrementInBasicPay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAsc As Short
         KeyAsc = Asc(e.KeyChar)
-        If KeyAsc = 27 Then
+        If KeyAsc = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAsc = 13 Then
+        ElseIf KeyAsc = Keys.Enter Then
             ' KeyPreview lets the form see keys first, so Enter moves focus like Tab.
             SendKeys.Send("{TAB}")
         End If

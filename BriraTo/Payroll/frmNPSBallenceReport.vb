@@ -17,9 +17,9 @@ Public Class frmNPSBallenceReport
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         ' KeyPreview is set on the form, so Esc closes it from any control.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             ' Enter is turned into Tab to move focus. Leaving txtEmpID this way fires its
             ' LostFocus and so the employee lookup.
             SendKeys.Send("{TAB}")

@@ -45,7 +45,7 @@ Partial Public Class frmArrearBill
         Loop
         cmdTemp = Nothing
         WantChange = True
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
 
         ' The employee list form is created here and kept for the life of this form. SetGrid reads
         ' its selection grid.
@@ -81,12 +81,12 @@ Partial Public Class frmArrearBill
 
         ' Ctrl+S saves with the current byteOperation. When byteOperation is 5, neither shortcut
         ' does anything.
-        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And byteOperation <> 5 Then
+        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And byteOperation <> GC__DISPLAY Then
             e.SuppressKeyPress = True
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And byteOperation <> 5 Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And byteOperation <> GC__DISPLAY Then
             ' Ctrl+D sets byteOperation to 3 before calling SaveData.
-            byteOperation = 3
+            byteOperation = GC__DELETE
             e.SuppressKeyPress = True
             SaveData()
         End If

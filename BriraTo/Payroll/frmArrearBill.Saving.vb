@@ -14,15 +14,15 @@ Partial Public Class frmArrearBill
         Dim dbcmd As OleDbCommand
         ' Each rights check applies only to its own operation. A user without Modify rights can
         ' still delete when Delete is "Y".
-        If Not Perm.AddNew = "Y" And byteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to generate Arrear Bill.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Modify = "Y" And byteOperation = 2 Then
+        If Not Perm.Modify = "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Arrear Bill.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Delete = "Y" And byteOperation = 3 Then
+        If Not Perm.Delete = "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Arrear Bill.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -33,7 +33,7 @@ Partial Public Class frmArrearBill
             Exit Sub
         End If
         ' Operation 5 leaves here before the connection is opened, so nothing is written.
-        If byteOperation = 5 Then
+        If byteOperation = GC__DISPLAY Then
             Exit Sub
         End If
         Dim myConn As New OleDbConnection
@@ -85,7 +85,7 @@ Partial Public Class frmArrearBill
             Try
                 ' A modify is a delete followed by a fresh insert under the same ID. The deletes
                 ' must come first, or the reinserted rows would sit beside the old ones.
-                If byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     dbcmd = New OleDbCommand("Delete From PS_ArrearBillHead Where ArrearBillID=?", myConn)
                     dbcmd.Parameters.Add(New OleDbParameter("@ArrearBillID", cmbReferenceID.Text))
                     dbcmd.Transaction = trans
@@ -152,7 +152,7 @@ Partial Public Class frmArrearBill
                     NewBillID = Trim(cmbReferenceID.Text)
                     ' Print and page setup rows are removed only on delete, so a modified bill
                     ' keeps its setup.
-                    If byteOperation = 3 Then
+                    If byteOperation = GC__DELETE Then
                         dbcmd = New OleDbCommand("Delete From P_PrintSetupEnvironment Where SetupFor=?", myConn)
                         dbcmd.Parameters.Add(New OleDbParameter("@SetupFor", cmbReferenceID.Text))
                         dbcmd.Transaction = trans
@@ -166,7 +166,7 @@ Partial Public Class frmArrearBill
                         dbcmd = Nothing
                     End If
                 End If
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                     ' Dates are stored as month and year only; the day is dropped. OLE DB binds
                     ' "?" placeholders by position, not by name, so the parameters must be added
@@ -340,8 +340,8 @@ Partial Public Class frmArrearBill
         Else
             ' When the user declines the confirmation, a pending delete turns back into a modify.
             myConn.Close()
-            If byteOperation = 3 Then
-                byteOperation = 2
+            If byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY
             End If
         End If
     End Sub

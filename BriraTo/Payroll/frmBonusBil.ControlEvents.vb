@@ -33,7 +33,7 @@ Partial Public Class frmBonusBil
     Private Sub cmbReferenceID_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbReferenceID.SelectedValueChanged, rbOldBill.Click
         If WantChange And IsFormLoded Then
             rbOldBill.Checked = True
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             RefreshEmpList()
         End If
@@ -95,7 +95,7 @@ Partial Public Class frmBonusBil
         If KeyAscii = Keys.Enter Then
             If Grid.Col < Grid.Cols - 1 Then Grid.Col = Grid.Col + 1
             KeyAscii = 0
-        ElseIf KeyAscii <> Keys.Escape And Trim(Grid.get_TextMatrix(4, Grid.Col)) <> "SB_" And byteOperation <> 5 Then
+        ElseIf KeyAscii <> Keys.Escape And Trim(Grid.get_TextMatrix(4, Grid.Col)) <> "SB_" And byteOperation <> GC__DISPLAY Then
             Call GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
         End If
         e.KeyChar = Chr(KeyAscii)

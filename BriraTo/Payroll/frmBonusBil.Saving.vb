@@ -12,22 +12,22 @@ Partial Public Class frmBonusBil
     Private Sub SaveData()
         ' Each right must be "Y" for its own mode. Any other value, including blank, refuses that
         ' mode.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to generate Bonus Bill.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Bonus Bill.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Bonus Bill.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If byteOperation = 5 Then
+        If byteOperation = GC__DISPLAY Then
             Exit Sub
         End If
 
@@ -90,7 +90,7 @@ Partial Public Class frmBonusBil
 
                 'This code is for deleting a record
 
-                If byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     ' Old rows are removed by the ID in cmbReferenceID. In modify mode the same
                     ' Try block then inserts under NewBillID, so a failure in either step rolls
                     ' back both.
@@ -157,7 +157,7 @@ Partial Public Class frmBonusBil
                     DBCmd.ExecuteNonQuery()
                     DBCmd = Nothing
 
-                    If byteOperation = 3 Then
+                    If byteOperation = GC__DELETE Then
                         ' Print setup rows are removed only when deleting; modify keeps them.
                         DBCmd = New OleDb.OleDbCommand("Delete From P_PrintSetupEnvironment Where SetupFor=?", DBCon)
                         DBCmd.Parameters.Add(New OleDb.OleDbParameter("@SetupFor", cmbReferenceID.Text))
@@ -175,7 +175,7 @@ Partial Public Class frmBonusBil
 
                 'This code is for inserting a record
 
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                     DBCmd = New OleDb.OleDbCommand("Insert Into PS_BonusBillHead (BonusBillID,BonusFormatID,BonusMonth,BonusYear,BillTitle,PostedComments,PostOnMonth,PostOnYear,FootNote) Values(?,?,?,?,?,?,?,?,?)", DBCon)
                     DBCmd.Parameters.Add(New OleDb.OleDbParameter("@BonusBillID", Trim(NewBillID)))
@@ -355,8 +355,8 @@ Partial Public Class frmBonusBil
         Else
             ' Delete drops back to modify when the user does not confirm, so the next save does
             ' not delete.
-            If byteOperation = 3 Then
-                byteOperation = 2
+            If byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY
             End If
             DBCon.Close()
         End If

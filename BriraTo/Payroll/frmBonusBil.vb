@@ -63,7 +63,7 @@ Partial Public Class frmBonusBil
 
         WantChange = True
 
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         frmObjEmpList = New frmEmployeeList
         RefreshEmpList()
         IsFormLoded = True
@@ -89,12 +89,12 @@ Partial Public Class frmBonusBil
         ' Ctrl+Alt does not match.
         Dim Shift As Short = e.KeyData \ 65536
         ' Neither shortcut acts while byteOperation is 5.
-        If KeyCode = Asc("S") And Shift = 2 And byteOperation <> 5 Then
+        If KeyCode = Asc("S") And Shift = 2 And byteOperation <> GC__DISPLAY Then
             e.SuppressKeyPress = True
             SaveData()
-        ElseIf KeyCode = Asc("D") And Shift = 2 And byteOperation <> 5 Then
+        ElseIf KeyCode = Asc("D") And Shift = 2 And byteOperation <> GC__DISPLAY Then
             ' byteOperation is set to 3 before saving, so SaveData sees that operation.
-            byteOperation = 3
+            byteOperation = GC__DELETE
             e.SuppressKeyPress = True
             SaveData()
         End If

@@ -87,7 +87,7 @@ Public Class frmDeductionSetting
                 Me.Close()
                 ' When no employee is left in that direction, the form is closed and opened again
                 ' in Add mode.
-                ShowDeductionSettingForm(1)
+                ShowDeductionSettingForm(Operation.Add)
             End If
         ElseIf intKeyCode = System.Windows.Forms.Keys.PageDown Then
             e.SuppressKeyPress = True
@@ -96,7 +96,7 @@ Public Class frmDeductionSetting
                 PrintDetails(cmbPayRuleID.Text, lngEmpID)
             Else
                 Me.Close()
-                ShowDeductionSettingForm(1)
+                ShowDeductionSettingForm(Operation.Add)
             End If
         End If
     End Sub
@@ -450,7 +450,7 @@ Public Class frmDeductionSetting
                 cn.Close()
             End Try
             Me.Close()
-            ShowDeductionSettingForm(1)
+            ShowDeductionSettingForm(Operation.Add)
         Else
             cn.Close()
             If byteOperation = Operation.Delete Then
@@ -530,7 +530,7 @@ Public Class frmDeductionSetting
 
         If intKeyAscii = System.Windows.Forms.Keys.Escape Then
         Else
-            If Grid.Col >= Grid.FixedCols And byteOperation <> 5 Then
+            If Grid.Col >= Grid.FixedCols And byteOperation <> Operation.Show Then
                 Call GetDigit(TxtTemp.Text, intKeyAscii, Mode.SignedFloat)
             End If
         End If

@@ -18,7 +18,7 @@ Public Class frmDepartment
     End Sub
     Private Sub frmDepartment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Department Creation"
         End If
         FillGrid()
@@ -47,18 +47,18 @@ Public Class frmDepartment
         End Select
         If lngKeyCode = System.Windows.Forms.Keys.S And lngShiftKeyCode = 2 Then  'If Ctrl+S then Save
             Call SaveData()
-        ElseIf lngKeyCode = System.Windows.Forms.Keys.D And lngShiftKeyCode = 2 And Not ByteOperation = 1 Then  'If Ctrl+D then Delete
-            ByteOperation = 3
+        ElseIf lngKeyCode = System.Windows.Forms.Keys.D And lngShiftKeyCode = 2 And Not ByteOperation = GC__ADDNEW Then  'If Ctrl+D then Delete
+            ByteOperation = GC__DELETE
             Call SaveData()
         End If
     End Sub
     Private Sub txtDepartment_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDepartment.TextChanged
-        If Not ByteOperation = 5 And Me.Visible = True Then
+        If Not ByteOperation = GC__DISPLAY And Me.Visible = True Then
             CommonLibrary.MSHGridFind(Grid, txtDepartment.Text, 5)
         End If
     End Sub
     Private Sub txtDepartment_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDepartment.KeyDown
-        If Not ByteOperation = 5 And Me.Visible = True Then
+        If Not ByteOperation = GC__DISPLAY And Me.Visible = True Then
             CommonLibrary.MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -72,7 +72,7 @@ Public Class frmDepartment
         ' ExecuteScalar gives Nothing when no row matches, and that trims to "". The blank check
         ' stops an empty name from counting as a match.
         If Trim(cmd.ExecuteScalar()) = Trim(txtDepartment.Text) And Trim(txtDepartment.Text) <> "" Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Call PrintData(Trim(txtDepartment.Text))
         End If
         con.Close()
@@ -96,7 +96,7 @@ Public Class frmDepartment
         Select Case lngKeyAscii
             ' Pressing "1" in the grid loads the selected row's department for alteration.
             Case System.Windows.Forms.Keys.D1
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 PrintData(Grid.get_TextMatrix(Grid.Row, 5))
             Case Else
         End Select
@@ -155,13 +155,13 @@ Public Class frmDepartment
     Private Sub SaveData()
         Dim cmd As OleDb.OleDbCommand
         Dim Con As New OleDb.OleDbConnection
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new Department.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Modify = "Y" And ByteOperation = 2 Then
+        ElseIf Not Perm.Modify = "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Department.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Delete = "Y" And ByteOperation = 3 Then
+        ElseIf Not Perm.Delete = "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Department.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -177,7 +177,7 @@ Public Class frmDepartment
         cmd = New OleDb.OleDbCommand("Select DepartmentName From PS_Department Where DepartmentName=?", Con)
         cmd.Parameters.Add(New OleDb.OleDbParameter("@DepartmentName", Trim(txtDepartment.Text)))
         ' Duplicates are rejected only when adding. Update and delete need the row to exist.
-        If Trim(cmd.ExecuteScalar()) = Trim(txtDepartment.Text) And ByteOperation = 1 Then
+        If Trim(cmd.ExecuteScalar()) = Trim(txtDepartment.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Department Name Already Exists.", MsgBoxStyle.Critical)
             txtDepartment.Focus()
             cmd = Nothing
@@ -191,7 +191,7 @@ Public Class frmDepartment
             txtSeqNo.Focus()
             Exit Sub
         End If
-        If ByteOperation = 3 Then 'For Delete Mode  
+        If ByteOperation = GC__DELETE Then 'For Delete Mode  
             ' Deletion is refused while any PS_Employee row still uses this department.
             If DatabaseLibrary.IsExistStrValue("PS_Employee", "Department", Trim(txtDepartment.Text)) Then
                 MsgBox("Deletion Ristricted...! This department is associate with one of the employee.", MsgBoxStyle.Critical)
@@ -204,20 +204,20 @@ Public Class frmDepartment
         If CommonLibrary.MYQUIT = 1 Then
             trn = Con.BeginTransaction
             Try
-                If ByteOperation = 1 Then   '  For Save mode
+                If ByteOperation = GC__ADDNEW Then   '  For Save mode
                     cmd = New OleDb.OleDbCommand("Insert Into PS_Department (DepartmentName,SeqNo) Values(?,?)", Con)
                     cmd.Parameters.Add(New OleDb.OleDbParameter("@DepartmentName", Trim(txtDepartment.Text)))
                     cmd.Parameters.Add(New OleDb.OleDbParameter("@SeqNo", Trim(txtSeqNo.Text)))
                     cmd.Transaction = trn
                     cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then  '  For Update Mode  
+                ElseIf ByteOperation = GC__MODIFY Then  '  For Update Mode  
                     ' Only SeqNo changes. The name is the key and is locked once loaded.
                     cmd = New OleDb.OleDbCommand("Update PS_Department Set SeqNo=? Where DepartmentName=?", Con)
                     cmd.Parameters.Add(New OleDb.OleDbParameter("@SeqNo", Trim(txtSeqNo.Text)))
                     cmd.Parameters.Add(New OleDb.OleDbParameter("@DepartmentName", Trim(txtDepartment.Text)))
                     cmd.Transaction = trn
                     cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then  '  For Delete Mode 
+                ElseIf ByteOperation = GC__DELETE Then  '  For Delete Mode 
                     cmd = New OleDb.OleDbCommand("Delete From PS_Department Where DepartmentName=?", Con)
                     cmd.Parameters.Add(New OleDb.OleDbParameter("@DepartmentName", Trim(txtDepartment.Text)))
                     cmd.Transaction = trn
@@ -231,13 +231,13 @@ Public Class frmDepartment
                 trn.Rollback()
                 Con.Close()
             End Try
-            ' After either commit or rollback the form closes and ShowDepartmentForm(1) is called,
-            ' so this instance is not reused.
+            ' After either commit or rollback the form closes and ShowDepartmentForm(GC__ADDNEW) is
+            ' called, so this instance is not reused.
             Me.Close()
-            ShowDepartmentForm(1)
-        ElseIf ByteOperation = 3 Then
+            ShowDepartmentForm(GC__ADDNEW)
+        ElseIf ByteOperation = GC__DELETE Then
             ' A declined delete returns to update mode, keeping the loaded record.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
         Con.Close()
     End Sub
@@ -248,8 +248,8 @@ Public Class frmDepartment
         Con.ConnectionString = ConString
         Con.open()
         ' Add mode loads nothing.
-        If Not ByteOperation = 1 Then
-            If ByteOperation = 2 Then
+        If Not ByteOperation = GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then
                 lblHeading.Text = "Department Alteration"
             End If
             cmd = New OleDb.OleDbCommand("Select DepartmentName,SeqNo From PS_Department Where DepartmentName=?", Con)

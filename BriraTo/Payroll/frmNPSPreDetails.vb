@@ -14,7 +14,7 @@ Public Class frmNPSPreDetails
     Dim strPHId As String
     Private Sub frmNPSPreDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = My.Forms.MDIParent1
-        ByteOperation = 1
+        ByteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         lblBillRefId.Text = ""
         SetGrid()
@@ -42,11 +42,11 @@ Public Class frmNPSPreDetails
             Grid.Col = 0 : Grid.Focus()
         ElseIf iKey = Keys.S And iModifier = 2 Then
             Call SaveData()
-        ElseIf iKey = Keys.D And iModifier = 2 And Not ByteOperation = 1 Then
+        ElseIf iKey = Keys.D And iModifier = 2 And Not ByteOperation = GC__ADDNEW Then
             txtOperation.Text = "DELETE"
-            ByteOperation = 3
+            ByteOperation = GC__DELETE
             Call SaveData()
-        ElseIf iKey = Keys.F And iModifier = 2 And ByteOperation = 1 Then
+        ElseIf iKey = Keys.F And iModifier = 2 And ByteOperation = GC__ADDNEW Then
             Call ShowFindAndSetEmpID(txtEmpID)
         End If
     End Sub
@@ -144,15 +144,15 @@ Public Class frmNPSPreDetails
     End Sub
 
     Private Sub SaveData()
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new loan on G.P.F.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Modify = "Y" And ByteOperation = 2 Then
+        If Not Perm.Modify = "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify loan on G.P.F.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Delete = "Y" And ByteOperation = 3 Then
+        If Not Perm.Delete = "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete loan on G.P.F.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -184,7 +184,7 @@ Public Class frmNPSPreDetails
         End If
         ' A delete needs only the key fields, so the pay, DA and NPS checks apply to new and
         ' modified entries.
-        If Not ByteOperation = 3 Then
+        If Not ByteOperation = GC__DELETE Then
             If Trim(cmbMonth.Text) = "" Then
                 MsgBox("Month Should Not be Blank.", vbCritical)
                 cmbMonth.Focus()
@@ -222,7 +222,7 @@ Public Class frmNPSPreDetails
                 Exit Sub
             End If
         End If
-        If ByteOperation = 3 Or ByteOperation = 2 Then
+        If ByteOperation = GC__DELETE Or ByteOperation = GC__MODIFY Then
             ' PrintData2 fills this label only when the stored entry carries a pay bill id, which
             ' is what locks it against change.
             If Not Trim(lblBillRefId.Text) = "" Then
@@ -239,7 +239,7 @@ Public Class frmNPSPreDetails
             G__CONNECTIONtmp.Open()
             Dim TRANtmp As OleDbTransaction = G__CONNECTIONtmp.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     cmd = New OleDbCommand("Insert Into NPS_PreDetails (EmpId,BalMon,BalYear,BasicPay,DA,PaidWithBillId) Values(?,?,?,?,?,?)", Con)
                     cmd.Parameters.Add(New OleDbParameter("@EmpId", txtEmpID.Text))
                     cmd.Parameters.Add(New OleDbParameter("@BalMon", GetMonthNumber(cmbMonth.Text)))
@@ -252,7 +252,7 @@ Public Class frmNPSPreDetails
                     cmd.Transaction = TRAN
                     cmd.ExecuteNonQuery()
 
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     cmd = New OleDbCommand("Update NPS_PreDetails Set BasicPay=?,DA=? Where EmpId=? And BalMon=? And BalYear=?", Con)
                     cmd.Parameters.Add(New OleDbParameter("@BasicPay", txtBasicPay.Text))
                     cmd.Parameters.Add(New OleDbParameter("@DA", txtDA.Text))
@@ -262,7 +262,7 @@ Public Class frmNPSPreDetails
                     cmd.Transaction = TRAN
                     cmd.ExecuteNonQuery()
 
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     cmd = New OleDbCommand("Delete From NPS_PreDetails Where EmpId=? And BalMon=? And BalYear=?", Con)
                     cmd.Parameters.Add(New OleDbParameter("@EmpId", txtEmpID.Text))
                     cmd.Parameters.Add(New OleDbParameter("@BalMon", GetMonthNumber(cmbMonth.Text)))
@@ -290,10 +290,10 @@ Public Class frmNPSPreDetails
             If Not Trim(cmbMonth.Text) = "" And Not Trim(txtYear.Text) = "" Then
                 Call FillGrid()
             End If
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' When a delete is not confirmed, the form returns to MODIFY so the loaded entry can
             ' still be edited.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
         End If
         Con.Close()
@@ -342,10 +342,10 @@ Public Class frmNPSPreDetails
             End If
             ' Finding a stored entry switches the form to MODIFY, otherwise it stays in NEW, so
             ' the mode always follows the loaded key.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
         Else
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             txtOperation.Text = "NEW"
         End If
         Con.Close()

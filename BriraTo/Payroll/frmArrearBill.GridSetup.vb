@@ -330,12 +330,12 @@ Partial Public Class frmArrearBill
             Grid.CellBackColor = System.Drawing.Color.Blue
             If Trim(Grid.get_TextMatrix(5, CntCol)) = "Due" Then
                 Grid.CellBackColor = System.Drawing.Color.Pink
-                Grid.CellAlignment = 3
+                Grid.CellAlignment = MSFlexGridLib.AlignmentSettings.flexAlignCenterTop
                 Grid.CellFontBold = True
             End If
             If Trim(Grid.get_TextMatrix(5, CntCol)) = "Drawn" Then
                 Grid.CellBackColor = System.Drawing.Color.Cyan
-                Grid.CellAlignment = 3
+                Grid.CellAlignment = MSFlexGridLib.AlignmentSettings.flexAlignCenterTop
                 Grid.CellFontBold = True
             End If
         Next

@@ -159,7 +159,7 @@ Partial Public Class frmArrearBill
             If IsPrintCol(iCC) Then
                 strTemp = Grid.get_TextMatrix(iRow, iCC)
                 If iRow = Grid.FixedRows - 1 Then strTemp = strTemp & " " & Grid.get_TextMatrix(3, iCC)
-                AligmentPara = IIf(Mid(Grid.get_TextMatrix(HDRROW, iCC), 1, 1) = "S", 1, 3)
+                AligmentPara = IIf(Mid(Grid.get_TextMatrix(HDRROW, iCC), 1, 1) = "S", prnObj.LeftAline, prnObj.RightAline)
                 prnObj.PrintField(e, Trim(strTemp), Val(Grid.get_TextMatrix(2, iCC)) / PrnPixelRatioX, 5, AligmentPara, fnt, Brushes.Black)
             End If
         Next

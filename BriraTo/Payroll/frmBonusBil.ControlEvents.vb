@@ -140,7 +140,7 @@ Partial Public Class frmBonusBil
         For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
             If IsPrintCol(iCC) Then
                 strTemp = Grid.get_TextMatrix(iRow, iCC)
-                AligmentPara = IIf(Mid(Grid.get_TextMatrix(4, iCC), 1, 1) = "S", 1, 3)
+                AligmentPara = IIf(Mid(Grid.get_TextMatrix(4, iCC), 1, 1) = "S", prnObj.LeftAline, prnObj.RightAline)
                 prnObj.PrintField(e, Trim(strTemp), Val(Grid.get_TextMatrix(2, iCC)) / PrnPixelRatioX, 5, AligmentPara, fnt, Brushes.Black)
             End If
         Next

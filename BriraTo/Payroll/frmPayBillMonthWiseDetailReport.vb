@@ -437,9 +437,9 @@ Public Class frmPayBillMonthWiseDetailReport
                 Do While iCC < Grid.Cols
                     PGTot(iCC) = 0
                     If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                        AligmentPara = 1
+                        AligmentPara = prnObj.LeftAline
                     Else
-                        AligmentPara = 3
+                        AligmentPara = prnObj.RightAline
                     End If
 
                     prnObj.PrintField(e, Trim(Grid.TextMatrix(Grid.FixedRows - 1, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, System.Drawing.Brushes.Black)
@@ -481,9 +481,9 @@ Public Class frmPayBillMonthWiseDetailReport
 
                 Do While iCC < Grid.Cols
                     If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                        AligmentPara = 1
+                        AligmentPara = prnObj.LeftAline
                     Else
-                        AligmentPara = 3
+                        AligmentPara = prnObj.RightAline
                     End If
 
                     prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyFont, System.Drawing.Brushes.Black)
@@ -535,11 +535,11 @@ Public Class frmPayBillMonthWiseDetailReport
                         iCC = Grid.FixedCols() - 1
                         Do While (iCC < Grid.Cols())
                             If Trim(Grid.TextMatrix(1, iCC)) = "Y" Then
-                                prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                                prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                             ElseIf iCC = Grid.FixedCols Then
-                                prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                                prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                             Else
-                                prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                                prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                             End If
                             iCC = iCC + 1
                         Loop
@@ -579,11 +579,11 @@ Public Class frmPayBillMonthWiseDetailReport
                 iCC = Grid.FixedCols() - 1
                 Do While (iCC < Grid.Cols())
                     If Trim(Grid.TextMatrix(1, iCC)) = "Y" Then
-                        prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                        prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                     ElseIf iCC = Grid.FixedCols Then
-                        prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                        prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                     Else
-                        prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                        prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                     End If
                     iCC = iCC + 1
                 Loop
@@ -608,7 +608,7 @@ Public Class frmPayBillMonthWiseDetailReport
                     iCC = Grid.FixedCols() - 1
 
                     Do While iCC < Grid.Cols
-                        prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, System.Drawing.Brushes.Black)
+                        prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, System.Drawing.Brushes.Black)
                         iCC = iCC + 1
                     Loop
                     prnObj.NewLine(5)

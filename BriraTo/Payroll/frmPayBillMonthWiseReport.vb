@@ -310,9 +310,9 @@ Public Class frmPayBillMonthWiseReport
                 For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
                     PGTot(iCC) = 0
                     If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                        AligmentPara = 1
+                        AligmentPara = prnObj.LeftAline
                     Else
-                        AligmentPara = 3
+                        AligmentPara = prnObj.RightAline
                     End If
                     prnObj.PrintField(e, Trim(Grid.TextMatrix(Grid.FixedRows - 1, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
                 Next
@@ -343,9 +343,9 @@ Public Class frmPayBillMonthWiseReport
 
                 For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
                     If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                        AligmentPara = 1
+                        AligmentPara = prnObj.LeftAline
                     Else
-                        AligmentPara = 3
+                        AligmentPara = prnObj.RightAline
                     End If
                     prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
                     If Trim(Grid.TextMatrix(1, iCC)) = "Y" Then
@@ -379,12 +379,12 @@ Public Class frmPayBillMonthWiseReport
 
                         For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
                             If Trim(Grid.TextMatrix(1, iCC)) = "Y" Then
-                                prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                                prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                             Else
                                 If iCC = Grid.FixedCols Then
-                                    prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                                    prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                                 Else
-                                    prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                                    prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                                 End If
                             End If
                         Next
@@ -422,12 +422,12 @@ Public Class frmPayBillMonthWiseReport
 
                 For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
                     If Trim(Grid.TextMatrix(1, iCC)) = "Y" Then
-                        prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                        prnObj.PrintField(e, FormatNum(PGTot(iCC), 2), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                     Else
                         If iCC = Grid.FixedCols Then
-                            prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                            prnObj.PrintField(e, "Page Total:-> ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                         Else
-                            prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                            prnObj.PrintField(e, " ", Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                         End If
                     End If
                 Next
@@ -452,7 +452,7 @@ Public Class frmPayBillMonthWiseReport
                 MyTempFont = New Font(NormalFontFace, NormalFontSize, FontStyle.Bold, GraphicsUnit.Pixel)
                 For iRR = iRR To Grid.Rows - 1
                     For iCC = Grid.FixedCols - 1 To Grid.Cols - 1
-                        prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, 3, MyTempFont, Brushes.Black)
+                        prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC)) / PrnPixelRatioX), 5, prnObj.RightAline, MyTempFont, Brushes.Black)
                     Next
 
                     prnObj.NewLine(5)

@@ -1020,9 +1020,8 @@ Public Class frmPayBillMonthWiseDetailReport
 
         MyConnXL.Close()
 
-        ' iRecordCount was stepped past the last data row, hence the - 1. Line style 1 is a
-        ' continuous border.
-        ObjXL.Cells.Range("A3:" & ExcelCol(iAC - 1).Trim & (iRecordCount - 1)).Borders.LineStyle = 1
+        ' iRecordCount was stepped past the last data row, hence the - 1.
+        ObjXL.Cells.Range("A3:" & ExcelCol(iAC - 1).Trim & (iRecordCount - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         ObjXL.Visible = True
         Finally
             If drXL IsNot Nothing Then drXL.Close()

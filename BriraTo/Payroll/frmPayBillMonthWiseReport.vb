@@ -791,7 +791,7 @@ Public Class frmPayBillMonthWiseReport
             If dr IsNot Nothing Then dr.Close()
             oConn.Close()
         End Try
-        myxls.Cells.Range("A3:" & CommonLibrary.ExcelCol(k - 1).Trim & (r - 1).ToString.Trim).Borders.LineStyle = 1
+        myxls.Cells.Range("A3:" & CommonLibrary.ExcelCol(k - 1).Trim & (r - 1).ToString.Trim).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         myxls.Visible = True
     End Sub
  

@@ -89,7 +89,7 @@ Public Class frmIncrementInBasicPay
                 End If
             End If
         Next
-        Call ShowQuit(1)
+        Call ShowQuit(GC__ADDNEW)
         If MYQUIT = 1 Then
             Dim Transaction As OleDbTransaction
             Transaction = Con.BeginTransaction

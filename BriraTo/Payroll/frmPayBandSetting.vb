@@ -95,7 +95,7 @@ Public Class frmPayBandSetting
             Cnn.Close()
             Exit Sub
         End If
-        ShowQuit(1)
+        ShowQuit(GC__ADDNEW)
         ' Nothing is written unless MYQUIT is 1 after ShowQuit.
         If MYQUIT = 1 Then
             Dim Trn As OleDbTransaction = Cnn.BeginTransaction

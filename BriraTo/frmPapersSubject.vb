@@ -89,12 +89,12 @@ Public Class frmPapersSubject
         DbCon.open()
 
         DbCmd = New OleDbCommand("Select Course_Desc From P_Course Where CourseCode=?", DbCon)
-        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
+        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
         txtCourseDescription.Text = Trim(CType(DbCmd.ExecuteScalar, String))
 
         DbCmd = Nothing
         DbCmd = New OleDbCommand("Select Part From P_Course_Part Where CourseCode=?", DbCon)
-        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
+        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
         DbRead = DbCmd.ExecuteReader
 
         cmbPart.Items.Clear()
@@ -169,9 +169,9 @@ Public Class frmPapersSubject
         DbCon.open()
 
         DbCmd = New OleDbCommand("Select SubjectCode From P_Course_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=?", DbCon)
-        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-        DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-        DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(Trim(cmbSemester.Text), String)))
+        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+        DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+        DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", Trim(cmbSemester.Text)))
         DbRead = DbCmd.ExecuteReader
 
         ' The list is cleared even when the reader returns no rows, so a stale subject cannot stay
@@ -194,10 +194,10 @@ Public Class frmPapersSubject
         DbCon.open()
 
         DbCmd = New OleDbCommand("Select SubjectName From P_Course_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=?", DbCon)
-        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-        DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-        DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(Trim(cmbSemester.Text), String)))
-        DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(Trim(cmbSubjectCode.Text), String)))
+        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+        DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+        DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", Trim(cmbSemester.Text)))
+        DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(cmbSubjectCode.Text)))
         ' When no subject row matches, the name box is left blank.
         txtSubjectName.Text = Trim(CType(DbCmd.ExecuteScalar, String))
 
@@ -229,11 +229,11 @@ Public Class frmPapersSubject
         ' switches to modify mode and loads the paper. A new number switches to add mode.
         If Trim(txtPaperNo.Text) <> "" Then
             DbCmd = New OleDbCommand("Select PaperNo From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
-            DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-            DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-            DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(Trim(cmbSemester.Text), String)))
-            DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(Trim(cmbSubjectCode.Text), String)))
-            DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", CType(Trim(txtPaperNo.Text), String)))
+            DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+            DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+            DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", Trim(cmbSemester.Text)))
+            DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(cmbSubjectCode.Text)))
+            DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", Trim(txtPaperNo.Text)))
             DbRead = DbCmd.ExecuteReader
 
             If DbRead.Read = True Then
@@ -312,10 +312,10 @@ Public Class frmPapersSubject
         DbCon.open()
 
         DbCmd = New OleDbCommand("Select PaperNo,PaperName,Max_Marks_Ext,Pass_Marks_Ext,Max_Marks_Int,Pass_Marks_Int From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? Order by PaperNo", DbCon)
-        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-        DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-        DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(cmbSemester.Text, String)))
-        DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(cmbSubjectCode.Text, String)))
+        DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+        DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+        DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
+        DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", cmbSubjectCode.Text))
         DbRead = DbCmd.ExecuteReader
 
         row = 1
@@ -449,12 +449,12 @@ Public Class frmPapersSubject
                     ' OLE DB binds "?" by position and ignores parameter names. Parameters must be
                     ' added in the same order as the column list.
                     DbCmd = New OleDbCommand("Insert Into P_Papers_Subject (CourseCode,Part_Seq_No,SemesterNo,SubjectCode,PaperNo,PaperName,Max_Marks_Ext,Max_Marks_Int,Pass_Marks_Ext,Pass_Marks_Int) Values(?,?,?,?,?,?,?,?,?,?)", DbCon)
-                    DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(cmbSemester.Text, String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(Trim(cmbSubjectCode.Text), String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", CType(txtPaperNo.Text, String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@PaperName", CType(Trim(txtPaperName.Text), String)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+                    DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
+                    DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(cmbSubjectCode.Text)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", txtPaperNo.Text))
+                    DbCmd.Parameters.Add(New OleDbParameter("@PaperName", Trim(txtPaperName.Text)))
                     ' A blank marks box is stored as 0.
                     DbCmd.Parameters.Add(New OleDbParameter("@Max_Marks_Ext", IIf(Trim(txtMaxMarksExt.Text) = "", "0", txtMaxMarksExt.Text)))
                     DbCmd.Parameters.Add(New OleDbParameter("@Max_Marks_Int", IIf(Trim(txtMaxMarksInt.Text) = "", "0", txtMaxMarksInt.Text)))
@@ -466,25 +466,25 @@ Public Class frmPapersSubject
                     ' The new values come first and the key columns last, matching the order of
                     ' the placeholders.
                     DbCmd = New OleDbCommand("Update P_Papers_Subject Set PaperName=?, Max_Marks_Ext=?, Max_Marks_Int=?, Pass_Marks_Ext=?, Pass_Marks_Int=? Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
-                    DbCmd.Parameters.Add(New OleDbParameter("@PaperName", CType(Trim(txtPaperName.Text), String)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@PaperName", Trim(txtPaperName.Text)))
                     DbCmd.Parameters.Add(New OleDbParameter("@Max_Marks_Ext", IIf(Trim(txtMaxMarksExt.Text) = "", "0", txtMaxMarksExt.Text)))
                     DbCmd.Parameters.Add(New OleDbParameter("@Max_Marks_Int", IIf(Trim(txtMaxMarksInt.Text) = "", "0", txtMaxMarksInt.Text)))
                     DbCmd.Parameters.Add(New OleDbParameter("@Pass_Marks_Ext", IIf(Trim(txtPassMarksExt.Text) = "", "0", txtPassMarksExt.Text)))
                     DbCmd.Parameters.Add(New OleDbParameter("@Pass_Marks_Int", IIf(Trim(txtPassMarksInt.Text) = "", "0", txtPassMarksInt.Text)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(cmbSemester.Text, String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(Trim(cmbSubjectCode.Text), String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", CType(txtPaperNo.Text, String)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+                    DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
+                    DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(cmbSubjectCode.Text)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", txtPaperNo.Text))
                     DbCmd.Transaction = DbTran
                     DbCmd.ExecuteNonQuery()
                 ElseIf ByteOperation = 3 Then
                     DbCmd = New OleDbCommand("Delete From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
-                    DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(cmbSemester.Text, String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(Trim(cmbSubjectCode.Text), String)))
-                    DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", CType(txtPaperNo.Text, String)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+                    DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
+                    DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(cmbSubjectCode.Text)))
+                    DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", txtPaperNo.Text))
                     DbCmd.Transaction = DbTran
                     DbCmd.ExecuteNonQuery()
                 End If
@@ -533,11 +533,11 @@ Public Class frmPapersSubject
             ' The marks columns here are ordered Ext, Int, Ext, Int, unlike the grid query. The
             ' reader indices below follow this order.
             DbCmd = New OleDbCommand("Select PaperNo,PaperName,Max_Marks_Ext,Max_Marks_Int,Pass_Marks_Ext,Pass_Marks_Int From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
-            DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", CType(Trim(cmbCourseCode.Text), String)))
-            DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CType(PartSeqNo, Byte)))
-            DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", CType(cmbSemester.Text, String)))
-            DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", CType(Trim(cmbSubjectCode.Text), String)))
-            DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", CType(Paperno, Byte)))
+            DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
+            DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
+            DbCmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
+            DbCmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(cmbSubjectCode.Text)))
+            DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", Paperno))
             DbRead = DbCmd.ExecuteReader
 
             If DbRead.Read = True Then

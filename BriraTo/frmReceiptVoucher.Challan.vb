@@ -131,7 +131,7 @@ Partial Public Class frmReceiptVoucher
             .Open()
             Try
             ' VType is built into the text, and VNo is the only positional parameter.
-            cmd = New OleDbCommand("Select PayType,CheqDDNo,Dated,BankName,InFavorOf From P_ChequeDDInfo Where VType=" & byteV_TYPE & " And VNo=? ", CType(con1, OleDbConnection))
+            cmd = New OleDbCommand("Select PayType,CheqDDNo,Dated,BankName,InFavorOf From P_ChequeDDInfo Where VType=" & byteV_TYPE & " And VNo=? ", con1)
             cmd.Parameters.Add(New OleDbParameter("@VNo", txtReceiptNumber.Text))
             dr7 = cmd.ExecuteReader
             If dr7.Read Then
@@ -215,7 +215,7 @@ Partial Public Class frmReceiptVoucher
                     ' TABLOCKX with HOLDLOCK keeps an exclusive table lock until the commit below.
                     ' Two stations therefore cannot read the same maximum and save the same
                     ' challan number.
-                    cmd = New OleDbCommand("Select Max(ChalanNo) From P_BankChalan WITH(TABLOCKX,HOLDLOCK) ", CType(con1, OleDbConnection))
+                    cmd = New OleDbCommand("Select Max(ChalanNo) From P_BankChalan WITH(TABLOCKX,HOLDLOCK) ", con1)
                     cmd.Transaction = trans
                     ' An empty table makes Max return NULL, which ToString turns into "". The
                     ' count then starts at 0, so the first challan is 1; a maximum of 41 gives 42.
@@ -235,7 +235,7 @@ Partial Public Class frmReceiptVoucher
                     cmd = New OleDbCommand("Insert Into P_BankChalan (ChalanNo,Chalan_Date,V_Type,VoucherName,FinYearCode," & _
                     "SessionCode,SessionName,Registration_No,CourseCode,CourseName,Part_Seq_No,PartName," & _
                     "StudentName,FatherName,DOB,Installment_no,Installment_noTo,ChalanAmount,AmountInWord,PayStatus,Remark,UserCode) Values(" & lngNewVNo & "," & MakeDateConstForUpdt(dtVoucherDate.Value, G__DATABASE_ENV) & "," & byteV_TYPE & ",?," & CType(G__CUR_FINYEARCODE, Integer) & "," & byteSessionCode & _
-                    ",?,?,?,?," & bytePartSeqNo & ",?,?,?," & MakeDateConstForUpdt(dtDOB, G__DATABASE_ENV) & ",0,0," & ChalanAmt & ",?,?,?,?)", CType(con1, OleDbConnection))
+                    ",?,?,?,?," & bytePartSeqNo & ",?,?,?," & MakeDateConstForUpdt(dtDOB, G__DATABASE_ENV) & ",0,0," & ChalanAmt & ",?,?,?,?)", con1)
 
 
                     cmd.Parameters.Add(New OleDbParameter("@VoucherName", "Receipt Voucher"))
@@ -322,7 +322,7 @@ Partial Public Class frmReceiptVoucher
             .ConnectionString = ConString
             .Open()
             Try
-            cmd = New OleDbCommand("Select ChalanNo From P_BankChalan Where ChalanNo=? ", CType(con1, OleDbConnection))
+            cmd = New OleDbCommand("Select ChalanNo From P_BankChalan Where ChalanNo=? ", con1)
             cmd.Parameters.Add(New OleDbParameter("@ChalanNo", txtChallanNo.Text))
             dr7 = cmd.ExecuteReader
             If dr7.Read Then

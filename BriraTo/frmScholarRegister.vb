@@ -265,9 +265,9 @@ Public Class frmScholarRegister
         ' The header is drawn only while rows remain, and it takes 70 units of height.
         If iRw < Grid.RowCount Then
             '---Print Header
-            Gr.DrawString(Trim(G__COMPANYNAME), HeadFont, Brushes.Black, New RectangleF(0, YCo_ordinate, CInt(e.PageBounds.Width), 30), CenterAline)
-            Gr.DrawString(Trim(G__COMPANYADDRESSLINE1) & ", " & Trim(G__COMPANYADDRESSLINE2), LblFont, Brushes.Black, New RectangleF(0, YCo_ordinate + 20, CInt(e.PageBounds.Width), 30), CenterAline)
-            Gr.DrawString("*** SCHOLAR REGISTER ***", LblFont, Brushes.Black, New RectangleF(0, YCo_ordinate + 40, CInt(e.PageBounds.Width), 30), CenterAline)
+            Gr.DrawString(Trim(G__COMPANYNAME), HeadFont, Brushes.Black, New RectangleF(0, YCo_ordinate, e.PageBounds.Width, 30), CenterAline)
+            Gr.DrawString(Trim(G__COMPANYADDRESSLINE1) & ", " & Trim(G__COMPANYADDRESSLINE2), LblFont, Brushes.Black, New RectangleF(0, YCo_ordinate + 20, e.PageBounds.Width, 30), CenterAline)
+            Gr.DrawString("*** SCHOLAR REGISTER ***", LblFont, Brushes.Black, New RectangleF(0, YCo_ordinate + 40, e.PageBounds.Width, 30), CenterAline)
 
             Gr.DrawLine(Pens.Black, LeftMarg, YCo_ordinate + 70, e.PageBounds.Width, YCo_ordinate + 70)
             YCo_ordinate = YCo_ordinate + 70

@@ -168,7 +168,7 @@ Partial Public Class frmShowLedgers
                 YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
 
                 MyTempFont = Nothing
-                MyTempFont = New Drawing.Font("Verdana", CType(NormalFontSize + 2, Integer), FontStyle.Bold, GraphicsUnit.Pixel)
+                MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 VLine_Y1 = YCo_ordinate
                 e.Graphics.DrawLine(System.Drawing.Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)      ' Top section line
@@ -393,7 +393,7 @@ Partial Public Class frmShowLedgers
                 If chkDetails.Checked = True Then
                     If IsPageHeader = True Then
                         MyTempFont = Nothing
-                        MyTempFont = New Drawing.Font("Verdana", CType(NormalFontSize + 2, Integer), FontStyle.Bold, GraphicsUnit.Pixel)
+                        MyTempFont = New Drawing.Font("Verdana", NormalFontSize + 2, FontStyle.Bold, GraphicsUnit.Pixel)
 
                         VLine_Y1 = YCo_ordinate
                         e.Graphics.DrawLine(System.Drawing.Pens.Black, LeftMarg, YCo_ordinate, VLine_XL, YCo_ordinate)      ' Top section line

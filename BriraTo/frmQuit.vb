@@ -10,11 +10,11 @@ Public Class frmQuit
         If Not Me.Visible Then Exit Sub
         MYQUIT = 0
         Select Case G__OPERATION
-            Case 1
+            Case GC__ADDNEW
                 lblMessage.Text = "Save this record?"
-            Case 2
+            Case GC__MODIFY
                 lblMessage.Text = "Save the changes to this record?"
-            Case 3
+            Case GC__DELETE
                 lblMessage.Text = "Delete this record?"
             Case Else
                 lblMessage.Text = "Go ahead?"

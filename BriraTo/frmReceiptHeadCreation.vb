@@ -45,7 +45,7 @@ Public Class frmReceiptHeadCreation
         End If
         If KeyCode = 83& And Shift = 2 Then
             Call SaveData()
-        ElseIf KeyCode = 68& And Shift = 2 And G__OPERATION <> 1 Then
+        ElseIf KeyCode = 68& And Shift = 2 And G__OPERATION <> GC__ADDNEW Then
             byteOperation = 3
             txtOperation.Text = "DELETE"
             SaveData()

@@ -45,7 +45,7 @@ Public Class frmPapersSubject
         Dim KeyAscii As Short = Asc(e.KeyChar)
         ' KeyPreview is on, so the form sees Escape (27) and Enter before the focused control.
         ' Enter is turned into Tab to move to the next field.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
         ElseIf KeyAscii = Keys.Enter Then
             SendKeys.Send("{TAB}")
@@ -63,15 +63,15 @@ Public Class frmPapersSubject
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
 
         ' Down arrow (40) moves focus to the grid, starting at the first column.
-        If KeyCode = 40 Then
+        If KeyCode = Keys.Down Then
             Grid.Col = 0
             Grid.Focus()
         End If
 
-        ' 83 is S and 68 is D, so Ctrl+S saves and Ctrl+D deletes.
-        If KeyCode = 83 And Shift = 2 Then 'save
+        ' Ctrl+S saves and Ctrl+D deletes.
+        If KeyCode = Keys.S And Shift = 2 Then 'save
             SaveData()
-        ElseIf KeyCode = 68 And Shift = 2 Then
+        ElseIf KeyCode = Keys.D And Shift = 2 Then
             ' Delete is ignored in add mode, because no existing paper is loaded.
             If ByteOperation <> 1 Then
                 ByteOperation = 3 'Delete
@@ -255,7 +255,7 @@ Public Class frmPapersSubject
         Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads that row's paper for modify. Column 3 holds the paper
         ' number.
-        If KeyAscii = 49 And Grid.Row > 0 Then  '1 Modify
+        If KeyAscii = Keys.D1 And Grid.Row > 0 Then  '1 Modify
             ByteOperation = 2
             PrintData(CType(Grid.TextMatrix(Grid.Row, 3), Byte))
             txtPaperName.Focus()

@@ -35,9 +35,9 @@ Public Class frmPhotographUploader
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' Escape closes the form and Enter moves on like Tab. KeyPreview lets the form see keys
         ' before the focused control does.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -22,9 +22,9 @@ Public Class frmReceiptHeadCreation
     ''' </summary>
     Private Sub frmReceiptHeadCreation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13& And Me.ActiveControl.Name <> txtAmount.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> txtAmount.Name Then
             SendKeys.Send("{TAB}")
         End If
         ' A KeyAscii of 0 means the key is swallowed rather than typed.
@@ -38,14 +38,14 @@ Public Class frmReceiptHeadCreation
         ' Dividing KeyData by &H10000 leaves just the modifier bits, so Ctrl alone gives 2. Ctrl+S
         ' gives KeyCode 83 with Shift 2.
         Dim KeyCode As Short = e.KeyCode, Shift As Short = e.KeyData \ &H10000
-        If KeyCode = 40 Then
+        If KeyCode = Keys.Down Then
             Grid.Col = 0
             Grid.Focus()
 
         End If
-        If KeyCode = 83& And Shift = 2 Then
+        If KeyCode = Keys.S And Shift = 2 Then
             Call SaveData()
-        ElseIf KeyCode = 68& And Shift = 2 And G__OPERATION <> GC__ADDNEW Then
+        ElseIf KeyCode = Keys.D And Shift = 2 And G__OPERATION <> GC__ADDNEW Then
             byteOperation = 3
             txtOperation.Text = "DELETE"
             SaveData()
@@ -87,7 +87,7 @@ Public Class frmReceiptHeadCreation
 
     Private Sub txtAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmount.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Enter Then
             Call SaveData()
             Exit Sub
         End If
@@ -102,7 +102,7 @@ Public Class frmReceiptHeadCreation
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads the code in column 5, the first visible column.
-        If KeyAscii = 49& Then
+        If KeyAscii = Keys.D1 Then
             byteOperation = 2
             Call PrintData(Grid.get_TextMatrix(Grid.Row, 5))
             Exit Sub

@@ -8,7 +8,7 @@ Partial Public Class frmReceiptVoucher
     Private Sub TxtTemp_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Escape is passed through without filtering.
-        If KeyAscii = 27 Then Exit Sub
+        If KeyAscii = vbKeyEscape Then Exit Sub
         ' The amount column takes signed decimals, except in operation 5.
         If Grid.Col = 6 And byteOperation <> 5 Then
             GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
@@ -174,7 +174,7 @@ Partial Public Class frmReceiptVoucher
 
     End Sub
     Private Sub GridFind_KeyPressEvent(ByVal sender As System.Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles GridFind.KeyPressEvent
-        If e.keyAscii = 13 Then
+        If e.keyAscii = vbKeyReturn Then
             ' This does the same as the double-click pick and must stay in step with it.
             Grid.set_TextMatrix(Grid.Row, 5, GridFind.get_TextMatrix(GridFind.Row, 5))
             TxtTemp.Text = GridFind.get_TextMatrix(GridFind.Row, 5)

@@ -142,9 +142,9 @@ Public Class frmRefundVoucher
 
         Dim iKeyAscii As Short
         iKeyAscii = Asc(e.KeyChar)
-        If iKeyAscii = 27 Then
+        If iKeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf iKeyAscii = 13 And Not Me.ActiveControl.Name = TxtTemp.Name Then
+        ElseIf iKeyAscii = Keys.Enter And Not Me.ActiveControl.Name = TxtTemp.Name Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(iKeyAscii)
@@ -1071,7 +1071,7 @@ Public Class frmRefundVoucher
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim iKeyAscii As Short
         iKeyAscii = Asc(e.KeyChar)
-        If iKeyAscii = 27 Then
+        If iKeyAscii = Keys.Escape Then
             Exit Sub
         End If
         If Grid.Col = 10 And Not byteOperation = 5 Then

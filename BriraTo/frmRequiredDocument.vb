@@ -34,9 +34,9 @@ Public Class frmRequiredDocument
         Dim k As Short
         k = Asc(e.KeyChar)
         ' KeyPreview is on, so Esc closes the form from any control.
-        If k = 27 Then
+        If k = Keys.Escape Then
             Call ExitPoint()
-        ElseIf k = 13 And Not Me.ActiveControl.Name = txtDocumentName.Name Then
+        ElseIf k = Keys.Enter And Not Me.ActiveControl.Name = txtDocumentName.Name Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(k)
@@ -53,7 +53,7 @@ Public Class frmRequiredDocument
         ' and is ignored.
         z = (e.KeyData \ &H10000)
         ' Key code 40 is Down arrow, which jumps to the grid.
-        If K = 40 Then
+        If K = Keys.Down Then
             Grid.Col = 0
             Grid.Focus()
         End If
@@ -114,7 +114,7 @@ Public Class frmRequiredDocument
     Private Sub txtDocumentName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDocumentName.KeyPress
         Dim k As Short
         k = Asc(e.KeyChar)
-        If k = 13 Then Call SaveData()
+        If k = Keys.Enter Then Call SaveData()
         e.KeyChar = Chr(k)
         If k = 0 Then e.Handled = True
     End Sub
@@ -123,7 +123,7 @@ Public Class frmRequiredDocument
         Dim k As Short '@ GetK is get this value on the basis of new key word
         k = e.keyAscii
         ' Key "1" on a grid row opens it for modification.
-        If k = 49 And Grid.Row > 0 Then  '@ MODIFY
+        If k = Keys.D1 And Grid.Row > 0 Then  '@ MODIFY
             ByteOperation = 2
             ' Columns 3 and 4 hold course code and serial, and PrintData reloads the row from the
             ' table.

@@ -14,9 +14,9 @@ Public Class frmRestoreToSQLServer
     Private Sub frmRestoreToSQLServer_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
-            Case 27
+            Case Keys.Escape
                 Call ExitPoint()
-            Case 13
+            Case Keys.Enter
                 SendKeys.Send("{TAB}")
         End Select
 

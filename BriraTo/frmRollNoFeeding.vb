@@ -513,7 +513,7 @@ Public Class frmRollNoFeeding
         Dim KeyAscii As Short
 
         KeyAscii = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Exit Sub
         End If
 

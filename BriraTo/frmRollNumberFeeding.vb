@@ -43,9 +43,9 @@ Public Class frmRollNumberFeeding
     ''' </summary>
     Private Sub frmRollNumberFeedingOnNominalRoll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13 And Not TxtTemp.Focused Then
+        ElseIf KeyAscii = Keys.Enter And Not TxtTemp.Focused Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -384,7 +384,7 @@ Public Class frmRollNumberFeeding
 
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Exit Sub
         End If
         e.KeyChar = CChar(Chr(KeyAscii))

@@ -33,8 +33,8 @@ Public Class frmRollNumberFeedingOnNominalRoll
     Private Sub frmRollNumberFeedingOnNominalRoll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
-            Case 27 : ExitPoint()
-            Case 13 : If Not TxtTemp.Focused Then SendKeys.Send("{TAB}")
+            Case Keys.Escape : ExitPoint()
+            Case Keys.Enter : If Not TxtTemp.Focused Then SendKeys.Send("{TAB}")
         End Select
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then e.Handled = True
@@ -45,7 +45,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         ' This keeps only the modifier bits. Control alone gives 2, so KeyCode 83 with Shift 2 is
         ' Ctrl+S, which saves like the Save button.
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
-        If KeyCode = 83 And Shift = 2 Then ByteOperation = 1 : SaveData()
+        If KeyCode = Keys.S And Shift = 2 Then ByteOperation = 1 : SaveData()
     End Sub
 
     Private Sub cmbSessionCode_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSessionCode.SelectedValueChanged
@@ -222,7 +222,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
-            Case 27 : Exit Sub
+            Case Keys.Escape : Exit Sub
         End Select
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then e.Handled = True
@@ -232,11 +232,11 @@ Public Class frmRollNumberFeedingOnNominalRoll
         Dim KeyCode As Short = CShort(e.KeyCode)
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
         Select Case KeyCode
-            Case 13 : MoveDown()
-            Case 37 : MoveLeft()
-            Case 38 : MoveUp()
-            Case 39 : MoveRight()
-            Case 40 : MoveDown()
+            Case Keys.Enter : MoveDown()
+            Case Keys.Left : MoveLeft()
+            Case Keys.Up : MoveUp()
+            Case Keys.Right : MoveRight()
+            Case Keys.Down : MoveDown()
         End Select
     End Sub
 

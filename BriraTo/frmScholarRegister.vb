@@ -81,9 +81,9 @@ Public Class frmScholarRegister
         ' With KeyPreview on, Esc closes the form from any control, and Enter moves to the next
         ' control as Tab would.
         Dim key As Short = Asc(e.KeyChar)
-        If key = 27 Then
+        If key = Keys.Escape Then
             ExitPoint()
-        ElseIf key = 13 Then
+        ElseIf key = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(key) : If key = 0 Then e.Handled = True

@@ -35,9 +35,9 @@ Public Class frmSeetLimits
     Private Sub frmSeetLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Not (ActiveControl.Name = txtCourseDescription.Name) Then
+        ElseIf KeyAscii = vbKeyReturn And Not (ActiveControl.Name = txtCourseDescription.Name) Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -96,7 +96,7 @@ Public Class frmSeetLimits
         Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads its category (column 5) and seats (column 6) for
         ' editing. These column numbers must match FillGrid.
-        If KeyAscii = 49 Then
+        If KeyAscii = vbKey1 Then
             ByteOperation = 2
             cmbCategory.Text = Trim(Grid.TextMatrix(Grid.Row, 5))
             txtNoOfSeets.Text = Grid.TextMatrix(Grid.Row, 6)

@@ -21,7 +21,7 @@ Public Class frmSession
             Call ExitPoint()
         Else
             ' Enter acts as Tab everywhere except the description box, where Enter saves instead.
-            If KeyAscii = 13 And Me.ActiveControl.Name <> Me.txtSessionDescription.Name Then
+            If KeyAscii = Keys.Enter And Me.ActiveControl.Name <> Me.txtSessionDescription.Name Then
                 SendKeys.Send("{TAB}")
             End If
         End If
@@ -93,7 +93,7 @@ Public Class frmSession
 
         Dim KeyAscii As Short = e.keyAscii
 
-        If KeyAscii = 49 And Grid.Row > 0 Then
+        If KeyAscii = Keys.D1 And Grid.Row > 0 Then
             ByteOperation = 2
             grpNewSession.Enabled = False
             ' Column 5 holds the session code; columns 0 to 4 are zero width.

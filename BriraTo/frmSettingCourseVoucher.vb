@@ -42,9 +42,9 @@ Public Class frmSettingCourseVoucher
     Private Sub frmSettingCourseVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim MyNum As Short
         MyNum = Asc(e.KeyChar)
-        If MyNum = 27 Then
+        If MyNum = Keys.Escape Then
             ExitPoint()
-        ElseIf MyNum = 13 Then
+        ElseIf MyNum = Keys.Enter Then
             ' Enter moves focus to the next control, like Tab.
             SendKeys.Send("{TAB}")
         End If

@@ -100,9 +100,9 @@ Public Class frmSettingHeadsInReceipt1
             Grid.Focus()
         End If
 
-        If ckey = 83 And II = 2 Then
+        If ckey = Keys.S And II = 2 Then
             Call SaveData()
-        ElseIf ckey = 68 And II = 2 And Not ByteOperation = 1 Then
+        ElseIf ckey = Keys.D And II = 2 And Not ByteOperation = 1 Then
             ByteOperation = 3
             txtOperation.Text = "DELETE"
             Call SaveData()

@@ -82,10 +82,10 @@ Partial Public Class frmShowLedgers
         ch = Asc(e.KeyChar)
         ' KeyPreview is on, so the form sees keys first: Esc closes it and Enter moves focus like
         ' Tab.
-        If ch = 27 Then
+        If ch = Keys.Escape Then
             ExitPoint()
 
-        ElseIf ch = 13 Then
+        ElseIf ch = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(ch)

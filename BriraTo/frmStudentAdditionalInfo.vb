@@ -134,9 +134,9 @@ Public Class frmStudentAdditionalInfo
         Dim Ascii As Short
         Ascii = Asc(e.KeyChar)
         Select Case Ascii
-            Case 27 '       ESCAPE
+            Case Keys.Escape '       ESCAPE
                 ExitPoint()
-            Case 13 '        Enter Key
+            Case Keys.Enter '        Enter Key
                 SendKeys.Send("{TAB}")
         End Select
         e.KeyChar = Chr(Ascii)

@@ -111,9 +111,9 @@ Public Class frmStudentFeeDetails
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' Esc closes the form. Enter moves to the next control, which works for every control
         ' because KeyPreview is on.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

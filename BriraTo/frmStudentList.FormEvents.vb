@@ -227,9 +227,9 @@ Partial Public Class frmStudentList
         Dim KeyAscii As Short = Asc(e.KeyChar)
         ' 27 is Escape and closes the form. 13 is Enter and moves focus to the next control as a
         ' Tab would.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         ' Writing KeyAscii back keeps any change made to it. A zero marks the key as handled, so

@@ -59,9 +59,9 @@ Public Class frmSubjectOpted
         Dim nKeyAscii As Short = Asc(e.KeyChar)
 
         Select Case nKeyAscii
-            Case 13
+            Case Keys.Enter
                 SendKeys.Send("{TAB}")
-            Case 27
+            Case Keys.Escape
                 ExitPoint()
         End Select
         e.KeyChar = Chr(nKeyAscii)

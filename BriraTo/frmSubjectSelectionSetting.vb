@@ -72,12 +72,12 @@ Public Class frmSubjectSelectionSetting
 
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
         Else
             ' Enter acts as Tab, except on the last input box, so focus does not move on to the
             ' buttons.
-            If KeyAscii = 13 And Me.ActiveControl.Name <> Me.ComCoCurrS.Name Then
+            If KeyAscii = Keys.Enter And Me.ActiveControl.Name <> Me.ComCoCurrS.Name Then
                 System.Windows.Forms.SendKeys.Send("{TAB}")
             End If
         End If

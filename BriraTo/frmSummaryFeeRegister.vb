@@ -107,9 +107,9 @@ Public Class frmSummaryFeeRegister
     ''' </summary>
     Private Sub frmDetailFeeRegister_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -106,8 +106,8 @@ Public Class frmTransferCertificate
         ' With KeyPreview on, the form sees every key first: Esc closes the form and Enter moves
         ' to the next control like Tab.
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then ExitPoint()
-        If KeyAscii = 13 Then SendKeys.Send("{TAB}")
+        If KeyAscii = vbKeyEscape Then ExitPoint()
+        If KeyAscii = vbKeyReturn Then SendKeys.Send("{TAB}")
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then e.Handled = True
     End Sub

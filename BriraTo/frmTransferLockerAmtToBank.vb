@@ -50,9 +50,9 @@ Public Class frmTransferLockerAmtToBank
 
     Private Sub frmTransferLockerAmtToBank_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Not Me.ActiveControl.Name = txtAmount.Name Then
+        ElseIf KeyAscii = vbKeyReturn And Not Me.ActiveControl.Name = txtAmount.Name Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -175,7 +175,7 @@ Public Class frmTransportAllowance
     Private Sub txtComments_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtComments.KeyPress
         Dim intKeyCode As Short
         intKeyCode = Asc(e.KeyChar)
-        If intKeyCode = 13 Then SaveData()
+        If intKeyCode = Keys.Enter Then SaveData()
     End Sub
 
     Private Sub ExitPoint()

@@ -56,9 +56,9 @@ Public Class frmTransportPoint
 
     Private Sub frmTransportPoint_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> txtAmount.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> txtAmount.Name Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -151,7 +151,7 @@ Public Class frmTransportPoint
 
     Private Sub txtAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmount.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Enter Then
             SaveData()
             Exit Sub
         End If

@@ -76,9 +76,9 @@ Public Class frmVerificationSheetPrinting
         ' Enter moves to the next control by sending Tab.
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -145,9 +145,9 @@ Public Class frmViewLayoutSetting
     Private Sub strVeiwName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim AsciiCode As Short
         AsciiCode = Asc(e.KeyChar)
-        If AsciiCode = 27 Then
+        If AsciiCode = Keys.Escape Then
             ExitPoint()
-        ElseIf AsciiCode = 13 Then
+        ElseIf AsciiCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(AsciiCode)

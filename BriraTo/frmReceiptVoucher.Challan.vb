@@ -293,7 +293,7 @@ Partial Public Class frmReceiptVoucher
             PrintChlnDoc = .strButtonPressed
             ' Buttons 3 and 4 apply the challan margins and page length. PaperSize is in
             ' hundredths of an inch, so a width of 850 is 8.5 inches.
-            If PrintChlnDoc = 4 Or PrintChlnDoc = 3 Then
+            If PrintChlnDoc = GC__DIRECTONPRINTER Or PrintChlnDoc = GC__PREVIEW Then
 
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_CHALN_LM", "**")
                 PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_CHALN_TM", "**")
@@ -302,7 +302,7 @@ Partial Public Class frmReceiptVoucher
             End If
             PP.Document = PD
             ' Only button 3 previews; any other result prints directly.
-            If PrintChlnDoc = 3 Then
+            If PrintChlnDoc = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()

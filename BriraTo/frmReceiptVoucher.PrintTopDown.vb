@@ -292,7 +292,7 @@ Partial Public Class frmReceiptVoucher
         intResponse = FrmObj.strButtonPressed
         ' Button 3 opens a preview and button 4 prints directly. Any other response prints
         ' nothing.
-        If intResponse = 4 Or intResponse = 3 Then
+        If intResponse = GC__DIRECTONPRINTER Or intResponse = GC__PREVIEW Then
             ' This is set before the document is assigned so that amount columns drawn through
             ' LeftAline are right-aligned in both preview and print.
             LeftAline.Alignment = StringAlignment.Far
@@ -308,7 +308,7 @@ Partial Public Class frmReceiptVoucher
                 PD.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("HalfPage", 850, GetEnvironment("PR_RVJ_PG_PL2", "**"))
             End If
             PP.Document = PD
-            If intResponse = 3 Then
+            If intResponse = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()

@@ -1631,7 +1631,7 @@ Public Class frmRefundVoucher
 
         intPrintAction = MyPrintDialogBox.strButtonPressed
 
-        If intPrintAction = 4 Or intPrintAction = 3 Then
+        If intPrintAction = GC__DIRECTONPRINTER Or intPrintAction = GC__PREVIEW Then
             IsReportHeader = True
             IsPageHeader = True
             IsReportFooter = False
@@ -1651,7 +1651,7 @@ Public Class frmRefundVoucher
                 PD.DefaultPageSettings.PaperSize = New PaperSize("HalfPage", 850, GetEnvironment("PR_RV_PG_PL2", "**"))
             End If
             PP.Document = PD
-            If intPrintAction = 3 Then
+            If intPrintAction = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()

@@ -19,10 +19,10 @@ Public Class frmRequiredDocument
         Dim cmd As OleDbCommand  '@ SELECTING ALL THE COURSE VALUE
         ' Only active courses are offered.
         cmd = New OleDbCommand("Select CourseCode From P_Course Where Active='Y'", dbcon)
-        Dim rpander As OleDbDataReader
-        rpander = cmd.ExecuteReader()
-        While rpander.Read = True
-            cmbCourseCode.Items.Add(rpander.GetString(0))
+        Dim dr As OleDbDataReader
+        dr = cmd.ExecuteReader()
+        While dr.Read = True
+            cmbCourseCode.Items.Add(dr.GetString(0))
         End While
         If ByteOperation = 1 Then lblHeading.Text = "Add Required Document In Course"
         Call FillGrid()
@@ -142,19 +142,19 @@ Public Class frmRequiredDocument
         Dim cmd As OleDbCommand  '@ FILLING THE GRID ON THE BASIS OF COURSECODE SELECTED
         cmd = New OleDbCommand("Select CourseCode,DocCodeSeq,DocDesc,ShowLock From P_RequiredDocument Where CourseCode=? Order by CourseCode,DocCodeSeq", dbcon)
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
-        Dim rpander As OleDbDataReader
-        Dim i As Integer : rpander = cmd.ExecuteReader()
+        Dim dr As OleDbDataReader
+        Dim i As Integer : dr = cmd.ExecuteReader()
         ' Columns 0 to 2 are hidden with width 0, and data starts at row 1.
         i = 1 : Grid.Clear()
         Grid.FormatString = "|||Course Code|Serial No|Document Name|Is Active"
         Grid.Rows = 2 : Grid.ColWidth(0) = 0 : Grid.ColWidth(1) = 0 : Grid.ColWidth(2) = 0
         Grid.ColWidth(3) = 1350 : Grid.ColWidth(4) = 1350 : Grid.ColWidth(5) = 4000 : Grid.ColWidth(6) = 1000
-        While rpander.Read
-            Grid.Col = 3 : Grid.Row = i : Grid.Text = rpander.GetString(0)
-            Grid.Col = 4 : Grid.Row = i : Grid.Text = rpander.GetByte(1)
-            Grid.Col = 5 : Grid.Row = i : Grid.Text = rpander.GetString(2)
+        While dr.Read
+            Grid.Col = 3 : Grid.Row = i : Grid.Text = dr.GetString(0)
+            Grid.Col = 4 : Grid.Row = i : Grid.Text = dr.GetByte(1)
+            Grid.Col = 5 : Grid.Row = i : Grid.Text = dr.GetString(2)
             ' ShowLock 1 shows "Yes" and anything else "No", matching the 1/0 written on save.
-            Grid.Col = 6 : Grid.Row = i : Grid.Text = IIf(Trim(rpander.GetByte(3)) = 1, "Yes", "No")
+            Grid.Col = 6 : Grid.Row = i : Grid.Text = IIf(Trim(dr.GetByte(3)) = 1, "Yes", "No")
             ' Rows grows one ahead of the data and is trimmed after the loop. For example, 3
             ' records give 5 rows, trimmed to 4: the header plus 3.
             Grid.Rows = Grid.Rows + 1 : i = i + 1
@@ -267,16 +267,16 @@ Public Class frmRequiredDocument
         cmd1 = New OleDbCommand("Select CourseCode,DocCodeSeq,DocDesc,ShowLock From P_RequiredDocument Where CourseCode=? And DocCodeSeq=?", dbcon)
         cmd1.Parameters.Add(New OleDbParameter("@CourseCode", Trim(strCourseCode)))
         cmd1.Parameters.Add(New OleDbParameter("@DocCodeSeq", Trim(strDocCodeSeq)))
-        Dim rpander As OleDbDataReader : rpander = cmd1.ExecuteReader()        '@ DATAREADER 
+        Dim dr As OleDbDataReader : dr = cmd1.ExecuteReader()        '@ DATAREADER 
         ' If no row matches, the fields keep what was typed, yet course and serial are still
         ' locked below.
-        If rpander.Read = True Then
-            cmbCourseCode.Text = rpander.GetString(0)
-            txtCourseDescription.Text = GetCourseDescToCourseCode(rpander.GetString(0))
+        If dr.Read = True Then
+            cmbCourseCode.Text = dr.GetString(0)
+            txtCourseDescription.Text = GetCourseDescToCourseCode(dr.GetString(0))
             ' Course and serial are disabled next so the key of the loaded record cannot change
             ' before update.
-            txtSrNo.Text = Trim(rpander.GetByte(1)) : txtDocumentName.Text = Trim(rpander.GetString(2))
-            cmbYesNo.Text = IIf(Trim(rpander.GetByte(3)) = 1, "Yes", "No")
+            txtSrNo.Text = Trim(dr.GetByte(1)) : txtDocumentName.Text = Trim(dr.GetString(2))
+            cmbYesNo.Text = IIf(Trim(dr.GetByte(3)) = 1, "Yes", "No")
         End If : txtSrNo.Enabled = False : cmbCourseCode.Enabled = False
 ApplyFocusOnAnyControl:
         Panel1.Focus() : txtDocumentName.Focus() : dbcon.Close()

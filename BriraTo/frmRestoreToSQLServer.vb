@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class frmRestoreToSQLServer
     Private Sub frmRestoreToSQLServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If G__DATABASE_ENV = 2 Then
+        If G__DATABASE_ENV = GC__MSSQLSERVER Then
             txtDatabaseName.Text = G__DATABASENAME
         End If
         lblDatabaseFolder.Text = Dir1.Path

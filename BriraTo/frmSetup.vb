@@ -86,9 +86,9 @@ Public Class frmSetup
     Private Sub frmSetup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        If keyascii = CShort(Keys.Escape) Then
+        If keyascii = Keys.Escape Then
             ExitPoint()
-        ElseIf keyascii = CShort(Keys.Enter) Then
+        ElseIf keyascii = Keys.Enter Then
             ' Enter moves focus to the next control, like Tab.
             SendKeys.Send("{TAB}")
         End If

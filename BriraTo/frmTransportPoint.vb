@@ -164,7 +164,7 @@ Public Class frmTransportPoint
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAscii As Short = e.keyAscii
 
-        If KeyAscii = CShort(System.Windows.Forms.Keys.D1) Then
+        If KeyAscii = System.Windows.Forms.Keys.D1 Then
             ByteOperation = 2
             PrintData(Grid.get_TextMatrix(Grid.Row, 5))
             Exit Sub

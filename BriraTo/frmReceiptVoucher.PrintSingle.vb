@@ -89,7 +89,7 @@ Partial Public Class frmReceiptVoucher
 			e.Graphics.DrawString("" & Grid.TextMatrix(CInt(intRow), 5), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 			' This uses the same 100-wide box at LeftMarg + 565 as the total below, so each amount
 			' lines up with the total.
-			e.Graphics.DrawString(VB.Trim(Grid.TextMatrix(CInt(intRow), 6)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+			e.Graphics.DrawString(VB.Trim(Grid.TextMatrix(CInt(intRow), 6)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 			LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)
 			intRow = intRow + 1
 		End While
@@ -101,7 +101,7 @@ Partial Public Class frmReceiptVoucher
 		' The total is drawn in a different font. The leading "`" character depends on this font's
 		' glyph for it.
 		MyFont = New System.Drawing.Font("Rupee Foradian", 15, System.Drawing.FontStyle.Bold, GraphicsUnit.Pixel)
-		e.Graphics.DrawString("` " & VB.Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+		e.Graphics.DrawString("` " & VB.Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 		' The line advance here uses this font's height, which can differ from the Verdana lines
 		' around it.
 		LineNo += 1 : YCo_ordinate += MyFont.GetHeight(e.Graphics)

@@ -101,9 +101,9 @@ Partial Public Class frmReceiptVoucher
             ' including a blank trailing row added by MoveDown.
             While intRow < Grid.Rows
                 e.Graphics.DrawString("" & Grid.TextMatrix(intRow, 5), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
-                ' LeftAline must already be set to Far (PrintVoucher does this) so that the amount
+                ' RightAline must already be set to Far (PrintVoucher does this) so that the amount
                 ' is right-aligned inside the 100-wide box ending at the amount column.
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 6)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline) : LineNo = LineNo + 1
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 6)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline) : LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics) : intRow = intRow + 1
             End While
 
@@ -116,7 +116,7 @@ Partial Public Class frmReceiptVoucher
             ' The total's leading backtick is drawn in this font, not Verdana, so the glyph
             ' depends on the Rupee Foradian font being installed.
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-            e.Graphics.DrawString("` " & Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline) : LineNo = LineNo + 1
+            e.Graphics.DrawString("` " & Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
             If MyFont IsNot Nothing Then MyFont.Dispose()
@@ -209,7 +209,7 @@ Partial Public Class frmReceiptVoucher
 
             While intRow < Grid.Rows
                 e.Graphics.DrawString("" & Grid.TextMatrix(intRow, 5), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 6)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline) : LineNo = LineNo + 1
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 6)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline) : LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics) : intRow = intRow + 1
             End While
 
@@ -220,7 +220,7 @@ Partial Public Class frmReceiptVoucher
 
             If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-            e.Graphics.DrawString("` " & Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline) : LineNo = LineNo + 1
+            e.Graphics.DrawString("` " & Trim(txtGrandTot.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 565, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline) : LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
             If MyFont IsNot Nothing Then MyFont.Dispose()
@@ -294,8 +294,8 @@ Partial Public Class frmReceiptVoucher
         ' nothing.
         If intResponse = GC__DIRECTONPRINTER Or intResponse = GC__PREVIEW Then
             ' This is set before the document is assigned so that amount columns drawn through
-            ' LeftAline are right-aligned in both preview and print.
-            LeftAline.Alignment = StringAlignment.Far
+            ' RightAline are right-aligned in both preview and print.
+            RightAline.Alignment = StringAlignment.Far
             If prnMod = 1 Then
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_RVJ_PG_LM", "**")
                 PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_RVJ_PG_TM", "**")

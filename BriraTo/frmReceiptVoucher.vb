@@ -49,7 +49,7 @@ Partial Public Class frmReceiptVoucher
     Private LeftMarg As Single, RightMarg As Single
     Private HeightOfNextLine As Single
 
-    Private LeftAline As New StringFormat
+    Private RightAline As New StringFormat
     Private Section As Byte
     Private prnMod As Byte
     Private dtDOB As Date

@@ -39,7 +39,7 @@ Public Class frmRefundVoucher
     Private YCo_ordinate As Single
     Private LeftMarg, RightMarg As Single
     Private HeightOfNextLine As Single
-    Private LeftAline As New StringFormat()
+    Private RightAline As New StringFormat()
     ''' <summary>
     ''' Which copy prnMod 2 is drawing: 1 is the top half and 2 the bottom half.
     ''' </summary>
@@ -1217,8 +1217,8 @@ Public Class frmRefundVoucher
             e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 7)), MyFont, Brushes.Black, LeftMarg + 280, YCo_ordinate)
             e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 8)), MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
 
-            e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 9)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 550, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-            e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 9)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 550, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+            e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             intRow = intRow + 1
 
@@ -1244,7 +1244,7 @@ Public Class frmRefundVoucher
             ' The backtick in the next line is drawn in the Rupee Foradian font, which shows that
             ' key as the rupee sign.
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-            e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), RightAline)
             LineNo = LineNo + 1
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
@@ -1400,8 +1400,8 @@ Public Class frmRefundVoucher
                 e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 7)), MyFont, Brushes.Black, LeftMarg + 280, YCo_ordinate)
                 e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 8)), MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
 
-                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 9)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 550, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 9)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 550, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 intRow = intRow + 1
 
@@ -1423,7 +1423,7 @@ Public Class frmRefundVoucher
 
                 If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-                e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), RightAline)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
@@ -1542,8 +1542,8 @@ Public Class frmRefundVoucher
                 e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 7)), MyFont, Brushes.Black, LeftMarg + 280, YCo_ordinate)
                 e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 8)), MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
 
-                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 9)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 550, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 9)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 550, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 intRow = intRow + 1
 
@@ -1562,7 +1562,7 @@ Public Class frmRefundVoucher
 
                 If MyFont IsNot Nothing Then MyFont.Dispose()
                 MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-                e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("Net Amount : ` " + Trim(txtAmount.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 515, YCo_ordinate, 235, MyFont.GetHeight(e.Graphics)), RightAline)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
@@ -1636,9 +1636,8 @@ Public Class frmRefundVoucher
             IsPageHeader = True
             IsReportFooter = False
             IsPageFooter = False
-            ' Despite its name, LeftAline right-aligns text inside its rectangle, and the amount
-            ' columns and net amount depend on this.
-            LeftAline.Alignment = StringAlignment.Far
+            ' The amount columns and the net amount are drawn right-aligned through RightAline.
+            RightAline.Alignment = StringAlignment.Far
             If prnMod = 1 Then 'Full Page 8.5"X11"
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_RV_PG_LM", "**")
                 PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_RV_PG_TM", "**")

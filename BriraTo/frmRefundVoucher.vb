@@ -372,8 +372,8 @@ Public Class frmRefundVoucher
     Private Sub PrintInfo(ByVal RegNo As Long)
         Dim MYCMD1 As OleDbCommand
         Dim MYCMD2 As OleDbCommand
-        Dim MYGRAPH1 As OleDbDataReader
-        Dim MYGRAPH2 As OleDbDataReader
+        Dim MYREADER1 As OleDbDataReader
+        Dim MYREADER2 As OleDbDataReader
         Dim intCntr As Integer
         Dim AmtRefunded As Double
 
@@ -406,13 +406,13 @@ Public Class frmRefundVoucher
         TxtTemp.Text = ""
 
         MYCMD1 = New OleDbCommand("Select StudentName,FatherName,CourseCode From P_Student Where Registration_No=" + CStr(RegNo) + " ", MY_TCONN)
-        MYGRAPH1 = MYCMD1.ExecuteReader()
+        MYREADER1 = MYCMD1.ExecuteReader()
         ' An unknown registration number leaves the grid already cleared and the name fields
         ' blank.
-        If MYGRAPH1.Read Then
-            txtStudentName.Text = MYGRAPH1.GetString(0)
-            txtFatherName.Text = MYGRAPH1.GetString(1)
-            txtCourse.Text = GetCourseDescToCourseCode(MYGRAPH1.GetString(2))
+        If MYREADER1.Read Then
+            txtStudentName.Text = MYREADER1.GetString(0)
+            txtFatherName.Text = MYREADER1.GetString(1)
+            txtCourse.Text = GetCourseDescToCourseCode(MYREADER1.GetString(2))
         Else
             MsgBox("Invalid Registration Number.", MsgBoxStyle.Critical)
             Me.txtRegistrationNumber.Focus()
@@ -420,74 +420,74 @@ Public Class frmRefundVoucher
             Exit Sub
         End If
         MYCMD1 = Nothing
-        MYGRAPH1 = Nothing
+        MYREADER1 = Nothing
 
         MYCMD1 = New OleDbCommand("Select P_FeeVoucher.V_No,P_FeeVoucher.V_Type,V_Date,FH_Code,Amt_Deposited From P_FeeVoucher,P_FeeVoucherDetails Where Registration_No=" + CStr(RegNo) + " And Flag='O' And P_FeeVoucher.V_No=P_FeeVoucherDetails.V_No And P_FeeVoucher.V_Type=P_FeeVoucherDetails.V_Type And FH_Code In (Select FH_Code From P_FeeHeads Where FH_Type ='R')", MY_TCONN)
 
-        MYGRAPH1 = MYCMD1.ExecuteReader()
+        MYREADER1 = MYCMD1.ExecuteReader()
         intCntr = 1
-        While MYGRAPH1.Read
+        While MYREADER1.Read
             ' Refunds are matched on receipt number, receipt type and fee head. There is no filter
             ' on the refund voucher's own flag, so detail lines of cancelled vouchers are also
             ' subtracted.
-            MYCMD2 = New OleDbCommand("Select AmtRefunded From P_RefundAgainstDetails Where Against_V_No=" + CStr(MYGRAPH1.GetInt64(0)) + " And Against_V_Type=" + CStr(MYGRAPH1.GetByte(1)) + " And FH_Code=? ", MY_TCONN)
-            MYCMD2.Parameters.Add(New OleDbParameter("@FH_Code", MYGRAPH1.GetString(3)))
-            MYGRAPH2 = MYCMD2.ExecuteReader()
+            MYCMD2 = New OleDbCommand("Select AmtRefunded From P_RefundAgainstDetails Where Against_V_No=" + CStr(MYREADER1.GetInt64(0)) + " And Against_V_Type=" + CStr(MYREADER1.GetByte(1)) + " And FH_Code=? ", MY_TCONN)
+            MYCMD2.Parameters.Add(New OleDbParameter("@FH_Code", MYREADER1.GetString(3)))
+            MYREADER2 = MYCMD2.ExecuteReader()
             AmtRefunded = 0
-            While MYGRAPH2.Read
-                AmtRefunded = AmtRefunded + MYGRAPH2.GetDouble(0)
+            While MYREADER2.Read
+                AmtRefunded = AmtRefunded + MYREADER2.GetDouble(0)
             End While
             MYCMD2 = Nothing
-            MYGRAPH2 = Nothing
+            MYREADER2 = Nothing
             ' Skips fully refunded lines, and lines refunded beyond the deposit.
-            If MYGRAPH1.GetDouble(4) - AmtRefunded > 0 Then
+            If MYREADER1.GetDouble(4) - AmtRefunded > 0 Then
 
                 'Store Against_V_Type
                 Grid.Col = 0
                 Grid.Row = intCntr
-                Grid.Text = MYGRAPH1.GetByte(1) '104
+                Grid.Text = MYREADER1.GetByte(1) '104
 
                 'Store FH_Code in hidden Column
                 Grid.Col = 1
                 Grid.Row = intCntr
-                Grid.Text = MYGRAPH1.GetString(3)  '"FH_Code" In P_FeeVoucherDetails 
+                Grid.Text = MYREADER1.GetString(3)  '"FH_Code" In P_FeeVoucherDetails 
 
                 'Store exact Date in hidden Column  
                 Grid.Col = 2
                 Grid.Row = intCntr
                 ' Column 2 holds the date as a ready-made SQL literal for the current database
                 ' environment, and SaveData inserts it unquoted.
-                Grid.Text = MakeDateConstForUpdt(MYGRAPH1.GetDateTime(2), CommonLibrary.G__DATABASE_ENV)
+                Grid.Text = MakeDateConstForUpdt(MYREADER1.GetDateTime(2), CommonLibrary.G__DATABASE_ENV)
 
                 'Set Against_V_No
                 Grid.Col = 5
                 Grid.Row = intCntr
-                TxtTemp.Text = MYGRAPH1.GetInt64(0) '"V_No" In P_FeeVoucher
+                TxtTemp.Text = MYREADER1.GetInt64(0) '"V_No" In P_FeeVoucher
 
                 'Set Against_V_Type
                 Grid.Col = 6
                 Grid.Row = intCntr
-                TxtTemp.Text = GetVoucherTypeNameToCode(MYGRAPH1.GetByte(1)) '"V_Type" In P_FeeVoucher so Earlier Stored '104 
+                TxtTemp.Text = GetVoucherTypeNameToCode(MYREADER1.GetByte(1)) '"V_Type" In P_FeeVoucher so Earlier Stored '104 
 
                 'Set Against_V_Date
                 Grid.Col = 7
                 Grid.Row = intCntr
-                TxtTemp.Text = Format(MYGRAPH1.GetDateTime(2), "dd-MMM-yyyy") '"V_Date" In P_FeeVoucher so "V_Date" must be Bill Date
+                TxtTemp.Text = Format(MYREADER1.GetDateTime(2), "dd-MMM-yyyy") '"V_Date" In P_FeeVoucher so "V_Date" must be Bill Date
 
                 'Set FH_Code
                 Grid.Col = 8
                 Grid.Row = intCntr
-                TxtTemp.Text = GetFH_DescToFH_Code(MYGRAPH1.GetString(3))    
+                TxtTemp.Text = GetFH_DescToFH_Code(MYREADER1.GetString(3))    
 
                 'Set Against_Amt_Balance
                 Grid.Col = 9
                 Grid.Row = intCntr
-                TxtTemp.Text = FormatNum(MYGRAPH1.GetDouble(4) - AmtRefunded, 2)
+                TxtTemp.Text = FormatNum(MYREADER1.GetDouble(4) - AmtRefunded, 2)
 
                 'Set Amount Refund Amount By Default To balance Amt
                 Grid.Col = 10
                 Grid.Row = intCntr
-                TxtTemp.Text = FormatNum(MYGRAPH1.GetDouble(4) - AmtRefunded, 2)
+                TxtTemp.Text = FormatNum(MYREADER1.GetDouble(4) - AmtRefunded, 2)
 
                 ' A row is added after each filled row, which always leaves one spare row at the
                 ' end.

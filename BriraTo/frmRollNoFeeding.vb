@@ -494,8 +494,7 @@ Public Class frmRollNoFeeding
             Try
                 ' LeaveCell runs while the old cell is still current, so the reformatted date goes
                 ' back into that cell. An entry CDate cannot parse clears the cell.
-                Dim DigitsOnly As Date = CDate(Grid.TextMatrix(Grid.Row, Grid.Col))
-                TxtTemp.Text = Format(DigitsOnly, "dd-MMM-yyyy")
+                TxtTemp.Text = Format(CDate(Grid.TextMatrix(Grid.Row, Grid.Col)), "dd-MMM-yyyy")
             Catch ex As Exception
                 TxtTemp.Text = ""
 

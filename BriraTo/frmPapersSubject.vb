@@ -441,7 +441,7 @@ Public Class frmPapersSubject
         ' The database is changed only when MYQUIT is 1 after ShowQuit.
         ShowQuit(ByteOperation)
 
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             DbTran = DbCon.BeginTransaction
 
             Try

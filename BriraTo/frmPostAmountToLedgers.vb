@@ -245,7 +245,7 @@ Public Class frmPostAmountToLedgers
 
         Dim intTotRec As Integer = 0
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             If (dtVoucherDateTo.Value <= G__ADMIN_LOCK_DATE) And Not Trim(G__CURRENT_UTYPE) = "A" Then
                 MsgBox("You Can't Set Voucher Date Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
@@ -942,7 +942,7 @@ Public Class frmPostAmountToLedgers
             Exit Sub
         End If
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             If dtLockerToBank.Value <= G__ADMIN_LOCK_DATE Then
                 MsgBox("You Can't Set Transfer Date Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)

@@ -8,7 +8,7 @@ Public Class frmQuit
     ' each time it becomes visible.
     Private Sub frmQuit_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If Not Me.Visible Then Exit Sub
-        MYQUIT = 0
+        MYQUIT = NO
         Select Case G__OPERATION
             Case GC__ADDNEW
                 lblMessage.Text = "Save this record?"
@@ -23,12 +23,12 @@ Public Class frmQuit
     End Sub
 
     Private Sub cmdYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdYes.Click
-        MYQUIT = 1
+        MYQUIT = YES
         Me.Close()
     End Sub
 
     Private Sub cmdNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNo.Click
-        MYQUIT = 0
+        MYQUIT = NO
         Me.Close()
     End Sub
 

@@ -230,7 +230,7 @@ Public Class frmReceiptHeadCreation
         End If
 
         Call ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             SaveTrans = fn.BeginTransaction()
             Try
                 If byteOperation = 1 Then

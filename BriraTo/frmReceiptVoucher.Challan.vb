@@ -198,7 +198,7 @@ Partial Public Class frmReceiptVoucher
             .Open()
             ShowQuit(byteOperation)
             ' ShowQuit sets MYQUIT, and only 1 goes on to save.
-            If MYQUIT = 1 Then
+            If MYQUIT = YES Then
 
                 Dim sessionname As String = GetSessionDesciption(byteSessionCode)
 

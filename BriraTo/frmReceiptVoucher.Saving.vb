@@ -149,7 +149,7 @@ Partial Public Class frmReceiptVoucher
 
         ShowQuit(byteOperation)
         ' MYQUIT is set by ShowQuit. Any value other than 1 leaves the data untouched.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' Only user type "A" may save a receipt dated on or before the admin lock date. The
             ' check runs after confirmation and before any database change.
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE And Not Trim(G__CURRENT_UTYPE) = "A" Then

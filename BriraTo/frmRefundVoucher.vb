@@ -831,7 +831,7 @@ Public Class frmRefundVoucher
 
         ShowQuit(byteOperation)
 
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             ' Checked only after confirmation. Users whose type is not "A" cannot save a voucher
             ' dated on or before the admin lock date.

@@ -204,7 +204,7 @@ Public Class frmRequiredDocument
         End If
         Call ShowQuit(ByteOperation)
         ' Nothing is written unless ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim Trans As OleDb.OleDbTransaction
             ' Insert, update and delete each run inside this one transaction, and a failure rolls
             ' it back.

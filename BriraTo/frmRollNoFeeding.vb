@@ -366,7 +366,7 @@ Public Class frmRollNoFeeding
         ShowQuit(ByteOperation)
 
         ' Only MYQUIT = 1 after ShowQuit goes on to write.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Trans = Cn.BeginTransaction
             Try
                 If (ByteOperation = 1 Or ByteOperation = 2 Or ByteOperation = 3) Then

@@ -274,7 +274,7 @@ Public Class frmRollNumberFeeding
         End If
         ' Nothing is written unless MYQUIT is 1 after ShowQuit.
         Call ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' All deletes and inserts share one transaction, so any failure rolls back every row,
             ' not just the failing one.
             trans = ConnectionString.BeginTransaction()

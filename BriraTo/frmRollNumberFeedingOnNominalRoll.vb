@@ -137,7 +137,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         End If
         ' Nothing is written unless ShowQuit leaves MYQUIT at 1.
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             TRAN = Cnn.BeginTransaction
             Try
                 If ByteOperation = 1 Then

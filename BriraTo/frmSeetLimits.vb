@@ -184,7 +184,7 @@ Public Class frmSeetLimits
 
         ' Rows are written only when MYQUIT is 1 after ShowQuit.
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim trn As OleDbTransaction = Mycon.BeginTransaction
             Try
                 ' Modes 1 and 2 replace any row for this course and category by deleting it first

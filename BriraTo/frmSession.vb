@@ -182,7 +182,7 @@ Public Class frmSession
         End If
         ShowQuit(ByteOperation)
         ' Only MYQUIT = 1 goes ahead. Anything else leaves the data untouched.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             TR = Cnn.BeginTransaction
             Try
                 If ByteOperation = 1 Then          'Add New

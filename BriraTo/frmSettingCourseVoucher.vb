@@ -163,7 +163,7 @@ Public Class frmSettingCourseVoucher
             Exit Sub
         End If
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             Dim OleCmd As OleDbCommand
             Dim Oletrans As OleDbTransaction

@@ -355,7 +355,7 @@ Public Class frmSettingHeadsInReceipt1
 
 
         ' The write runs only when MYQUIT is 1 after ShowQuit.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             Tran = Conn.BeginTransaction
             Try

@@ -337,7 +337,7 @@ Public Class frmStudentAdditionalInfo
         End If
         ' Only MYQUIT = 1 goes on to write. Any other value leaves the database untouched.
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' The deletes and inserts share one transaction. If any statement fails, both tables
             ' return to their earlier state.
             Dim tranobj As OleDbTransaction = ConnObj.BeginTransaction

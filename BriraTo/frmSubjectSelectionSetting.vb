@@ -339,7 +339,7 @@ Public Class frmSubjectSelectionSetting
         Call ShowQuit(ByteOperation)
 
         ' The write goes ahead only when MYQUIT is 1.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim trans As OleDb.OleDbTransaction = Con.BeginTransaction
 
             Try

@@ -137,7 +137,7 @@ Public Class frmTestExamDateSetting
         Call ShowQuit(ByteOperation)
         Dim cmd As OleDbCommand
         ' Saving goes ahead only when ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim myTrans As OleDbTransaction = mycon.BeginTransaction
 
             Try

@@ -400,7 +400,7 @@ Public Class frmTransferCertificate
             End If
         End If
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim MyTran As OleDbTransaction
             MyTran = MyConnU.BeginTransaction
             Try

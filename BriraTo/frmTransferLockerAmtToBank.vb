@@ -216,7 +216,7 @@ Public Class frmTransferLockerAmtToBank
             Exit Sub
         End If
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             If (dtDate.Value <= G__ADMIN_LOCK_DATE) And (Trim(G__CURRENT_UTYPE) <> "A") Then
                 MsgBox("You Can't Make Transaction Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
                 Me.dtDate.Focus()

@@ -227,7 +227,7 @@ Public Class frmTransportAllowance
         End If
         rst = Nothing
             CommonLibrary.ShowQuit(byteOperation)
-            If CommonLibrary.MYQUIT = 1 Then   '================ when confirmation is yes
+            If CommonLibrary.MYQUIT = CommonLibrary.YES Then   '================ when confirmation is yes
                 ' In the "All" branch this value is overwritten for each installment row read
                 ' below.
                 byteInstallment_No = GetInstallmentNoToDesc(byteSessionCode, byteV_Type, strCourseCode, bytPartSeqNo, cmbInstallment.Text)

@@ -281,7 +281,7 @@ Public Class frmTransportPoint
         'End of Validations
 
         Call ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Trans = cnTransport.BeginTransaction
             Try
                 If ByteOperation = 1 Then

@@ -201,7 +201,7 @@ Public Class frmUpgradation
 
         ' MYQUIT is 1 only when the user confirms the operation.
         Call ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             bytPartSeqNo = GetPartSeqNo(txtCourse.Text, txtPart.Text)
 
             Dim transPSI As System.Data.OleDb.OleDbTransaction = oconStudent.BeginTransaction

@@ -237,7 +237,7 @@ Public Class frmUserCreation
 
         ShowQuit(ByteOperation)
 
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim Trans1 As OleDb.OleDbTransaction = Cn.BeginTransaction
             G__CONNECTIONtmp.Open()
             Dim Trans2 As OleDb.OleDbTransaction = G__CONNECTIONtmp.BeginTransaction

@@ -199,7 +199,7 @@ Public Class frmViewLayoutSetting
         objcon.Open()
         ShowQuit(2)
         ' Nothing is written unless MYQUIT is 1 after ShowQuit(2).
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             objTran = objcon.BeginTransaction
             Try
                 ' Saving replaces the layout: the row for this view and field is always deleted

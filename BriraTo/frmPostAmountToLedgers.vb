@@ -415,19 +415,19 @@ Public Class frmPostAmountToLedgers
 
                 prnObj.StartPrintFrom(LeftMarg + 5, YCo_ordinate)
 
-                AligmentPara = 1
+                AligmentPara = prnObj.LeftAline
                 prnObj.PrintField(e, "Ledger Description", ((3500) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
-                AligmentPara = 1
+                AligmentPara = prnObj.LeftAline
                 prnObj.PrintField(e, "Transaction Head", ((3000) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
-                AligmentPara = 3
+                AligmentPara = prnObj.RightAline
                 prnObj.PrintField(e, "Amount (Bank)", ((1500) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
-                AligmentPara = 3
+                AligmentPara = prnObj.RightAline
                 prnObj.PrintField(e, "Amount (Locker)", ((1500) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
-                AligmentPara = 1
+                AligmentPara = prnObj.LeftAline
                 prnObj.PrintField(e, "Narration", ((3000) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
                 prnObj.NewLine(20)
@@ -464,19 +464,19 @@ Public Class frmPostAmountToLedgers
 
             While iRR < DGrid.RowCount
                 If DGrid(10, iRR).Value = True Then
-                    AligmentPara = 1
+                    AligmentPara = prnObj.LeftAline
                     prnObj.PrintField(e, DGrid(5, iRR).Value, ((3500) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
 
-                    AligmentPara = 1
+                    AligmentPara = prnObj.LeftAline
                     prnObj.PrintField(e, DGrid(6, iRR).Value, ((3000) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
 
-                    AligmentPara = 3
+                    AligmentPara = prnObj.RightAline
                     prnObj.PrintField(e, MFNum(MSNum(DGrid(7, iRR).Value)), ((1500) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
 
-                    AligmentPara = 3
+                    AligmentPara = prnObj.RightAline
                     prnObj.PrintField(e, MFNum(MSNum(DGrid(8, iRR).Value)), ((1500) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
 
-                    AligmentPara = 1
+                    AligmentPara = prnObj.LeftAline
                     prnObj.PrintField(e, DGrid(9, iRR).Value, ((3000) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
                     prnObj.NewLine(20)
 
@@ -675,13 +675,13 @@ Public Class frmPostAmountToLedgers
 
                 prnObj.StartPrintFrom(LeftMarg + 5, YCo_ordinate)
 
-                AligmentPara = 1
+                AligmentPara = prnObj.LeftAline
                 prnObj.PrintField(e, "Account Name(Account Number)", ((6500) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
-                AligmentPara = 3
+                AligmentPara = prnObj.RightAline
                 prnObj.PrintField(e, "Amount(Rs.)", ((3000) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
-                AligmentPara = 1
+                AligmentPara = prnObj.LeftAline
                 prnObj.PrintField(e, "Narration", ((3000) / PrnPixelRatioX), 5, AligmentPara, MyTempFont, Brushes.Black)
 
                 prnObj.NewLine(20)
@@ -712,11 +712,11 @@ Public Class frmPostAmountToLedgers
 
             While iRR < DGrid.RowCount
                 If DGrid(10, iRR).Value = True Then
-                    AligmentPara = 1
+                    AligmentPara = prnObj.LeftAline
                     prnObj.PrintField(e, DGrid(5, iRR).Value, ((6500) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
-                    AligmentPara = 3
+                    AligmentPara = prnObj.RightAline
                     prnObj.PrintField(e, MFNum(MSNum(DGrid(7, iRR).Value)), ((3000) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
-                    AligmentPara = 1
+                    AligmentPara = prnObj.LeftAline
                     prnObj.PrintField(e, DGrid(9, iRR).Value, ((3000) / PrnPixelRatioX), 5, AligmentPara, MyFont, Brushes.Black)
                     prnObj.NewLine(20)
 

@@ -181,9 +181,9 @@ Partial Public Class frmShowLedgers
                         ' Row 4 holds each column's type: a leading "S" prints left aligned,
                         ' anything else right aligned.
                         If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                            AligmentPara = 1        'LEFTPARA
+                            AligmentPara = prnObj.LeftAline        'LEFTPARA
                         Else
-                            AligmentPara = 3        'RIGHTPARA
+                            AligmentPara = prnObj.RightAline        'RIGHTPARA
                         End If
                         ' Captions come from row FixedRows - 1 and data from row FixedRows on.
                         ' SetGrid puts captions in row 5, so the layout holds only while the grid
@@ -240,9 +240,9 @@ Partial Public Class frmShowLedgers
                     While iCC < Grid.Cols
                         If Val(Grid.TextMatrix(2, iCC)) > 0 Then
                             If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                                AligmentPara = 1 'LEFTPARA
+                                AligmentPara = prnObj.LeftAline 'LEFTPARA
                             Else
-                                AligmentPara = 3 'RIGHTPARA
+                                AligmentPara = prnObj.RightAline 'RIGHTPARA
                             End If
                             prnObj.PrintField(e, Trim(Grid.TextMatrix(iRR, iCC)), Val(Trim(Grid.TextMatrix(2, iCC))) / PrnPixelRatioX, 5, AligmentPara, MyFont, Brushes.Black)       'SR.NO
                         End If
@@ -404,9 +404,9 @@ Partial Public Class frmShowLedgers
                         While iCC < Grid2.Cols
                             If Val(Grid2.TextMatrix(2, iCC)) > 0 Then
                                 If Mid(Grid2.TextMatrix(4, iCC), 1, 1) = "S" Then
-                                    AligmentPara = 1        'LEFTPARA
+                                    AligmentPara = prnObj.LeftAline        'LEFTPARA
                                 Else
-                                    AligmentPara = 3        'RIGHTPARA
+                                    AligmentPara = prnObj.RightAline        'RIGHTPARA
                                 End If
                                 prnObj.PrintField(e, Trim(Grid2.TextMatrix(Grid2.FixedRows - 1, iCC)), Val(Trim(Grid2.TextMatrix(2, iCC))) / PrnPixelRatioX, 5, AligmentPara, MyTempFont, Brushes.Black)
                             End If
@@ -445,9 +445,9 @@ Partial Public Class frmShowLedgers
                         While iCC < Grid2.Cols
                             If Val(Grid2.TextMatrix(2, iCC)) > 0 Then
                                 If Mid(Grid2.TextMatrix(4, iCC), 1, 1) = "S" Then
-                                    AligmentPara = 1 'LEFTPARA
+                                    AligmentPara = prnObj.LeftAline 'LEFTPARA
                                 Else
-                                    AligmentPara = 3 'RIGHTPARA
+                                    AligmentPara = prnObj.RightAline 'RIGHTPARA
                                 End If
                                 prnObj.PrintField(e, Trim(Grid2.TextMatrix(iRR, iCC)), Val(Trim(Grid2.TextMatrix(2, iCC))) / PrnPixelRatioX, 5, AligmentPara, MyFont, Brushes.Black)       'SR.NO
                             End If

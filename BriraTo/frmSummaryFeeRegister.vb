@@ -212,9 +212,9 @@ Public Class frmSummaryFeeRegister
                 While iCC < Grid.Cols
                     If Val(Grid.TextMatrix(2, iCC)) > 0 Then
                         If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                            AligmentPara = 1
+                            AligmentPara = prnObj.LeftAline
                         Else
-                            AligmentPara = 1
+                            AligmentPara = prnObj.LeftAline
                         End If
                         ' Columns from 8 on are fee-head captions. They go through PrintFieldR
                         ' with 270 and the X, Y and width adjustments from print setup, and the X
@@ -285,9 +285,9 @@ Public Class frmSummaryFeeRegister
                 While iCC < Grid.Cols
                     If Val(Grid.TextMatrix(2, iCC)) > 0 Then
                         If Mid(Grid.TextMatrix(4, iCC), 1, 1) = "S" Then
-                            AligmentPara = 1
+                            AligmentPara = prnObj.LeftAline
                         Else
-                            AligmentPara = 3
+                            AligmentPara = prnObj.RightAline
                         End If
                         If Trim(Grid.TextMatrix(iRR, 1)) = "TOTTYPE" Then
                             MyFont = Nothing

@@ -849,9 +849,9 @@ L0:
         Dim StrCondDate As String
         StrCondDate = ""
 
-        If DbEnv = 1 Then 'MSAccess
+        If DbEnv = GC__MSACCESS Then
             StrCondDate = "#" & Format(dt, "dd-MMM-yyyy") & "#"
-        ElseIf DbEnv = 2 Then 'MSSQLServer
+        ElseIf DbEnv = GC__MSSQLSERVER Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy") & "'"
         End If
         MakeDateConstForDisp = StrCondDate
@@ -860,9 +860,9 @@ L0:
         Dim StrCondDate As String
         StrCondDate = ""
 
-        If DbEnv = 1 Then
+        If DbEnv = GC__MSACCESS Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy") & "'"
-        ElseIf DbEnv = 2 Then 'MSSQLServer
+        ElseIf DbEnv = GC__MSSQLSERVER Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy") & "'"
         End If
         MakeDateConstForUpdt = StrCondDate
@@ -871,9 +871,9 @@ L0:
         Dim StrCondDate As String
         StrCondDate = ""
 
-        If DbEnv = 1 Then 'MSAccess
+        If DbEnv = GC__MSACCESS Then
             StrCondDate = "#" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "#"
-        ElseIf DbEnv = 2 Then 'MSSQLServer
+        ElseIf DbEnv = GC__MSSQLSERVER Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
         End If
         MakeDateTimeConstForDisp = StrCondDate
@@ -883,9 +883,9 @@ L0:
         Dim StrCondDate As String
         StrCondDate = ""
 
-        If DbEnv = 1 Then
+        If DbEnv = GC__MSACCESS Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
-        ElseIf DbEnv = 2 Then 'MSSQLServer
+        ElseIf DbEnv = GC__MSSQLSERVER Then
             StrCondDate = "'" & Format(dt, "dd-MMM-yyyy HH:mm:ss") & "'"
         End If
         MakeDateTimeConstForUpdt = StrCondDate

@@ -32,7 +32,7 @@ Partial Module DatabaseLibrary
     Public Function OpenConnection() As Boolean
 
         G__DATABASENAME = "OfficeSys_v1"
-        G__DATABASE_ENV = 2
+        G__DATABASE_ENV = GC__MSSQLSERVER
 
         Call SetConnectionString()
 

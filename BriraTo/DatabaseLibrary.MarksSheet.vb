@@ -153,7 +153,7 @@ Partial Module DatabaseLibrary
             ' GetInt16 requires the column to be a 16-bit integer type, otherwise it throws.
             ShTemp = rst.GetInt16(0)
         Else
-            ShTemp = -8888    '-8888 represents Not taken exam
+            ShTemp = G__MARKS_NUL    'represents Not taken exam
         End If
         cmd = Nothing
         rst = Nothing
@@ -184,7 +184,7 @@ Partial Module DatabaseLibrary
         If rst.Read Then
             ShTemp = rst.GetInt16(0)
         Else
-            ShTemp = -8888    '-8888 represents Not taken exam
+            ShTemp = G__MARKS_NUL    'represents Not taken exam
         End If
         cmd = Nothing
         rst = Nothing

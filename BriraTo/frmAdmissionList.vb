@@ -273,9 +273,9 @@ Public Class frmAdmissionList
             Grid.TextMatrix(catCnt, 8) = dr.GetString(4)
             ' TestMarks of -8888 and -9999 are shown as blank and "A". Being negative, they sort
             ' after every real mark in the Desc order.
-            If dr.GetInt16(5) = -8888 Then
+            If dr.GetInt16(5) = G__MARKS_NUL Then
                 Grid.TextMatrix(catCnt, 9) = ""
-            ElseIf dr.GetInt16(5) = -9999 Then
+            ElseIf dr.GetInt16(5) = G__MARKS_ABS Then
                 Grid.TextMatrix(catCnt, 9) = "A"
             Else
                 Grid.TextMatrix(catCnt, 9) = CStr(dr.GetInt16(5))
@@ -309,9 +309,9 @@ Public Class frmAdmissionList
                     Grid.TextMatrix(catCnt, 6) = dr.GetInt64(2)
                     Grid.TextMatrix(catCnt, 7) = dr.GetString(3)
                     Grid.TextMatrix(catCnt, 8) = dr.GetString(4)
-                    If dr.GetInt16(5) = -8888 Then
+                    If dr.GetInt16(5) = G__MARKS_NUL Then
                         Grid.TextMatrix(catCnt, 9) = ""
-                    ElseIf dr.GetInt16(5) = -9999 Then
+                    ElseIf dr.GetInt16(5) = G__MARKS_ABS Then
                         Grid.TextMatrix(catCnt, 9) = "A"
                     Else
                         Grid.TextMatrix(catCnt, 9) = CStr(dr.GetInt16(5))
@@ -406,9 +406,9 @@ Public Class frmAdmissionList
             Grid.TextMatrix(catCnt, 6) = dr.GetInt64(2)
             Grid.TextMatrix(catCnt, 7) = dr.GetString(3)
             Grid.TextMatrix(catCnt, 8) = dr.GetString(4)
-            If dr.GetInt16(5) = -8888 Then
+            If dr.GetInt16(5) = G__MARKS_NUL Then
                 Grid.TextMatrix(catCnt, 9) = ""
-            ElseIf dr.GetInt16(5) = -9999 Then
+            ElseIf dr.GetInt16(5) = G__MARKS_ABS Then
                 Grid.TextMatrix(catCnt, 9) = "A"
             Else
                 Grid.TextMatrix(catCnt, 9) = CStr(dr.GetInt16(5))

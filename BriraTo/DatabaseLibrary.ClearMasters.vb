@@ -53,8 +53,7 @@ Partial Module DatabaseLibrary
                 ' With no matching user this returns Nothing rather than an empty string. A
                 ' conversion failure, such as a NULL U_Name, is caught and gives an empty string.
                 ' Errors while opening the connection are not caught.
-                Dim tempString As String = cmdGetUserID.ExecuteScalar
-                GetUserNameToCode = tempString
+                GetUserNameToCode = cmdGetUserID.ExecuteScalar
             Catch ex As Exception
                 GetUserNameToCode = ""
             End Try

@@ -26,8 +26,7 @@ Partial Module DatabaseLibrary
         Try
             ' With Option Strict Off the Object result is converted at run time. A value above 255
             ' throws and is caught below.
-            Dim ByteID As Byte = cmd.ExecuteScalar()
-            GetDocCodeSeqToDesc = ByteID
+            GetDocCodeSeqToDesc = cmd.ExecuteScalar()
         Catch exp As Exception
             GetDocCodeSeqToDesc = 0
         End Try
@@ -47,8 +46,7 @@ Partial Module DatabaseLibrary
             ' A NULL column arrives as DBNull, which fails the conversion to String and falls into
             ' the Catch, giving "". No row gives Nothing instead, so callers can get either value
             ' for a failed lookup.
-            Dim strID As String = cmd.ExecuteScalar()
-            GetCourseDescToCourseCode = strID
+            GetCourseDescToCourseCode = cmd.ExecuteScalar()
         Catch exp As Exception
             GetCourseDescToCourseCode = ""
         End Try
@@ -62,8 +60,7 @@ Partial Module DatabaseLibrary
         ' SessionCode=3 ".
         Dim cmd As New OleDbCommand(StrSql & SessionCode & " ", cn)
         Try
-            Dim strID As String = cmd.ExecuteScalar()
-            GetSessionDesciption = strID
+            GetSessionDesciption = cmd.ExecuteScalar()
         Catch exp As Exception
             GetSessionDesciption = ""
         End Try
@@ -78,8 +75,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", VB.Trim(CourseCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar()
-            GetUniversityName = strID
+            GetUniversityName = cmd.ExecuteScalar()
         Catch exp As Exception
             GetUniversityName = ""
         End Try
@@ -92,8 +88,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", VB.Trim(CourseCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar()
-            GetConductionType = strID
+            GetConductionType = cmd.ExecuteScalar()
         Catch exp As Exception
             GetConductionType = ""
         End Try
@@ -106,8 +101,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@FormTypeDesc", VB.Trim(FormTypeDesc)))
         Try
-            Dim strID As String = cmd.ExecuteScalar()
-            GetFormTypeCodeToDesc = strID
+            GetFormTypeCodeToDesc = cmd.ExecuteScalar()
         Catch exp As Exception
             GetFormTypeCodeToDesc = ""
         End Try
@@ -120,8 +114,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@FormTypeCode", VB.Trim(FormTypeCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar()
-            GetFormTypeDescToCode = strID
+            GetFormTypeDescToCode = cmd.ExecuteScalar()
         Catch exp As Exception
             GetFormTypeDescToCode = ""
         End Try
@@ -137,8 +130,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@FormTypeCode", strFormCode))
         Try
-            Dim strID As String = cmd.ExecuteScalar()
-            GetFormDescToCode = strID
+            GetFormDescToCode = cmd.ExecuteScalar()
         Catch exp As Exception
             GetFormDescToCode = ""
         End Try
@@ -152,8 +144,7 @@ Partial Module DatabaseLibrary
         ' V_TypeName is not trimmed, so it must match the stored name exactly, spaces included.
         cmd.Parameters.Add(New OleDbParameter("@VoucherTypeName", V_TypeName))
         Try
-            Dim ByteID As Byte = cmd.ExecuteScalar()
-            GetVoucherTypeCodeToName = ByteID
+            GetVoucherTypeCodeToName = cmd.ExecuteScalar()
         Catch exp As Exception
             GetVoucherTypeCodeToName = 0
         End Try
@@ -165,8 +156,7 @@ Partial Module DatabaseLibrary
         cn.ConnectionString = ConString : cn.open()
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql & V_TypeCode & " ", cn)
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetVoucherTypeNameToCode = strID
+            GetVoucherTypeNameToCode = cmd.ExecuteScalar
         Catch exp As Exception
             GetVoucherTypeNameToCode = ""
         End Try
@@ -179,8 +169,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@FH_Code", VB.Trim(FHCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetFH_DescToFH_Code = strID
+            GetFH_DescToFH_Code = cmd.ExecuteScalar
         Catch exp As Exception
             GetFH_DescToFH_Code = ""
         End Try
@@ -193,8 +182,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@FH_Desc", VB.Trim(FH_Desc)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetFH_CodeToFH_Desc = strID
+            GetFH_CodeToFH_Desc = cmd.ExecuteScalar
         Catch exp As Exception
             GetFH_CodeToFH_Desc = ""
         End Try
@@ -213,8 +201,7 @@ Partial Module DatabaseLibrary
         cmd.Parameters.Add(New OleDbParameter("@FH_Code", VB.Trim(FHCode)))
         cmd.Parameters.Add(New OleDbParameter("@SessionCode", SessionCode))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetFH_Group = strID
+            GetFH_Group = cmd.ExecuteScalar
         Catch exp As Exception
             GetFH_Group = ""
         End Try
@@ -231,8 +218,7 @@ Partial Module DatabaseLibrary
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
         cmd.Parameters.Add(New OleDbParameter("@SubjectName", VB.Trim(SubjectName)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetSubjectCodeToDesc = strID
+            GetSubjectCodeToDesc = cmd.ExecuteScalar
         Catch exp As Exception
             GetSubjectCodeToDesc = ""
         End Try
@@ -247,8 +233,7 @@ Partial Module DatabaseLibrary
         cmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
         cmd.Parameters.Add(New OleDbParameter("@SubjectCode", VB.Trim(SubjectCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetSubjectDescToCode = strID
+            GetSubjectDescToCode = cmd.ExecuteScalar
         Catch exp As Exception
             GetSubjectDescToCode = ""
         End Try
@@ -263,8 +248,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@SubjectCode", VB.Trim(SubjectCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetSubjectNameToCode = strID
+            GetSubjectNameToCode = cmd.ExecuteScalar
         Catch exp As Exception
             GetSubjectNameToCode = ""
         End Try
@@ -277,8 +261,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@RC_Code", VB.Trim(RCCode)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetRC_DescToRC_Code = strID
+            GetRC_DescToRC_Code = cmd.ExecuteScalar
         Catch exp As Exception
             GetRC_DescToRC_Code = ""
         End Try
@@ -291,8 +274,7 @@ Partial Module DatabaseLibrary
         Dim cmd As OleDbCommand = New OleDbCommand(StrSql, cn)
         cmd.Parameters.Add(New OleDbParameter("@RC_Desc", VB.Trim(RC_Desc)))
         Try
-            Dim strID As String = cmd.ExecuteScalar
-            GetRC_CodeToRC_Desc = strID
+            GetRC_CodeToRC_Desc = cmd.ExecuteScalar
         Catch exp As Exception
             GetRC_CodeToRC_Desc = ""
         End Try

@@ -213,7 +213,6 @@ Partial Module DatabaseLibrary
     Public Function GetPaidAmountOnFH(ByVal RegistrationNo As Long, ByVal Part_Seq_No As Byte, ByVal Installment_NoFrom As Byte, ByVal Installment_NoTo As Byte, ByVal V_TypeCode As Byte, ByVal FH_Code As String, Optional ByVal SessionCode As Byte = Nothing) As Double
 
         Dim OLEDBCommand As OleDb.OleDbCommand
-        Dim dblAmountPaid As Double
         Dim byteSessionCode As Byte
         Dim Connection As Object = New OleDBConnection
 
@@ -236,8 +235,7 @@ Partial Module DatabaseLibrary
         Try
             ' Sum returns NULL when no voucher matches, and CDbl of that throws, so "nothing paid"
             ' ends in the Catch as 0. Any other query error also comes back as 0.
-            dblAmountPaid = CDbl(OLEDBCommand.ExecuteScalar())
-            GetPaidAmountOnFH = dblAmountPaid
+            GetPaidAmountOnFH = CDbl(OLEDBCommand.ExecuteScalar())
         Catch ex As Exception
             GetPaidAmountOnFH = 0
         End Try
@@ -292,7 +290,6 @@ Partial Module DatabaseLibrary
 
     Public Function GetCollectionOfRC(ByVal RCCode As String, ByVal DateFrom As Date, ByVal DateTo As Date, ByVal UserCode As String) As Double
         Dim OLEDBCommand As OleDb.OleDbCommand
-        Dim dblAmountPaid As Double
         Dim Connection As Object = New OleDBConnection
 
         Connection.ConnectionString = ConString
@@ -311,8 +308,7 @@ Partial Module DatabaseLibrary
         End If
 
         Try
-            dblAmountPaid = CDbl(OLEDBCommand.ExecuteScalar())
-            GetCollectionOfRC = dblAmountPaid
+            GetCollectionOfRC = CDbl(OLEDBCommand.ExecuteScalar())
         Catch ex As Exception
             GetCollectionOfRC = 0
         End Try
@@ -321,7 +317,6 @@ Partial Module DatabaseLibrary
 
     Public Function GetCollectionOfFH(ByVal FHCode As String, ByVal DateFrom As Date, ByVal DateTo As Date, ByVal UserCode As String) As Double
         Dim OLEDBCommand As OleDb.OleDbCommand
-        Dim dblAmountPaid As Double
         Dim Connection As Object = New OleDBConnection
 
         Connection.ConnectionString = ConString
@@ -338,8 +333,7 @@ Partial Module DatabaseLibrary
         End If
 
         Try
-            dblAmountPaid = CDbl(OLEDBCommand.ExecuteScalar())
-            GetCollectionOfFH = dblAmountPaid
+            GetCollectionOfFH = CDbl(OLEDBCommand.ExecuteScalar())
         Catch ex As Exception
             GetCollectionOfFH = 0
         End Try
@@ -372,7 +366,6 @@ Partial Module DatabaseLibrary
 
     Public Function GetPartSeqNoOfStudent(ByVal Registration_No As Long, ByVal SessionCode As Byte) As Byte
         Dim OLEDBCommand As OleDb.OleDbCommand
-        Dim byteSeqNo As Byte
         Dim Connection As Object = New OleDBConnection
 
         Connection.ConnectionString = ConString
@@ -384,8 +377,7 @@ Partial Module DatabaseLibrary
             ' With no row, ExecuteScalar gives Nothing and CByte turns it into 0. A NULL value
             ' throws and is caught as 0. If several rows match, which one comes first is not fixed
             ' by the query.
-            byteSeqNo = CByte(OLEDBCommand.ExecuteScalar())
-            GetPartSeqNoOfStudent = byteSeqNo
+            GetPartSeqNoOfStudent = CByte(OLEDBCommand.ExecuteScalar())
         Catch ex As Exception
             GetPartSeqNoOfStudent = 0
         End Try

@@ -42,7 +42,6 @@ Partial Module DatabaseLibrary
         'added on 20070518
         Dim DBCon As Object = New OleDbConnection
         Dim cmd As OleDbCommand
-        Dim retStr As String
 
         DBCon.ConnectionString = ConString
         DBCon.open()
@@ -53,8 +52,7 @@ Partial Module DatabaseLibrary
             ' A missing row makes ExecuteScalar return Nothing, so the result is Nothing rather
             ' than "". Only an exception, such as a DBNull description failing the cast, yields
             ' "".
-            retStr = cmd.ExecuteScalar
-            GetDocDescToDocCodeSeq = retStr
+            GetDocDescToDocCodeSeq = cmd.ExecuteScalar
 
         Catch ex As Exception
             GetDocDescToDocCodeSeq = ""
@@ -68,7 +66,6 @@ Partial Module DatabaseLibrary
         'added on 20070523
         Dim DBCon As Object = New OleDbConnection
         Dim cmd As OleDbCommand
-        Dim retStr As Long
 
         DBCon.ConnectionString = ConString
         DBCon.open()
@@ -78,8 +75,7 @@ Partial Module DatabaseLibrary
             ' No matching row gives Nothing from ExecuteScalar, which converts to 0, and any error
             ' also gives 0. A result of 0 therefore means no voucher number, whatever the cause.
             ' The same holds for the receipt, refund and form-sale lookups below.
-            retStr = cmd.ExecuteScalar
-            GetFeeVnoBySrNo = retStr
+            GetFeeVnoBySrNo = cmd.ExecuteScalar
         Catch ex As Exception
             GetFeeVnoBySrNo = 0
         End Try
@@ -91,15 +87,13 @@ Partial Module DatabaseLibrary
         'added on 20070523
         Dim DBCon As Object = New OleDbConnection
         Dim cmd As OleDbCommand
-        Dim retStr As Long
 
         DBCon.ConnectionString = ConString
         DBCon.open()
 
         cmd = New OleDbCommand("Select V_No From P_ReceiptVoucher Where FinYearCode=" & FinYearCode & " And V_Type=" & VType & " And BookNo=" & BookNo & " And VSrNo=" & VSrNo & "", DBCon)
         Try
-            retStr = cmd.ExecuteScalar
-            GetReceiptVnoBySrNo = retStr
+            GetReceiptVnoBySrNo = cmd.ExecuteScalar
         Catch ex As Exception
             GetReceiptVnoBySrNo = 0
         End Try
@@ -112,15 +106,13 @@ Partial Module DatabaseLibrary
         'added on 20070523
         Dim DBCon As Object = New OleDbConnection
         Dim cmd As OleDbCommand
-        Dim retStr As Long
 
         DBCon.ConnectionString = ConString
         DBCon.open()
 
         cmd = New OleDbCommand("Select V_No From P_RefundVoucher Where FinYearCode=" & FinYearCode & " And V_Type=" & VType & " And BookNo=" & BookNo & " And VSrNo=" & VSrNo & "", DBCon)
         Try
-            retStr = cmd.ExecuteScalar
-            GetRefundVnoBySrNo = retStr
+            GetRefundVnoBySrNo = cmd.ExecuteScalar
         Catch ex As Exception
             GetRefundVnoBySrNo = 0
         End Try
@@ -133,15 +125,13 @@ Partial Module DatabaseLibrary
         'added on 20070612
         Dim DBCon As Object = New OleDbConnection
         Dim cmd As OleDbCommand
-        Dim retStr As Long
 
         DBCon.ConnectionString = ConString
         DBCon.open()
 
         cmd = New OleDbCommand("Select V_No From P_FormSale Where FinYearCode=" & FinYearCode & " And V_Type=" & VType & " And BookNo=" & BookNo & " And VSrNo=" & VSrNo & "", DBCon)
         Try
-            retStr = cmd.ExecuteScalar
-            GetFormSaleVnoBySrNo = retStr
+            GetFormSaleVnoBySrNo = cmd.ExecuteScalar
         Catch ex As Exception
             GetFormSaleVnoBySrNo = 0
         End Try
@@ -153,7 +143,6 @@ Partial Module DatabaseLibrary
     Public Function GetFeeBookNoOfCourse(ByVal CourseCode As String, ByVal PartSeqNo As Byte, ByVal EnrollmentType As String) As Integer
         Dim DBCon As Object = New OleDbConnection
         Dim cmd As OleDbCommand
-        Dim retStr As Integer
 
         DBCon.ConnectionString = ConString
         DBCon.open()
@@ -168,8 +157,7 @@ Partial Module DatabaseLibrary
 
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(CourseCode)))
         Try
-            retStr = cmd.ExecuteScalar
-            GetFeeBookNoOfCourse = retStr
+            GetFeeBookNoOfCourse = cmd.ExecuteScalar
 
         Catch ex As Exception
             ' An error falls back to book 1, while a missing row converts Nothing to 0, so callers

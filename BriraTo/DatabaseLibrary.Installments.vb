@@ -11,12 +11,10 @@ Partial Module DatabaseLibrary
 
         Dim CM As New OleDbCommand("Select FH_Type From P_FeeHeads Where FH_Code=?", CN)
         CM.Parameters.Add(New OleDbParameter("@FH_Code", Trim(FHCode)))
-        Dim exe As String
         Try
             ' When no row matches, the result is Nothing, not "". A NULL FH_Type throws on
             ' conversion and the catch returns "".
-            exe = CM.ExecuteScalar
-            GetFH_TypeToFH_Code = exe
+            GetFH_TypeToFH_Code = CM.ExecuteScalar
         Catch ex As Exception
             GetFH_TypeToFH_Code = ""
         End Try
@@ -33,12 +31,10 @@ Partial Module DatabaseLibrary
         ' ignored.
         CM.Parameters.Add(New OleDbParameter("@CourseCode", CourseCode))
         CM.Parameters.Add(New OleDbParameter("@Inst_Description", Installment_Desc))
-        Dim exe As Byte
         Try
             ' When no installment matches, ExecuteScalar returns Nothing, which converts to 0. So
             ' 0 means the description was not found.
-            exe = CM.ExecuteScalar
-            GetInstallmentNoToDesc = exe
+            GetInstallmentNoToDesc = CM.ExecuteScalar
         Catch ex As Exception
             GetInstallmentNoToDesc = 0
         End Try
@@ -51,10 +47,8 @@ Partial Module DatabaseLibrary
 
         Dim CM As New OleDbCommand("Select Inst_Description From P_Installment Where SessionCode=" & SessionCode & " And V_Type=" & V_Type & " And CourseCode=? And Part_Seq_No=" & Part_Seq_No & " And Installment_No=" & Installment_No & " ", CN)
         CM.Parameters.Add(New OleDbParameter("@CourseCode", CourseCode))
-        Dim exe As String
         Try
-            exe = CM.ExecuteScalar
-            GetInstallmentDescToNo = exe
+            GetInstallmentDescToNo = CM.ExecuteScalar
         Catch ex As Exception
             GetInstallmentDescToNo = ""
         End Try
@@ -91,7 +85,7 @@ Partial Module DatabaseLibrary
         Else
             intSessionCode = byteSessionCode
         End If
-        Dim dblCharges, dblPaidAmount, dblConcession, dblBallance2, dblBallance As Double
+        Dim dblCharges, dblPaidAmount, dblConcession, dblBallance As Double
         dblCharges = GetChargeableAmount(RegistrationNo, Part_Seq_No, V_TypeCode, Installment_NoFrom, Installment_NoTo, FH_Code, intSessionCode)
         dblConcession = GetConcessionAmount(RegistrationNo, Part_Seq_No, V_TypeCode, Installment_NoFrom, Installment_NoTo, FH_Code, intSessionCode)
         dblPaidAmount = GetPaidAmountOnFH(RegistrationNo, Part_Seq_No, Installment_NoFrom, Installment_NoTo, V_TypeCode, FH_Code, intSessionCode)
@@ -101,8 +95,7 @@ Partial Module DatabaseLibrary
         dblBallance = dblCharges - dblConcession - dblPaidAmount
         ' FormatNumber returns text that is converted back to Double, which rounds the result to
         ' two decimals. For example, 1500 - 250 - 1000.456 = 249.544 becomes 249.54.
-        dblBallance2 = FormatNumber(dblBallance, 2)
-        GetBallanceAmount = dblBallance2
+        GetBallanceAmount = FormatNumber(dblBallance, 2)
     End Function
     Public Function IsPaidInstallment(ByVal RegistrationNo As Long, ByVal Part_Seq_No As Byte, ByVal Installment_No As Byte, ByVal V_TypeCode As Byte, Optional ByVal SessionCode As Byte = 0) As Boolean
         Dim CN As New OleDb.OleDbConnection
@@ -238,11 +231,9 @@ Partial Module DatabaseLibrary
         ' V_Type. When none exists, Max yields NULL. Converting that to Byte throws, and the catch
         ' turns it into 0.
         Dim CM As New OleDbCommand("Select Max(SessionCode) From P_FH_InVoucher Where SessionCode<=" & Session_Code & " And V_Type=" & V_Type & "", CN)
-        Dim exe As Byte
         Try
-            exe = CM.ExecuteScalar
+            FindSessionOfLastSetingOfFeeReceipt = CM.ExecuteScalar
             CM = Nothing
-            FindSessionOfLastSetingOfFeeReceipt = exe
         Catch ex As Exception
             FindSessionOfLastSetingOfFeeReceipt = 0
         End Try
@@ -255,11 +246,9 @@ Partial Module DatabaseLibrary
         CN.Open()
 
         Dim CM As New OleDbCommand("Select TransportPoint From P_TransportAllowance Where Registration_No=" & RegNo & " And SessionCode=" & SessionCode & " ", CN)
-        Dim exe As String
 
         Try
-            exe = CM.ExecuteScalar
-            GetTransportPointOfStudent = exe
+            GetTransportPointOfStudent = CM.ExecuteScalar
         Catch ex As Exception
             GetTransportPointOfStudent = ""
         End Try
@@ -271,11 +260,9 @@ Partial Module DatabaseLibrary
         CN.Open()
 
         Dim CM As New OleDbCommand("Select Transport_ID From P_TransportAllowance Where Registration_No=" & RegNo & " And SessionCode=" & SessionCode & " ", CN)
-        Dim exe As String
 
         Try
-            exe = CM.ExecuteScalar
-            GetTransportIDOfStudent = exe
+            GetTransportIDOfStudent = CM.ExecuteScalar
         Catch ex As Exception
             GetTransportIDOfStudent = ""
         End Try
@@ -289,11 +276,9 @@ Partial Module DatabaseLibrary
 
         Dim CM As New OleDbCommand("Select Charges From P_TransportPoints Where TransportPoint=? ", CN)
         CM.Parameters.Add(New OleDbParameter("@TransportPoint", Trim(TransportPoint)))
-        Dim exe As Double
         Try
             ' An unknown transport point gives Nothing, which converts to 0 charge.
-            exe = CM.ExecuteScalar
-            GetTransportCharge = exe
+            GetTransportCharge = CM.ExecuteScalar
         Catch ex As Exception
             GetTransportCharge = 0
         End Try
@@ -309,10 +294,8 @@ Partial Module DatabaseLibrary
         Dim CM As New OleDbCommand("Select LedgerDesc From P_Ledgers Where LedgerID=?", CN)
         CM.Parameters.Add(New OleDbParameter("@LedgerID", Trim(LedgerID)))
 
-        Dim exe As String
         Try
-            exe = CM.ExecuteScalar
-            GetLedgerDescToID = exe
+            GetLedgerDescToID = CM.ExecuteScalar
         Catch ex As Exception
             GetLedgerDescToID = ""
         End Try
@@ -326,10 +309,8 @@ Partial Module DatabaseLibrary
         Dim CM As New OleDbCommand("Select BankAcNo From P_Ledgers Where LedgerID=?", CN)
         CM.Parameters.Add(New OleDbParameter("@LedgerID", Trim(LedgerID)))
 
-        Dim exe As String
         Try
-            exe = CM.ExecuteScalar
-            GetLedgerAccountNo = exe
+            GetLedgerAccountNo = CM.ExecuteScalar
         Catch ex As Exception
             GetLedgerAccountNo = ""
         End Try
@@ -343,10 +324,8 @@ Partial Module DatabaseLibrary
         Dim CM As New OleDbCommand("Select TH_Desc From P_TransactionHeads Where TH_ID=?", CN)
         CM.Parameters.Add(New OleDbParameter("@TH_ID", Trim(TransactionHeadID)))
 
-        Dim exe As String
         Try
-            exe = CM.ExecuteScalar
-            GetTH_DescToTH_ID = exe
+            GetTH_DescToTH_ID = CM.ExecuteScalar
         Catch ex As Exception
             GetTH_DescToTH_ID = ""
         End Try
@@ -366,10 +345,8 @@ Partial Module DatabaseLibrary
         CM.Parameters.Add(New OleDbParameter("@TH_ID", Trim(TransactionHeadID)))
         CM.Parameters.Add(New OleDbParameter("@LedgerID", Trim(LedgerID)))
 
-        Dim exe As String
         Try
-            exe = CM.ExecuteScalar
-            GetTH_DescToTH_ID = exe
+            GetTH_DescToTH_ID = CM.ExecuteScalar
         Catch ex As Exception
             GetTH_DescToTH_ID = ""
         End Try

@@ -72,7 +72,6 @@ Partial Module DatabaseLibrary
     Public Function GetExamSeqID(ByVal SessionCode As Byte, ByVal ExamName As String, ByVal CourseCode As String, ByVal PartSeqNo As Byte) As Long
         Dim con As Object = New OleDbConnection()
         Dim cmd As OleDbCommand
-        Dim dTemp As Long
 
         con.ConnectionString = ConString
         con.open()
@@ -83,8 +82,7 @@ Partial Module DatabaseLibrary
         Try
             ' No matching row gives Nothing, which converts to 0; a query error also gives 0. So 0
             ' means "not found" to callers. When several rows match, the first is used.
-            dTemp = cmd.ExecuteScalar
-            GetExamSeqID = dTemp
+            GetExamSeqID = cmd.ExecuteScalar
         Catch ex As Exception
             GetExamSeqID = 0
         End Try

@@ -104,8 +104,7 @@ Partial Module DatabaseLibrary
     ''' </summary>
     Public Function GetCurrentTimeStamp() As Date
         Dim SD As Date = GetServerDateTime()
-        Dim DT As Date = New Date(G__CUR_DATE.Year, G__CUR_DATE.Month, G__CUR_DATE.Day, SD.Hour, SD.Minute, SD.Second, SD.Millisecond)
-        Return DT
+        Return New Date(G__CUR_DATE.Year, G__CUR_DATE.Month, G__CUR_DATE.Day, SD.Hour, SD.Minute, SD.Second, SD.Millisecond)
     End Function
 
     Public Function GetServerDateTime() As Date
@@ -119,8 +118,7 @@ Partial Module DatabaseLibrary
         Dim sDT As Date
         Try
             DBComm = New OleDbCommand("Select GetDate() From P_Duel", DBCon)
-            Dim DT As Date = DBComm.ExecuteScalar
-            sDT = DT
+            sDT = DBComm.ExecuteScalar
         Finally
             DBCon.Close()
         End Try
@@ -163,7 +161,6 @@ Partial Module DatabaseLibrary
     Public Function GetPartSeqNo(ByVal CourseCode As String, ByVal Part As String) As Byte
         Dim DBCon As Object
         Dim Xcommand As OleDbCommand
-        Dim lbgPartSeqNo As Byte
         DBCon = New OleDbConnection
         DBCon.ConnectionString = ConString
         DBCon.open()
@@ -173,8 +170,7 @@ Partial Module DatabaseLibrary
         Try
             ' With no matching row ExecuteScalar gives Nothing, which converts to 0. A DBNull
             ' fails the conversion and is caught, which also gives 0.
-            lbgPartSeqNo = Xcommand.ExecuteScalar
-            GetPartSeqNo = lbgPartSeqNo
+            GetPartSeqNo = Xcommand.ExecuteScalar
         Catch ex As Exception
             GetPartSeqNo = 0
         End Try
@@ -205,7 +201,6 @@ Partial Module DatabaseLibrary
     Public Function GetPart(ByVal CourseCode As String, ByVal PartSeqNo As Byte) As String
         Dim DBCon As Object
         Dim Xcommand As OleDbCommand
-        Dim lbgPart As String
         DBCon = New OleDbConnection
         DBCon.ConnectionString = ConString
         DBCon.open()
@@ -214,8 +209,7 @@ Partial Module DatabaseLibrary
         Try
             ' With no matching row ExecuteScalar gives Nothing, so callers can receive Nothing
             ' here as well as "" from the error path.
-            lbgPart = Xcommand.ExecuteScalar
-            GetPart = lbgPart
+            GetPart = Xcommand.ExecuteScalar
         Catch ex As Exception
             GetPart = ""
         End Try
@@ -225,7 +219,6 @@ Partial Module DatabaseLibrary
     Public Function GetCourseCodeOfStudent(ByVal Registration_No As Long) As String
         Dim DBCon As Object
         Dim Xcommand As OleDbCommand
-        Dim lbgCourseCode As String
         DBCon = New OleDbConnection
         DBCon.ConnectionString = ConString
         DBCon.open()
@@ -233,8 +226,7 @@ Partial Module DatabaseLibrary
         ' Nothing and a failed query gives "".
         Xcommand = New OleDbCommand("Select CourseCode From P_Student Where Registration_No=" & Registration_No & " ", DBCon)
         Try
-            lbgCourseCode = Xcommand.ExecuteScalar
-            GetCourseCodeOfStudent = lbgCourseCode
+            GetCourseCodeOfStudent = Xcommand.ExecuteScalar
         Catch ex As Exception
             GetCourseCodeOfStudent = ""
         End Try
@@ -244,14 +236,12 @@ Partial Module DatabaseLibrary
     Public Function GetGenderOfStudent(ByVal Registration_No As Long) As String
         Dim DBCon As Object
         Dim Xcommand As OleDbCommand
-        Dim lbgGender As String
         DBCon = New OleDbConnection
         DBCon.ConnectionString = ConString
         DBCon.open()
         Xcommand = New OleDbCommand("Select Gender From P_Student Where Registration_No=" & Registration_No & " ", DBCon)
         Try
-            lbgGender = Xcommand.ExecuteScalar
-            GetGenderOfStudent = lbgGender
+            GetGenderOfStudent = Xcommand.ExecuteScalar
         Catch ex As Exception
             GetGenderOfStudent = ""
         End Try
@@ -261,14 +251,12 @@ Partial Module DatabaseLibrary
     Public Function GetCategoryOfStudent(ByVal Registration_No As Long) As String
         Dim DBCon As Object
         Dim Xcommand As OleDbCommand
-        Dim lbgCategory As String
         DBCon = New OleDbConnection
         DBCon.ConnectionString = ConString
         DBCon.open()
         Xcommand = New OleDbCommand("Select Category From P_Student Where Registration_No=" & Registration_No & " ", DBCon)
         Try
-            lbgCategory = Xcommand.ExecuteScalar
-            GetCategoryOfStudent = lbgCategory
+            GetCategoryOfStudent = Xcommand.ExecuteScalar
         Catch ex As Exception
             GetCategoryOfStudent = ""
         End Try
@@ -278,14 +266,12 @@ Partial Module DatabaseLibrary
     Public Function GetStudentNameToReg(ByVal lbgRegistrationNo As Long) As String
         Dim DBCon As Object
         Dim Xcommand As OleDbCommand
-        Dim lbgName As String
         DBCon = New OleDbConnection
         DBCon.ConnectionString = ConString
         DBCon.open()
         Xcommand = New OleDbCommand("Select StudentName From P_Student Where Registration_No=" & lbgRegistrationNo & " ", DBCon)
         Try
-            lbgName = Xcommand.ExecuteScalar
-            GetStudentNameToReg = lbgName
+            GetStudentNameToReg = Xcommand.ExecuteScalar
         Catch ex As Exception
             GetStudentNameToReg = ""
         End Try

@@ -47,13 +47,13 @@ Partial Module DatabaseLibrary
 
             .ConnectionString = ConString
             .open()
-            Dim cmdGetUserID As New OleDbCommand("Select U_Name From P_User Where U_ID=?", cn)
-            cmdGetUserID.Parameters.Add(New OleDbParameter("@U_ID", Trim(strUserCode)))
+            Dim cmdGetUserName As New OleDbCommand("Select U_Name From P_User Where U_ID=?", cn)
+            cmdGetUserName.Parameters.Add(New OleDbParameter("@U_ID", Trim(strUserCode)))
             Try
                 ' With no matching user this returns Nothing rather than an empty string. A
                 ' conversion failure, such as a NULL U_Name, is caught and gives an empty string.
                 ' Errors while opening the connection are not caught.
-                GetUserNameToCode = cmdGetUserID.ExecuteScalar
+                GetUserNameToCode = cmdGetUserName.ExecuteScalar
             Catch ex As Exception
                 GetUserNameToCode = ""
             End Try
@@ -266,26 +266,26 @@ Partial Module DatabaseLibrary
             .open()
 
             Dim cmdDeleteSession As OleDbCommand
-            Dim trnsClearCourseMaster As OleDbTransaction = .BeginTransaction
+            Dim trnsDeleteSession As OleDbTransaction = .BeginTransaction
 
             Try
                 ' Both bounds are inclusive. For example, 3 and 5 delete sessions 3, 4 and 5. If
                 ' SessionCodeFrom exceeds SessionCodeTo nothing matches, and the success message
                 ' still appears.
                 cmdDeleteSession = New OleDbCommand("Delete From P_Installment Where SessionCode>=" & SessionCodeFrom & " And SessionCode<=" & SessionCodeTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
+                cmdDeleteSession.Transaction = trnsDeleteSession
                 cmdDeleteSession.ExecuteNonQuery()
 
                 cmdDeleteSession = New OleDbCommand("Delete From P_AmountInFH Where SessionCode>=" & SessionCodeFrom & " And SessionCode<=" & SessionCodeTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
+                cmdDeleteSession.Transaction = trnsDeleteSession
                 cmdDeleteSession.ExecuteNonQuery()
 
                 cmdDeleteSession = New OleDbCommand("Delete From P_FormSale Where SessionCode>=" & SessionCodeFrom & " And SessionCode<=" & SessionCodeTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
+                cmdDeleteSession.Transaction = trnsDeleteSession
                 cmdDeleteSession.ExecuteNonQuery()
 
                 cmdDeleteSession = New OleDbCommand("Delete From P_Session Where SessionCode>=" & SessionCodeFrom & " And SessionCode<=" & SessionCodeTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
+                cmdDeleteSession.Transaction = trnsDeleteSession
                 cmdDeleteSession.ExecuteNonQuery()
 
                 ' Details must be deleted before P_ReceiptVoucher is emptied in the next step,
@@ -293,19 +293,19 @@ Partial Module DatabaseLibrary
                 ' the subquery matches nothing and these rows stay. Only V_Type 112 details are
                 ' removed.
                 cmdDeleteSession = New OleDbCommand("Delete From P_ReceiptVoucherDetails Where V_Type=112 And V_No In (Select V_No From P_ReceiptVoucher Where V_Type=112 And SessionCode>=" & SessionCodeFrom & " And SessionCode<=" & SessionCodeTo & ") ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
+                cmdDeleteSession.Transaction = trnsDeleteSession
                 cmdDeleteSession.ExecuteNonQuery()
 
                 cmdDeleteSession = New OleDbCommand("Delete From P_ReceiptVoucher Where SessionCode>=" & SessionCodeFrom & " And SessionCode<=" & SessionCodeTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
+                cmdDeleteSession.Transaction = trnsDeleteSession
                 cmdDeleteSession.ExecuteNonQuery()
 
-                trnsClearCourseMaster.Commit()
+                trnsDeleteSession.Commit()
                 MsgBox("Records Regarding Session Deleted Successfuly.", MsgBoxStyle.Information)
             Catch ex As Exception
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
-                trnsClearCourseMaster.Rollback()
+                trnsDeleteSession.Rollback()
             Finally
                 .close()
             End Try
@@ -326,92 +326,92 @@ Partial Module DatabaseLibrary
             .ConnectionString = ConString
             .open()
 
-            Dim cmdDeleteSession As OleDbCommand
-            Dim trnsClearCourseMaster As OleDbTransaction = .BeginTransaction
+            Dim cmdDeleteStudent As OleDbCommand
+            Dim trnsDeleteStudent As OleDbTransaction = .BeginTransaction
 
             Try
 
                 ' The bounds are inclusive and apply to every table below. If RegNoFrom exceeds
                 ' RegNoTo nothing is deleted, but success is still reported.
-                cmdDeleteSession = New OleDbCommand("Delete From P_Student Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_Student Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_StudentInPart Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_StudentInPart Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_DSSInfoOfStudent Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_DSSInfoOfStudent Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_AcademicBackground Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_AcademicBackground Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_Concession Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_Concession Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_DocumentsSubmitted Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_DocumentsSubmitted Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_AdditionalCharges Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_AdditionalCharges Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_FeeAdjustment Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_FeeAdjustment Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_TransportAllowance Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_TransportAllowance Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
                 ' Both detail deletes read V_No from P_FeeVoucher, so they must run before that
                 ' table is cleared below. Only V_Type 101 and 102 details are removed. Other types
                 ' for the same vouchers remain.
-                cmdDeleteSession = New OleDbCommand("Delete From P_FeeVoucherDetails Where V_Type=101 And V_No In (Select V_No From P_FeeVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & ") ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_FeeVoucherDetails Where V_Type=101 And V_No In (Select V_No From P_FeeVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & ") ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_FeeVoucherDetails Where V_Type=102 And V_No In (Select V_No From P_FeeVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & ") ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_FeeVoucherDetails Where V_Type=102 And V_No In (Select V_No From P_FeeVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & ") ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_FeeVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_FeeVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
                 ' This runs before P_RefundVoucher is cleared for the same reason: the subquery
                 ' needs those voucher rows to still exist. Only V_Type 103 is matched.
-                cmdDeleteSession = New OleDbCommand("Delete From P_RefundAgainstDetails Where V_Type=103 And V_No In (Select V_No From P_RefundVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & ") ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_RefundAgainstDetails Where V_Type=103 And V_No In (Select V_No From P_RefundVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & ") ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_RefundVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_RefundVoucher Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_SubjectsChoosen Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_SubjectsChoosen Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_TransferCertificate Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_TransferCertificate Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                cmdDeleteSession = New OleDbCommand("Delete From P_CharacterCertificate Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
-                cmdDeleteSession.Transaction = trnsClearCourseMaster
-                cmdDeleteSession.ExecuteNonQuery()
+                cmdDeleteStudent = New OleDbCommand("Delete From P_CharacterCertificate Where Registration_No>=" & RegNoFrom & " And Registration_No<=" & RegNoTo & " ", cn)
+                cmdDeleteStudent.Transaction = trnsDeleteStudent
+                cmdDeleteStudent.ExecuteNonQuery()
 
-                trnsClearCourseMaster.Commit()
+                trnsDeleteStudent.Commit()
                 MsgBox("Records Regarding Studens Deleted Successfuly.", MsgBoxStyle.Information)
             Catch ex As Exception
                 MsgBox(ex.Message)
                 MsgBox("Deletion Error. Transaction Not Accepted.", MsgBoxStyle.Critical)
-                trnsClearCourseMaster.Rollback()
+                trnsDeleteStudent.Rollback()
             Finally
                 .close()
             End Try

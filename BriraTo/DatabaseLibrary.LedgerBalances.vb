@@ -219,34 +219,34 @@ Partial Module DatabaseLibrary
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountCash) From P_LedgerTransaction Where LedgerID=? And TransType='IN' And Month(TransDate)=" & nMonth & " And Year(TransDate)=" & nYear, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalIncomeInCash = dblOpenBall
+		GetTotalIncomeInCash = dblTotal
 	End Function
 	Public Function GetTotalIncomeInBank(ByVal LedgerID As String, ByVal nMonth As Integer, ByVal nYear As Integer) As Double
 		Dim ConToGetValue As Object = New OleDb.OleDbConnection
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountBank) From P_LedgerTransaction Where LedgerID=? And TransType='IN' And Month(TransDate)=" & nMonth & " And Year(TransDate)=" & nYear, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalIncomeInBank = dblOpenBall
+		GetTotalIncomeInBank = dblTotal
 	End Function
 	
 	Public Function GetTotalExpenseInCash(ByVal LedgerID As String, ByVal nMonth As Integer, ByVal nYear As Integer) As Double
@@ -254,34 +254,34 @@ Partial Module DatabaseLibrary
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountCash) From P_LedgerTransaction Where LedgerID=? And TransType='OUT' And Month(TransDate)=" & nMonth & " And Year(TransDate)=" & nYear, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalExpenseInCash = dblOpenBall
+		GetTotalExpenseInCash = dblTotal
 	End Function
 	Public Function GetTotalExpenseInBank(ByVal LedgerID As String, ByVal nMonth As Integer, ByVal nYear As Integer) As Double
 		Dim ConToGetValue As Object = New OleDb.OleDbConnection
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountBank) From P_LedgerTransaction Where LedgerID=? And TransType='OUT' And Month(TransDate)=" & nMonth & " And Year(TransDate)=" & nYear, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalExpenseInBank = dblOpenBall
+		GetTotalExpenseInBank = dblTotal
 	End Function
 	
 	''' <summary>
@@ -293,34 +293,34 @@ Partial Module DatabaseLibrary
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountCash) From P_LedgerTransaction Where LedgerID=? And TransType='IN' And FinYearCode =" & FinYearCode, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalIncomeInCash = dblOpenBall
+		GetTotalIncomeInCash = dblTotal
 	End Function
 	Public Function GetTotalIncomeInBank(ByVal LedgerID As String, ByVal FinYearCode As Integer) As Double
 		Dim ConToGetValue As Object = New OleDb.OleDbConnection
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountBank) From P_LedgerTransaction Where LedgerID=? And TransType='IN' And FinYearCode =" & FinYearCode, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalIncomeInBank = dblOpenBall
+		GetTotalIncomeInBank = dblTotal
 	End Function
 	
 	Public Function GetTotalExpenseInCash(ByVal LedgerID As String, ByVal FinYearCode As Integer) As Double
@@ -328,34 +328,34 @@ Partial Module DatabaseLibrary
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountCash) From P_LedgerTransaction Where LedgerID=? And TransType='OUT' And FinYearCode =" & FinYearCode, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalExpenseInCash = dblOpenBall
+		GetTotalExpenseInCash = dblTotal
 	End Function
 	Public Function GetTotalExpenseInBank(ByVal LedgerID As String, ByVal FinYearCode As Integer) As Double
 		Dim ConToGetValue As Object = New OleDb.OleDbConnection
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		SelCommand = New OleDb.OleDbCommand("Select Sum(AmountBank) From P_LedgerTransaction Where LedgerID=? And TransType='OUT' And FinYearCode =" & FinYearCode, ConToGetValue)
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(LedgerID)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalExpenseInBank = dblOpenBall
+		GetTotalExpenseInBank = dblTotal
 	End Function
 	
 	Public Function GetTotalIncomeInCash(ByVal LedgerID As String, ByVal FinYearCode As Integer, ByVal TransHead As String) As Double
@@ -363,7 +363,7 @@ Partial Module DatabaseLibrary
 		ConToGetValue.ConnectionString = ConString
 		ConToGetValue.Open()
 		Dim SelCommand As OleDb.OleDbCommand
-		Dim dblOpenBall As Double
+		Dim dblTotal As Double
 		Dim ER As Exception
 		' FinYearCode sits in the SQL text between the two placeholders, so the first ? is
 		' LedgerID and the second is Head_ID. The Add calls must keep that order.
@@ -372,12 +372,12 @@ Partial Module DatabaseLibrary
 		' TransHead is trimmed like LedgerID, so surrounding spaces do not stop a match.
 		SelCommand.Parameters.Add(New OleDb.OleDbParameter("@Head_ID", Trim(TransHead)))
 		Try
-			dblOpenBall = SelCommand.ExecuteScalar
+			dblTotal = SelCommand.ExecuteScalar
 		Catch ER
-			dblOpenBall = 0
+			dblTotal = 0
 		End Try
 		ConToGetValue.Close()
-		GetTotalIncomeInCash = dblOpenBall
+		GetTotalIncomeInCash = dblTotal
 	End Function
 	
 End Module

@@ -44,7 +44,7 @@ Public Class frmAdditionalCharges
         Com = Nothing
         Dtr = Nothing
 
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
 
 
@@ -108,10 +108,10 @@ Public Class frmAdditionalCharges
         ' registration finder only while in new mode.
         If lngKeyPressed = 83 And ShiftKeystatus = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
             SaveData()
-        ElseIf lngKeyPressed = 68 And ShiftKeystatus = 2 And byteOperation = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
-            byteOperation = 3
+        ElseIf lngKeyPressed = 68 And ShiftKeystatus = 2 And byteOperation = GC__MODIFY And Me.ActiveControl.Name <> txtRegNumber.Name Then
+            byteOperation = GC__DELETE
             SaveData()
-        ElseIf lngKeyPressed = 70 And ShiftKeystatus = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegNumber.Name Then
+        ElseIf lngKeyPressed = 70 And ShiftKeystatus = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = txtRegNumber.Name Then
             ModuleLinkLibrary.ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
     End Sub
@@ -246,10 +246,10 @@ Public Class frmAdditionalCharges
                 ' (DISPLAY). That mode matches none of the write branches in SaveData, so saving
                 ' writes nothing.
                 If Trim$(lblPart.Text) <> Trim$(Grid.TextMatrix(Grid.Row, 5)) Then
-                    byteOperation = 5
+                    byteOperation = GC__DISPLAY
                     txtOperation.Text = "DISPLAY"
                 Else
-                    byteOperation = 2
+                    byteOperation = GC__MODIFY
                     txtOperation.Text = "MODIFY"
                 End If
 
@@ -296,13 +296,13 @@ Public Class frmAdditionalCharges
     ''' </summary>
     Private Sub SaveData()
 
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new additional charges.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And byteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify additional charges.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete additional charges.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -393,7 +393,7 @@ Public Class frmAdditionalCharges
             Try
                 ' Add and modify both delete any row with the same key and then insert it. Saving
                 ' a key twice therefore replaces the row and never duplicates it.
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                     If Trim$(cmbInstallment.Text) = "All" Then
 
@@ -433,7 +433,7 @@ Public Class frmAdditionalCharges
                         Com = Nothing
                     End If
 
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
                     Com = New OleDbCommand("Delete From P_AdditionalCharges Where Registration_No=" & Int64.Parse(txtRegNumber.Text) & " And Part_Seq_No=" & bytePartSeqNo & " And V_Type=" & byteV_Type & " And Installment_No=" & byteInstallment_No & " And FH_Code=?", Con)
                     Com.Parameters.Add(New OleDbParameter("@FH_Code", Trim$(strFH_Code)))
                     Com.Transaction = Trn
@@ -455,8 +455,8 @@ Public Class frmAdditionalCharges
             ' form to NEW.
             PrintData(Int64.Parse(Trim$(txtRegNumber.Text)))
 
-        ElseIf byteOperation = 3 Then
-            byteOperation = 2
+        ElseIf byteOperation = GC__DELETE Then
+            byteOperation = GC__MODIFY
         End If
 
     End Sub
@@ -481,7 +481,7 @@ Public Class frmAdditionalCharges
         con.ConnectionString = ConString
         con.Open()
 
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
 
         txtRegNumber.Enabled = True

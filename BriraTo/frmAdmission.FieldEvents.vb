@@ -15,7 +15,7 @@ Partial Public Class frmAdmission
 
         ' The form-sale lookup runs only when byteOperation is 1 and both the form number and the
         ' form type are filled in. The connection is opened either way.
-        If byteOperation = 1 And Trim(txtFormNo.Text) <> "" And Trim(cmbFormType.Text) <> "" Then
+        If byteOperation = GC__ADDNEW And Trim(txtFormNo.Text) <> "" And Trim(cmbFormType.Text) <> "" Then
             FormTypeCode = GetFormTypeCodeToDesc(cmbFormType.Text)
             ' Rows flagged 'C' are skipped, and the sale must belong to the selected session.
             cmdAdmissionFormDetails = New OleDbCommand("Select CandidateName,FatherName,CourseCode,Part_Seq_No,Gender,Category,FormNoPrefix,EnrollType,ContactNos,AadhaarNo,MotherName,DOB From P_FormSale Where FormTypeCode=? And Form_No=? And SessionCode=? And Flag<>'C'", ConAdmissionFormDetails)
@@ -142,7 +142,7 @@ Partial Public Class frmAdmission
 
             ' When admissions are restricted, "No" is chosen and byteOperation is 1, only the
             ' first part in sequence order is offered in both lists.
-            If AdmissionRestrict And Trim(cmbYesNo.Text) = "No" And byteOperation = 1 Then
+            If AdmissionRestrict And Trim(cmbYesNo.Text) = "No" And byteOperation = GC__ADDNEW Then
                 Exit Do
             End If
 

@@ -95,7 +95,7 @@ Partial Public Class frmAdmission
         ' The restriction is cleared first, so it can only be on for a new entry with
         ' AdmissionRest set to "Y".
         AdmissionRestrict = False
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
             'Enable/Disable Functionalities    
             cmdDSSInfo.Enabled = False
@@ -188,14 +188,14 @@ Partial Public Class frmAdmission
         If (iKeyCode = System.Windows.Forms.Keys.S And iShiftkey = 2) Then
             'Save Data
             SaveData()
-        ElseIf iKeyCode = System.Windows.Forms.Keys.D And iShiftkey = 2 And byteOperation <> 1 Then
+        ElseIf iKeyCode = System.Windows.Forms.Keys.D And iShiftkey = 2 And byteOperation <> GC__ADDNEW Then
             'Delete
-            byteOperation = 3
+            byteOperation = GC__DELETE
             SaveData()
-        ElseIf iKeyCode = System.Windows.Forms.Keys.R And iShiftkey = 2 And byteOperation = 1 Then
+        ElseIf iKeyCode = System.Windows.Forms.Keys.R And iShiftkey = 2 And byteOperation = GC__ADDNEW Then
             'Retrieve Old Record
             RetriveOldRec()
-        ElseIf iKeyCode = System.Windows.Forms.Keys.G And iShiftkey = 2 And byteOperation = 1 Then
+        ElseIf iKeyCode = System.Windows.Forms.Keys.G And iShiftkey = 2 And byteOperation = GC__ADDNEW Then
             'Get Data From Excel File
             RetriveDataFromExcel()
         ElseIf iKeyCode = System.Windows.Forms.Keys.F And iShiftkey = 2 And Me.ActiveControl.Name = Me.txtRegNumber.Name Then
@@ -206,7 +206,7 @@ Partial Public Class frmAdmission
             LNGRecNo = PreMemberNumber()
             If LNGRecNo > 0 Then
                 Me.txtStudentName.Focus()
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 PrintData((LNGRecNo))
             Else
                 Me.Close()
@@ -217,7 +217,7 @@ Partial Public Class frmAdmission
             LNGRecNo = NextMemberNumber()
             If LNGRecNo > 0 Then
                 Me.txtStudentName.Focus()
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 PrintData((LNGRecNo))
             Else
                 Me.Close()
@@ -336,7 +336,7 @@ Partial Public Class frmAdmission
         ' A blank box is left alone; a number found in P_Student loads that record for editing.
         If Trim(Me.txtRegNumber.Text) <> "" Then
             If cmdIndivisual.ExecuteScalar() = Long.Parse(Me.txtRegNumber.Text) Then
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 PrintData(Long.Parse(Trim(Me.txtRegNumber.Text)))
                 'Enable/Disable Functionalities
                 Me.lstSubInPart.Enabled = True
@@ -344,7 +344,7 @@ Partial Public Class frmAdmission
             Else
                 ' An unknown number starts a new entry; only name, father, address and contacts
                 ' are cleared, so other fields keep their values.
-                byteOperation = 1
+                byteOperation = GC__ADDNEW
                 txtOperation.Text = "NEW"
                 txtStudentName.Text = ""
                 txtFatherName.Text = ""

@@ -9,15 +9,15 @@ Partial Public Class frmAdmission
     Private Sub SaveData()
         ' Permission checks run before the connection is opened, so a refused user never touches
         ' the database.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new profile of student.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify profile of student.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete profile of student.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -135,7 +135,7 @@ Partial Public Class frmAdmission
 
         ' A student with any fee voucher cannot be deleted, so vouchers never point at a removed
         ' registration number.
-        If byteOperation = 3 Then
+        If byteOperation = GC__DELETE Then
             If IsExistStrValue("P_FeeVoucher", "Registration_No", Trim(txtRegNumber.Text)) = True Then
                 MsgBox("Deletion Ristricted...! There are some fee transactions regarding this student.", MsgBoxStyle.Critical)
                 objStudCon.Close()
@@ -146,7 +146,7 @@ Partial Public Class frmAdmission
         ' The duplicate check applies only to new records. It only warns and does not stop the
         ' save. Both date bounds get the same value, so only an exact birth date matches, and only
         ' the first match is reported.
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             objCommand = New OleDb.OleDbCommand("Select Registration_no From P_Student Where Upper(StudentName)=? And  DOB>=? And DOB<=?", objStudCon)
             objCommand.Parameters.Add(New OleDb.OleDbParameter("@StudentName", Trim(UCase(txtStudentName.Text))))
             objCommand.Parameters.Add(New OleDb.OleDbParameter("@DOBFrom", dtDOB.Text))
@@ -179,7 +179,7 @@ Partial Public Class frmAdmission
                 ' On add, if the number shown on the form is already taken, the next free number
                 ' is used instead. For example, if the form shows 1050 and the highest stored
                 ' number is 1052, the record is saved as 1053.
-                If objCommand.ExecuteScalar = Long.Parse(txtRegNumber.Text) And byteOperation = 1 Then
+                If objCommand.ExecuteScalar = Long.Parse(txtRegNumber.Text) And byteOperation = GC__ADDNEW Then
                     objCommand = Nothing
                     objCommand = New OleDb.OleDbCommand("Select Max(Registration_No) From P_Student WITH(TABLOCKX,HOLDLOCK)", objStudCon)
                     objCommand.Transaction = OleTrans
@@ -190,7 +190,7 @@ Partial Public Class frmAdmission
                     Else
                         lngNewRegNo = CLng(objCommand.ExecuteScalar)
                     End If
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         lngNewRegNo = lngNewRegNo + 1
                         ' The text box is updated because every later insert and the receipt read
                         ' the number from it.
@@ -199,7 +199,7 @@ Partial Public Class frmAdmission
                     End If
                 End If
 
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     objCommand = New OleDb.OleDbCommand("Insert Into P_Student (Registration_No,FormNoPrefix,FormNo,Enrollment_No,StudentName,FatherName,MotherName,DOB,DOA,Gender,Address,Location,City,State,PIN,Contact_No1,Contact_No2,email,CourseCode,SessionCode,Status,EnrollmentType,Remark,Citizenship,Religion,Category,FormTypeCode,StudCast,AadhaarNo,NadId) Values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", objStudCon)
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", Long.Parse(txtRegNumber.Text)))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@FormNoPrefix", Trim(FormPrefix)))
@@ -254,7 +254,7 @@ Partial Public Class frmAdmission
                     If picStudentPhoto.ImageLocation <> Nothing Then
                         SavePhoto()
                     End If
-                ElseIf byteOperation = 2 Then
+                ElseIf byteOperation = GC__MODIFY Then
                     ' The update is keyed on lngRegistrationNumber, the loaded record, not on the
                     ' text box.
                     objCommand = New OleDb.OleDbCommand("Update P_Student Set Enrollment_No=?, FormNoPrefix=?, FormNo=?, StudentName=?, FatherName=?, MotherName=?, DOB=?, Gender=?, Address=?, Location=?, City=?, State=?, PIN=?, Contact_No1=?, Contact_No2=?, email=?, CourseCode=?, SessionCode=?, Status=?, EnrollmentType=?, Remark=?, Citizenship=?, Religion=?, Category=?, StudCast=?,AadhaarNo=?,NadId=? Where Registration_No=? ", objStudCon)
@@ -299,7 +299,7 @@ Partial Public Class frmAdmission
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@SessionCode", Byte.Parse(cmbSessionCode.Text)))
                     objCommand.Transaction = OleTrans
                     objCommand.ExecuteNonQuery()
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
                     ' All child rows are removed in the same transaction as the student row, so a
                     ' failure leaves every table as it was.
                     objCommand = New OleDb.OleDbCommand("Delete From P_Student Where Registration_No=" & lngRegistrationNumber & " ", objStudCon)
@@ -350,7 +350,7 @@ Partial Public Class frmAdmission
                 ' Submitted documents are replaced as a whole: old rows go, then only the checked
                 ' items are inserted again. On add this uses the number that may have been
                 ' reassigned above.
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     objCommand = New OleDb.OleDbCommand("Delete From P_DocumentsSubmitted Where Registration_No=? ", objStudCon)
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", txtRegNumber.Text))
                     objCommand.Transaction = OleTrans
@@ -384,9 +384,9 @@ Partial Public Class frmAdmission
                 OleTrans.Commit()
                 objStudCon.Close()
 
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     SaveChoosenSubjects()
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         SaveDataInDSS()
                     End If
                 End If
@@ -421,9 +421,9 @@ Partial Public Class frmAdmission
             End If
 
 
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             ' When the user declines a delete, the form returns to modify mode.
-            byteOperation = 2
+            byteOperation = GC__MODIFY
         End If
 
 

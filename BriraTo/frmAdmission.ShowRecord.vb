@@ -64,14 +64,14 @@ Partial Public Class frmAdmission
 
         ' With operation 1 nothing is loaded or enabled here, but PrintdssData below still runs
         ' for the number passed in.
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
 
 
             lngRegistrationNumber = lngRegistrationNo
 
             ' In modify mode the course and part stay locked, and the buttons for the related
             ' screens become usable.
-            If byteOperation = 2 Then
+            If byteOperation = GC__MODIFY Then
                 txtOperation.Text = "MODIFY"
                 cmbCourseCode.Enabled = False
                 cmbPart.Enabled = False

@@ -29,7 +29,7 @@ Partial Public Class frmAdmission
         Try
 
             'DSS Details
-            If byteOperation = 1 Then  'ADD MODE
+            If byteOperation = GC__ADDNEW Then  'ADD MODE
                 ' OLE DB binds parameters by position, not by name, so the Parameters.Add calls
                 ' below must stay in the same order as the columns and ? marks in this statement.
                 cmdDSSInsert = New OleDbCommand("Insert Into P_DSSInfoOfStudent (Registration_No,P_Occupation,P_Designation,P_Address,P_Location,P_City,P_State,PIN,P_ContactNo1,P_ContactNo2,MediaToLearn,PreviousSchool,AnnualIncome) Values(?,?,?,?,?,?,?,?,?,?,?,?,?)", cnDSSInsert)
@@ -176,7 +176,7 @@ Partial Public Class frmAdmission
         cnPrint.ConnectionString = BriraTo.DatabaseLibrary.ConString
         cnPrint.Open()
 
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
 
 
             'Load DSS

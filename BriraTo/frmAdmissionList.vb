@@ -434,7 +434,7 @@ Public Class frmAdmissionList
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         ' Delete clears the list number of whatever rows the grid holds, not of the list number
         ' alone.
-        ByteOperation = 3
+        ByteOperation = GC__DELETE
         SaveData()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -467,7 +467,7 @@ Public Class frmAdmissionList
             ' All rows are updated in one transaction; any failure rolls back every row.
             tran = con.BeginTransaction
             Try
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     loopCount = Grid.FixedRows
                     While loopCount < Grid.Rows
                         ' A form is matched by prefix, number and session.
@@ -480,7 +480,7 @@ Public Class frmAdmissionList
                         loopCount = loopCount + 1
                     End While
 
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     loopCount = Grid.FixedRows
                     While loopCount < Grid.Rows
                         cmd = New OleDb.OleDbCommand("Update P_FormSale Set NameInListNo=0 Where FormNoPrefix=? And Form_No=? And SessionCode=" & byteSessionCode & "", con)
@@ -510,8 +510,8 @@ Public Class frmAdmissionList
         con.Close()
         ' A cancelled delete puts ByteOperation back to 2 so a later Save still writes list
         ' numbers.
-        If ByteOperation = 3 Then
-            ByteOperation = 2
+        If ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
 
     End Sub

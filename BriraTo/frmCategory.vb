@@ -5,7 +5,7 @@ Public Class frmCategory
 
     Private Sub frmCourse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Add New Student's Category"
         End If
         cmbYesNo.Text = "Yes"
@@ -35,14 +35,14 @@ Public Class frmCategory
         End If
         If keyCode = 83 And Shift = 2 Then
             SaveData()
-        ElseIf keyCode = 68 And Shift = 2 And ByteOperation <> 1 Then
-            ByteOperation = 3
+        ElseIf keyCode = 68 And Shift = 2 And ByteOperation <> GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             SaveData()
         End If
     End Sub
 
     Private Sub txtCategoryName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCategoryName.KeyDown
-        If ByteOperation <> 5 And Me.Visible Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible Then
             CommonLibrary.MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -56,14 +56,14 @@ Public Class frmCategory
         ' ExecuteScalar gives Nothing when no row matches, and Trim turns that into "", so the
         ' match fails. An existing name switches the form to modify mode.
         If Trim(txtCategoryName.Text) <> "" AndAlso Trim(cmd.ExecuteScalar) = Trim(txtCategoryName.Text) Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             PrintData(Trim(txtCategoryName.Text))
         End If
         DbCon.Close()
     End Sub
 
     Private Sub txtCategoryName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCategoryName.TextChanged
-        If ByteOperation <> 5 And Me.Visible Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible Then
             CommonLibrary.MSHGridFind(Grid, txtCategoryName.Text, 5)
         End If
     End Sub
@@ -84,17 +84,17 @@ Public Class frmCategory
         ' In the grid, keys 1, 2 and 3 choose modify, add and delete for the highlighted row's
         ' name in column 5.
         If KeyAscii = 49 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             PrintData(Grid.TextMatrix(Grid.Row, 5))
         ElseIf KeyAscii = 50 Then
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             lblHeading.Text = "Add New Student's Category"
             txtCategoryName.Enabled = True
             txtCategoryName.Text = ""
             txtSeqNo.Text = ""
             PrintData(vbNullString)
         ElseIf KeyAscii = 51 Then
-            ByteOperation = 3
+            ByteOperation = GC__DELETE
             PrintData(Grid.TextMatrix(Grid.Row, 5))
         End If
     End Sub
@@ -154,15 +154,15 @@ Public Class frmCategory
     Private Sub SaveData()
         ' Rights are checked before any connection is opened. Each later early exit closes the
         ' connection itself.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new category.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify category.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete category.", MsgBoxStyle.Information)
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Exit Sub
         End If
 
@@ -179,7 +179,7 @@ Public Class frmCategory
         Cmd.Parameters.Add(New OleDb.OleDbParameter("@CategoryName", Trim(txtCategoryName.Text)))
         ' The duplicate name check applies only when adding. Modify and delete expect the name to
         ' exist.
-        If String.Compare(Trim(Cmd.ExecuteScalar), Trim(txtCategoryName.Text), True) = 0 And ByteOperation = 1 Then
+        If String.Compare(Trim(Cmd.ExecuteScalar), Trim(txtCategoryName.Text), True) = 0 And ByteOperation = GC__ADDNEW Then
             MsgBox("Category Already Exists.")
             txtCategoryName.Focus()
             Cmd = Nothing
@@ -195,7 +195,7 @@ Public Class frmCategory
             Exit Sub
         End If
 
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             ' A category is never deleted while installments, enrolments or course amounts still
             ' name it. These checks run outside the transaction.
             If DatabaseLibrary.IsExistStrValue("P_Installment", "Category", Trim(txtCategoryName.Text)) = True Then
@@ -217,21 +217,21 @@ Public Class frmCategory
         If CommonLibrary.MYQUIT = 1 Then
             trn = DbCon.BeginTransaction()
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     Cmd = New OleDbCommand("Insert Into P_Category (CategoryName,SeqNo,Active) Values(?,?,?)", DbCon)
                     Cmd.Parameters.Add(New OleDbParameter("@CategoryName", Trim(txtCategoryName.Text)))
                     Cmd.Parameters.Add(New OleDbParameter("@SeqNo", Trim(txtSeqNo.Text)))
                     Cmd.Parameters.Add(New OleDbParameter("@Active", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     Cmd.Transaction = trn
                     Cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     Cmd = New OleDbCommand("Update P_Category Set Active=?, SeqNo=? Where CategoryName=?", DbCon)
                     Cmd.Parameters.Add(New OleDbParameter("@Active", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     Cmd.Parameters.Add(New OleDbParameter("@SeqNo", Trim(txtSeqNo.Text)))
                     Cmd.Parameters.Add(New OleDbParameter("@CategoryName", Trim(txtCategoryName.Text)))
                     Cmd.Transaction = trn
                     Cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     Cmd = New OleDbCommand("Delete From P_Category Where CategoryName=?", DbCon)
                     Cmd.Parameters.Add(New OleDbParameter("@CategoryName", Trim(txtCategoryName.Text)))
                     Cmd.Transaction = trn
@@ -252,7 +252,7 @@ Public Class frmCategory
         Else
             ' After cancelling a delete, the mode goes back to modify, so a later Ctrl+S updates
             ' instead of deleting.
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
             DbCon.Close()
         End If
     End Sub
@@ -263,8 +263,8 @@ Public Class frmCategory
         DbCon.Open()
 
         ' In add mode nothing is loaded and the fields keep what they hold.
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then
                 lblHeading.Text = "Modify Student's Category"
             End If
 

@@ -179,13 +179,13 @@ Public Class frmChangesInTransportationCharge
 
         ' Each byteOperation value is checked against its own permission: 1 needs AddNew, 2 needs
         ' Modify, 3 needs Delete.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to modify transport charges.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And byteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify transport charges.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to modify transport charges.", MsgBoxStyle.Information)
             Exit Sub
         End If

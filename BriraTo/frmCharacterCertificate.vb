@@ -48,7 +48,7 @@ Public Class frmCharacterCertificate
         ConG.open()
 
         Me.MdiParent = My.Forms.MDIParent1
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
 
         'Disabling Print Option
@@ -98,15 +98,15 @@ Public Class frmCharacterCertificate
         ' Shift, 2 for Control and 4 for Alt. A value of 2 therefore means Control held alone;
         ' Ctrl+Shift+S gives 3 and does nothing.
         Dim BytShift As Short = e.KeyData \ &H10000
-        If BytCode = Keys.S And BytShift = 2 And Not byteOperation = 5 Then
+        If BytCode = Keys.S And BytShift = 2 And Not byteOperation = GC__DISPLAY Then
             e.SuppressKeyPress = True
             Call SaveData()
-        ElseIf BytCode = Keys.D And BytShift = 2 And Not byteOperation = 1 Then
-            byteOperation = 3
+        ElseIf BytCode = Keys.D And BytShift = 2 And Not byteOperation = GC__ADDNEW Then
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
             Call SaveData()
-        ElseIf BytCode = Keys.F And BytShift = 2 And byteOperation = 1 Then
+        ElseIf BytCode = Keys.F And BytShift = 2 And byteOperation = GC__ADDNEW Then
             ShowFindAndSetRegistrationNo(Me.txtRegNumber)
         End If
     End Sub
@@ -157,14 +157,14 @@ Public Class frmCharacterCertificate
         ' Every time the field is left, the screen resets to NEW with printing disabled. This
         ' stops the previous student's mode and print access from carrying over. It switches to
         ' MODIFY only if a stored certificate is found below.
-        If byteOperation = 2 Then
+        If byteOperation = GC__MODIFY Then
             dtDateOfIssue.Text = G__CUR_DATE
             cmbSessionCode.Text = G__CUR_SESSIONCODE
             strUserCode = G__CURRENT_UID
             strUserName = G__CURRENT_UNAME
             txtUser.Text = Trim(strUserName) & " (" & Trim(strUserCode) & ")"
         End If
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
 
         'Disabling Print Option
@@ -221,7 +221,7 @@ Public Class frmCharacterCertificate
                     strUserName = GetUserNameToCode(strUserCode)
                     txtUser.Text = Trim(strUserName) & " (" & Trim(strUserCode) & ")"
 
-                    byteOperation = 2
+                    byteOperation = GC__MODIFY
                     txtOperation.Text = "MODIFY"
 
                     'Enabling Print Option
@@ -368,26 +368,26 @@ Public Class frmCharacterCertificate
     Private Sub SaveData()
         ' Each permission applies only to its own operation, so one user may be allowed to add but
         ' not modify.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to make new Character Certificate.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Character Certificate.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Character Certificate.", MsgBoxStyle.Information)
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             Exit Sub
         End If
 
         ' This check comes after the permission checks and before the connection is opened, so
         ' operation 5 never touches the database.
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = GC__DISPLAY Then Exit Sub
 
         Dim ConG As Object = New OleDbConnection
         ConG.ConnectionString = ConString
@@ -413,7 +413,7 @@ Public Class frmCharacterCertificate
         If MYQUIT = 1 Then
             Dim GTrans As OleDbTransaction = ConG.BeginTransaction
             Try
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     ' Only a new certificate records the current user. A modify keeps the issuer's
                     ' code that was loaded with the existing certificate.
                     strUserCode = G__CURRENT_UID
@@ -421,14 +421,14 @@ Public Class frmCharacterCertificate
                 ' A modify deletes the existing row and then inserts a new one, all inside one
                 ' transaction. If either command fails, the rollback restores the old row, and a
                 ' registration number never ends up with two certificates from this path.
-                If byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     Dim cmd As New OleDbCommand("Delete From P_CharacterCertificate Where Registration_No=?", ConG)
                     cmd.Parameters.AddWithValue("@Registration_No", CLng(Me.txtRegNumber.Text))
                     cmd.Transaction = GTrans
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
                 End If
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     ' The issue date is built into the SQL text by MakeDateConstForUpdt. This
                     ' makes the date format depend on G__DATABASE_ENV rather than on a parameter.
                     Dim cmd As New OleDbCommand("Insert Into P_CharacterCertificate (Registration_No,IssueDate,SessionCode,UserCode) " + _
@@ -447,14 +447,14 @@ Public Class frmCharacterCertificate
                 End If
                 GTrans.Commit()
                 ConG.Close()
-                If byteOperation = 3 Then
-                    byteOperation = 1
+                If byteOperation = GC__DELETE Then
+                    byteOperation = GC__ADDNEW
                     txtOperation.Text = "NEW"
 
                     'Disabling Print Option
                     GroupBox3.Enabled = False
                 Else
-                    byteOperation = 2
+                    byteOperation = GC__MODIFY
                     txtOperation.Text = "MODIFY"
 
                     'Enabling Print Option
@@ -467,10 +467,10 @@ Public Class frmCharacterCertificate
                 GTrans.Rollback()
                 ConG.Close()
             End Try
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             ' The delete was not confirmed, so the screen drops back to MODIFY for the certificate
             ' that is still on file.
-            byteOperation = 2
+            byteOperation = GC__MODIFY
         End If
         ConG.Close()
     End Sub

@@ -42,7 +42,7 @@ Public Class frmConcessionAllowance
         End While
         adoCommand = Nothing : adoReader = Nothing
 
-        byteOperation = 1 : txtOperation.Text = "NEW"
+        byteOperation = GC__ADDNEW : txtOperation.Text = "NEW"
         byteSessionCode = G__CUR_SESSIONCODE
         lblSession.Text = "Effected in Session : (" & Trim(byteSessionCode) & ") " & Trim(G__CUR_SESSIONDESC)
 
@@ -95,11 +95,11 @@ Public Class frmConcessionAllowance
         ' Ctrl+D marks the operation as delete before saving. SaveData restores MODIFY if the user
         ' cancels.
         If KeyCode = System.Windows.Forms.Keys.D And Shift = 2 _
-        And byteOperation = 2 And ActiveControl.Name <> txtRegNumber.Name _
-        Then byteOperation = 3 : SaveData()
+        And byteOperation = GC__MODIFY And ActiveControl.Name <> txtRegNumber.Name _
+        Then byteOperation = GC__DELETE : SaveData()
         ' Find is offered only in NEW mode with the registration box focused.
         If KeyCode = System.Windows.Forms.Keys.F And Shift = 2 _
-        And byteOperation = 1 And ActiveControl.Name = txtRegNumber.Name Then ShowFindAndSetRegistrationNo(txtRegNumber)
+        And byteOperation = GC__ADDNEW And ActiveControl.Name = txtRegNumber.Name Then ShowFindAndSetRegistrationNo(txtRegNumber)
     End Sub
     Private Sub txtRegNumber_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRegNumber.KeyPress
         Dim intKeyAscii As Short = Asc(e.KeyChar)
@@ -169,9 +169,9 @@ Public Class frmConcessionAllowance
             ' Compare before lblPart is overwritten below. A row from another part opens as
             ' DISPLAY (5), and SaveData has no write branch for 5.
             If Trim(lblPart.Text) <> Trim(Grid.TextMatrix(Grid.Row, 5)) Then
-                byteOperation = 5 : txtOperation.Text = "DISPLAY"
+                byteOperation = GC__DISPLAY : txtOperation.Text = "DISPLAY"
             Else
-                byteOperation = 2 : txtOperation.Text = "MODIFY"
+                byteOperation = GC__MODIFY : txtOperation.Text = "MODIFY"
             End If
             lblPart.Text = Trim(Grid.TextMatrix(Grid.Row, 5))
             ' Setting the voucher fires cmbVoucher_TextChanged, which refills the installment and
@@ -197,9 +197,9 @@ Public Class frmConcessionAllowance
     End Sub
     Private Sub SaveData()
         ' Each operation needs its own permission flag set to "Y". DISPLAY (5) has no check here.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then MsgBox("You are not authorised to add new concession.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Modify <> "Y" And byteOperation = 2 Then MsgBox("You are not authorised to modify concession.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Delete <> "Y" And byteOperation = 3 Then MsgBox("You are not authorised to delete concession.", MsgBoxStyle.Information) : byteOperation = 2 : Exit Sub
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then MsgBox("You are not authorised to add new concession.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then MsgBox("You are not authorised to modify concession.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then MsgBox("You are not authorised to delete concession.", MsgBoxStyle.Information) : byteOperation = GC__MODIFY : Exit Sub
 
         Dim cn As Object = New OleDbConnection
         cn.ConnectionString = ConString : cn.Open()
@@ -246,7 +246,7 @@ Public Class frmConcessionAllowance
                 ' New, modify and delete all delete the row for this registration, part, voucher type,
                 ' installment and fee head; new and modify then insert it again. Saving the same key
                 ' twice therefore replaces the concession instead of duplicating it.
-                If byteOperation = 1 Or byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     If Trim(cmbInstallment.Text) = "All" Then
                         While adoInstallmentReader.Read
                             byteInstallment_No = adoInstallmentReader.GetByte(0)
@@ -256,7 +256,7 @@ Public Class frmConcessionAllowance
                             adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
                             adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
 
-                            If byteOperation <> 3 Then
+                            If byteOperation <> GC__DELETE Then
                                 ' OleDb binds ? markers by position, so the parameters must be added
                                 ' in the order FH_Code, then Comments.
                                 adoCommand = New OleDbCommand("Insert Into P_Concession (Registration_No,Part_Seq_No,V_Type,Installment_No,FH_Code,Concession,IsConInPer,Comments,SessionCode) Values(" _
@@ -273,7 +273,7 @@ Public Class frmConcessionAllowance
                         adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
                         adoCommand.Transaction = objTrans : adoCommand.ExecuteNonQuery() : adoCommand = Nothing
 
-                        If byteOperation <> 3 Then
+                        If byteOperation <> GC__DELETE Then
                             adoCommand = New OleDbCommand("Insert Into P_Concession (Registration_No,Part_Seq_No,V_Type,Installment_No,FH_Code,Concession,IsConInPer,Comments,SessionCode) Values(" _
                                 & Long.Parse(txtRegNumber.Text) & "," & bytePartSeqNo & "," & byteV_Type & "," & byteInstallment_No & ",?," & dblConcession & "," & byteIsConInPer & ",?," & byteSessionCode & ")", cn)
                             adoCommand.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFH_Code)))
@@ -292,7 +292,7 @@ Public Class frmConcessionAllowance
             PrintData(Long.Parse(Trim(txtRegNumber.Text)))
         Else
             ' A cancelled delete goes back to MODIFY (2) so that the next save does not delete.
-            If byteOperation = 3 Then byteOperation = 2
+            If byteOperation = GC__DELETE Then byteOperation = GC__MODIFY
             cn.Close()
         End If
 
@@ -304,7 +304,7 @@ Public Class frmConcessionAllowance
         Dim cn As Object = New OleDbConnection, adoCommand As OleDbCommand, adoReader As OleDbDataReader, i As Integer
         cn.ConnectionString = ConString : cn.Open()
         ' Loading a student always starts a new entry.
-        byteOperation = 1 : txtOperation.Text = "NEW" : txtRegNumber.Enabled = True
+        byteOperation = GC__ADDNEW : txtOperation.Text = "NEW" : txtRegNumber.Enabled = True
         ' Only the student's part in the form's session is found; no row there means "Invalid
         ' Registration Number".
         adoCommand = New OleDbCommand("Select StudentName,CourseCode,Part_Seq_No From P_Student,P_StudentInPart Where P_StudentInPart.Registration_No=" & lngRegistrationNo & " And P_Student.Registration_No=P_StudentInPart.Registration_No And P_StudentInPart.SessionCode=" & byteSessionCode & " ", cn)

@@ -18,7 +18,7 @@ Public Class frmCourse
         Dim rdr As OleDbDataReader
         Dim cmd As OleDbCommand
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then lblHeading.Text = "Add New Course"
+        If ByteOperation = GC__ADDNEW Then lblHeading.Text = "Add New Course"
         cmbYesNo.Text = "Yes"
         cmbIsSemesterSys.Text = "No"
         cmbSelfFin.Text = "Yes"
@@ -55,12 +55,12 @@ Public Class frmCourse
         If KeyCode = Keys.Down Then Grid.Col = 0 : Grid.Focus()
         If KeyCode = Keys.S And Shift = 2 Then SaveData()
         ' Delete is ignored in add mode, because there is no stored record to remove.
-        If KeyCode = Keys.D And Shift = 2 Then If ByteOperation <> 1 Then ByteOperation = 3 : SaveData() : If ByteOperation = 3 Then ByteOperation = 2
+        If KeyCode = Keys.D And Shift = 2 Then If ByteOperation <> GC__ADDNEW Then ByteOperation = GC__DELETE : SaveData() : If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
     End Sub
 
     Private Sub txtCourseCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCourseCode.KeyDown
         ' Mode 5, or a form that is not yet visible, stops the text box from moving the grid.
-        If ByteOperation <> 5 And Me.Visible = True Then MoveUpDown(Grid, e.KeyCode)
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then MoveUpDown(Grid, e.KeyCode)
     End Sub
 
 
@@ -73,14 +73,14 @@ Public Class frmCourse
         If Trim(txtCourseCode.Text) <> "" Then
             ' Leaving the code field on an existing code switches to modify mode and loads that
             ' record. A blank code skips the lookup.
-            If Trim(cmd.ExecuteScalar) = Trim(txtCourseCode.Text) Then ByteOperation = 2 : PrintData(Trim(txtCourseCode.Text))
+            If Trim(cmd.ExecuteScalar) = Trim(txtCourseCode.Text) Then ByteOperation = GC__MODIFY : PrintData(Trim(txtCourseCode.Text))
         End If
         cn.Close()
     End Sub
 
 
     Private Sub txtCourseCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCourseCode.TextChanged
-        If ByteOperation <> 5 And Me.Visible = True Then MSHGridFind(Grid, txtCourseCode.Text, 5)
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then MSHGridFind(Grid, txtCourseCode.Text, 5)
     End Sub
     Private Sub txtCourseDescription_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCourseDescription.KeyPress
         Dim u As Short = Asc(e.KeyChar)
@@ -88,7 +88,7 @@ Public Class frmCourse
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim u As Short = e.keyAscii
-        If u = 49 Then ByteOperation = 2 : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
+        If u = 49 Then ByteOperation = GC__MODIFY : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
     End Sub
     Private Sub ExitPoint()
         txtCourseCode.Text = ""
@@ -136,9 +136,9 @@ Public Class frmCourse
     Private Sub SaveData()
         ' Permission is checked against the current mode before any connection is opened, and only
         ' "Y" grants it.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then MsgBox("You are not authorised to add new course.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then MsgBox("You are not authorised to modify course.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then MsgBox("You are not authorised to delete course.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then MsgBox("You are not authorised to add new course.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then MsgBox("You are not authorised to modify course.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then MsgBox("You are not authorised to delete course.", MsgBoxStyle.Information) : Exit Sub
 
         Dim cn As New OleDbConnection
         cn.ConnectionString = ConString
@@ -148,12 +148,12 @@ Public Class frmCourse
         cmd = New OleDbCommand("Select CourseCode From P_Course Where CourseCode=?", cn)
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(txtCourseCode.Text)))
         ' A matching code only blocks an add. In modify or delete mode the match is expected.
-        If cmd.ExecuteScalar = Trim(txtCourseCode.Text) And ByteOperation = 1 Then
+        If cmd.ExecuteScalar = Trim(txtCourseCode.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Course Code Already Exists.") : txtCourseCode.Focus() : cmd = Nothing : cn.Close() : Exit Sub
         End If
         cmd = Nothing
         If Trim(txtCourseDescription.Text) = "" Then MsgBox("Course Description Should Not be Blank", MsgBoxStyle.Critical) : txtCourseDescription.Focus() : cn.Close() : Exit Sub
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             ' Dependent rows in any of these tables block the delete, and the check runs before
             ' the user is asked to confirm.
             If IsExistStrValue("P_Course_Part", "CourseCode", Trim(txtCourseCode.Text)) Then MsgBox("Deletion Ristricted...! First remove the parts in this course.", MsgBoxStyle.Critical) : cn.Close() : Exit Sub
@@ -166,7 +166,7 @@ Public Class frmCourse
         If (MYQUIT = 1) Then
             Dim trans As OleDbTransaction = cn.BeginTransaction
             Try
-                If ByteOperation = 1 Then '--------------------- To insert new Item
+                If ByteOperation = GC__ADDNEW Then '--------------------- To insert new Item
                     cmd = New OleDbCommand("Insert Into P_Course (CourseCode,Course_Desc,Active,SelfFinanced,UniversityCode,ConductType,IsSemesterSys) Values(?,?,?,?,?,?,?)", cn)
                     cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(txtCourseCode.Text)))
                     cmd.Parameters.Add(New OleDbParameter("@Course_Desc", Trim(txtCourseDescription.Text)))
@@ -178,7 +178,7 @@ Public Class frmCourse
                     cmd.Parameters.Add(New OleDbParameter("@IsSemesterSys", IIf(cmbIsSemesterSys.Text = "Yes", "Y", "N")))
                     cmd.Transaction = trans
                     cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then '--------------------------------------- To Update Existing Item
+                ElseIf ByteOperation = GC__MODIFY Then '--------------------------------------- To Update Existing Item
                     ' OleDb binds ? placeholders by position, so the parameters must be added in
                     ' this order, with CourseCode last for the Where clause.
                     cmd = New OleDbCommand("Update P_Course Set Course_Desc=?, Active=?, SelfFinanced=?, UniversityCode=?, ConductType=?, IsSemesterSys=? Where CourseCode=?", cn)
@@ -191,7 +191,7 @@ Public Class frmCourse
                     cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(txtCourseCode.Text)))
                     cmd.Transaction = trans
                     cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then '----------------------------- To Delete Existing Item
+                ElseIf ByteOperation = GC__DELETE Then '----------------------------- To Delete Existing Item
                     cmd = New OleDbCommand("Delete From P_Course Where CourseCode=?", cn)
                     cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(txtCourseCode.Text)))
                     cmd.Transaction = trans
@@ -209,10 +209,10 @@ Public Class frmCourse
             ' The form closes whether the transaction committed or was rolled back.
             Me.Close()
             ShowCourseForm(1)
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' If the delete is not confirmed, the mode falls back to modify, so a later Ctrl+S
             ' updates the record instead of deleting it.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
         cn.Close()
     End Sub
@@ -225,8 +225,8 @@ Public Class frmCourse
         Dim rdr As OleDbDataReader
         Dim cmd As OleDbCommand
         ' In add mode nothing is loaded, so the fields keep their defaults.
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then lblHeading.Text = "Course Alteration"
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then lblHeading.Text = "Course Alteration"
             cmd = New OleDbCommand("Select CourseCode, Course_Desc,Active,SelfFinanced,UniversityCode,ConductType,IsSemesterSys From P_Course Where CourseCode=?", cn)
             cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(strCourseCode)))
             rdr = cmd.ExecuteReader()

@@ -24,7 +24,7 @@ Public Class frmCoursePart
         While IntactRs.Read()
             cmbCourseCode.Items.Add(IntactRs.GetString(0))
         End While
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Create New Part Of Course"
         End If
         FillGrid()
@@ -54,10 +54,10 @@ Public Class frmCoursePart
         End If
         If KeyAscii = 83 And Shift = 2 Then 'Ctrl+S
             SaveData()
-        ElseIf KeyAscii = 68 And Shift = 2 And ByteOperation <> 1 Then 'Ctrl+D
-            ByteOperation = 3
+        ElseIf KeyAscii = 68 And Shift = 2 And ByteOperation <> GC__ADDNEW Then 'Ctrl+D
+            ByteOperation = GC__DELETE
             SaveData()
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -76,7 +76,7 @@ Public Class frmCoursePart
 
     Private Sub txtPart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPart.KeyDown
         ' Skipped while the form is still hidden during Load, and in mode 5.
-        If ByteOperation <> 5 And Me.Visible Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible Then
             MoveUpDown(Grid, CInt(e.KeyCode))
         End If
     End Sub
@@ -92,15 +92,15 @@ Public Class frmCoursePart
         ' And binds tighter than AndAlso, so the lookup runs only for a non-blank part in create
         ' mode. An existing part switches the screen to modify and loads that row. With no row,
         ' CStr(Nothing) gives "", which never equals a non-blank part.
-        If Trim(txtPart.Text) <> "" And ByteOperation = 1 AndAlso Trim(CStr(IntactCmd.ExecuteScalar())) = Trim(txtPart.Text) Then
-            ByteOperation = 2
+        If Trim(txtPart.Text) <> "" And ByteOperation = GC__ADDNEW AndAlso Trim(CStr(IntactCmd.ExecuteScalar())) = Trim(txtPart.Text) Then
+            ByteOperation = GC__MODIFY
             PrintData(cmbCourseCode.Text, Trim(txtPart.Text))
         End If
         IntactCon.Close()
     End Sub
 
     Private Sub txtPart_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPart.TextChanged
-        If ByteOperation <> 5 And Me.Visible Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible Then
             ' Column 7 is the Part column of the grid.
             MSHGridFind(Grid, txtPart.Text, 7)
         End If
@@ -151,7 +151,7 @@ Public Class frmCoursePart
         Dim KeyAscii As Short = e.keyAscii
         Select Case KeyAscii
             Case 49, 50
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 ' Columns 5 and 7 hold the course code and the part of the selected row.
                 PrintData((Grid.TextMatrix(Grid.Row, 5)), Grid.TextMatrix(Grid.Row, 7))
                 txtPart.Focus()
@@ -233,9 +233,9 @@ Public Class frmCoursePart
 
     Private Sub SaveData()
         ' Permission checks run before any connection is opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then MsgBox("You are not authorised to add new course part.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then MsgBox("You are not authorised to modify course part.", MsgBoxStyle.Information) : Exit Sub
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then MsgBox("You are not authorised to delete course part.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then MsgBox("You are not authorised to add new course part.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then MsgBox("You are not authorised to modify course part.", MsgBoxStyle.Information) : Exit Sub
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then MsgBox("You are not authorised to delete course part.", MsgBoxStyle.Information) : Exit Sub
         Dim SequenceNo As Byte
         Dim IntactCon As Object = New OleDbConnection
         Dim IntactCmd As OleDbCommand
@@ -268,7 +268,7 @@ Public Class frmCoursePart
 
         ' A sequence number must be unique within a course on create. Modify and delete find the
         ' row by sequence number and leave that box disabled, so the sequence can't be changed.
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             IntactCmd = New OleDbCommand("Select Part_Seq_No From P_Course_Part Where CourseCode=? And Part_Seq_No=?", IntactCon)
             IntactCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
             IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CStr(txtSequenceNumber.Text)))
@@ -285,7 +285,7 @@ Public Class frmCoursePart
         ' Deletion is refused while any enrolment, installment, amount or fee voucher row refers
         ' to this course and part. These checks use the sequence box, as the delete itself
         ' does.
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             IntactCmd = New OleDbCommand("Select Part_Seq_No From P_Student,P_StudentInPart Where P_Student.Registration_No=P_StudentInPart.Registration_No And CourseCode=? and Part_Seq_No=?", IntactCon)
             IntactCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
             IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", Val(txtSequenceNumber.Text)))
@@ -324,7 +324,7 @@ Public Class frmCoursePart
             ' are shown.
             Dim myTrans As OleDbTransaction = IntactCon.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     ' OLE DB binds ? placeholders by position and ignores parameter names. The Add
                     ' order must match the column list.
                     IntactCmd = New OleDbCommand("Insert Into P_Course_Part (CourseCode,Part,Part_Seq_No,FeeBookNo,FeeBookNoP,NoOfCPapers,NoOfOPapers,PrintSubjectsOnVoucher) Values(?,?,?,?,?,?,?,?)", IntactCon)
@@ -340,7 +340,7 @@ Public Class frmCoursePart
                     IntactCmd.Parameters.Add(New OleDbParameter("@PrintSubjectsOnVoucher", IIf(chkPrnSubj.Checked, 1, 0)))
                     IntactCmd.Transaction = myTrans
                     IntactCmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' The two Where parameters must be added last, after the Set values, to follow
                     ' placeholder order.
                     IntactCmd = New OleDbCommand("Update P_Course_Part Set Part=?,FeeBookNo=?,FeeBookNoP=?, NoOfCPapers=?, NoOfOPapers=?, PrintSubjectsOnVoucher=? Where CourseCode=? And Part_Seq_No=?", IntactCon)
@@ -354,7 +354,7 @@ Public Class frmCoursePart
                     IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", Val(txtSequenceNumber.Text)))
                     IntactCmd.Transaction = myTrans
                     IntactCmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     IntactCmd = New OleDbCommand("Delete From P_Course_Part Where CourseCode=? And Part_Seq_No=?", IntactCon)
                     IntactCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", Val(txtSequenceNumber.Text)))
@@ -376,8 +376,8 @@ Public Class frmCoursePart
             ' was rolled back.
             Me.Close()
             ShowCoursePartForm(1)
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
         IntactCon.Close()
     End Sub
@@ -391,8 +391,8 @@ Public Class frmCoursePart
         IntactCon.open()
         ' Create mode loads nothing. Otherwise the course and sequence are locked even when no row
         ' matches.
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then
                 lblHeading.Text = "Part Alteration Of Selected Course"
             End If
             IntactCmd = New OleDbCommand("Select P_Course.CourseCode, Course_Desc, Part, Part_Seq_No,FeeBookNo,NoOfCPapers,NoOfOPapers,PrintSubjectsOnVoucher,FeeBookNoP From P_Course,P_Course_Part Where P_Course.CourseCode = P_Course_Part.CourseCode And P_Course.CourseCode=? And Part=?", IntactCon)

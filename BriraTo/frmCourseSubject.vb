@@ -37,7 +37,7 @@ Public Class frmCourseSubject
             cmbCourseCode.Items.Add(AdoDataReader.GetString(0))
         End While
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Add New Subject In Course"
         End If
 
@@ -75,10 +75,10 @@ Public Class frmCourseSubject
         End If
         If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 Then
             Call SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> 1 Then
-            ByteOperation = 3
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             Call SaveData()
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -166,9 +166,9 @@ Public Class frmCourseSubject
         ' Only in add mode with a code and a part chosen. If the typed code already exists for
         ' this course and part, the form switches to modify and loads that subject instead of
         ' adding a duplicate.
-        If Trim(txtSubCode.Text) <> "" And PartSeqNo <> 0 And ByteOperation = 1 Then
+        If Trim(txtSubCode.Text) <> "" And PartSeqNo <> 0 And ByteOperation = GC__ADDNEW Then
             If Trim(AdoCmd.ExecuteScalar) = Trim(txtSubCode.Text) Then
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 Call PrintData(cmbCourseCode.Text, Trim(txtSubCode.Text))
             End If
         End If
@@ -191,7 +191,7 @@ Public Class frmCourseSubject
         Dim Key As Short
         Key = e.keyAscii
         If Key = 49 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             ' Column 4 of the grid holds the subject code, as laid out in FillGrid.
             Call PrintData(cmbCourseCode.Text, Grid.TextMatrix(Grid.Row, 4))
             txtSubCode.Focus()
@@ -286,17 +286,17 @@ Public Class frmCourseSubject
 
         ' Each mode needs its own permission flag. These checks run before any connection is
         ' opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new Subject.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Subject.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Subject.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -332,7 +332,7 @@ Public Class frmCourseSubject
             Exit Sub
         End If
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             ' Subject codes must be unique across all courses, compared without regard to case,
             ' not only within this course.
             AdoCmd = New OleDb.OleDbCommand("Select SubjectCode From P_Course_Subject Where Upper(SubjectCode)=?", AdoCon)
@@ -353,7 +353,7 @@ Public Class frmCourseSubject
             AdoTrans = AdoCon.BeginTransaction
 
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     ' OLE DB binds ? placeholders by position, not by parameter name, so the Add
                     ' calls must follow the column order in the SQL.
                     AdoCmd = New OleDb.OleDbCommand("Insert Into P_Course_Subject (CourseCode,Part_Seq_No,SemesterNo,SubjectCode,SeqNo,SubjectName,IsPracticalSubject,IsActive) Values(?,?,?,?,?,?,?,?)", AdoCon)
@@ -367,7 +367,7 @@ Public Class frmCourseSubject
                     AdoCmd.Parameters.Add(New OleDb.OleDbParameter("@IsActive", IIf(Trim(cmbYesNo.Text) = "Yes", "Y", "N")))
                     AdoCmd.Transaction = AdoTrans
                     AdoCmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' A row is identified by course, part, semester and subject code. The subject
                     ' code itself is never changed by an update.
                     AdoCmd = New OleDb.OleDbCommand("Update P_Course_Subject Set SeqNo=?, SubjectName=?, IsPracticalSubject=?, IsActive=? Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=?", AdoCon)
@@ -381,7 +381,7 @@ Public Class frmCourseSubject
                     AdoCmd.Parameters.Add(New OleDb.OleDbParameter("@SubjectCode", Trim(txtSubCode.Text)))
                     AdoCmd.Transaction = AdoTrans
                     AdoCmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     AdoCmd = New OleDb.OleDbCommand("Delete From P_Course_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=?", AdoCon)
                     AdoCmd.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     AdoCmd.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -405,11 +405,11 @@ Public Class frmCourseSubject
             txtSubCode.Text = ""
             txtSubName.Text = ""
             txtSeqNo.Text = Val(txtSeqNo.Text) + 1
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             lblHeading.Text = "Add New Subject In Course"
             txtSubCode.Focus()
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
         AdoCon.Close()
     End Sub
@@ -431,8 +431,8 @@ Public Class frmCourseSubject
 
         ' Add mode loads nothing. If no row matches the current semester, the fields keep their
         ' previous contents.
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then
                 lblHeading.Text = "Subject Alteration Of Selected Course"
             End If
             AdoCmd = New OleDb.OleDbCommand("Select SeqNo,SubjectName,IsPracticalSubject,IsActive From P_Course_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=?", AdoCon)

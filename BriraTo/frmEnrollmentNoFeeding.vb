@@ -47,8 +47,8 @@ Public Class frmEnrollmentNoFeeding
         If KeyCode = Keys.S And Shift = 2 Then
             SaveData()
         ElseIf KeyCode = Keys.D And Shift = 2 Then
-            If ByteOperation <> 1 Then
-                ByteOperation = 3
+            If ByteOperation <> GC__ADDNEW Then
+                ByteOperation = GC__DELETE
                 SaveData()
             End If
         End If
@@ -198,11 +198,11 @@ Public Class frmEnrollmentNoFeeding
     End Sub
 
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add Enrollment Number.", MsgBoxStyle.Information) : Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Enrollment Number.", MsgBoxStyle.Information) : Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Enrollment Number.", MsgBoxStyle.Information) : Exit Sub
         End If
         Dim Cn As Object = New OleDb.OleDbConnection
@@ -231,7 +231,7 @@ Public Class frmEnrollmentNoFeeding
         If MYQUIT = 1 Then
             myTrans = Cn.BeginTransaction
             Try
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     ' Every listed row is rewritten, so a blank cell stores an empty
                     ' Enrollment_No.
                     For i = Grid.FixedRows To Grid.Rows - 1
@@ -253,9 +253,9 @@ Public Class frmEnrollmentNoFeeding
             ' After a commit or a rollback the form closes and a new one opens in mode 1.
             Me.Close()
             ShowEnrollmentNoFeeding(1)
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' If delete mode was not confirmed, the form falls back to modify mode.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
         Cn.Close()
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class MDIParent1
     Private Sub NominalRollToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NominalRollToolStripMenuItem.Click
         ' Screens opened through a Show... helper are not shown directly here. The 1 is passed on
         ' unchanged and only the helper reads it.
-        ShowNominalRoll(1)
+        ShowNominalRoll(GC__ADDNEW)
     End Sub
 
     Private Sub TransferLockerAmountToBankToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferLockerAmountToBankToolStripMenuItem.Click
@@ -74,11 +74,11 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNPapersInSubject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNPapersInSubject.Click
-        ShowPapersInSubjectForm(1)
+        ShowPapersInSubjectForm(GC__ADDNEW)
     End Sub
 
     Private Sub mnMarksEntryForMarksSheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnMarksEntryForMarksSheet.Click
-        ShowMarksEntryForMarksSheet(1)
+        ShowMarksEntryForMarksSheet(GC__ADDNEW)
     End Sub
 
     Private Sub MNMarksSheetPrinting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNMarksSheetPrinting.Click
@@ -86,15 +86,15 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNInteranceTestMarksEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNInteranceTestMarksEntry.Click
-        ShowInteranceTestMarksEntry(1)
+        ShowInteranceTestMarksEntry(GC__ADDNEW)
     End Sub
 
     Private Sub MNSheetLimits_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSheetLimits.Click
-        ShowSeetLimitsForm(1)
+        ShowSeetLimitsForm(GC__ADDNEW)
     End Sub
 
     Private Sub MNAdmissionMeritList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNAdmissionMeritList.Click
-        ShowAdmissionMeritList(1)
+        ShowAdmissionMeritList(GC__ADDNEW)
     End Sub
 
     Private Sub MNLedgerQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNLedgerQuery.Click
@@ -113,7 +113,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNFeeDistributionSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeDistributionSetting.Click
-        ShowFeeDistributionSetting(1)
+        ShowFeeDistributionSetting(GC__ADDNEW)
     End Sub
 
     Private Sub MNFeeDistributionRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeDistributionRegister.Click
@@ -121,7 +121,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNSetVoucherForCourse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSetVoucherForCourse.Click
-        ShowCourseVoucherSetting(1)
+        ShowCourseVoucherSetting(GC__ADDNEW)
     End Sub
 
     Private Sub MNFeeTally_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNFeeTally.Click
@@ -144,7 +144,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MNSubjectSelectionSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSubjectSelectionSetting.Click
-        ShowSubjectSelectionSetForm(1)
+        ShowSubjectSelectionSetForm(GC__ADDNEW)
     End Sub
 
     Private Sub MNSubjectsOptedList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNSubjectsOptedList.Click

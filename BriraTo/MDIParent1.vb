@@ -51,7 +51,7 @@ Partial Public Class MDIParent1
             If CheckAuthentication(110, G__CURRENT_UID) = False Then
                 AdmissionFormToolStripMenuItem.Enabled = False
                 ' TSStudentProfile is the toolbar button for the same form as
-                ' AdmissionFormToolStripMenuItem, since both call ShowAdmissionForm(1, 0).
+                ' AdmissionFormToolStripMenuItem, since both call ShowAdmissionForm(GC__ADDNEW, 0).
                 ' Disabling only the menu item would leave the form reachable from the toolbar.
                 TSStudentProfile.Enabled = False
 
@@ -83,8 +83,8 @@ Partial Public Class MDIParent1
             'ITEM-CODE:0140
             If CheckAuthentication(140, G__CURRENT_UID) = False Then
                 FeeReceiptFnToolStripMenuItem.Enabled = False
-                ' TSFeeReceipt and FeeReceiptFnToolStripMenuItem both call ShowFeeReceipt(1, 0,
-                ' 0), so they must be disabled under the same code.
+                ' TSFeeReceipt and FeeReceiptFnToolStripMenuItem both call
+                ' ShowFeeReceipt(GC__ADDNEW, 0, 0), so they must be disabled under the same code.
                 TSFeeReceipt.Enabled = False
 
             End If
@@ -93,7 +93,7 @@ Partial Public Class MDIParent1
             If CheckAuthentication(150, G__CURRENT_UID) = False Then
                 FeeReceiptGeneralToolStripMenuItem.Enabled = False
                 ' Same pairing as code 140: the toolbar button and the menu item both call
-                ' ShowFeeReceipt_Gen(1, 0, 0).
+                ' ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0).
                 TSFeeReceiptGen.Enabled = False
 
             End If
@@ -213,8 +213,8 @@ Partial Public Class MDIParent1
 
             'ITEM-CODE:0460
             If CheckAuthentication(460, G__CURRENT_UID) = False Then
-                ' mnSetup is the item that calls ShowSetupForm(1). Code 460 gates the setup form
-                ' only through this item.
+                ' mnSetup is the item that calls ShowSetupForm(GC__ADDNEW). Code 460 gates the
+                ' setup form only through this item.
                 mnSetup.Enabled = False
 
             End If
@@ -243,8 +243,8 @@ Partial Public Class MDIParent1
             'ITEM-CODE:0610
             If CheckAuthentication(610, G__CURRENT_UID) = False Then
                 FormSaleReceiptToolStripMenuItem.Enabled = False
-                ' The toolbar button and the menu item both call ShowFormSaleReceipt(1, 0), so
-                ' they stay together under code 610.
+                ' The toolbar button and the menu item both call
+                ' ShowFormSaleReceipt(GC__ADDNEW, 0), so they stay together under code 610.
                 TSFormSelling.Enabled = False
 
             End If
@@ -324,7 +324,8 @@ Partial Public Class MDIParent1
                 ReceiptVoucherToolStripMenuItem.Enabled = False
                 ReceiptHeadsCreationToolStripMenuItem.Enabled = False
                 ' TSReceiptVoucher and ReceiptVoucherToolStripMenuItem both call
-                ' ShowReceiptVoucher(1, 0). Receipt head creation shares code 800 with them.
+                ' ShowReceiptVoucher(GC__ADDNEW, 0). Receipt head creation shares code 800 with
+                ' them.
                 TSReceiptVoucher.Enabled = False
 
             End If
@@ -524,13 +525,13 @@ Partial Public Class MDIParent1
     Private Sub AddNewUserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewUserToolStripMenuItem.Click
         ' Only the administrator can reach this from the menu, because BlockUnauthorisedServices
         ' disables the item for everyone else.
-        ShowUserCreationForm(1)
+        ShowUserCreationForm(GC__ADDNEW)
 
     End Sub
 
 
     Private Sub mnSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnSetup.Click
-        ShowSetupForm(1)
+        ShowSetupForm(GC__ADDNEW)
 
     End Sub
 
@@ -583,31 +584,31 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TSStudentProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSStudentProfile.Click
-        ShowAdmissionForm(1, 0)
+        ShowAdmissionForm(GC__ADDNEW, 0)
 
     End Sub
 
     Private Sub TSFeeReceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSFeeReceipt.Click
         ' Same call and arguments as FeeReceiptFnToolStripMenuItem_Click, so the toolbar and the
         ' menu open the receipt the same way. Keep the two in step if the arguments change.
-        ShowFeeReceipt(1, 0, 0)
+        ShowFeeReceipt(GC__ADDNEW, 0, 0)
 
     End Sub
 
     Private Sub TSFeeReceiptGen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSFeeReceiptGen.Click
-        ShowFeeReceipt_Gen(1, 0, 0)
+        ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0)
 
     End Sub
 
     Private Sub TSReceiptVoucher_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSReceiptVoucher.Click
         ' Same call and arguments as ReceiptVoucherToolStripMenuItem_Click; keep the two in step.
-        ShowReceiptVoucher(1, 0)
+        ShowReceiptVoucher(GC__ADDNEW, 0)
 
     End Sub
 
     Private Sub TSFormSelling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSFormSelling.Click
         ' Same call and arguments as FormSaleReceiptToolStripMenuItem_Click; keep the two in step.
-        ShowFormSaleReceipt(1, 0)
+        ShowFormSaleReceipt(GC__ADDNEW, 0)
 
     End Sub
 
@@ -618,27 +619,27 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub SessionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SessionToolStripMenuItem.Click
-        ShowSessionForm(1)
+        ShowSessionForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub CourseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseToolStripMenuItem.Click
-        ShowCourseForm(1)
+        ShowCourseForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub PartsInCourseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PartsInCourseToolStripMenuItem.Click
-        ShowCoursePartForm(1)
+        ShowCoursePartForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub AdmissionFormToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdmissionFormToolStripMenuItem.Click
-        ShowAdmissionForm(1, 0)
+        ShowAdmissionForm(GC__ADDNEW, 0)
 
     End Sub
 
     Private Sub UpgradationFormToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpgradationFormToolStripMenuItem.Click
-        ShowUpgradationForm(1)
+        ShowUpgradationForm(GC__ADDNEW)
 
     End Sub
 
@@ -655,22 +656,22 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub FormSaleReceiptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormSaleReceiptToolStripMenuItem.Click
-        ShowFormSaleReceipt(1, 0)
+        ShowFormSaleReceipt(GC__ADDNEW, 0)
 
     End Sub
 
     Private Sub FormSubmissionSlipToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormSubmissionSlipToolStripMenuItem.Click
-        ShowFormSubmission(1)
+        ShowFormSubmission(GC__ADDNEW)
 
     End Sub
 
     Private Sub FormTypeSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormTypeSettingToolStripMenuItem.Click
-        ShowFormTypeSetting(1)
+        ShowFormTypeSetting(GC__ADDNEW)
 
     End Sub
 
     Private Sub TestExamDateSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestExamDateSettingToolStripMenuItem.Click
-        ShowTestExamDateSetting(1)
+        ShowTestExamDateSetting(GC__ADDNEW)
 
     End Sub
 
@@ -687,33 +688,33 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub SubjectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubjectToolStripMenuItem.Click
-        ShowCourseSubjectForm(1)
+        ShowCourseSubjectForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub FeeReceiptFnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeeReceiptFnToolStripMenuItem.Click
-        ShowFeeReceipt(1, 0, 0)
+        ShowFeeReceipt(GC__ADDNEW, 0, 0)
 
     End Sub
 
     Private Sub FeeReceiptGeneralToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeeReceiptGeneralToolStripMenuItem.Click
-        ShowFeeReceipt_Gen(1, 0, 0)
+        ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0)
 
     End Sub
 
     Private Sub RefundVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefundVoucherToolStripMenuItem.Click
-        ShowRefundVoucher(1, 0)
+        ShowRefundVoucher(GC__ADDNEW, 0)
 
     End Sub
 
 
     Private Sub ReceiptVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReceiptVoucherToolStripMenuItem.Click
-        ShowReceiptVoucher(1, 0)
+        ShowReceiptVoucher(GC__ADDNEW, 0)
 
     End Sub
 
     Private Sub ReceiptHeadsCreationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReceiptHeadsCreationToolStripMenuItem.Click
-        ShowReceiptHeadCreation(1)
+        ShowReceiptHeadCreation(GC__ADDNEW)
 
     End Sub
 
@@ -759,12 +760,12 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TransportChargesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransportChargesToolStripMenuItem.Click
-        ShowTransportPoint(1)
+        ShowTransportPoint(GC__ADDNEW)
 
     End Sub
 
     Private Sub TransportationFormToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransportationFormToolStripMenuItem.Click
-        ShowTransportAllowance(1, 0)
+        ShowTransportAllowance(GC__ADDNEW, 0)
 
     End Sub
 
@@ -774,7 +775,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ChangesInTransportationChargeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangesInTransportationChargeToolStripMenuItem.Click
-        ShowChangesInTransportationCharge(1)
+        ShowChangesInTransportationCharge(GC__ADDNEW)
     End Sub
 
     Private Sub HelpFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpFileToolStripMenuItem.Click
@@ -861,12 +862,12 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TransactionHeadsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionHeadsToolStripMenuItem.Click
-        ShowTransactionHeadsForm(1)
+        ShowTransactionHeadsForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub LedgerCreationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedgerCreationToolStripMenuItem.Click
-        ShowLedgerCreationForm(1)
+        ShowLedgerCreationForm(GC__ADDNEW)
 
     End Sub
 
@@ -886,32 +887,32 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub LedgerTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedgerTransactionToolStripMenuItem.Click
-        ShowLedgerTransactionForm(1)
+        ShowLedgerTransactionForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub StudentCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StudentCategoryToolStripMenuItem.Click
-        ShowCategoryForm(1)
+        ShowCategoryForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub FeeHeadCreationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeeHeadCreationToolStripMenuItem.Click
-        ShowFeeHeadCreationForm(1)
+        ShowFeeHeadCreationForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub SettingFHInReceiptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingFHInReceiptToolStripMenuItem.Click
-        ShowSettingHeadsInReceiptForm(1)
+        ShowSettingHeadsInReceiptForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub InstallmentSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallmentSettingToolStripMenuItem.Click
-        ShowInstallmentSettingForm(1)
+        ShowInstallmentSettingForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub SettingChargesOnSubjectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingChargesOnSubjectToolStripMenuItem.Click
-        ShowChargeOnSubjectForm(1)
+        ShowChargeOnSubjectForm(GC__ADDNEW)
 
     End Sub
 
@@ -931,41 +932,41 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub RequiredDocumentsSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RequiredDocumentsSettingToolStripMenuItem.Click
-        ShowRequiredDocumentForm(1)
+        ShowRequiredDocumentForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub ExamDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExamDetailsToolStripMenuItem.Click
-        ShowExamsForm(1)
+        ShowExamsForm(GC__ADDNEW)
 
     End Sub
 
     Private Sub MarksEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarksEntryToolStripMenuItem.Click
-        ShowMarksEntry(1)
+        ShowMarksEntry(GC__ADDNEW)
 
     End Sub
 
     Private Sub EnrollmentNumberFeedingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnrollmentNumberFeedingToolStripMenuItem.Click
-        ShowEnrollmentNoFeeding(1)
+        ShowEnrollmentNoFeeding(GC__ADDNEW)
 
     End Sub
 
     Private Sub RollNumberFeedingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RollNumberFeedingToolStripMenuItem.Click
-        ShowRollNoFeeding(1)
+        ShowRollNoFeeding(GC__ADDNEW)
 
     End Sub
 
     Private Sub HostelMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HostelMasterToolStripMenuItem.Click
-        ShowHostelMaster(1)
+        ShowHostelMaster(GC__ADDNEW)
     End Sub
 
     Private Sub HostelAllotmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HostelAllotmentToolStripMenuItem.Click
-        ShowHosteAllotment(1)
+        ShowHosteAllotment(GC__ADDNEW)
 
     End Sub
 
     Private Sub PhotographUploaderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhotographUploaderToolStripMenuItem.Click
-        ShowPhotographUploader(1)
+        ShowPhotographUploader(GC__ADDNEW)
 
     End Sub
 
@@ -986,7 +987,7 @@ Partial Public Class MDIParent1
 
 #Region "Payroll (part 001)"
     Private Sub DepartmentCreation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DepartmentCreation.Click
-        Call ModuleLinkLibrary.ShowDepartmentForm(1)
+        Call ModuleLinkLibrary.ShowDepartmentForm(GC__ADDNEW)
     End Sub
 
     Private Sub mnPayBandAndHRASetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnPayBandAndHRASetting.Click
@@ -998,7 +999,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub MnDeductionSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnDeductionSetting.Click
-        Call ModuleLinkLibrary.ShowDeductionSettingForm(1)
+        Call ModuleLinkLibrary.ShowDeductionSettingForm(GC__ADDNEW)
     End Sub
 
     Private Sub mnArrearBill_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnArrearBill.Click

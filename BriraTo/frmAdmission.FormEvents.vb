@@ -210,7 +210,7 @@ Partial Public Class frmAdmission
                 PrintData((LNGRecNo))
             Else
                 Me.Close()
-                ShowAdmissionForm(1, 0)
+                ShowAdmissionForm(GC__ADDNEW, 0)
             End If
         ElseIf iKeyCode = System.Windows.Forms.Keys.PageDown Then
             e.SuppressKeyPress = True
@@ -221,7 +221,7 @@ Partial Public Class frmAdmission
                 PrintData((LNGRecNo))
             Else
                 Me.Close()
-                ShowAdmissionForm(1, 0)
+                ShowAdmissionForm(GC__ADDNEW, 0)
             End If
         End If
     End Sub

@@ -412,12 +412,12 @@ Partial Public Class frmAdmission
             If chkLinked.Checked = True Then
                 ' Voucher code 101 opens ShowFeeReceipt; any other code opens ShowFeeReceipt_Gen.
                 If getVoucherCodeForCourse(tmpCCode, tmpEnrollType) = 101 Then
-                    Call ShowFeeReceipt(1, 0, G_LASTREGNO)
+                    Call ShowFeeReceipt(GC__ADDNEW, 0, G_LASTREGNO)
                 Else
-                    Call ShowFeeReceipt_Gen(1, 0, G_LASTREGNO)
+                    Call ShowFeeReceipt_Gen(GC__ADDNEW, 0, G_LASTREGNO)
                 End If
             Else
-                Call ShowAdmissionForm(1, 0)
+                Call ShowAdmissionForm(GC__ADDNEW, 0)
             End If
 
 

@@ -272,15 +272,15 @@ Partial Public Class frmAdmission
     End Sub
 
     Private Sub cmdFeeRecipt1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFeeRecipt1.Click
-        ShowFeeReceipt(1, 0, txtRegNumber.Text)
+        ShowFeeReceipt(GC__ADDNEW, 0, txtRegNumber.Text)
     End Sub
 
     Private Sub cmdFeeRecipt2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFeeRecipt2.Click
-        ShowFeeReceipt_Gen(1, 0, txtRegNumber.Text)
+        ShowFeeReceipt_Gen(GC__ADDNEW, 0, txtRegNumber.Text)
     End Sub
 
     Private Sub cmdTranspotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransportation.Click
-        ShowTransportAllowance(1, txtRegNumber.Text)
+        ShowTransportAllowance(GC__ADDNEW, txtRegNumber.Text)
     End Sub
 
     Private Sub cmdConcession_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConcession.Click

@@ -503,7 +503,7 @@ Public Class frmAdmissionList
             End Try
             ' Runs after both commit and rollback.
             Me.Close()
-            ShowAdmissionMeritList(1)
+            ShowAdmissionMeritList(GC__ADDNEW)
             Exit Sub
         End If
 

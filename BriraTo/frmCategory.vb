@@ -248,7 +248,7 @@ Public Class frmCategory
             ' The form closes and reopens even after a rollback. The error is shown only in the
             ' message boxes.
             Me.Close()
-            ModuleLinkLibrary.ShowCategoryForm(1)
+            ModuleLinkLibrary.ShowCategoryForm(GC__ADDNEW)
         Else
             ' After cancelling a delete, the mode goes back to modify, so a later Ctrl+S updates
             ' instead of deleting.

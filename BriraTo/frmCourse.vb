@@ -208,7 +208,7 @@ Public Class frmCourse
             End Try
             ' The form closes whether the transaction committed or was rolled back.
             Me.Close()
-            ShowCourseForm(1)
+            ShowCourseForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ' If the delete is not confirmed, the mode falls back to modify, so a later Ctrl+S
             ' updates the record instead of deleting it.

@@ -375,7 +375,7 @@ Public Class frmCoursePart
             ' The form closes and a fresh one opens in create mode whether the write committed or
             ' was rolled back.
             Me.Close()
-            ShowCoursePartForm(1)
+            ShowCoursePartForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ByteOperation = GC__MODIFY
         End If

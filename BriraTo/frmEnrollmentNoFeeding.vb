@@ -252,7 +252,7 @@ Public Class frmEnrollmentNoFeeding
             End Try
             ' After a commit or a rollback the form closes and a new one opens in mode 1.
             Me.Close()
-            ShowEnrollmentNoFeeding(1)
+            ShowEnrollmentNoFeeding(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ' If delete mode was not confirmed, the form falls back to modify mode.
             ByteOperation = GC__MODIFY

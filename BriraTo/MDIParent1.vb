@@ -212,7 +212,7 @@ Partial Public Class MDIParent1
             End If
 
             'ITEM-CODE:0460
-            If CheckAuthentication(460, G__CURRENT_UID) = False Then
+            If CheckAuthentication(CCCID.__SETTING, G__CURRENT_UID) = False Then
                 ' mnSetup is the item that calls ShowSetupForm(GC__ADDNEW). Code 460 gates the
                 ' setup form only through this item.
                 mnSetup.Enabled = False

@@ -106,12 +106,12 @@ Public Class frmAdditionalCharges
 
         ' Ctrl+S saves, Ctrl+D switches to delete mode (3) and saves, and Ctrl+F opens the
         ' registration finder only while in new mode.
-        If lngKeyPressed = 83 And ShiftKeystatus = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
+        If lngKeyPressed = Keys.S And ShiftKeystatus = 2 And Me.ActiveControl.Name <> txtRegNumber.Name Then
             SaveData()
-        ElseIf lngKeyPressed = 68 And ShiftKeystatus = 2 And byteOperation = GC__MODIFY And Me.ActiveControl.Name <> txtRegNumber.Name Then
+        ElseIf lngKeyPressed = Keys.D And ShiftKeystatus = 2 And byteOperation = GC__MODIFY And Me.ActiveControl.Name <> txtRegNumber.Name Then
             byteOperation = GC__DELETE
             SaveData()
-        ElseIf lngKeyPressed = 70 And ShiftKeystatus = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = txtRegNumber.Name Then
+        ElseIf lngKeyPressed = Keys.F And ShiftKeystatus = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = txtRegNumber.Name Then
             ModuleLinkLibrary.ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
     End Sub

@@ -29,13 +29,13 @@ Public Class frmCategory
         ' Shift ends up as the modifier bits of KeyData: Control alone gives 2. Ctrl+S is &H20053,
         ' and &H20053 \ &H10000 = 2. With Ctrl+Shift it is 3, so those shortcuts do nothing.
         Dim Shift As Short = e.KeyData \ &H10000
-        If keyCode = 40 Then
+        If keyCode = Keys.Down Then
             Grid.Col = 0
             Grid.Focus()
         End If
-        If keyCode = 83 And Shift = 2 Then
+        If keyCode = Keys.S And Shift = 2 Then
             SaveData()
-        ElseIf keyCode = 68 And Shift = 2 And ByteOperation <> GC__ADDNEW Then
+        ElseIf keyCode = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then
             ByteOperation = GC__DELETE
             SaveData()
         End If

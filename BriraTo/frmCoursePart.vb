@@ -48,13 +48,13 @@ Public Class frmCoursePart
         ' Strips the key code and keeps the modifier bits. For Ctrl+S, KeyData is &H20053, and
         ' &H20053 \ &H10000 = 2. Ctrl+Shift gives 3, so it does not match.
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
-        If KeyAscii = 40 Then 'Down arrow
+        If KeyAscii = Keys.Down Then 'Down arrow
             Grid.Col = 0
             Grid.Focus()
         End If
-        If KeyAscii = 83 And Shift = 2 Then 'Ctrl+S
+        If KeyAscii = Keys.S And Shift = 2 Then 'Ctrl+S
             SaveData()
-        ElseIf KeyAscii = 68 And Shift = 2 And ByteOperation <> GC__ADDNEW Then 'Ctrl+D
+        ElseIf KeyAscii = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then 'Ctrl+D
             ByteOperation = GC__DELETE
             SaveData()
             If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY

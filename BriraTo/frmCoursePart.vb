@@ -44,17 +44,17 @@ Public Class frmCoursePart
     End Sub
 
     Private Sub frmCoursePart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        Dim KeyAscii As Short = CShort(e.KeyCode)
+        Dim KeyCode As Short = CShort(e.KeyCode)
         ' Strips the key code and keeps the modifier bits. For Ctrl+S, KeyData is &H20053, and
         ' &H20053 \ &H10000 = 2. Ctrl+Shift gives 3, so it does not match.
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
-        If KeyAscii = Keys.Down Then 'Down arrow
+        If KeyCode = Keys.Down Then 'Down arrow
             Grid.Col = 0
             Grid.Focus()
         End If
-        If KeyAscii = Keys.S And Shift = 2 Then 'Ctrl+S
+        If KeyCode = Keys.S And Shift = 2 Then 'Ctrl+S
             SaveData()
-        ElseIf KeyAscii = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then 'Ctrl+D
+        ElseIf KeyCode = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then 'Ctrl+D
             ByteOperation = GC__DELETE
             SaveData()
             If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY

@@ -25,16 +25,16 @@ Public Class frmEnrollmentNoFeeding
     End Sub
 
     Private Sub frmEnrollmentNoFeeding_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        Dim ShiftKey As Short
+        Dim KeyAscii As Short
 
-        ShiftKey = Asc(e.KeyChar)
-        If ShiftKey = 27 Then
+        KeyAscii = Asc(e.KeyChar)
+        If KeyAscii = 27 Then
             ExitPoint()
-        ElseIf ShiftKey = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
+        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
             SendKeys.Send("{TAB}")
         End If
-        e.KeyChar = Chr(ShiftKey)
-        If ShiftKey = 0 Then e.Handled = True
+        e.KeyChar = Chr(KeyAscii)
+        If KeyAscii = 0 Then e.Handled = True
     End Sub
 
     Private Sub frmEnrollmentNoFeeding_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

@@ -16,7 +16,7 @@ Public Class frmAboutProduct
     End Sub
 
     Private Sub frmAboutProduct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If Asc(e.KeyChar) = 27 Then Me.Close()
+        If Asc(e.KeyChar) = vbKeyEscape Then Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click

@@ -84,9 +84,9 @@ Public Class frmAdditionalCharges
 
         byteKeyPressed = Asc(e.KeyChar)
 
-        If byteKeyPressed = 27 Then
+        If byteKeyPressed = vbKeyEscape Then
             ExitPoint()
-        ElseIf byteKeyPressed = 13 And Me.ActiveControl.Name <> cmbFH.Name Then
+        ElseIf byteKeyPressed = vbKeyReturn And Me.ActiveControl.Name <> cmbFH.Name Then
             SendKeys.Send("{TAB}")
         End If
 
@@ -223,7 +223,7 @@ Public Class frmAdditionalCharges
 
         byteKeyPressed = Asc(e.KeyChar)
 
-        If byteKeyPressed = 13 Then
+        If byteKeyPressed = vbKeyReturn Then
             SaveData()
         End If
 

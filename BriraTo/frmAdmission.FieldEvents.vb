@@ -203,7 +203,7 @@ Partial Public Class frmAdmission
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
         ' Pressing Enter (13) in the enrollment number box saves the admission.
-        If KeyAscii = 13 Then
+        If KeyAscii = vbKeyReturn Then
             SaveData()
         End If
     End Sub

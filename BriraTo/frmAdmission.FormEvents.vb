@@ -163,7 +163,7 @@ Partial Public Class frmAdmission
 
         If iKeyCode = System.Windows.Forms.Keys.Escape Then
             ExitPoint()
-        ElseIf iKeyCode = 13 And Not (Me.ActiveControl.Name = Me.txtEnrollmentNumber.Name) Then
+        ElseIf iKeyCode = System.Windows.Forms.Keys.Return And Not (Me.ActiveControl.Name = Me.txtEnrollmentNumber.Name) Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(iKeyCode)

@@ -54,10 +54,10 @@ Public Class frmAdmissionList
     End Sub
     Private Sub frmExamMarks_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
-        If KeyAscii = 27 Then ExitPoint()
+        If KeyAscii = vbKeyEscape Then ExitPoint()
         ' Esc closes the form and Enter moves to the next control; KeyPreview lets the form see
         ' these keys first.
-        If KeyAscii = 13 Then System.Windows.Forms.SendKeys.Send("{TAB}")
+        If KeyAscii = vbKeyReturn Then System.Windows.Forms.SendKeys.Send("{TAB}")
         eventArgs.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then eventArgs.Handled = True
     End Sub

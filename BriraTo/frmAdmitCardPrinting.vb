@@ -81,9 +81,9 @@ Public Class frmAdmitCardPrinting
     ''' </summary>
     Private Sub frmCardPrinting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = vbKeyReturn Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -66,9 +66,9 @@ Public Class frmAttendanceRegister
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' KeyPreview lets the form see keys first. Esc closes the form and Enter moves to the next
         ' control like Tab.
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = vbKeyReturn Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -19,9 +19,9 @@ Public Class frmBackupSQLServer
     Private Sub frmBackupSQLServer_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
-            Case 27
+            Case vbKeyEscape
                 Call ExitPoint()
-            Case 13
+            Case vbKeyReturn
                 SendKeys.Send("{TAB}")
         End Select
 

@@ -70,9 +70,9 @@ Public Class frmCashCollectionSummary
         ' KeyPreview is on, so the form sees keys first. Esc closes the form and Enter moves focus
         ' like Tab.
         Select Case KeyAscii
-            Case 27
+            Case vbKeyEscape
                 Call ExitPoint()
-            Case 13
+            Case vbKeyReturn
                 System.Windows.Forms.SendKeys.Send("{TAB}")
         End Select
         e.KeyChar = Chr(KeyAscii)

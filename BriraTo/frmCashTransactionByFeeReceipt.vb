@@ -85,9 +85,9 @@ Public Class frmCashTransactionByFeeReceipt
     Private Sub frmCashTransactionReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyascvalue As Short
         keyascvalue = Asc(e.KeyChar)
-        If keyascvalue = 27 Then
+        If keyascvalue = vbKeyEscape Then
             ExitPoint()
-        ElseIf keyascvalue = 13 Then
+        ElseIf keyascvalue = vbKeyReturn Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(keyascvalue)

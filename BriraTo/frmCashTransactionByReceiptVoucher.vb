@@ -73,9 +73,9 @@ Public Class frmCashTransactionByReceiptVoucher
     ''' </summary>
     Private Sub frmCashTransactionByReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = vbKeyReturn Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -14,9 +14,9 @@ Public Class frmCategory
 
     Private Sub frmCategory_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyvalue As Short = Asc(e.KeyChar)
-        If keyvalue = 27 Then
+        If keyvalue = vbKeyEscape Then
             ExitPoint()
-        ElseIf keyvalue = 13 And Not Me.ActiveControl.Name = txtSeqNo.Name Then
+        ElseIf keyvalue = vbKeyReturn And Not Me.ActiveControl.Name = txtSeqNo.Name Then
             SendKeys.Send("{TAB}")
         End If
 
@@ -70,7 +70,7 @@ Public Class frmCategory
 
     Private Sub txtSeqNo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSeqNo.KeyPress
         Dim keyvalue As Short = Asc(e.KeyChar)
-        If keyvalue = 13 Then
+        If keyvalue = vbKeyReturn Then
             SaveData()
         Else
             ' GetDigit keeps only unsigned integer input. A key that comes back as 0 is swallowed.

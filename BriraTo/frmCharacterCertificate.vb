@@ -79,9 +79,9 @@ Public Class frmCharacterCertificate
 
     Private Sub frmCharacterCertificate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = vbKeyReturn Then
             ' Enter moves focus to the next control in the same way Tab does.
             SendKeys.Send("{TAB}")
         End If

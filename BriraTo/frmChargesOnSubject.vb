@@ -80,9 +80,9 @@ Public Class frmChargesOnSubject
 
         SendKey = Asc(e.KeyChar)
 
-        If SendKey = 27 Then
+        If SendKey = vbKeyEscape Then
             Call ExitPoint()
-        ElseIf SendKey = 13 And Not Me.ActiveControl.Name = TxtTemp.Name Then
+        ElseIf SendKey = vbKeyReturn And Not Me.ActiveControl.Name = TxtTemp.Name Then
             SendKeys.Send("{TAB}")
         End If
 
@@ -581,7 +581,7 @@ Public Class frmChargesOnSubject
         Dim SendKey As Short
         SendKey = Asc(e.KeyChar)
 
-        If SendKey = 27 Then
+        If SendKey = vbKeyEscape Then
             ' Esc is left alone here. KeyPreview lets the form's KeyPress see it first and close
             ' the form.
             Exit Sub

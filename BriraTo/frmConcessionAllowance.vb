@@ -159,7 +159,7 @@ Public Class frmConcessionAllowance
     End Sub
     Private Sub cmbFH_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbFH.KeyPress
         Dim intKeyAscii As Short = Asc(e.KeyChar)
-        If intKeyAscii = 13 Then Call SaveData()
+        If intKeyAscii = vbKeyReturn Then Call SaveData()
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim intKeyAscii As Short = e.keyAscii

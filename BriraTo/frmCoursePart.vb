@@ -33,9 +33,9 @@ Public Class frmCoursePart
 
     Private Sub frmCoursePart_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then   'ESC
+        If KeyAscii = vbKeyEscape Then   'ESC
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> txtBookNo.Name Then  'Enter
+        ElseIf KeyAscii = vbKeyReturn And Me.ActiveControl.Name <> txtBookNo.Name Then  'Enter
             SendKeys.Send("{TAB}")
         End If
         ' Handlers may rewrite KeyAscii; a value of 0 swallows the key.
@@ -129,7 +129,7 @@ Public Class frmCoursePart
 
     Private Sub txtBookNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBookNo.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 13 Then  'Enter
+        If KeyAscii = vbKeyReturn Then  'Enter
             SaveData()
         End If
         GetDigit(txtBookNo.Text, KeyAscii, Mode.Unsignedint)
@@ -139,7 +139,7 @@ Public Class frmCoursePart
 
     Private Sub txtBookNoP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBookNoP.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 13 Then  'Enter
+        If KeyAscii = vbKeyReturn Then  'Enter
             SaveData()
         End If
         GetDigit(txtBookNoP.Text, KeyAscii, Mode.Unsignedint)

@@ -51,9 +51,9 @@ Public Class frmCourseSubject
         Key = Asc(e.KeyChar)
         ' Esc closes the form. Enter acts as Tab everywhere except the subject name box, where its
         ' own KeyPress handler saves instead.
-        If Key = 27 Then
+        If Key = vbKeyEscape Then
             Call ExitPoint()
-        ElseIf Key = 13 And Me.ActiveControl.Name <> txtSubName.Name Then
+        ElseIf Key = vbKeyReturn And Me.ActiveControl.Name <> txtSubName.Name Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(Key)
@@ -178,7 +178,7 @@ Public Class frmCourseSubject
     Private Sub txtSubName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSubName.KeyPress
         Dim Key As Short
         Key = Asc(e.KeyChar)
-        If Key = 13 Then
+        If Key = vbKeyReturn Then
             Call SaveData()
         End If
         e.KeyChar = Chr(Key)

@@ -34,9 +34,9 @@ Public Class frmDailyAttendanceSheet
     Private Sub frmDailyAttendanceSheet_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' In the grid, Enter is the grid's own key (it moves down), so only other controls tab on.
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Not Grid.Focused Then
+        ElseIf KeyAscii = vbKeyReturn And Not Grid.Focused Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -158,7 +158,7 @@ Public Class frmDailyAttendanceSheet
             Grid.TextMatrix(Grid.Row, 4) = strKey
             If Grid.Row < Grid.Rows - 1 Then Grid.Row = Grid.Row + 1
         End If
-        If e.keyAscii <> 13 Then e.keyAscii = 0
+        If e.keyAscii <> vbKeyReturn Then e.keyAscii = 0
     End Sub
 
     Private Sub Grid_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Grid.DblClick

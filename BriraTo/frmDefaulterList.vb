@@ -55,10 +55,10 @@ Public Class frmDefaulterList
     End Sub
     Private Sub frmDefaulterList_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then ExitPoint()
+        If KeyAscii = vbKeyEscape Then ExitPoint()
         ' KeyPreview is on, so Enter moves to the next control from any field and Esc closes the
         ' form.
-        If KeyAscii = 13 Then SendKeys.Send("{TAB}")
+        If KeyAscii = vbKeyReturn Then SendKeys.Send("{TAB}")
         e.KeyChar = Chr(KeyAscii)
         ' A KeyAscii of 0 swallows the key.
         If KeyAscii = 0 Then

@@ -117,10 +117,10 @@ Public Class frmDetailFeeRegister
 
     Private Sub frmDetailFeeRegister_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             'Escape Key Press.
             ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = vbKeyReturn Then
             ' With KeyPreview on, Enter moves to the next control, like Tab.
             SendKeys.Send("{TAB}")
         End If

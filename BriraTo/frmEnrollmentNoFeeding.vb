@@ -28,9 +28,9 @@ Public Class frmEnrollmentNoFeeding
         Dim KeyAscii As Short
 
         KeyAscii = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
+        ElseIf KeyAscii = vbKeyReturn And Me.ActiveControl.Name <> TxtTemp.Name Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

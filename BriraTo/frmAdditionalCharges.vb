@@ -239,7 +239,7 @@ Public Class frmAdditionalCharges
 
         byteKeyPressed = e.keyAscii
 
-        If byteKeyPressed = 49 And Grid.Row > 0 Then
+        If byteKeyPressed = Keys.D1 And Grid.Row > 0 Then
 
             If Trim$(lblPart.Text) <> "" Then
                 ' A row from a part other than the student's current one opens in mode 5

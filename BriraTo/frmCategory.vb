@@ -83,17 +83,17 @@ Public Class frmCategory
         Dim KeyAscii As Short = e.keyAscii
         ' In the grid, keys 1, 2 and 3 choose modify, add and delete for the highlighted row's
         ' name in column 5.
-        If KeyAscii = 49 Then
+        If KeyAscii = Keys.D1 Then
             ByteOperation = GC__MODIFY
             PrintData(Grid.TextMatrix(Grid.Row, 5))
-        ElseIf KeyAscii = 50 Then
+        ElseIf KeyAscii = Keys.D2 Then
             ByteOperation = GC__ADDNEW
             lblHeading.Text = "Add New Student's Category"
             txtCategoryName.Enabled = True
             txtCategoryName.Text = ""
             txtSeqNo.Text = ""
             PrintData(vbNullString)
-        ElseIf KeyAscii = 51 Then
+        ElseIf KeyAscii = Keys.D3 Then
             ByteOperation = GC__DELETE
             PrintData(Grid.TextMatrix(Grid.Row, 5))
         End If

@@ -150,7 +150,7 @@ Public Class frmCoursePart
     Private Sub Grid_KeyPressEvent(ByVal sender As System.Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAscii As Short = e.keyAscii
         Select Case KeyAscii
-            Case 49, 50
+            Case Keys.D1, Keys.D2
                 ByteOperation = GC__MODIFY
                 ' Columns 5 and 7 hold the course code and the part of the selected row.
                 PrintData((Grid.TextMatrix(Grid.Row, 5)), Grid.TextMatrix(Grid.Row, 7))

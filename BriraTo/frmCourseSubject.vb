@@ -190,7 +190,7 @@ Public Class frmCourseSubject
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim Key As Short
         Key = e.keyAscii
-        If Key = 49 Then
+        If Key = Keys.D1 Then
             ByteOperation = GC__MODIFY
             ' Column 4 of the grid holds the subject code, as laid out in FillGrid.
             Call PrintData(cmbCourseCode.Text, Grid.TextMatrix(Grid.Row, 4))

@@ -240,7 +240,7 @@ Partial Public Class frmAdmission
 
                     objCommand = New OleDb.OleDbCommand("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection,DOU,IsExStudent) Values(?,?,?,?,?,?)", objStudCon)
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", Long.Parse(txtRegNumber.Text)))
-                    objCommand.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", CByte(bytePartSeqNo)))
+                    objCommand.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", bytePartSeqNo))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@SessionCode", Byte.Parse(cmbSessionCode.Text)))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@PartSection", Trim(txtSection.Text)))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@DOU", G__CUR_DATE))
@@ -292,7 +292,7 @@ Partial Public Class frmAdmission
 
                     ' Only the part row for the session now selected on the form is updated.
                     objCommand = New OleDb.OleDbCommand("Update P_StudentInPart Set Part_Seq_No=?, PartSection=?, IsExStudent=? Where Registration_No=? And SessionCode=?", objStudCon)
-                    objCommand.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", CByte(bytePartSeqNo)))
+                    objCommand.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", bytePartSeqNo))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@PartSection", Trim(txtSection.Text)))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@IsExStudent", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     objCommand.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", lngRegistrationNumber))

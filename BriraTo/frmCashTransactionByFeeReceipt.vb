@@ -174,7 +174,7 @@ Public Class frmCashTransactionByFeeReceipt
             If Perm.Print <> "Y" Then
                 MsgBox("You are not authorised to print this report.", MsgBoxStyle.Information)
                 Exit Sub
-            ElseIf CDate(dtFrom.Value) <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then
+            ElseIf dtFrom.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then
                 MsgBox("You Can't See The Report Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)
                 dtFrom.Focus() : Exit Sub
             End If

@@ -271,7 +271,7 @@ Public Class frmCoursePart
         If ByteOperation = GC__ADDNEW Then
             IntactCmd = New OleDbCommand("Select Part_Seq_No From P_Course_Part Where CourseCode=? And Part_Seq_No=?", IntactCon)
             IntactCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
-            IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", CStr(txtSequenceNumber.Text)))
+            IntactCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", txtSequenceNumber.Text))
             SequenceNo = CByte(IntactCmd.ExecuteScalar())
             If SequenceNo = Trim(txtSequenceNumber.Text) Then
                 MsgBox("Sequence Number Already Exists In Selected Course.", MsgBoxStyle.OkOnly)

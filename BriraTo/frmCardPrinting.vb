@@ -76,9 +76,9 @@ Public Class frmCardPrinting
     ''' </summary>
     Private Sub frmCardPrinting_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim B As Short = Asc(e.KeyChar)
-        If B = 27 Then 'if Escape Key is pressed
+        If B = vbKeyEscape Then 'if Escape Key is pressed
             Call ExitPoint() 'Exit
-        ElseIf B = 13 Then
+        ElseIf B = vbKeyReturn Then
             ' Enter moves on to the next control, the same as Tab.
             SendKeys.Send("{TAB}")
         End If

@@ -38,9 +38,9 @@ Public Class frmCourse
 
     Private Sub frmCourse_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim u As Short = Asc(e.KeyChar)
-        If u = 27 Then
+        If u = vbKeyEscape Then
             ExitPoint()
-        ElseIf u = 13 And Me.ActiveControl.Name <> txtCourseDescription.Name Then
+        ElseIf u = vbKeyReturn And Me.ActiveControl.Name <> txtCourseDescription.Name Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(u)
@@ -84,11 +84,11 @@ Public Class frmCourse
     End Sub
     Private Sub txtCourseDescription_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCourseDescription.KeyPress
         Dim u As Short = Asc(e.KeyChar)
-        If u = 13 Then SaveData()
+        If u = vbKeyReturn Then SaveData()
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim u As Short = e.keyAscii
-        If u = 49 Then ByteOperation = GC__MODIFY : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
+        If u = Keys.D1 Then ByteOperation = GC__MODIFY : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
     End Sub
     Private Sub ExitPoint()
         txtCourseCode.Text = ""

@@ -43,9 +43,9 @@ Public Class frmCourseChange
 
     Private Sub frmCourseChange_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim ASCII As Short = Asc(e.KeyChar)
-        If ASCII = 27 Then    'Esc
+        If ASCII = vbKeyEscape Then    'Esc
             ExitPoint()
-        ElseIf ASCII = 13 Then    'carrage return
+        ElseIf ASCII = vbKeyReturn Then    'carrage return
             ' Enter moves focus away, which is what fires the registration lookup in
             ' txtRegNumber_LostFocus.
             SendKeys.Send("{TAB}")

@@ -314,7 +314,7 @@ Public Class frmEnrollmentNoFeeding
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim iAnsiCode As Short
         iAnsiCode = Asc(e.KeyChar)
-        If iAnsiCode = 27 Then
+        If iAnsiCode = vbKeyEscape Then
             Exit Sub
         Else
             e.KeyChar = Chr(iAnsiCode)

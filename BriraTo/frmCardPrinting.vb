@@ -75,15 +75,15 @@ Public Class frmCardPrinting
     ''' KeyPreview is set on the form, so these keys reach this handler before the focused control.
     ''' </summary>
     Private Sub frmCardPrinting_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        Dim B As Short = Asc(e.KeyChar)
-        If B = vbKeyEscape Then 'if Escape Key is pressed
+        Dim KeyAscii As Short = Asc(e.KeyChar)
+        If KeyAscii = vbKeyEscape Then 'if Escape Key is pressed
             Call ExitPoint() 'Exit
-        ElseIf B = vbKeyReturn Then
+        ElseIf KeyAscii = vbKeyReturn Then
             ' Enter moves on to the next control, the same as Tab.
             SendKeys.Send("{TAB}")
         End If
-        e.KeyChar = Chr(B)
-        If B = 0 Then
+        e.KeyChar = Chr(KeyAscii)
+        If KeyAscii = 0 Then
             e.Handled = True
         End If
     End Sub

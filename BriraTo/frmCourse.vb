@@ -37,15 +37,15 @@ Public Class frmCourse
     End Sub
 
     Private Sub frmCourse_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        Dim u As Short = Asc(e.KeyChar)
-        If u = vbKeyEscape Then
+        Dim KeyAscii As Short = Asc(e.KeyChar)
+        If KeyAscii = vbKeyEscape Then
             ExitPoint()
-        ElseIf u = vbKeyReturn And Me.ActiveControl.Name <> txtCourseDescription.Name Then
+        ElseIf KeyAscii = vbKeyReturn And Me.ActiveControl.Name <> txtCourseDescription.Name Then
             SendKeys.Send("{TAB}")
         End If
-        e.KeyChar = Chr(u)
+        e.KeyChar = Chr(KeyAscii)
         ' A zero key character is swallowed.
-        If u = 0 Then e.Handled = True
+        If KeyAscii = 0 Then e.Handled = True
     End Sub
     Private Sub frmCourse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = e.KeyCode
@@ -83,12 +83,12 @@ Public Class frmCourse
         If ByteOperation <> GC__DISPLAY And Me.Visible = True Then MSHGridFind(Grid, txtCourseCode.Text, 5)
     End Sub
     Private Sub txtCourseDescription_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCourseDescription.KeyPress
-        Dim u As Short = Asc(e.KeyChar)
-        If u = vbKeyReturn Then SaveData()
+        Dim KeyAscii As Short = Asc(e.KeyChar)
+        If KeyAscii = vbKeyReturn Then SaveData()
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
-        Dim u As Short = e.keyAscii
-        If u = Keys.D1 Then ByteOperation = GC__MODIFY : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
+        Dim KeyAscii As Short = e.keyAscii
+        If KeyAscii = Keys.D1 Then ByteOperation = GC__MODIFY : PrintData(Grid.TextMatrix(Grid.Row, 5)) : Exit Sub
     End Sub
     Private Sub ExitPoint()
         txtCourseCode.Text = ""

@@ -24,37 +24,37 @@ Public Class frmDetailFeeRegisterSetup
         Me.Close()
     End Sub
     Private Sub txtYAdjustment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtYAdjustment.KeyPress
-        Dim intIndex As Short
+        Dim KeyAscii As Short
         With txtYAdjustment
-            intIndex = Asc(e.KeyChar)
-            GetDigit(.Text, intIndex, Mode.UnsignedFloat)
-            e.KeyChar = Chr(intIndex)
+            KeyAscii = Asc(e.KeyChar)
+            GetDigit(.Text, KeyAscii, Mode.UnsignedFloat)
+            e.KeyChar = Chr(KeyAscii)
             ' A code of 0 back from GetDigit marks the key as rejected, so the keystroke is
             ' dropped.
-            If intIndex = 0 Then
+            If KeyAscii = 0 Then
                 e.Handled = True
             End If
         End With
     End Sub
 
     Private Sub txtXAdjustment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtXAdjustment.KeyPress
-        Dim intIndex As Short
+        Dim KeyAscii As Short
         With txtXAdjustment
-            intIndex = Asc(e.KeyChar)
-            GetDigit(.Text, intIndex, Mode.UnsignedFloat)
-            e.KeyChar = Chr(intIndex)
-            If intIndex = 0 Then
+            KeyAscii = Asc(e.KeyChar)
+            GetDigit(.Text, KeyAscii, Mode.UnsignedFloat)
+            e.KeyChar = Chr(KeyAscii)
+            If KeyAscii = 0 Then
                 e.Handled = True
             End If
         End With
     End Sub
     Private Sub txtWidthAdjustment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWidthAdjustment.KeyPress
-        Dim intIndex As Short
+        Dim KeyAscii As Short
         With txtWidthAdjustment
-            intIndex = Asc(e.KeyChar)
-            GetDigit(.Text, intIndex, Mode.UnsignedFloat)
-            e.KeyChar = Chr(intIndex)
-            If intIndex = 0 Then
+            KeyAscii = Asc(e.KeyChar)
+            GetDigit(.Text, KeyAscii, Mode.UnsignedFloat)
+            e.KeyChar = Chr(KeyAscii)
+            If KeyAscii = 0 Then
                 e.Handled = True
             End If
         End With

@@ -18,7 +18,7 @@ Public Class frmCardPrinting
     Dim Page As Int64
     Dim MyFont As Font, MyTempFont As Font
     Dim YCo_ordinate As Single, LeftMarg As Single, RightMarg As Single
-    Dim LeftAline As New StringFormat, CenterAline As New StringFormat
+    Dim RightAline As New StringFormat, CenterAline As New StringFormat
     Dim Wdth As Integer, Hight As Integer, Gap As Integer
     Dim iRw As Integer, iRow As Integer, iCol As Byte
     Dim cmd1 As OleDb.OleDbCommand
@@ -516,7 +516,7 @@ Public Class frmCardPrinting
             Exit Sub
         End If
 
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CenterAline.Alignment = StringAlignment.Center
         sf.FormatFlags = StringFormatFlags.LineLimit
         sf.Trimming = StringTrimming.Word

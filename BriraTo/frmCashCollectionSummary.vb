@@ -12,7 +12,7 @@ Public Class frmCashCollectionSummary
     Dim MyFont, MyTempFont As Font
     Dim IsReportHeader, IsPageHeader, IsReportFooter, IsPageFooter As Boolean
     Dim LinePerPage, YCo_ordinate, LeftMarg, RightMarg, HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim CentreAline As New StringFormat
 
     Dim RepSection As Byte
@@ -203,7 +203,7 @@ Public Class frmCashCollectionSummary
 
             tmpAmt = NetAmountReceivedOnFeeVoucher(VnoFrom, VnoTo, Vtype, cmbUser.Text)
             TotReceived = TotReceived + tmpAmt
-            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New RectangleF(LeftMarg + 600, YCo_ordinate, 150, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New RectangleF(LeftMarg + 600, YCo_ordinate, 150, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
             ' The page break is tested after each row, using the line height captured in the
@@ -228,7 +228,7 @@ Public Class frmCashCollectionSummary
             MyTempFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Total Received Amount :", MyTempFont, System.Drawing.Brushes.Black, LeftMarg + 400, YCo_ordinate)
 
-            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, System.Drawing.Brushes.Black, New RectangleF(LeftMarg + 600, YCo_ordinate, 150, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, System.Drawing.Brushes.Black, New RectangleF(LeftMarg + 600, YCo_ordinate, 150, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
 
             ' Section 2 keeps the column header and grand total from being drawn again. The footer
@@ -261,9 +261,9 @@ Public Class frmCashCollectionSummary
         IsPageHeader = True
         IsReportFooter = False
         IsPageFooter = False
-        ' LeftAline is given Far alignment, so amounts are right-aligned inside their 150-wide
+        ' RightAline is given Far alignment, so amounts are right-aligned inside their 150-wide
         ' box, whose right edge sits at LeftMarg + 750.
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CentreAline.Alignment = StringAlignment.Center
         PD.DefaultPageSettings.Margins.Left = 50
         PD.DefaultPageSettings.Margins.Top = 50

@@ -9,7 +9,7 @@ Public Class frmCashTransactionByRefundVoucher
     Dim MyFont, MyTempFont As Font
     Dim IsReportHeader As Boolean, IsPageHeader As Boolean, IsReportFooter As Boolean, IsPageFooter As Boolean
     Dim LinePerPage As Single, YCo_ordinate As Single, LeftMarg As Single, RightMarg As Single, HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat, CentreAline As New StringFormat
+    Dim RightAline As New StringFormat, CentreAline As New StringFormat
     Dim RepSection As Byte, TotReceived As Double, TotPayment As Double, tmpAmt As Double
     Dim MyConnG = New OleDb.OleDbConnection
     Dim cmd2 As OleDb.OleDbCommand
@@ -179,9 +179,9 @@ Public Class frmCashTransactionByRefundVoucher
             Else
                 TotReceived = TotReceived + tmpAmt
             End If
-            ' LeftAline has Far alignment, so amounts are right-aligned in the 100-wide box at
+            ' RightAline has Far alignment, so amounts are right-aligned in the 100-wide box at
             ' LeftMarg + 650.
-            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             ' On page overflow it sets the header flag, asks for another page and returns while
             ' the reader is still open. The totals and footer are drawn only after the last row.
@@ -210,15 +210,15 @@ Public Class frmCashTransactionByRefundVoucher
             e.Graphics.DrawString("Grand Total Amount        :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
             ' The grand total adds cancelled and genuine amounts. Each row's amount goes into
             ' exactly one of TotCVchrAmt or TotReceived, depending on whether its flag is "C".
-            e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Number of Cancelled Vouchers : " & TotCVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Cancelled Paid Amt.        :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Number of Gunuine Vouchers   : " & TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Total Gunuine Paid Amt. :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             ' RepSection 2 keeps the totals block from being drawn a second time within one run.
             RepSection = 2
@@ -244,7 +244,7 @@ Public Class frmCashTransactionByRefundVoucher
     Private Sub PrintReport()
         IsReportHeader = True : IsPageHeader = True
         IsReportFooter = False : IsPageFooter = False
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CentreAline.Alignment = StringAlignment.Center
 
         ' Margins and page length are in hundredths of an inch, matching the "100 Points=1 Inch"

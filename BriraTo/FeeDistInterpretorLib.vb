@@ -305,7 +305,6 @@ Public Function GetTransHeadExpressionFD(ByVal strTH_ID As String, _
 
   Dim cnObj As Object = New OleDb.OleDbConnection
   Dim cmdObj As OleDb.OleDbCommand
-  Dim strExpr As String
 
   'open the connection
   cnObj.ConnectionString = DatabaseLibrary.ConString
@@ -318,8 +317,7 @@ Public Function GetTransHeadExpressionFD(ByVal strTH_ID As String, _
   Try
     ' When no row matches, this returns Nothing, which the expansion trims to "" and wraps as
     ' "()".
-    strExpr = cmdObj.ExecuteScalar()
-    GetTransHeadExpressionFD = strExpr
+    GetTransHeadExpressionFD = cmdObj.ExecuteScalar()
   Catch ex As Exception
     GetTransHeadExpressionFD = ""
   End Try
@@ -333,7 +331,6 @@ Public Function GetEffectedV_TypeFD(ByVal strTH_ID As String, _
 
   Dim cnObj As Object = New OleDb.OleDbConnection
   Dim cmdObj As OleDb.OleDbCommand
-  Dim strVType As Byte
 
   'open the connection
   cnObj.ConnectionString = DatabaseLibrary.ConString
@@ -346,8 +343,7 @@ Public Function GetEffectedV_TypeFD(ByVal strTH_ID As String, _
   Try
     ' A NULL code fails the conversion to Byte and becomes 0, and no row gives Nothing, which also
     ' converts to 0.
-    strVType = cmdObj.ExecuteScalar()
-    GetEffectedV_TypeFD = strVType
+    GetEffectedV_TypeFD = cmdObj.ExecuteScalar()
   Catch ex As Exception
     GetEffectedV_TypeFD = 0
   End Try
@@ -361,7 +357,6 @@ Public Function GetEffectedCourseCodeFD(ByVal strTH_ID As String, _
 
   Dim cnObj As Object = New OleDb.OleDbConnection
   Dim cmdObj As OleDb.OleDbCommand
-  Dim strEffCode As String
 
   'open the connection
   cnObj.ConnectionString = DatabaseLibrary.ConString
@@ -372,8 +367,7 @@ Public Function GetEffectedCourseCodeFD(ByVal strTH_ID As String, _
   cmdObj.Parameters.Add(New OleDb.OleDbParameter("@TH_ID", Trim(strTH_ID)))
   cmdObj.Parameters.Add(New OleDb.OleDbParameter("@ColID", Trim(strColID)))
   Try
-    strEffCode = cmdObj.ExecuteScalar()
-    GetEffectedCourseCodeFD = strEffCode
+    GetEffectedCourseCodeFD = cmdObj.ExecuteScalar()
   Catch ex As Exception
     GetEffectedCourseCodeFD = ""
   End Try
@@ -387,7 +381,6 @@ Public Function GetEffectedPartSeqNoFD(ByVal strTH_ID As String, _
 
   Dim cnObj As Object = New OleDb.OleDbConnection
   Dim cmdObj As OleDb.OleDbCommand
-  Dim strEffPartSeqNo As Byte
 
   'open the connection
   cnObj.ConnectionString = DatabaseLibrary.ConString
@@ -398,8 +391,7 @@ Public Function GetEffectedPartSeqNoFD(ByVal strTH_ID As String, _
   cmdObj.Parameters.Add(New OleDb.OleDbParameter("@TH_ID", Trim(strTH_ID)))
   cmdObj.Parameters.Add(New OleDb.OleDbParameter("@ColID", Trim(strColID)))
   Try
-    strEffPartSeqNo = cmdObj.ExecuteScalar()
-    GetEffectedPartSeqNoFD = strEffPartSeqNo
+    GetEffectedPartSeqNoFD = cmdObj.ExecuteScalar()
   Catch ex As Exception
     GetEffectedPartSeqNoFD = 0
   End Try

@@ -269,11 +269,8 @@ Module PostingInterpretorLib
         cmdIMS.Parameters.Add(New System.Data.OleDb.OleDbParameter("@TH_ID", Trim(strTH_ID)))
         cmdIMS.Parameters.Add(New System.Data.OleDb.OleDbParameter("@LedgerID", Trim(strLedgerID)))
 
-        Dim result As String
-
         Try
-            result = cmdIMS.ExecuteScalar
-            GetTransHeadExpression = result
+            GetTransHeadExpression = cmdIMS.ExecuteScalar
         Catch ErrExp As Exception
             ' An error yields "", which the caller wraps as "()".
             GetTransHeadExpression = ""
@@ -297,11 +294,9 @@ Module PostingInterpretorLib
 
 
         Try
-            Dim result As Byte
             ' No row gives Nothing, which becomes 0. A null or out-of-range value throws and also
             ' gives 0.
-            result = cmdIMS.ExecuteScalar
-            GetEffectedV_Type = result
+            GetEffectedV_Type = cmdIMS.ExecuteScalar
         Catch ErrExp As Exception
             GetEffectedV_Type = 0
         End Try
@@ -323,11 +318,9 @@ Module PostingInterpretorLib
 
 
         Try
-            Dim result As String
             ' A missing row or a null course is not "All", so the fee sum still filters on course,
             ' using an empty value.
-            result = cmdIMS.ExecuteScalar
-            GetEffectedCourseCode = result
+            GetEffectedCourseCode = cmdIMS.ExecuteScalar
         Catch ErrExp As Exception
             GetEffectedCourseCode = ""
         End Try
@@ -349,9 +342,7 @@ Module PostingInterpretorLib
 
 
         Try
-            Dim result As Byte
-            result = cmdIMS.ExecuteScalar
-            GetEffectedPartSeqNo = result
+            GetEffectedPartSeqNo = cmdIMS.ExecuteScalar
         Catch ErrExp As Exception
             GetEffectedPartSeqNo = 0
         End Try

@@ -437,8 +437,8 @@ Public Class frmFeeAdjustment
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii <> 27 Then
             ' Only the amount column is limited to signed decimal input, and not when G__OPERATION
-            ' is 5.
-            If Grid.Col = 6 And G__OPERATION <> 5 Then
+            ' is GC__DISPLAY.
+            If Grid.Col = 6 And G__OPERATION <> GC__DISPLAY Then
                 GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
             End If
         Else

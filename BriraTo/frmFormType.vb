@@ -32,7 +32,7 @@ Public Class frmFormType
         End If
         If KeyCode = Keys.S And Shift = 2 Then
             Call SaveData()
-        ElseIf KeyCode = Keys.D And Shift = 2 And G__OPERATION <> 1 Then
+        ElseIf KeyCode = Keys.D And Shift = 2 And G__OPERATION <> GC__ADDNEW Then
             byteOperation = 3
             txtOperation.Text = "DELETE"
             Call SaveData()

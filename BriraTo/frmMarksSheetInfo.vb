@@ -58,7 +58,7 @@ Public Class frmMarksSheetInfo
         ' that box and only in new mode.
         If (keyCode = Asc("S") And shift = 2 And ((Not Me.ActiveControl.Name = txtRegNumber.Name))) Then
             SaveData()
-        ElseIf (keyCode = Asc("D") And shift = 2 And (Not G__OPERATION = 1) And ((Not Me.ActiveControl.Name = txtRegNumber.Name))) Then
+        ElseIf (keyCode = Asc("D") And shift = 2 And (Not G__OPERATION = GC__ADDNEW) And ((Not Me.ActiveControl.Name = txtRegNumber.Name))) Then
             byteOperation = 3
             SaveData()
         ElseIf (keyCode = Asc("F") And shift = 2 And byteOperation = 1 And ((Me.ActiveControl.Name = txtRegNumber.Name))) Then

@@ -39,7 +39,7 @@ Partial Public Class frmFeeReceipt
         intSource = frm.strButtonPressed
 
         ' Button 3 previews and button 4 prints directly. Any other result prints nothing.
-        If intSource = 4 Or intSource = 3 Then
+        If intSource = GC__DIRECTONPRINTER Or intSource = GC__PREVIEW Then
             IsReportHeader = True
             IsPageHeader = True
             IsReportFooter = False
@@ -67,7 +67,7 @@ Partial Public Class frmFeeReceipt
             End If
 
             PP.Document = PD
-            If intSource = 3 Then
+            If intSource = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()
@@ -304,16 +304,16 @@ Partial Public Class frmFeeReceipt
 
         ' Margins and paper size are set only for buttons 3 and 4. For any other result, PD keeps
         ' the settings it already had.
-        If intSource = 4 Or intSource = 3 Then
+        If intSource = GC__DIRECTONPRINTER Or intSource = GC__PREVIEW Then
             PD.DefaultPageSettings.Margins.Left = CInt(DatabaseLibrary.GetEnvironment("PR_CHALN_LM", "**"))
             PD.DefaultPageSettings.Margins.Top = CInt(DatabaseLibrary.GetEnvironment("PR_CHALN_TM", "**"))
             PD.DefaultPageSettings.PaperSize = New PaperSize("ChlnPage", 850, CInt(DatabaseLibrary.GetEnvironment("PR_PR_CHALN_PL", "**")))
         End If
 
         PP.Document = PD
-        If intSource = 3 Then
+        If intSource = GC__PREVIEW Then
             PP.ShowDialog()
-        ElseIf intSource = 4 Then
+        ElseIf intSource = GC__DIRECTONPRINTER Then
             PP.Document.Print()
         End If
         frm = Nothing

@@ -34,7 +34,7 @@ Partial Public Class frmFeeReceipt_Gen
         sngButtonCode = frmPrintDialog.strButtonPressed
 
         ' Button code 3 opens a preview and 4 prints directly. Any other code does nothing.
-        If sngButtonCode = 4 Or sngButtonCode = 3 Then
+        If sngButtonCode = GC__DIRECTONPRINTER Or sngButtonCode = GC__PREVIEW Then
             IsReportHeader = True
             IsPageHeader = True
             IsReportFooter = False
@@ -59,7 +59,7 @@ Partial Public Class frmFeeReceipt_Gen
                 Next NewPage
             End If
             PP.Document = PD
-            If sngButtonCode = 3 Then
+            If sngButtonCode = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()
@@ -282,14 +282,14 @@ Partial Public Class frmFeeReceipt_Gen
 
         frmPrintDialog.ShowDialog()
         sngButtonCode = frmPrintDialog.strButtonPressed
-        If sngButtonCode = 4 Or sngButtonCode = 3 Then
+        If sngButtonCode = GC__DIRECTONPRINTER Or sngButtonCode = GC__PREVIEW Then
             PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_CHALN_LM", "**")
             PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_CHALN_TM", "**")
             ' Margins and length for the challan page are read from their own settings, separate
             ' from the receipt settings.
             PD.DefaultPageSettings.PaperSize = New PaperSize("ChlnPage", 850, CInt(GetEnvironment("PR_PR_CHALN_PL", "**")))
             PP.Document = PD
-            If sngButtonCode = 3 Then
+            If sngButtonCode = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()

@@ -1431,7 +1431,7 @@ Public Class frmFormSale
         Dim btn As Short = prnObj.strButtonPressed
         ' Only button values 3 and 4 produce output: 3 opens the preview and 4 prints straight
         ' away. Any other value prints nothing.
-        If btn = 4 Or btn = 3 Then
+        If btn = GC__DIRECTONPRINTER Or btn = GC__PREVIEW Then
             LeftAline.Alignment = StringAlignment.Far
             If prnMod = 1 Then
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_SV_PG_LM", "**")
@@ -1445,7 +1445,7 @@ Public Class frmFormSale
                 PD.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("HalfPage", 850, GetEnvironment("PR_SV_PG_PL2", "**"))
             End If
             Me.PP.Document = Me.PD
-            If btn = 3 Then
+            If btn = GC__PREVIEW Then
                 Me.PP.ShowDialog()
             Else : Me.PP.Document.Print()
             End If

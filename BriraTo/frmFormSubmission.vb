@@ -1116,7 +1116,7 @@ Public Class frmFormSubmission
         intResult = PrintDialogForm.strButtonPressed
 
         ' 3 opens the preview and 4 prints directly. Any other button value prints nothing.
-        If intResult = CType(4, Short) Or intResult = CType(3, Short) Then
+        If intResult = GC__DIRECTONPRINTER Or intResult = GC__PREVIEW Then
             'Report Formatting
             IsReportHeader = True
             IsPageHeader = True
@@ -1139,7 +1139,7 @@ Public Class frmFormSubmission
             End If
 
             PP.Document = PD
-            If intResult = 3 Then
+            If intResult = GC__PREVIEW Then
                 PP.ShowDialog()
             Else
                 PP.Document.Print()

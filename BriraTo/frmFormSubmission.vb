@@ -200,9 +200,9 @@ Public Class frmFormSubmission
 
         ' Ctrl+S saves unless the record is in DISPLAY mode. Ctrl+D, only in MODIFY, sets DELETE
         ' before calling SaveData, so the delete permission check and the delete branch apply.
-        If intTempKeyCode = 83 And intTempShiftCode = 2 And byteOperation <> 5 Then 'S=Save
+        If intTempKeyCode = Keys.S And intTempShiftCode = 2 And byteOperation <> 5 Then 'S=Save
             SaveData()
-        ElseIf intTempKeyCode = 68 And intTempShiftCode = 2 And byteOperation = 2 Then
+        ElseIf intTempKeyCode = Keys.D And intTempShiftCode = 2 And byteOperation = 2 Then
             'D=Delete
             byteOperation = 3
             txtOperation.Text = "DELETE"

@@ -74,8 +74,7 @@ Public Class frmGetRegistrationNumberList
     Private Sub txtName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyDown
         Dim KeyCode As Short = e.KeyCode
         Dim Shift As Short = e.KeyData \ &H10000
-        ' 38 and 40 are the Up and Down arrow key codes.
-        If (KeyCode = 38 Or KeyCode = 40) And GridFind.Visible = True Then
+        If (KeyCode = Keys.Up Or KeyCode = Keys.Down) And GridFind.Visible = True Then
             CommonLibrary.MoveUpDown(GridFind, e.KeyCode)
         End If
     End Sub

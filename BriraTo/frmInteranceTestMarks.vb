@@ -411,15 +411,15 @@ Public Class frmInteranceTestMarks
     Private Sub TxtTemp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtTemp.KeyDown
         Dim KeyCode As Short = e.KeyCode
         Dim Shift As Short = e.KeyData \ &H10000
-        If KeyCode = 13 Then
+        If KeyCode = Keys.Enter Then
             MoveDown()
-        ElseIf KeyCode = 37 Then
+        ElseIf KeyCode = Keys.Left Then
             MoveLeft()
-        ElseIf KeyCode = 38 Then
+        ElseIf KeyCode = Keys.Up Then
             MoveUp()
-        ElseIf KeyCode = 39 Then
+        ElseIf KeyCode = Keys.Right Then
             MoveRight()
-        ElseIf KeyCode = 40 Then
+        ElseIf KeyCode = Keys.Down Then
             MoveDown()
         End If
     End Sub

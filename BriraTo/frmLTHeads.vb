@@ -39,15 +39,15 @@ Public Class frmLTHeads
         ' Ctrl and 4 for Alt. Ctrl+S gives KeyData &H20053, which becomes 2; Ctrl+Shift+S becomes
         ' 3 and does not match.
         Dim KeyShiftCheck As Short = e.KeyData \ &H10000
-        If KeyCode = 40 Then
+        If KeyCode = Keys.Down Then
             Grid.Col = 0
             Grid.Focus()
         End If
-        If KeyCode = 83 And KeyShiftCheck = 2 Then 'Ctrl+Save )
+        If KeyCode = Keys.S And KeyShiftCheck = 2 Then 'Ctrl+Save )
             '/Code to Save Data
             Call SaveData()
 
-        ElseIf KeyCode = 68 And KeyShiftCheck = 2 And ByteOperation <> 1 Then  'Ctrl+D For Delete Record, only if Mode is Not add
+        ElseIf KeyCode = Keys.D And KeyShiftCheck = 2 And ByteOperation <> 1 Then  'Ctrl+D For Delete Record, only if Mode is Not add
             'Code to Delete Data
             ByteOperation = 3 ' Mode for DELETE Operation
             ' Delete goes through SaveData so it gets the same permission check, validation and

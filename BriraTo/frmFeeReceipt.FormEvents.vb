@@ -133,26 +133,26 @@ Partial Public Class frmFeeReceipt
     End Sub
 
     Private Sub frmFeeReceipt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim KeyAscii As Short = CShort(e.KeyCode)
+        Dim KeyCode As Short = CShort(e.KeyCode)
         ' KeyData keeps the modifier keys above the low 16 bits, so dividing by &H10000 leaves
         ' them as Shift=1, Control=2, Alt=4. For example, Ctrl+S gives &H20053 \ &H10000 = 2, so
         ' "Shift = 2" means Control alone.
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
 
         ' Saving is blocked in mode 5 and while the receipt number box has focus.
-        If KeyAscii = System.Windows.Forms.Keys.S And Shift = 2 And Not byteOperation = 5 And Not ActiveControl.Name = txtReceiptNumber.Name Then
+        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And Not byteOperation = 5 And Not ActiveControl.Name = txtReceiptNumber.Name Then
             SaveData()
-        ElseIf KeyAscii = System.Windows.Forms.Keys.D And Shift = 2 And Not byteOperation = 1 Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And Not byteOperation = 1 Then
             byteOperation = 3
             txtOperation.Text = "DELETE"
             SaveData()
-        ElseIf KeyAscii = System.Windows.Forms.Keys.C And Shift = 2 And byteOperation = 2 Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.C And Shift = 2 And byteOperation = 2 Then
             CancelVoucher()
 
-        ElseIf KeyAscii = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = 1 And ActiveControl.Name = txtRegistrationNumber.Name Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = 1 And ActiveControl.Name = txtRegistrationNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegistrationNumber)
 
-        ElseIf KeyAscii = System.Windows.Forms.Keys.PageUp Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.PageUp Then
             e.SuppressKeyPress = True
             Dim tmp As Long = PreVoucherNumber()
             If tmp > 0 Then
@@ -163,7 +163,7 @@ Partial Public Class frmFeeReceipt
                 ShowFeeReceipt(1, 0, 0)
             End If
 
-        ElseIf KeyAscii = System.Windows.Forms.Keys.PageDown Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.PageDown Then
             e.SuppressKeyPress = True
             Dim tmp As Long = NextVoucherNumber()
             If tmp > 0 Then

@@ -353,7 +353,7 @@ Partial Public Class frmFeeReceipt_Gen
             ' CDbl fails on text that isn't a number, so column 4 must hold a number on every row.
             DoubleTotChargableAmt = CDbl(Grid.get_TextMatrix(bytCtr, 4))
             If Trim(Grid.get_TextMatrix(bytCtr, 2)) = "C" Then
-                TotalConcessionAmt = TotalConcessionAmt + CDbl(Val(Grid.get_TextMatrix(bytCtr, 4)))
+                TotalConcessionAmt = TotalConcessionAmt + Val(Grid.get_TextMatrix(bytCtr, 4))
             Else
                 TotChargableAmt = TotChargableAmt + DoubleTotChargableAmt
 

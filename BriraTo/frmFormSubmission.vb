@@ -399,7 +399,7 @@ Public Class frmFormSubmission
                 ' A stored roll number of 0 means none was given, and it is shown blank. Saving a
                 ' blank roll number writes 0, and deleting resets it to 0, so all three agree on
                 ' that meaning.
-                txtRollNo.Text = IIf(Reader.GetInt64(21) = CType(0, Long), "", Reader.GetInt64(21))
+                txtRollNo.Text = IIf(Reader.GetInt64(21) = 0, "", Reader.GetInt64(21))
                 cmbGender.Text = Trim(Reader.GetString(22))
                 cmbCategory.Text = Trim(Reader.GetString(23))
             Else    'Add New
@@ -615,7 +615,7 @@ Public Class frmFormSubmission
         End If
         ' The save continues only when MYQUIT is 1 after ShowQuit.
         ShowQuit(byteOperation)
-        If MYQUIT = CType(1, Byte) Then
+        If MYQUIT = 1 Then
             ' This check runs after confirmation, so a submission date on or before the admin lock
             ' date is rejected even once the operator has agreed.
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE Then

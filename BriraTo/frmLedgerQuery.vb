@@ -116,7 +116,7 @@ Public Class frmLedgerQuery
         objDbRd = Nothing
 
         objDBCmd = New OleDb.OleDbCommand("Select TH_ID From P_LedgerAutoDetails Where IsPostInLedger='Y' And LedgerID=?", objDBCon)
-        objDBCmd.Parameters.Add(New OleDbParameter("@LedgerID", CType(LedgerID, String)))
+        objDBCmd.Parameters.Add(New OleDbParameter("@LedgerID", LedgerID))
 
 
         ' Execute the command.
@@ -278,10 +278,10 @@ Public Class frmLedgerQuery
             ' A blank amount box leaves its bound at 0. Val reads only the leading number, so
             ' "12.5x" gives 12.5.
             If Trim(txtAmtFrom.Text) <> "" Then
-                priAmtFrom = CType(Val(txtAmtFrom.Text), Double)
+                priAmtFrom = Val(txtAmtFrom.Text)
             End If
             If Trim(txtAmtTo.Text) <> "" Then
-                priAmtTo = CType(Val(txtAmtTo.Text), Double)
+                priAmtTo = Val(txtAmtTo.Text)
             End If
             If Trim(cmbTransFrom.Text) <> "All" Then
                 If Trim(cmbTransFrom.Text) = "Bank" Then
@@ -305,26 +305,26 @@ Public Class frmLedgerQuery
 
         '''for setting @LedgerID''''''''''''''''''''''''''''
         If Trim(cmbLedgerID.Text) <> "All" Then
-            objDBCmd.Parameters.Add(New OleDbParameter("@LedgerID", CType(Trim(cmbLedgerID.Text), String)))
+            objDBCmd.Parameters.Add(New OleDbParameter("@LedgerID", Trim(cmbLedgerID.Text)))
         End If
 
         '''for setting @Head_ID '''''''''''''''''''''''''''''
         If Trim(cmbHeadID.Text) <> "All" Then
-            objDBCmd.Parameters.Add(New OleDbParameter("@Head_ID", CType(Trim(cmbHeadID.Text), String)))
+            objDBCmd.Parameters.Add(New OleDbParameter("@Head_ID", Trim(cmbHeadID.Text)))
         End If
 
         '''for setting @User_ID''''''''''''''''''''''''''''''
         If Trim(cmbUser.Text) <> "All" Then
-            objDBCmd.Parameters.Add(New OleDbParameter("@UserCode", CType(Trim(cmbUser.Text), String)))
+            objDBCmd.Parameters.Add(New OleDbParameter("@UserCode", Trim(cmbUser.Text)))
         End If
 
         If Trim(TabControl1.SelectedTab.Name) = "TabPage1" Then 'Narration
             If Trim(txtNarration.Text) <> "" Then
-                objDBCmd.Parameters.Add(New OleDbParameter("@Narration", CType(Trim(txtNarration.Text), String)))
+                objDBCmd.Parameters.Add(New OleDbParameter("@Narration", Trim(txtNarration.Text)))
             End If
         ElseIf Trim(TabControl1.SelectedTab.Name) = "TabPage2" Then 'Bill Description
             If Trim(txtBillDesc.Text) <> "" Then
-                objDBCmd.Parameters.Add(New OleDbParameter("@VoucherDescription", CType(Trim(txtBillDesc.Text), String)))
+                objDBCmd.Parameters.Add(New OleDbParameter("@VoucherDescription", Trim(txtBillDesc.Text)))
             End If
 
         End If

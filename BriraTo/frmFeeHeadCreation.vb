@@ -83,7 +83,7 @@ Public Class frmFeeHeadCreation
 
     Private Sub Grid_KeyPressEvent(ByVal sender As System.Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         ' vbKey1 is the "1" key. It loads the selected row's head, whose code is kept in column 5.
-        Dim keyascii As Short = CShort(Asc(CStr(Chr(e.keyAscii))))
+        Dim keyascii As Short = CShort(Asc(Chr(e.keyAscii)))
         Select Case keyascii
             Case vbKey1
                 ByteOperation = 2 : PrintData(Grid.get_TextMatrix(Grid.Row, 5))

@@ -14,11 +14,9 @@ Partial Public Class frmNominalRole
         Cmd.Parameters.Add(New OleDbParameter("@RefNo", Trim(cmbReferenceID.Text)))
         Cmd.Parameters.Add(New OleDbParameter("@Category", Trim(Category)))
         Cmd.Parameters.Add(New OleDbParameter("@Gender", Trim(Gender)))
-        Dim n As Integer
         Try
             ' Count never returns null, so the Object result converts directly to Integer.
-            n = Cmd.ExecuteScalar
-            GetNoOfStudentsInCategory = n
+            GetNoOfStudentsInCategory = Cmd.ExecuteScalar
         Catch exp As Exception
             ' Any failure is reported as 0 with a message, like GetNoOfStudentsOfSubject.
             GetNoOfStudentsInCategory = 0
@@ -38,10 +36,8 @@ Partial Public Class frmNominalRole
         Cmd.Parameters.Add(New OleDbParameter("@SubjectCode", Trim(SubjectCode)))
         Cmd.Parameters.Add(New OleDbParameter("@Gender", Trim(Gender)))
         Cmd.Parameters.Add(New OleDbParameter("@RefNo", Trim(cmbReferenceID.Text)))
-        Dim n As Integer
         Try
-            n = Cmd.ExecuteScalar
-            GetNoOfStudentsOfSubject = n
+            GetNoOfStudentsOfSubject = Cmd.ExecuteScalar
         Catch exp As Exception
             GetNoOfStudentsOfSubject = 0
             MsgBox(exp.Message)

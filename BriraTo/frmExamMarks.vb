@@ -60,11 +60,11 @@ Public Class frmExamMarks
         MyState = e.KeyData \ &H10000
         If MyKey = Keys.S And MyState = 2 Then
             Call SaveData()
-        ElseIf MyKey = Keys.D And MyState = 2 And Not ByteOperation = 1 Then
+        ElseIf MyKey = Keys.D And MyState = 2 And Not ByteOperation = GC__ADDNEW Then
             Dim PrevOperation As Byte = ByteOperation
-            ByteOperation = 3
+            ByteOperation = GC__DELETE
             Call SaveData()
-            If ByteOperation = 3 Then ByteOperation = PrevOperation
+            If ByteOperation = GC__DELETE Then ByteOperation = PrevOperation
         End If
     End Sub
 
@@ -293,9 +293,9 @@ Public Class frmExamMarks
 
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Dim PrevOperation As Byte = ByteOperation
-        ByteOperation = 3
+        ByteOperation = GC__DELETE
         Call SaveData()
-        If ByteOperation = 3 Then ByteOperation = PrevOperation
+        If ByteOperation = GC__DELETE Then ByteOperation = PrevOperation
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -306,15 +306,15 @@ Public Class frmExamMarks
     ''' validated before anything is written.
     ''' </summary>
     Private Sub SaveData()
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new marks.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Modify = "Y" And ByteOperation = 2 Then
+        If Not Perm.Modify = "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify marks.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Delete = "Y" And ByteOperation = 3 Then
+        If Not Perm.Delete = "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete marks.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -373,7 +373,7 @@ Public Class frmExamMarks
             ' save, and the old marks stay.
             TrnMarksEntry = CnnMarksEntry.BeginTransaction()
             Try
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
 
                     ' Add and modify both replace every mark of this exam. A cell blanked in the
                     ' grid is therefore removed from the table.
@@ -397,7 +397,7 @@ Public Class frmExamMarks
                             End If
                         Next
                     Next
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     CmmMarksEntry = New OleDb.OleDbCommand("Delete From P_ExamMarks Where ExamSeqID=?", CnnMarksEntry)
                     CmmMarksEntry.Parameters.Add(New OleDb.OleDbParameter("@ExamSeqID", ExamSeqId))
                     CmmMarksEntry.Transaction = TrnMarksEntry
@@ -415,9 +415,9 @@ Public Class frmExamMarks
             Me.Close()
             ShowMarksEntry(1)
         Else
-            If ByteOperation = 3 Then
+            If ByteOperation = GC__DELETE Then
                 ' A cancelled delete falls back to modify, so a later Ctrl+S does not delete.
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
             End If
         End If
     End Sub

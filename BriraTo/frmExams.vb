@@ -38,7 +38,7 @@ Public Class frmExams
         Cmd = Nothing
         Dr = Nothing
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Add New Examination In " & Trim(G__CUR_SESSIONDESC)
         End If
 
@@ -79,10 +79,10 @@ Public Class frmExams
             SaveData()
         ElseIf keycode = System.Windows.Forms.Keys.D And shift = 2 Then
             ' Ctrl+D deletes only when an existing exam is loaded, never in add mode.
-            If ByteOperation <> 1 Then
-                ByteOperation = 3
+            If ByteOperation <> GC__ADDNEW Then
+                ByteOperation = GC__DELETE
                 SaveData()
-                If ByteOperation = 3 Then ByteOperation = 2
+                If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
             End If
         End If
     End Sub
@@ -159,13 +159,13 @@ Public Class frmExams
         ' stays in add mode with Delete disabled.
         ExamSeqId = GetExamSeqID(G__CUR_SESSIONCODE, cmbExamName.Text, cmbCourseCode.Text, PartSeqNo)
         If ExamSeqId <> 0 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             lblHeading.Text = "Modify Examination In " & Trim(G__CUR_SESSIONDESC)
             cmdSave.Enabled = True
             cmdDel.Enabled = True
             PrintData()
         Else
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             lblHeading.Text = "Add New Examination In " & Trim(G__CUR_SESSIONDESC)
             cmdSave.Enabled = True
             cmdDel.Enabled = False
@@ -282,9 +282,9 @@ Public Class frmExams
     End Sub
 
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
-        ByteOperation = 3
+        ByteOperation = GC__DELETE
         SaveData()
-        If ByteOperation = 3 Then ByteOperation = 2
+        If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -293,13 +293,13 @@ Public Class frmExams
 
     Private Sub SaveData()
         ' Permission is checked against the current mode before any validation or database work.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new exam. details.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify exam. details.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete exam. details.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -341,13 +341,13 @@ Public Class frmExams
         End If
 
         'Checking Transactions in Marks Entry if user wants to delete existing record
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             ' An exam that already has marks cannot be deleted. The mode goes back to 2 so the
             ' form remains in modify mode.
             If IsExistStrValue("P_ExamMarks", "ExamSeqID", ExamSeqId) = True Then
                 MsgBox("Deletion Ristricted...! There are some transactions in Marks Entry.", MsgBoxStyle.Critical)
                 Cn.Close()
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 Exit Sub
             End If
         End If
@@ -359,7 +359,7 @@ Public Class frmExams
 
             Tr = Cn.BeginTransaction
             Try
-                If ByteOperation = 1 Then       'For adding new record
+                If ByteOperation = GC__ADDNEW Then       'For adding new record
                     ' TABLOCKX with HOLDLOCK keeps the table locked until the transaction ends.
                     ' This stops two concurrent saves from reading the same maximum and taking the
                     ' same id. An empty table returns NULL, which gives "" here, so the first id
@@ -378,7 +378,7 @@ Public Class frmExams
                 ' A save always deletes and then reinserts the exam row and all of its subjects
                 ' under the same id. In add mode the deletes match nothing. Any subject no longer
                 ' in the grid is dropped.
-                If ByteOperation = 1 Or ByteOperation = 2 Then         'Deleting Previous Data (if it exists) in both new addition and updation mode
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then         'Deleting Previous Data (if it exists) in both new addition and updation mode
 
                     Cmd = New OleDb.OleDbCommand("Delete From P_Exams Where ExamSeqID=?", Cn)
                     Cmd.Parameters.Add(New OleDb.OleDbParameter("@ExamSeqID", ExamSeqId))
@@ -418,7 +418,7 @@ Public Class frmExams
                             Cmd.ExecuteNonQuery()
                         End If
                     Next
-                ElseIf ByteOperation = 3 Then   'Executing If user wants to delete existing record
+                ElseIf ByteOperation = GC__DELETE Then   'Executing If user wants to delete existing record
                     ' Deletes both the exam row and its subjects inside the same transaction, so
                     ' neither is removed without the other.
                     Cmd = New OleDb.OleDbCommand("Delete From P_Exams Where ExamSeqID=?", Cn)
@@ -446,8 +446,8 @@ Public Class frmExams
             ' called either way.
             Me.Close()
             ShowExamsForm(1)
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -461,7 +461,7 @@ Public Class frmExams
 
         ' Only the exam type is loaded here. The subject rows come from FillGrid, using the
         ' ExamSeqId that CheckExist has already set.
-        If ByteOperation <> 1 Then
+        If ByteOperation <> GC__ADDNEW Then
 
             Cmd = New OleDb.OleDbCommand("Select ExamType From P_Exams Where ExamSeqID=?", Cn)
             Cmd.Parameters.Add(New OleDb.OleDbParameter("@ExamSeqID", ExamSeqId))

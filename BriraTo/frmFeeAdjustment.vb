@@ -20,7 +20,7 @@ Public Class frmFeeAdjustment
         cn.Open()
 
         MdiParent = MDIParent1
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
 
         ' Columns 0 to 4 have width 0 and hold key data. Only the fee head name and the amount are
         ' visible.
@@ -79,10 +79,10 @@ Public Class frmFeeAdjustment
             ' Ctrl+D sets delete mode before SaveData, so SaveData applies the Delete permission
             ' check and the delete branch.
             Dim bytePrevOperation As Byte = byteOperation
-            byteOperation = 3
+            byteOperation = GC__DELETE
             SaveData()
-            If byteOperation = 3 Then byteOperation = bytePrevOperation
-        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegistrationNumber.Name Then
+            If byteOperation = GC__DELETE Then byteOperation = bytePrevOperation
+        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = txtRegistrationNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegistrationNumber)
         End If
     End Sub
@@ -181,15 +181,15 @@ Public Class frmFeeAdjustment
     Private Sub SaveData()
         ' Each operation needs its own permission flag set to "Y": 1 needs AddNew, 2 needs Modify,
         ' 3 needs Delete.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new fee adjustment.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify fee adjustment.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete fee adjustment.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -235,7 +235,7 @@ Public Class frmFeeAdjustment
 
             myTrans = cn.BeginTransaction
             Try
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                     ' Save replaces the whole set for this session, registration, voucher type and
                     ' installment. It deletes the old rows and inserts one row per grid line in
@@ -259,7 +259,7 @@ Public Class frmFeeAdjustment
                         Cmd = Nothing
 
                     Next
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
                     Cmd = New OleDb.OleDbCommand("Delete From P_FeeAdjustment Where SessionCode=" & txtSessionCode.Text & " And Registration_No=? And V_Type=" & VTypeCode & " And Installment_No=" & txtInstNo.Text & " ", cn)
                     Cmd.Parameters.Add(New OleDb.OleDbParameter("@Registration_No", txtRegistrationNumber.Text))
                     Cmd.Transaction = myTrans
@@ -279,21 +279,21 @@ Public Class frmFeeAdjustment
 
             ' This runs even when the transaction rolled back, so the grid is reloaded from the
             ' database either way.
-            If byteOperation = 1 Or byteOperation = 2 Then
+            If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                 txtInstNo.Text = Nothing
                 txtInstDesc.Text = ""
                 FillGrid()
                 txtInstNo.Focus()
-            ElseIf byteOperation = 3 Then
+            ElseIf byteOperation = GC__DELETE Then
                 ' After a delete, this form is closed and ShowFeeAdjustment is called.
                 Me.Close()
                 ShowFeeAdjustment()
             End If
         Else
-            If byteOperation = 3 Then
+            If byteOperation = GC__DELETE Then
                 ' A declined delete falls back to operation 2, so later saves are checked against
                 ' the Modify permission.
-                byteOperation = 2
+                byteOperation = GC__MODIFY
             End If
         End If
 

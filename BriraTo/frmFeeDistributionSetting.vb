@@ -44,7 +44,7 @@ Public Class frmFeeDistributionSetting
         OleDbCmdX = Nothing
         ' The form starts in NEW mode. It moves to MODIFY only when PrintData finds a header row
         ' for the entered column ID.
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         cmdAdd.Enabled = True
         cmdModify.Enabled = False
@@ -115,7 +115,7 @@ Public Class frmFeeDistributionSetting
         Else
             ' An unknown ID switches to NEW but leaves the grid untouched, so rows already entered
             ' will be saved under the new ID.
-            byteOperation = 1
+            byteOperation = GC__ADDNEW
             txtOperation.Text = "NEW"
         End If
 
@@ -349,7 +349,7 @@ Public Class frmFeeDistributionSetting
     End Sub
 
     Private Sub cmdDeleteLedger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteLedger.Click
-        byteOperation = 3
+        byteOperation = GC__DELETE
         txtOperation.Text = "DELETE"
         SaveData()
     End Sub
@@ -432,19 +432,19 @@ Public Class frmFeeDistributionSetting
     ''' grid rows and header are inserted again in one transaction.
     ''' </summary>
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to set fee distribution.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify fee distribution.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete fee distribution.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = GC__DISPLAY Then Exit Sub
         Dim OleDbCmdX As OleDbCommand
         Dim OCon As Object = New OleDbConnection
         OCon.ConnectionString = ConString
@@ -471,8 +471,8 @@ Public Class frmFeeDistributionSetting
         ShowQuit(byteOperation)
         ' When the user cancels a delete, the mode drops to 2, so a later Save acts as a modify.
         If MYQUIT <> 1 Then
-            If byteOperation = 3 Then
-                byteOperation = 2
+            If byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY
             End If
             Exit Sub
         End If
@@ -480,7 +480,7 @@ Public Class frmFeeDistributionSetting
         Dim myTrans As OleDbTransaction
         myTrans = OCon.BeginTransaction()
         Try
-            If byteOperation = 2 Or byteOperation = 1 Or byteOperation = 3 Then
+            If byteOperation = GC__MODIFY Or byteOperation = GC__ADDNEW Or byteOperation = GC__DELETE Then
                 ' Each mode deletes first. DELETE stops after these two statements, while NEW and
                 ' MODIFY reinsert below.
                 OleDbCmdX = New OleDbCommand("Delete From P_FeeDestribution Where ColID=? ", OCon)
@@ -495,7 +495,7 @@ Public Class frmFeeDistributionSetting
                 OleDbCmdX.ExecuteNonQuery()
                 OleDbCmdX = Nothing
             End If
-            If byteOperation = 1 Or byteOperation = 2 Then
+            If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                 Dim i As Integer
                 ' Rows-2 skips the trailing blank spare row.
                 For i = 1 To Grid.Rows - 2
@@ -561,7 +561,7 @@ Public Class frmFeeDistributionSetting
         OleDbCmdX.Parameters.Add(New OleDbParameter("@ColID", strLedgerID))
         ODbReader = OleDbCmdX.ExecuteReader
         If ODbReader.Read Then
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             txtColTitle.Text = Trim(ODbReader.GetString(1))
             txtSeqNo.Text = Trim(ODbReader.GetInt16(2))

@@ -14,7 +14,7 @@ Public Class frmFeeHeadCreation
 
     Private Sub frmFeeHeadCreation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "FEE HEAD CREATION"
         End If
         cmbYesNo.Text = "Yes"
@@ -42,15 +42,15 @@ Public Class frmFeeHeadCreation
         End If
         If KeyCode = Windows.Forms.Keys.S And Shift = 2 Then
             SaveData()
-        ElseIf KeyCode = Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> 1 Then
+        ElseIf KeyCode = Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then
             Dim PrevOperation As Byte = ByteOperation
-            ByteOperation = 3 : SaveData()
-            If ByteOperation = 3 Then ByteOperation = PrevOperation
+            ByteOperation = GC__DELETE : SaveData()
+            If ByteOperation = GC__DELETE Then ByteOperation = PrevOperation
         End If
     End Sub
 
     Private Sub txtFeeHeadCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFeeHeadCode.KeyDown
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -64,14 +64,14 @@ Public Class frmFeeHeadCreation
             ' Finding the typed code switches the form from create to alteration and loads the
             ' stored head. When no row matches, the mode stays as it was.
             If Trim(objCom1.ExecuteScalar) = Trim(txtFeeHeadCode.Text) Then
-                ByteOperation = 2 : PrintData(Trim(txtFeeHeadCode.Text))
+                ByteOperation = GC__MODIFY : PrintData(Trim(txtFeeHeadCode.Text))
             End If
         End If
         objCon.Close()
     End Sub
 
     Private Sub txtFeeHeadCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFeeHeadCode.TextChanged
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             MSHGridFind(Grid, txtFeeHeadCode.Text, 5)
         End If
     End Sub
@@ -86,7 +86,7 @@ Public Class frmFeeHeadCreation
         Dim keyascii As Short = CShort(Asc(Chr(e.keyAscii)))
         Select Case keyascii
             Case vbKey1
-                ByteOperation = 2 : PrintData(Grid.get_TextMatrix(Grid.Row, 5))
+                ByteOperation = GC__MODIFY : PrintData(Grid.get_TextMatrix(Grid.Row, 5))
         End Select
     End Sub
 
@@ -127,11 +127,11 @@ Public Class frmFeeHeadCreation
     Private Sub SaveData()
         Dim objCon As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         objCon.Open()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new fee head.", MsgBoxStyle.Information) : objCon.Close() : Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify fee head.", MsgBoxStyle.Information) : objCon.Close() : Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete fee head.", MsgBoxStyle.Information) : objCon.Close() : Exit Sub
         ElseIf Trim(txtFeeHeadCode.Text) = "" Then
             MsgBox("Fee Head Code Should Not Be Blank", MsgBoxStyle.Critical) : txtFeeHeadCode.Focus() : objCon.Close() : Exit Sub
@@ -140,7 +140,7 @@ Public Class frmFeeHeadCreation
         objCom1.Parameters.Add(New OleDbParameter("@FH_Code", Trim(txtFeeHeadCode.Text)))
         ' A matching code is an error only when creating. In alteration or delete mode the code is
         ' expected to exist.
-        If Trim(objCom1.ExecuteScalar) = Trim(txtFeeHeadCode.Text) And ByteOperation = 1 Then
+        If Trim(objCom1.ExecuteScalar) = Trim(txtFeeHeadCode.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Fee Head Code Already Exists.", MsgBoxStyle.OkOnly) : txtFeeHeadCode.Focus() : objCom1 = Nothing : objCon.Close() : Exit Sub
         End If
         objCom1 = Nothing
@@ -148,7 +148,7 @@ Public Class frmFeeHeadCreation
             MsgBox("Fee Head Description Should Not be Blank", MsgBoxStyle.Critical) : txtHeadDescription.Focus() : objCon.Close() : Exit Sub
         ElseIf Trim(cmbFeeHeadType.Text) = "" Then
             MsgBox("Fee Head Type Should Not be Blank", MsgBoxStyle.Critical) : cmbFeeHeadType.Focus() : objCon.Close() : Exit Sub
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             If IsExistStrValue("P_FH_InVoucher", "FH_Code", Trim(txtFeeHeadCode.Text)) Then
                 MsgBox("Deletion Ristricted...! There are some transaction regarding this Fee Head.", MsgBoxStyle.Critical)
                 objCon.Close() : Exit Sub
@@ -167,7 +167,7 @@ Public Class frmFeeHeadCreation
             ' nothing is saved.
             Dim trnSave As OleDbTransaction = objCon.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     objCom1 = New OleDbCommand("Insert Into P_FeeHeads (FH_Code,FH_Desc,FH_Type,Active) Values(?,?,?,?)", objCon)
                     objCom1.Parameters.Add(New OleDbParameter("@FH_Code", Trim(txtFeeHeadCode.Text)))
                     objCom1.Parameters.Add(New OleDbParameter("@FH_Desc", Trim(txtHeadDescription.Text)))
@@ -176,7 +176,7 @@ Public Class frmFeeHeadCreation
                     objCom1.Parameters.Add(New OleDbParameter("@FH_Type", IIf(cmbFeeHeadType.Text = "Concession (-)", "C", IIf(cmbFeeHeadType.Text = "Refundable (+)", "R", "N"))))
                     objCom1.Parameters.Add(New OleDbParameter("@Active", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     objCom1.Transaction = trnSave : objCom1.ExecuteNonQuery() : objCom1 = Nothing
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' OleDb binds "?" by position, not by name, so the parameters must be added in
                     ' this exact order.
                     objCom1 = New OleDbCommand("Update P_FeeHeads Set FH_Type=?, FH_Desc=?, Active=? Where FH_Code=?", objCon)
@@ -185,7 +185,7 @@ Public Class frmFeeHeadCreation
                     objCom1.Parameters.Add(New OleDbParameter("@Active", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     objCom1.Parameters.Add(New OleDbParameter("@FH_Code", Trim(txtFeeHeadCode.Text)))
                     objCom1.Transaction = trnSave : objCom1.ExecuteNonQuery() : objCom1 = Nothing
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     objCom1 = New OleDbCommand("Delete From P_FeeHeads Where FH_Code=?", objCon)
                     objCom1.Parameters.Add(New OleDbParameter("@FH_Code", Trim(txtFeeHeadCode.Text)))
                     objCom1.Transaction = trnSave : objCom1.ExecuteNonQuery() : objCom1 = Nothing
@@ -197,10 +197,10 @@ Public Class frmFeeHeadCreation
             ' Runs after both commit and rollback. The form reopens in create mode with a fresh
             ' grid.
             Me.Close() : ShowFeeHeadCreationForm(1)
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' A delete that is not confirmed returns to alteration, so the loaded head stays
             ' editable.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
         objCon.Close()
     End Sub
@@ -208,8 +208,8 @@ Public Class frmFeeHeadCreation
     Private Sub PrintData(ByVal strFHCode As String)
         Dim objCon As New OleDbConnection With {.ConnectionString = DatabaseLibrary.ConString}
         objCon.Open()
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then lblHeading.Text = "FEE HEAD ALTERATION"
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then lblHeading.Text = "FEE HEAD ALTERATION"
             Dim objCom1 As OleDbCommand = New OleDbCommand("Select FH_Code,FH_Desc,FH_Type,Active From P_FeeHeads Where FH_Code=?", objCon)
             objCom1.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFHCode)))
             Dim objDR As OleDbDataReader = objCom1.ExecuteReader

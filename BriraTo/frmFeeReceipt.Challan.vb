@@ -182,7 +182,7 @@ Partial Public Class frmFeeReceipt
         Dim trnScope As OleDb.OleDbTransaction
 
         ' Challans are made only for new vouchers, where byteOperation is 1.
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
             MsgBox("Chalan can only be generated for new fee vouchers", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -209,7 +209,7 @@ Partial Public Class frmFeeReceipt
         CommonLibrary.ShowQuit(byteOperation)
         If CommonLibrary.MYQUIT = 1 Then
             strSessionDesc = DatabaseLibrary.GetSessionDesciption(byteSessionCode)
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 ' A row whose column 3 is zero, whose column 11 is not blank and whose column 2 is
                 ' not "C" gets column 11 added to column 4. For example, 500 and 1200 become 1700.
                 For i = 1 To Grid.Rows - 1

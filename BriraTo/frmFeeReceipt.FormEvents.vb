@@ -68,13 +68,13 @@ Partial Public Class frmFeeReceipt
         Grid.ColWidth(11) = 2000
 
         TxtTemp.Text = ""
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "ADD"
             txtRegistrationNumber.Text = Trim(G_LASTREGNO)
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             txtOperation.Text = "MODIFY"
             ShowVoucher(lngVoucherNumber)
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
             ShowVoucher(lngVoucherNumber)
         Else
@@ -82,7 +82,7 @@ Partial Public Class frmFeeReceipt
             ShowVoucher(lngVoucherNumber)
         End If
 
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             ocm = New OleDb.OleDbCommand("Select Max(V_No) From P_FeeVoucher Where V_Type=" & byteV_TYPE & " ", ocn)
             ' Max over no rows returns DBNull, whose ToString is empty. That case starts numbering
             ' at 1 instead of failing the Long conversion.
@@ -140,16 +140,16 @@ Partial Public Class frmFeeReceipt
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
 
         ' Saving is blocked in mode 5 and while the receipt number box has focus.
-        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And Not byteOperation = 5 And Not ActiveControl.Name = txtReceiptNumber.Name Then
+        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And Not byteOperation = GC__DISPLAY And Not ActiveControl.Name = txtReceiptNumber.Name Then
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And Not byteOperation = 1 Then
-            byteOperation = 3
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And Not byteOperation = GC__ADDNEW Then
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.C And Shift = 2 And byteOperation = 2 Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.C And Shift = 2 And byteOperation = GC__MODIFY Then
             CancelVoucher()
 
-        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = 1 And ActiveControl.Name = txtRegistrationNumber.Name Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = GC__ADDNEW And ActiveControl.Name = txtRegistrationNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegistrationNumber)
 
         ElseIf KeyCode = System.Windows.Forms.Keys.PageUp Then
@@ -305,7 +305,7 @@ Partial Public Class frmFeeReceipt
         CheckExistanceOfVoucher()
 
         Dim bk As Byte
-        If byteOperation = 1 AndAlso Byte.TryParse(Trim(txtBookNo.Text), bk) Then
+        If byteOperation = GC__ADDNEW AndAlso Byte.TryParse(Trim(txtBookNo.Text), bk) Then
             txtVSrNo.Text = NewVSrNo(bk)
         End If
 

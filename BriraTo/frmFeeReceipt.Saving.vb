@@ -8,15 +8,15 @@ Partial Public Class frmFeeReceipt
     Private Sub SaveData()
         ' Operation codes: 1 adds, 2 modifies, 3 deletes; each needs its own permission flag set
         ' to "Y".
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -32,7 +32,7 @@ Partial Public Class frmFeeReceipt
         Cn.Open()
 
         ' Operation 5 never writes anything.
-        If byteOperation = 5 Then
+        If byteOperation = GC__DISPLAY Then
             Cn.Close()
             Exit Sub
         End If
@@ -96,7 +96,7 @@ Partial Public Class frmFeeReceipt
             End If
         End If
         ' A positive total is required to add or modify; a delete may go through with zero.
-        If (byteOperation = 1 Or byteOperation = 2) Then
+        If (byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY) Then
             If Val(txtDepositingAmt.Text) <= 0 Then
                 MsgBox("Receipt Amount Shoud Not Blank.", MsgBoxStyle.Critical)
                 Cn.Close()
@@ -123,7 +123,7 @@ Partial Public Class frmFeeReceipt
 
         ' Matches on V_Type, registration and a V_Date range whose both bounds are the receipt
         ' date. A match only warns; the save still goes ahead after confirmation.
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             'Check Fee Voucher Is Already Generated or not
             Cm = New OleDbCommand("Select BookNo,VSrNo From P_FeeVoucher Where V_Type=" & byteV_TYPE & " And Registration_No=? And V_Date >=" & MakeDateConstForDisp(dtVoucherDate.Value, G__DATABASE_ENV) & " And V_Date <=" & MakeDateConstForDisp(dtVoucherDate.Value, G__DATABASE_ENV) & " ", Cn)
             Cm.Parameters.Add(New OleDbParameter("@Registration_No", txtRegistrationNumber.Text))
@@ -149,7 +149,7 @@ Partial Public Class frmFeeReceipt
                 dtVoucherDate.Focus()
                 Cn.Close()
                 Exit Sub
-            ElseIf byteOperation = 1 Then
+            ElseIf byteOperation = GC__ADDNEW Then
                 ' New receipts add the amount in column 11 to column 4 on rows where column 3 is
                 ' zero, column 11 is filled and column 2 is not "C". For example, 500 in column 4
                 ' plus 200 entered gives 700.
@@ -161,7 +161,7 @@ Partial Public Class frmFeeReceipt
                 Next
             End If
 
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 CreateTimeStamp = Now
             Else
                 ' Read the original CreateTimeStamp before the delete so a modified receipt keeps
@@ -196,7 +196,7 @@ Partial Public Class frmFeeReceipt
                     lngNewVNo = Cm.ExecuteScalar
                 End If
 
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     lngNewVNo = lngNewVNo + 1
                     txtReceiptNumber.Text = lngNewVNo
                     Cm = Nothing
@@ -225,7 +225,7 @@ Partial Public Class frmFeeReceipt
                         lVSerialNo = Cm.ExecuteScalar
                     End If
 
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         lVSerialNo = lVSerialNo + 1
                         txtVSrNo.Text = lVSerialNo
                         Cm = Nothing
@@ -236,11 +236,11 @@ Partial Public Class frmFeeReceipt
 
                 ' Only new receipts take the current user. On modify or delete, strUserCode keeps
                 ' whatever value it already holds.
-                If byteOperation = 1 Then strUserCode = G__CURRENT_UID
+                If byteOperation = GC__ADDNEW Then strUserCode = G__CURRENT_UID
 
                 ' Modify is delete-then-reinsert under the same V_No inside the transaction. Any
                 ' failure rolls back to the old rows rather than leaving a half-edited receipt.
-                If byteOperation = 3 Or byteOperation = 2 Then
+                If byteOperation = GC__DELETE Or byteOperation = GC__MODIFY Then
                     'delete from p_FeeVoucher
                     Cm = New OleDbCommand("Delete From P_FeeVoucher Where V_No=? And V_Type=" & byteV_TYPE & " ", Cn)
                     Cm.Parameters.Add(New OleDbParameter("@V_No", txtReceiptNumber.Text))
@@ -264,7 +264,7 @@ Partial Public Class frmFeeReceipt
                 End If
 
                 ' Flag is "C" while the cancel label is shown, otherwise "O".
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                     'Insert into P_feevoucher
                     Cm = New OleDbCommand("Insert Into P_FeeVoucher " & _
@@ -330,7 +330,7 @@ Partial Public Class frmFeeReceipt
                 Trn.Commit()
                 Cn.Close()
                 ' Only new receipts print automatically, and only after the commit.
-                If byteOperation = 1 Then PrintVoucher()
+                If byteOperation = GC__ADDNEW Then PrintVoucher()
 
             Catch ExpDB As Exception
                 MsgBox(ExpDB.Message)
@@ -352,7 +352,7 @@ Partial Public Class frmFeeReceipt
             End If
         Else
             ' Declining a delete puts the form back into modify mode.
-            If byteOperation = 3 Then byteOperation = 2
+            If byteOperation = GC__DELETE Then byteOperation = GC__MODIFY
             Cn.Close()
         End If
     End Sub
@@ -420,7 +420,7 @@ Partial Public Class frmFeeReceipt
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = 27 Then Exit Sub
         ' Keys typed into the amount column are filtered in every operation except 5.
-        If Grid.Col = 11 And byteOperation <> 5 Then
+        If Grid.Col = 11 And byteOperation <> GC__DISPLAY Then
             GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
         End If
         e.KeyChar = Chr(KeyAscii)

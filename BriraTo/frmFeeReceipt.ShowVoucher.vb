@@ -34,7 +34,7 @@ Partial Public Class frmFeeReceipt
                             VoucherNumber & " And V_Type=" & byteV_TYPE & " ", myCn)
         Rs = myCmd.ExecuteReader
         If Rs.Read = True Then
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             cmbToInstallment.Enabled = False
             txtReceiptNumber.Enabled = False
@@ -60,7 +60,7 @@ Partial Public Class frmFeeReceipt
             ' G__ADMIN_LOCK_DATE, or when they did not create it. ADMIN always keeps MODIFY. Or
             ' evaluates both sides, so the second GetString(9) read always runs.
             If Trim(G__CURRENT_UID) <> "ADMIN" AndAlso (Rs.GetDateTime(2) <= G__ADMIN_LOCK_DATE Or Trim(G__CURRENT_UID) <> Trim(Rs.GetString(9))) Then
-                byteOperation = 5
+                byteOperation = GC__DISPLAY
                 txtOperation.Text = "DISPLAY"
                 ' In display mode the receipt number is enabled again, so another voucher can be
                 ' entered.
@@ -266,7 +266,7 @@ Partial Public Class frmFeeReceipt
                 TotDepositingAmt = TotDepositingAmt + Amt
                 ' For byteOperation 1 only, fee rows with no account code in column 3 add their
                 ' amount to the total and the balance as well as to the deposit.
-                If Val(Grid.get_TextMatrix(i, 3)) = 0 And byteOperation = 1 Then
+                If Val(Grid.get_TextMatrix(i, 3)) = 0 And byteOperation = GC__ADDNEW Then
                     TotExceedAmt = TotExceedAmt + Amt
                 End If
             End If
@@ -316,7 +316,7 @@ Partial Public Class frmFeeReceipt
                 myAmt = GetConcessionAmount(txtRegistrationNumber.Text, bytePartSeqNo, byteV_TYPE, byteInstallmentNoFrom, byteInstallmentNoTo, Grid.get_TextMatrix(i, 1), 0)
                 TotalConcessionAmt = TotalConcessionAmt + myAmt
             End If
-            If byteOperation <> 1 Then
+            If byteOperation <> GC__ADDNEW Then
                 myAmt = DeformatNum(Trim(Grid.get_TextMatrix(i, 11)))
                 If Trim(Grid.get_TextMatrix(i, 2)) = "C" Then
                     'For deducting the Depositing concession amount
@@ -331,7 +331,7 @@ Partial Public Class frmFeeReceipt
         ' For values other than 1, the amounts in column 11 are taken off TotPaidAmt, concession
         ' rows counting negative. Example: paid 5000 fee and 500 concession gives 4500; the grid
         ' holds 3000 fee and 300 concession, so 2700 comes off and 1800 is shown as deposited.
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
             'This is required for subtracting the total ammount which is being modified
             TotPaidAmt = TotPaidAmt - DipositingAmt
         End If
@@ -347,7 +347,7 @@ Partial Public Class frmFeeReceipt
     End Sub
     Private Sub CancelVoucher()
         ' Toggling the cancel mark works only in modify mode. Display mode leaves it unchanged.
-        If byteOperation = 2 Then
+        If byteOperation = GC__MODIFY Then
             If lblCancelVoucher.Visible = True Then
                 lblCancelVoucher.Visible = False
             Else

@@ -77,7 +77,7 @@ Partial Public Class frmFeeReceipt
             ' For example "Regular" becomes "Regular-Ex" when IsExStudent is "Y".
             lblRegularPrivate.Text = Trim(Reader.GetString(5)) & IIf(Trim(Reader.GetString(6)) = "Y", "-Ex", "")
 
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 txtBookNo.Text = GetFeeBookNoOfCourse(strCourseCode, bytePartSeqNo, lblRegularPrivate.Text)
                 ' CByte needs the book number to be numeric and within 0 to 255.
                 txtVSrNo.Text = NewVSrNo(CByte(txtBookNo.Text))
@@ -166,7 +166,7 @@ Partial Public Class frmFeeReceipt
         tmpFlag = False
         byteInstallmentNoFrom = NextInstallmentNo
 
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         txtReceiptNumber.Text = lngNewVNo
 

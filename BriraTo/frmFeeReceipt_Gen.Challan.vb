@@ -161,7 +161,7 @@ Partial Public Class frmFeeReceipt_Gen
     Private Sub GenerateChallan()
         ' Operation 1 is the only mode that creates challans. Other modes are stopped here before
         ' any database work.
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
             MsgBox("Chalan can only be generated for new fee vouchers", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -194,7 +194,7 @@ Partial Public Class frmFeeReceipt_Gen
             Dim sngChalanAmount As Double
             Dim strSessionDesc As String
             strSessionDesc = DatabaseLibrary.GetSessionDesciption(byteSessionCode)
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 ' For each grid row with zero in column 3, a non-blank column 11 and column 2 not
                 ' "C", the column 11 amount is added into column 4. For example, 200 and 50 become
                 ' 250. Other rows are left unchanged.

@@ -84,13 +84,13 @@ Partial Public Class frmFeeReceipt_Gen
         '----------------------------------------
 
         TxtTemp.Text = ""
-        If byteOperation = 1 Then   'Add Mode
+        If byteOperation = GC__ADDNEW Then   'Add Mode
             txtOperation.Text = "NEW"
             txtRegistrationNumber.Text = Trim(G_LASTREGNO)
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             txtOperation.Text = "MODIFY"
             ShowVoucher(lngVoucherNumber)
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
             ShowVoucher(lngVoucherNumber)
         Else    'Display Mode
@@ -99,7 +99,7 @@ Partial Public Class frmFeeReceipt_Gen
 
         End If
 
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             tmpLvSQLStr = "Select Max(V_No) From P_FeeVoucher Where V_Type=" & byteV_TYPE & " "
             cmdTmp = New OleDbCommand(tmpLvSQLStr, conFee)
             ' Max over no matching rows gives DBNull, whose ToString is "", so the first receipt
@@ -153,17 +153,17 @@ Partial Public Class frmFeeReceipt_Gen
         Dim TempLongVar As Long
 
         ' Ctrl+S does nothing in Exam mode (5) or while the receipt number box has focus.
-        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And byteOperation <> 5 And Me.ActiveControl.Name <> txtReceiptNumber.Name Then     '5=Exam Fee
+        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And byteOperation <> GC__DISPLAY And Me.ActiveControl.Name <> txtReceiptNumber.Name Then     '5=Exam Fee
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And byteOperation <> 1 Then     'delete all data ctrl+d
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And byteOperation <> GC__ADDNEW Then     'delete all data ctrl+d
             ' byteOperation and the label are switched to delete before SaveData is called. Ctrl+D
             ' is ignored in New mode.
-            byteOperation = 3
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.C And Shift = 2 And byteOperation = 2 Then
+        ElseIf KeyCode = System.Windows.Forms.Keys.C And Shift = 2 And byteOperation = GC__MODIFY Then
             CancelVoucher()
-        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegistrationNumber.Name Then     'Registrtion Nuber ctrl+f
+        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = txtRegistrationNumber.Name Then     'Registrtion Nuber ctrl+f
             ShowFindAndSetRegistrationNo(txtRegistrationNumber)
         ElseIf KeyCode = System.Windows.Forms.Keys.PageUp Then     'PageUP   (Goes to Previous Record)
             eventArgs.SuppressKeyPress = True
@@ -328,7 +328,7 @@ Partial Public Class frmFeeReceipt_Gen
         CheckExistanceOfVoucher()
         '---
         Dim bk As Byte
-        If byteOperation = 1 AndAlso Byte.TryParse(Trim(txtBookNo.Text), bk) Then
+        If byteOperation = GC__ADDNEW AndAlso Byte.TryParse(Trim(txtBookNo.Text), bk) Then
             txtVSrNo.Text = NewVSrNo(bk)
         End If
     End Sub

@@ -7,17 +7,17 @@ Partial Public Class frmFeeReceipt_Gen
 
         ' Operation codes used here: 1 is a new voucher, 2 a modification, 3 a deletion. Each
         ' needs its own permission flag set to "Y".
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -38,7 +38,7 @@ Partial Public Class frmFeeReceipt_Gen
 
         ' Operation 5 never saves. The connection is opened first, so it has to be closed on this
         ' exit and on every validation exit below.
-        If byteOperation = 5 Then con.Close() : Exit Sub
+        If byteOperation = GC__DISPLAY Then con.Close() : Exit Sub
 
         If Trim(txtReceiptNumber.Text) = "" Then
             MsgBox("Receipt Number Should Not Be Blank.", MsgBoxStyle.Critical)
@@ -89,7 +89,7 @@ Partial Public Class frmFeeReceipt_Gen
 
         ' The amount check applies only to add and modify, so a delete can go ahead with a zero
         ' total.
-        If byteOperation = 1 Or byteOperation = 2 Then
+        If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
             If Val(txtDepositingAmt.Text) <= 0 Then MsgBox("Receipt Amount Shoud Not Blank.", MsgBoxStyle.Critical) : con.Close() : Exit Sub
         End If
 
@@ -107,7 +107,7 @@ Partial Public Class frmFeeReceipt_Gen
         ' written.
         If ChkGenChalan.Checked = True Then GenerateChallan() : con.Close() : Exit Sub
 
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             ' Both date bounds are the voucher date, so this finds another voucher for the same
             ' student on the same day. It only warns; the save still goes on to the confirmation.
             cmd = New OleDb.OleDbCommand("Select BookNo,VSrNo From P_FeeVoucher Where V_Type=" & byteV_TYPE & " And Registration_No=" & CLng(txtRegistrationNumber.Text) & " And V_Date >=" & MakeDateConstForDisp(dtVoucherDate.Value, G__DATABASE_ENV) & " And V_Date <=" & MakeDateConstForDisp(dtVoucherDate.Value, G__DATABASE_ENV) & " ", con)
@@ -131,7 +131,7 @@ Partial Public Class frmFeeReceipt_Gen
 
             ' For new vouchers, a row with zero in column 3, an amount entered and no "C" flag has
             ' that amount added into column 4. This runs before the transaction starts.
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 For i = 1 To Grid.Rows - 1
                     dblAmtDeposited = DeformatNum(Trim(Grid.TextMatrix(i, 11)))
                     If Val(Grid.TextMatrix(i, 3)) = 0 And Not Trim(Grid.TextMatrix(i, 11)) = "" And Not Trim(Grid.TextMatrix(i, 2)) = "C" Then
@@ -142,7 +142,7 @@ Partial Public Class frmFeeReceipt_Gen
 
             ' The creation stamp must be read before the delete further down. A modification
             ' deletes and reinserts the voucher, and this keeps the original stamp.
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 CreateTimeStamp = Now
             Else
                 cmd = New OleDb.OleDbCommand("Select CreateTimeStamp From P_FeeVoucher Where V_No=" & CLng(txtReceiptNumber.Text) & " And V_Type=" & byteV_TYPE & " ", con)
@@ -166,7 +166,7 @@ Partial Public Class frmFeeReceipt_Gen
                     lngNewVNo = cmd.ExecuteScalar
                 End If
                 ' When modifying, the receipt number in the text box stays as it is.
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     lngNewVNo = lngNewVNo + 1
                     txtReceiptNumber.Text = lngNewVNo
                     cmd = Nothing
@@ -188,7 +188,7 @@ Partial Public Class frmFeeReceipt_Gen
                     Else
                         LngTemp = cmd.ExecuteScalar
                     End If
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         LngTemp = LngTemp + 1
                         txtVSrNo.Text = LngTemp
                         cmd = Nothing
@@ -198,12 +198,12 @@ Partial Public Class frmFeeReceipt_Gen
 
                 ' Only new vouchers take the current user. A modification keeps whatever user code
                 ' the field already holds.
-                If byteOperation = 1 Then strUserCode = G__CURRENT_UID
+                If byteOperation = GC__ADDNEW Then strUserCode = G__CURRENT_UID
 
                 ' A modification is a delete followed by a full reinsert of the header, its
                 ' details and the cheque rows, all in one transaction. A deletion stops after this
                 ' step.
-                If byteOperation = 3 Or byteOperation = 2 Then
+                If byteOperation = GC__DELETE Or byteOperation = GC__MODIFY Then
                     cmd = New OleDb.OleDbCommand("Delete From P_FeeVoucher Where V_No=" & CLng(txtReceiptNumber.Text) & " And V_Type=" & byteV_TYPE & " ", con)
                     cmd.Transaction = Trans
                     cmd.ExecuteNonQuery()
@@ -218,7 +218,7 @@ Partial Public Class frmFeeReceipt_Gen
                     cmd = Nothing
                 End If
 
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     ' OleDb parameters are matched by position. The three "?" marks are
                     ' CourseCode, UserCode and Narration, in that order, so the Parameters.Add
                     ' calls must stay in the same order. The flag is "C" when the cancel label is
@@ -280,7 +280,7 @@ Partial Public Class frmFeeReceipt_Gen
                 ' Only new vouchers print automatically.
                 Trans.Commit()
                 con.Close()
-                If byteOperation = 1 Then PrintVoucher()
+                If byteOperation = GC__ADDNEW Then PrintVoucher()
 
             Catch ex As Exception
 
@@ -301,7 +301,7 @@ Partial Public Class frmFeeReceipt_Gen
                 Call ShowFeeReceipt_Gen(1, 0, 0)
             End If
         Else
-            If byteOperation = 3 Then byteOperation = 2
+            If byteOperation = GC__DELETE Then byteOperation = GC__MODIFY
             con.Close()
         End If
 
@@ -361,7 +361,7 @@ Partial Public Class frmFeeReceipt_Gen
         If KeyAscii = 27 Then Exit Sub ' Esc
         ' GetDigit may set KeyAscii to 0 to reject a key, and a 0 marks the key as handled so it
         ' is not entered.
-        If Grid.Col = 11 And byteOperation <> 5 Then Call GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
+        If Grid.Col = 11 And byteOperation <> GC__DISPLAY Then Call GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
 
         e.KeyChar = Chr(KeyAscii)
         If (KeyAscii = 0) Then e.Handled = True

@@ -35,7 +35,7 @@ Partial Public Class frmFeeReceipt_Gen
         cmShowFhcAmt2 = New OleDbCommand("Select V_No,V_Type,V_Date,SessionCode,CourseCode,Part_Seq_No,Registration_No,Installment_No,Installment_NoTo,UserCode,Flag,Narration,BookNo,VSrNo From P_FeeVoucher Where V_No=" & VoucherNumber & " And V_Type=" & byteV_TYPE & " ", cnDataBase)
         rdShowFhcAmt2 = cmShowFhcAmt2.ExecuteReader()
         If rdShowFhcAmt2.Read() Then
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             cmbToInstallment.Enabled = False
             txtReceiptNumber.Enabled = False
@@ -60,7 +60,7 @@ Partial Public Class frmFeeReceipt_Gen
                 ' A non-admin user only views the voucher if it is dated on or before the lock
                 ' date, or if another user made it. ADMIN always stays in modify mode.
                 If rdShowFhcAmt2.GetDateTime(2) <= CommonLibrary.G__ADMIN_LOCK_DATE Or Not (Trim(CommonLibrary.G__CURRENT_UID) = Trim(rdShowFhcAmt2.GetString(9))) Then
-                    byteOperation = 5
+                    byteOperation = GC__DISPLAY
                     txtOperation.Text = "DISPLAY"
                     ' In display mode the receipt number is enabled again so that another voucher
                     ' can be entered. In modify mode it stays locked.
@@ -322,7 +322,7 @@ Partial Public Class frmFeeReceipt_Gen
                 Diposting = Diposting + ChargableAmount
                 ' ShowVoucher sets byteOperation to 2 or 5 before calling this, so NewInsAmt stays
                 ' 0 on that path.
-                If Val(Grid.get_TextMatrix(bytCtr, 3)) = 0 And byteOperation = 1 Then
+                If Val(Grid.get_TextMatrix(bytCtr, 3)) = 0 And byteOperation = GC__ADDNEW Then
                     NewInsAmt = NewInsAmt + ChargableAmount
                 End If
             End If
@@ -372,7 +372,7 @@ Partial Public Class frmFeeReceipt_Gen
                 DoubleTotChargableAmt = DatabaseLibrary.GetConcessionAmount(txtRegistrationNumber.Text, bytePartSeqNo, byteV_TYPE, byteInstallmentNoFrom, byteInstallmentNoTo, Grid.get_TextMatrix(bytCtr, 1), 0)
                 TotalConcessionAmt = TotalConcessionAmt + DoubleTotChargableAmt
             End If
-            If byteOperation <> 1 Then
+            If byteOperation <> GC__ADDNEW Then
                 DoubleTotChargableAmt = CommonLibrary.DeformatNum(Trim(Grid.get_TextMatrix(bytCtr, 11)))
                 If Trim(Grid.get_TextMatrix(bytCtr, 2)) = "C" Then
                     DipositingAmt = DipositingAmt - DoubleTotChargableAmt
@@ -381,7 +381,7 @@ Partial Public Class frmFeeReceipt_Gen
                 End If
             End If
         Next bytCtr
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
             ' Unless byteOperation is 1, this receipt's own net amount is taken out of the paid
             ' total, so Deposited and Balance show the position apart from it. Example: fee heads
             ' report 3,000 paid and this receipt nets 1,000, so Deposited shows 2,000.
@@ -400,7 +400,7 @@ Partial Public Class frmFeeReceipt_Gen
     Private Sub CancelVoucher()
         ' Only modify mode can toggle the cancel mark. This only flips the label and saves
         ' nothing.
-        If byteOperation <> 2 Then
+        If byteOperation <> GC__MODIFY Then
             Exit Sub
         End If
         If lblCancelVoucher.Visible = True Then

@@ -66,7 +66,7 @@ Partial Public Class frmFeeReceipt_Gen
             lblRegularPrivate.Text = Trim(drIntact.GetString(5)) & IIf(Trim(drIntact.GetString(6)) = "Y", "-Ex", "")
             ' byteOperation is tested before it is forced to 1 further down. The book and serial
             ' numbers are only filled if the form was already in new mode on entry.
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 txtBookNo.Text = DatabaseLibrary.GetFeeBookNoOfCourse(strCourseCode, bytePartSeqNo, lblRegularPrivate.Text)
                 ' CByte throws if the book number is blank or above 255.
                 txtVSrNo.Text = NewVSrNo(CByte(txtBookNo.Text))
@@ -144,7 +144,7 @@ Partial Public Class frmFeeReceipt_Gen
         cmbInstallment.Text = DatabaseLibrary.GetInstallmentDescToNo(byteSessionCode, byteV_TYPE, strCourseCode, bytePartSeqNo, NextInstallmentNo)
         tmpFlag = False
         byteInstallmentNoFrom = NextInstallmentNo
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         txtReceiptNumber.Text = lngNewVNo
 

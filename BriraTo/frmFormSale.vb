@@ -109,14 +109,14 @@ Public Class frmFormSale
         byteSessionCode = G__CUR_SESSIONCODE
 
         '----- Setting Form's Title Caption According to Operation (New, Modify or Delete) -----
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             txtOperation.Text = "MODIFY"
             ' When a receipt is found, ShowVoucher sets byteOperation to 2 or 5 itself, replacing
             ' the value passed in.
             Call ShowVoucher(lngVoucherNumber)
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
             Call ShowVoucher(lngVoucherNumber)
         Else
@@ -148,7 +148,7 @@ Public Class frmFormSale
         cmbEnrollmentType.Text = "Regular"
 
         '----- Showing Last Used Receipt No As Default for NEW Voucher -----
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             Dim cmd3 As New OleDbCommand("Select Max(V_No) From P_FormSale Where V_Type=" & byteV_TYPE & " ", Conn)
             ' Max over no rows is NULL, whose text is "", so the first receipt gets 1.
             If cmd3.ExecuteScalar.ToString = "" Then
@@ -201,18 +201,18 @@ Public Class frmFormSale
         ' 2, while Ctrl+Shift+S gives 3 and matches nothing below.
         Dim Shift As Short = e.KeyData \ &H10000
         ' Ctrl+S does nothing in DISPLAY (5).
-        If KeyCode = Asc("S") And Shift = 2 And byteOperation <> 5 Then '<CTRL>+<S>
+        If KeyCode = Asc("S") And Shift = 2 And byteOperation <> GC__DISPLAY Then '<CTRL>+<S>
             Call SaveData()
 
-        ElseIf KeyCode = Asc("D") And Shift = 2 And byteOperation = 2 Then '<CTRL>+<D>
+        ElseIf KeyCode = Asc("D") And Shift = 2 And byteOperation = GC__MODIFY Then '<CTRL>+<D>
             ' Ctrl+D works only in MODIFY. byteOperation must be 3 before SaveData runs,
             ' because SaveData chooses insert, update or delete from it. If the confirmation is
             ' declined, SaveData puts it back to 2.
-            byteOperation = 3
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             Call SaveData()
 
-        ElseIf KeyCode = Asc("C") And Shift = 2 And byteOperation = 2 Then '<CTRL>+<C>
+        ElseIf KeyCode = Asc("C") And Shift = 2 And byteOperation = GC__MODIFY Then '<CTRL>+<C>
             ' Ctrl+C works only in MODIFY.
             Call CancelVoucher()
 
@@ -364,7 +364,7 @@ Public Class frmFormSale
     ''' </summary>
     Private Sub txtBookNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBookNo.LostFocus
         Call CheckExistanceOfVoucher()
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             '----- Selecting New Receipt Number -----
             txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
         End If
@@ -534,7 +534,7 @@ Public Class frmFormSale
             Dim dr As OleDbDataReader = cmd.ExecuteReader
             If dr.Read Then
 
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
                 txtReceiptNumber.Enabled = False
                 txtBookNo.Enabled = False
@@ -592,7 +592,7 @@ Public Class frmFormSale
                     ' for a receipt dated on or before the admin lock date, or for one saved by
                     ' someone else, and SaveData then does nothing. This test goes by user ID; the
                     ' lock check in SaveData goes by user type.
-                    byteOperation = 5
+                    byteOperation = GC__DISPLAY
                     txtOperation.Text = "DISPLAY"
                     txtReceiptNumber.Enabled = True
                 End If
@@ -628,7 +628,7 @@ Public Class frmFormSale
     Private Sub CancelVoucher()
 
         '----- Cancelling Voucher only when Voucher is opened for MODIFICATION -----
-        If byteOperation = 2 Then
+        If byteOperation = GC__MODIFY Then
 
             '----- Showing Label Control which displays voucher is cancelled -----
             If lblCancelVoucher.Visible = True Then
@@ -648,25 +648,25 @@ Public Class frmFormSale
     Private Sub SaveData()
 
         '----- Cheaking the Permission of Voucher Addition -----
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new voucher.", vbInformation)
             Exit Sub
         End If
 
         '----- Cheaking the Permission of Voucher Modification -----
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher.", vbInformation)
             Exit Sub
         End If
 
         '----- Cheaking the Permission of Voucher Deletion -----
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher.", vbInformation)
             Exit Sub
         End If
 
         '----- Exiting Sub if Operation is DISPLAY -----
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = GC__DISPLAY Then Exit Sub
 
         Dim lngFndVNo As Int64
 
@@ -805,7 +805,7 @@ Public Class frmFormSale
             End If
 
             '----- Seting Form CreateTimeStamp -----
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 ' Creation time is taken when a NEW receipt is first saved, and only the insert
                 ' writes it.
                 CreateTimeStamp = Now
@@ -837,7 +837,7 @@ Public Class frmFormSale
 
                 ' For MODIFY and DELETE the value read above is not used, and the existing receipt
                 ' number stays.
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     '----- Selecting New Receipt Number -----
                     lngNewVNo = lngNewVNo + 1
                     txtReceiptNumber.Text = lngNewVNo
@@ -861,7 +861,7 @@ Public Class frmFormSale
                     Else
                         lngFndVNo = cmd1.ExecuteScalar
                     End If
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         '----- Selecting New Serial Number -----
                         lngFndVNo = lngFndVNo + 1
                         txtVSrNo.Text = lngFndVNo
@@ -872,7 +872,7 @@ Public Class frmFormSale
                 dr1 = Nothing
 
 
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
 
                     '----- Inserting new voucher record in database table -----
                     cmd1 = New OleDbCommand("Insert Into P_FormSale (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,Amount,CandidateName,FatherName,ContactNos,UserCode,LastDateOfUpdation,CreateTimeStamp,FormSubmitted,SubmitedByUserCode,SubmissionDate,InterviewApplicable,IsCounseling, CounselingDate, IsTestExam, TestExamDate, NoOfMinutes, Flag, MarksPer_H, PreSchool_H, MarksPer_I,PreSchool_I,MarksPer_G,PreSchool_G, RollNo, Gender, Category, TestMarks, NameInListNo,EnrollType,AadhaarNo,MotherName,DOB) Values(" & G__CUR_FINYEARCODE & ",?,?" & ",?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", Conn)
@@ -923,7 +923,7 @@ Public Class frmFormSale
                     cmd1.ExecuteNonQuery()
                     cmd1 = Nothing
 
-                ElseIf byteOperation = 2 Then
+                ElseIf byteOperation = GC__MODIFY Then
 
                     '----- Updating new voucher record in database table -----
                     cmd1 = New OleDbCommand("Update P_FormSale Set V_Date=?, FormTypeCode=?, FormNoPrefix=?, Form_No=?, CourseCode=?, Part_Seq_No=?, Amount=?, CandidateName=?, FatherName=?, ContactNos=?, LastDateOfUpdation=?, Flag=?, EnrollType=?,AadhaarNo=?,MotherName=?,DOB=? Where V_No=? And V_Type=?", Conn)
@@ -949,7 +949,7 @@ Public Class frmFormSale
                     cmd1.ExecuteNonQuery()
                     cmd1 = Nothing
 
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
 
                     '----- Deleting voucher record from database table -----
                     cmd1 = New OleDbCommand("Delete From P_FormSale Where V_No=? And V_Type=" & byteV_TYPE & " ", Conn)
@@ -971,7 +971,7 @@ Public Class frmFormSale
                 cmd1 = Nothing
 
                 'only Save if it is Not a Delete Operation
-                If byteOperation <> 3 Then
+                If byteOperation <> GC__DELETE Then
 
                     '----- Updating new Bank Detail -----
                     If rdbCash.Checked = False Then
@@ -993,7 +993,7 @@ Public Class frmFormSale
                 Trans.Commit()
 
                 Conn.Close()
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     '----- Printing Voucher -----
                     Try
                         PrintVoucher()
@@ -1018,10 +1018,10 @@ Public Class frmFormSale
 
         Else
             '----- Reset Operation Point If Cancel -----
-            If byteOperation = 3 Then
+            If byteOperation = GC__DELETE Then
                 ' Declining the confirmation undoes a pending Ctrl+D and returns the receipt to
                 ' MODIFY.
-                byteOperation = 2
+                byteOperation = GC__MODIFY
             End If
         End If
 

@@ -83,7 +83,7 @@ Public Class frmFormSubmission
         txtUser.Text = Trim(strUserName) & " (" & Trim(strUserCode) & ")"
         lblSession.Text = G__CUR_SESSIONDESC
         byteSessionCode = G__CUR_SESSIONCODE
-        If byteOperation = 1 Then txtOperation.Text = "NEW"
+        If byteOperation = GC__ADDNEW Then txtOperation.Text = "NEW"
 
 
         'Course Category
@@ -200,15 +200,15 @@ Public Class frmFormSubmission
 
         ' Ctrl+S saves unless the record is in DISPLAY mode. Ctrl+D, only in MODIFY, sets DELETE
         ' before calling SaveData, so the delete permission check and the delete branch apply.
-        If intTempKeyCode = Keys.S And intTempShiftCode = 2 And byteOperation <> 5 Then 'S=Save
+        If intTempKeyCode = Keys.S And intTempShiftCode = 2 And byteOperation <> GC__DISPLAY Then 'S=Save
             SaveData()
-        ElseIf intTempKeyCode = Keys.D And intTempShiftCode = 2 And byteOperation = 2 Then
+        ElseIf intTempKeyCode = Keys.D And intTempShiftCode = 2 And byteOperation = GC__MODIFY Then
             'D=Delete
-            byteOperation = 3
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
-            If Not Me.IsDisposed AndAlso byteOperation = 3 Then
-                byteOperation = 2 : txtOperation.Text = "MODIFY"
+            If Not Me.IsDisposed AndAlso byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY : txtOperation.Text = "MODIFY"
             End If
         End If
     End Sub
@@ -236,7 +236,7 @@ Public Class frmFormSubmission
             ShowVoucher(cmbFormType.Text, CLng(txtFormNumber.Text))
             ' Only NEW gets a freshly proposed roll number. MODIFY keeps the one loaded from the
             ' record.
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 If Trim(strIsInterviewApplicable) = "Y" And Trim(IsTest) = "Y" Then
                     SetNewRollNumber()
                     txtRollNo.Enabled = True
@@ -376,7 +376,7 @@ Public Class frmFormSubmission
                     MyConnection.Close()
                     Exit Sub
                 End If
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
                 dtVoucherDate.Text = Reader.GetDateTime(8)
                 strUserCode = Reader.GetString(7)
@@ -403,7 +403,7 @@ Public Class frmFormSubmission
                 cmbGender.Text = Trim(Reader.GetString(22))
                 cmbCategory.Text = Trim(Reader.GetString(23))
             Else    'Add New
-                byteOperation = 1
+                byteOperation = GC__ADDNEW
                 txtOperation.Text = "NEW"
                 dtVoucherDate.Text = G__CUR_DATE
                 strUserCode = G__CURRENT_UID
@@ -427,8 +427,8 @@ Public Class frmFormSubmission
 
             ' A record whose stored submission date is on or before the admin lock date opens as
             ' DISPLAY (5). Ctrl+S and SaveData refuse to write in that mode.
-            If Reader.GetDateTime(8) <= G__ADMIN_LOCK_DATE Or (byteOperation = 2 And Trim(G__CURRENT_UID) <> Trim(Reader.GetString(7))) Then
-                byteOperation = 5 : txtOperation.Text = "DISPLAY"
+            If Reader.GetDateTime(8) <= G__ADMIN_LOCK_DATE Or (byteOperation = GC__MODIFY And Trim(G__CURRENT_UID) <> Trim(Reader.GetString(7))) Then
+                byteOperation = GC__DISPLAY : txtOperation.Text = "DISPLAY"
             End If
             setTestDatePan()
         Else
@@ -497,15 +497,15 @@ Public Class frmFormSubmission
     ''' and 3 needs Delete.
     ''' </summary>
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new voucher.", vbInformation)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher.", vbInformation)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher.", vbInformation)
             Exit Sub
         End If
@@ -516,7 +516,7 @@ Public Class frmFormSubmission
         MyConnection.ConnectionString = ConString
         MyConnection.Open()
         ' DISPLAY (5) records are never written.
-        If byteOperation = 5 Then MyConnection.Close() : Exit Sub
+        If byteOperation = GC__DISPLAY Then MyConnection.Close() : Exit Sub
 
         If Trim(cmbFormType.Text) = "" Then
             MsgBox("Form Type Should Not Be Blank.", vbCritical)
@@ -565,7 +565,7 @@ Public Class frmFormSubmission
         ' For NEW, the course's current test and counseling settings are re-read at save time. The
         ' flags stored with the submission therefore match the course setup when it is saved.
         ' MODIFY keeps the values loaded from the record.
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             SetExamDates()
 
             If Trim(strIsInterviewApplicable) = "Y" Then
@@ -600,12 +600,12 @@ Public Class frmFormSubmission
             cmd.Parameters.Add(New OleDbParameter("@Form_No", CLng(Val(txtFormNumber.Text))))
             Reader = cmd.ExecuteReader
             If Reader.Read = True Then
-                If byteOperation = 2 Then
+                If byteOperation = GC__MODIFY Then
                     MsgBox("Roll Number Allready Exists.", vbCritical)
                     txtRollNo.Focus()
                     MyConnection.Close() : cmd = Nothing : Reader = Nothing
                     Exit Sub
-                ElseIf byteOperation = 1 Then
+                ElseIf byteOperation = GC__ADDNEW Then
                     MsgBox("Roll Number Allready Exists.", vbCritical)
                     txtRollNo.Focus()
                     MyConnection.Close() : cmd = Nothing : Reader = Nothing
@@ -634,7 +634,7 @@ Public Class frmFormSubmission
             MyTransaction = MyConnection.BeginTransaction
 
             Try 'Updation of P_FormSale
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     ' OleDb binds "?" placeholders by position, not by name, so the Parameters.Add
                     ' calls below must stay in the same order as the placeholders in this
                     ' statement. Adding a "?" here without adding its parameter at the matching
@@ -666,7 +666,7 @@ Public Class frmFormSubmission
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
 
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
 
                     ' Deleting keeps the sale row. It only clears the submission flag and roll
                     ' number, so the same form number later loads as NEW and can be submitted
@@ -684,7 +684,7 @@ Public Class frmFormSubmission
                 ' point because Me.Close comes later.
                 MyTransaction.Commit()
                 MyConnection.Close()
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     PrintVoucher()
                 End If
             Catch ex As Exception

@@ -3,7 +3,7 @@ Public Class frmFormType
     Dim Perm As New DatabaseLibrary.PermissionOnCCC(630)
     Private Sub frmFormType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
         End If
         Call FillGrid()
@@ -33,7 +33,7 @@ Public Class frmFormType
         If KeyCode = Keys.S And Shift = 2 Then
             Call SaveData()
         ElseIf KeyCode = Keys.D And Shift = 2 And G__OPERATION <> GC__ADDNEW Then
-            byteOperation = 3
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             Call SaveData()
         End If
@@ -41,7 +41,7 @@ Public Class frmFormType
     Private Sub txtFormTypeCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFormTypeCode.KeyDown
         ' Arrow keys in the code box move the grid selection, except in mode 5 or while the form
         ' is hidden.
-        If Not byteOperation = 5 And Me.Visible = True Then
+        If Not byteOperation = GC__DISPLAY And Me.Visible = True Then
             Call MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -55,14 +55,14 @@ Public Class frmFormType
             ' ExecuteScalar gives Nothing when no row matches, and that trims to "". Only a code
             ' that already exists switches to modify and loads its row.
             If Trim(cmdValid.ExecuteScalar) = Trim(txtFormTypeCode.Text) Then
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 Call PrintData(Trim(txtFormTypeCode.Text))
             End If
         End If
         i.Close()
     End Sub
     Private Sub txtFormTypeCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFormTypeCode.TextChanged
-        If Not byteOperation = 5 And Me.Visible = True Then
+        If Not byteOperation = GC__DISPLAY And Me.Visible = True Then
             Call MSHGridFind(Grid, txtFormTypeCode.Text, 5)
         End If
     End Sub
@@ -81,7 +81,7 @@ Public Class frmFormType
         ' Key "1" (49, Keys.D1) on a grid row loads that row for modification.
         Select Case e.keyAscii
             Case Keys.D1
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 ' Column 5 holds the form type code. Columns 0 to 4 are kept at zero width.
                 Call PrintData(Grid.TextMatrix(Grid.Row, 5))
         End Select
@@ -149,13 +149,13 @@ Public Class frmFormType
     Private Sub SaveData()
         ' All permission checks run before any connection is opened. Each one only stops the
         ' operation it covers.
-        If Not Perm.AddNew = "Y" And byteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new form type.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Modify = "Y" And byteOperation = 2 Then
+        ElseIf Not Perm.Modify = "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify form type.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Delete = "Y" And byteOperation = 3 Then
+        ElseIf Not Perm.Delete = "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete form type.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -174,7 +174,7 @@ Public Class frmFormType
         cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@FormTypeCode", Trim(txtFormTypeCode.Text)))
         ' The duplicate check applies only to new entries. In modify and delete modes the code
         ' must already exist.
-        If cmdValid.ExecuteScalar = Trim(txtFormTypeCode.Text) And byteOperation = 1 Then
+        If cmdValid.ExecuteScalar = Trim(txtFormTypeCode.Text) And byteOperation = GC__ADDNEW Then
             MsgBox("Form Type Code Already Exists.", MsgBoxStyle.OkOnly)
             txtFormTypeCode.Focus()
             cmdValid = Nothing
@@ -189,7 +189,7 @@ Public Class frmFormType
             Exit Sub
         End If
 
-        If byteOperation = 3 Then
+        If byteOperation = GC__DELETE Then
             ' A type that appears in P_FormSale has been sold and cannot be deleted.
             If IsExistStrValue("P_FormSale", "FormTypeCode", Trim(txtFormTypeCode.Text)) = True Then
                 MsgBox("Deletion Ristricted...! ", MsgBoxStyle.Critical)
@@ -203,7 +203,7 @@ Public Class frmFormType
         If MYQUIT = 1 Then
             Dim iTrans As System.Data.OleDb.OleDbTransaction = i.BeginTransaction()
             Try
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     ' New types are always stored as active. The update below leaves Active as it
                     ' is.
                     cmdValid = New System.Data.OleDb.OleDbCommand("Insert Into P_FormType (FormTypeCode,FormTypeDesc,FormNoPrefix,Price,InterviewApplicable,Active) Values(?,?,?,?,?,'Y')", i)
@@ -214,7 +214,7 @@ Public Class frmFormType
                     cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@InterviewApplicable", (IIf(chkInterviewApplicable.Checked = True, "Y", "N"))))
                     cmdValid.Transaction = iTrans
                     cmdValid.ExecuteNonQuery()
-                ElseIf byteOperation = 2 Then
+                ElseIf byteOperation = GC__MODIFY Then
                     cmdValid = New System.Data.OleDb.OleDbCommand("Update P_FormType Set FormTypeDesc=?, FormNoPrefix=?, Price=?, InterviewApplicable=? Where FormTypeCode=?", i)
                     cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@FormTypeDesc", Trim(txtFormTypeDescription.Text)))
                     cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@FormNoPrefix", Trim(txtFormNoPrefix.Text)))
@@ -223,7 +223,7 @@ Public Class frmFormType
                     cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@FormTypeCode", Trim(txtFormTypeCode.Text)))
                     cmdValid.Transaction = iTrans
                     cmdValid.ExecuteNonQuery()
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
                     cmdValid = New System.Data.OleDb.OleDbCommand("Delete From P_FormType Where FormTypeCode=?", i)
                     cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@FormTypeCode", Trim(txtFormTypeCode.Text)))
                     cmdValid.Transaction = iTrans
@@ -244,8 +244,8 @@ Public Class frmFormType
         Else
             ' Declining a delete returns the form to modify mode, because delete is only reached
             ' from a loaded record.
-            If byteOperation = 3 Then
-                byteOperation = 2
+            If byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
             End If
         End If
@@ -262,8 +262,8 @@ Public Class frmFormType
         i.Open()
         Dim cmdValid As System.Data.OleDb.OleDbCommand
         Dim drd As System.Data.OleDb.OleDbDataReader
-        If Not byteOperation = 1 Then
-            If byteOperation = 2 Then txtOperation.Text = "MODIFY"
+        If Not byteOperation = GC__ADDNEW Then
+            If byteOperation = GC__MODIFY Then txtOperation.Text = "MODIFY"
             cmdValid = New System.Data.OleDb.OleDbCommand("Select FormTypeCode,FormTypeDesc,FormNoPrefix,Price,InterviewApplicable,Active From P_FormType Where FormTypeCode=?", i)
             cmdValid.Parameters.Add(New System.Data.OleDb.OleDbParameter("@FormTypeCode", strFormTypeCode))
             drd = cmdValid.ExecuteReader()

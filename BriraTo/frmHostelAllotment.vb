@@ -226,17 +226,17 @@ Public Class frmHostelAllotment
 
         ' ByteOperation 1, 2 and 3 need the add, modify and delete rights, each given only by "Y".
         ' These checks run before any connection is opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new hostel allotment.", vbInformation)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify hostel allotment.", vbInformation)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete hostel allotment.", vbInformation)
             Exit Sub
         End If
@@ -287,7 +287,7 @@ Public Class frmHostelAllotment
             ' or rolled back together.
             salTrans = alConn.BeginTransaction
             Try
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     ' OLE DB binds "?" markers by position, not by name, so the parameters below
                     ' must be added in this order: AllotedToReg, HostelName, RoomNo, BedNo. The
                     ' date is written into the SQL text as dd-MMM-yyyy, so it takes no parameter.
@@ -336,8 +336,8 @@ Public Class frmHostelAllotment
             ShowHosteAllotment(1)
         Else
             ' When the change is not confirmed, a pending delete reverts to modify.
-            If ByteOperation = 3 Then
-                ByteOperation = 2
+            If ByteOperation = GC__DELETE Then
+                ByteOperation = GC__MODIFY
             End If
         End If
     End Sub

@@ -23,7 +23,7 @@ Public Class frmHostelMaster1
         mycn.ConnectionString = ConString
         mycn.Open()
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then '=================================  Binary Operation - NEW
+        If ByteOperation = GC__ADDNEW Then '=================================  Binary Operation - NEW
             txtOperation.Text = "NEW"
         End If
         ' Hostel names come from the bed table itself, so only hostels that already have at least
@@ -86,8 +86,8 @@ Public Class frmHostelMaster1
 
         If KeyCode = Asc("S") And Shift = 2 Then '=====================  'Ctrl + S  (Save)
             SaveData()
-        ElseIf KeyCode = Asc("D") And Shift = 2 And ByteOperation <> 1 Then '================= Delete
-            ByteOperation = 3
+        ElseIf KeyCode = Asc("D") And Shift = 2 And ByteOperation <> GC__ADDNEW Then '================= Delete
+            ByteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
         End If
@@ -141,7 +141,7 @@ Public Class frmHostelMaster1
             cmbHostelName.Enabled = False
             txtRoomNo.Enabled = False
             txtBedNo.Enabled = False
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
         Else
             ' Clears any registration left from an earlier lookup, so a new entry is never blocked
@@ -150,7 +150,7 @@ Public Class frmHostelMaster1
             cmbHostelName.Enabled = True
             txtRoomNo.Enabled = True
             txtBedNo.Enabled = True
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             txtOperation.Text = "NEW"
         End If
         mycn.Close()
@@ -212,15 +212,15 @@ Public Class frmHostelMaster1
 
         ' Permission checks come before opening the connection, so a refused user never touches
         ' the database.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new hostel master record.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify hostel master record.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete hostel master record.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -248,9 +248,9 @@ Public Class frmHostelMaster1
             Exit Sub
         End If
         ' A bed allotted to a registration cannot be deleted.
-        If ByteOperation = 3 AndAlso lngRegNo <> 0 Then
+        If ByteOperation = GC__DELETE AndAlso lngRegNo <> 0 Then
             MsgBox("Deletion Ristricted...! This Bed No. Is Alloted To Registration No. " & lngRegNo, MsgBoxStyle.Critical)
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             mycn.Close()
             Exit Sub
@@ -263,7 +263,7 @@ Public Class frmHostelMaster1
         If MYQUIT = 1 Then
             trn = mycn.BeginTransaction
             Try
-                If ByteOperation = 1 Then '=================================================== ADDNEW
+                If ByteOperation = GC__ADDNEW Then '=================================================== ADDNEW
                     ' OleDb binds ? placeholders by position, not by name, so the parameter order
                     ' must match the column order.
                     cmd = New OleDbCommand("Insert Into P_HostelMaster (HostelName,RoomNo,BedNo,Status,AllotedToReg) Values(?,?,?,?,?)", mycn)
@@ -278,7 +278,7 @@ Public Class frmHostelMaster1
                     cmd.Transaction = trn
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
-                ElseIf ByteOperation = 2 Then '=============================================== MODIFY
+                ElseIf ByteOperation = GC__MODIFY Then '=============================================== MODIFY
                     cmd = New OleDbCommand("Update P_HostelMaster Set Status=? Where HostelName=? And RoomNo=? And BedNo=?", mycn)
                     cmd.Parameters.Add(New OleDbParameter("@Status", Trim(cmbStatus.Text)))
                     cmd.Parameters.Add(New OleDbParameter("@HostelName", Trim(cmbHostelName.Text)))
@@ -287,7 +287,7 @@ Public Class frmHostelMaster1
                     cmd.Transaction = trn
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
-                ElseIf ByteOperation = 3 Then '======================================================= Delete
+                ElseIf ByteOperation = GC__DELETE Then '======================================================= Delete
                     cmd = New OleDbCommand("Delete From P_HostelMaster Where HostelName=? And RoomNo=? And BedNo=?", mycn)
                     cmd.Parameters.Add(New OleDbParameter("@HostelName", Trim(cmbHostelName.Text)))
                     cmd.Parameters.Add(New OleDbParameter("@RoomNo", Trim(txtRoomNo.Text)))
@@ -307,9 +307,9 @@ Public Class frmHostelMaster1
             ' The form closes and a fresh screen opens even after a rollback.
             Me.Close()
             ShowHostelMaster(1)
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' A cancelled delete falls back to modify mode, so the next save does not delete.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
         mycn.Close()
     End Sub

@@ -15,11 +15,11 @@ Public Class frmInstallmentSetting
         Cn.ConnectionString = ConString
         Cn.Open()
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
-        ElseIf ByteOperation = 2 Then
+        ElseIf ByteOperation = GC__MODIFY Then
             txtOperation.Text = "ALTER"
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
         Else
             txtOperation.Text = "DISPLAY"
@@ -109,12 +109,12 @@ Public Class frmInstallmentSetting
         ElseIf KeyCode = vbKeyD And Shift = 2 Then
             ' Ctrl+D is ignored in NEW mode. If the user declines the confirmation, SaveData puts
             ' the mode back to ALTER.
-            If ByteOperation <> 1 Then
-                ByteOperation = 3
+            If ByteOperation <> GC__ADDNEW Then
+                ByteOperation = GC__DELETE
                 txtOperation.Text = "DELETE"
                 SaveData()
-                If ByteOperation = 3 AndAlso Not Me.IsDisposed Then
-                    ByteOperation = 2
+                If ByteOperation = GC__DELETE AndAlso Not Me.IsDisposed Then
+                    ByteOperation = GC__MODIFY
                     txtOperation.Text = "ALTER"
                 End If
             End If
@@ -181,7 +181,7 @@ Public Class frmInstallmentSetting
         ' This runs only when FillGrid found no exact match, because a match switches the mode to
         ' 2. A new setting then takes the date and description already used for this instalment
         ' number in the session, whatever the voucher, course or part.
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             Dim Cmd As OleDb.OleDbCommand
             Dim Rd As OleDb.OleDbDataReader
             Dim Cn As Object = New OleDb.OleDbConnection
@@ -222,15 +222,15 @@ Public Class frmInstallmentSetting
 
     Private Sub SaveData()
         ' Each mode checks its own flag on Perm, and only "Y" allows the action.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new installment.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify installment.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete installment.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -275,7 +275,7 @@ Public Class frmInstallmentSetting
 
         Dim mVoucherTypeCode As Byte = GetVoucherTypeCodeToName(cmbVoucher.Text)
 
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             ' Deletion is refused if any fee voucher exists for this session, voucher type,
             ' course, part and instalment number, whatever the gender, category or enrolment type.
             Cmd = New OleDb.OleDbCommand("Select * From P_FeeVoucher Where SessionCode=" & Trim(txtSessionCode.Text) & " And P_FeeVoucher.V_Type=" & mVoucherTypeCode & " And  CourseCode=? And Part_Seq_No=" & mPartSeqNo & " And Installment_No=? ", Cn)
@@ -301,7 +301,7 @@ Public Class frmInstallmentSetting
                 ' NEW and ALTER share one path. Rows for the full key are deleted from both tables
                 ' and then reinserted, so saving twice never duplicates rows. All of it runs
                 ' inside Trans, so a failure rolls back the deletes as well.
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     'delete the installment from p_installment
                     Cmd = New OleDb.OleDbCommand("Delete From P_Installment Where SessionCode=" & txtSessionCode.Text & " And V_Type=" & mVoucherTypeCode & " And CourseCode=? And Part_Seq_No=" & mPartSeqNo & " And Installment_No=? And Gender=? And Category=? And EnrollType=?", Cn)
                     Cmd.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
@@ -364,7 +364,7 @@ Public Class frmInstallmentSetting
                         End If
                     Next
 
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
 
                     ' Fee-head amounts are removed before their instalment row, inside the same
                     ' transaction.
@@ -401,22 +401,22 @@ Public Class frmInstallmentSetting
                 Exit Sub
             End Try
 
-            If ByteOperation = 1 Then
+            If ByteOperation = GC__ADDNEW Then
                 txtInstNo.Text = ""
                 txtInstDesc.Text = ""
                 FillGrid()
                 txtInstNo.Focus()
-            ElseIf ByteOperation = 2 Then
+            ElseIf ByteOperation = GC__MODIFY Then
                 txtInstNo.Focus()
-            ElseIf ByteOperation = 3 Then
+            ElseIf ByteOperation = GC__DELETE Then
                 Me.Close()
                 ModuleLinkLibrary.ShowInstallmentSettingForm(1)
             End If
 
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' The delete was declined, so return to ALTER mode. Ctrl+D is only accepted outside
             ' NEW mode.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -481,14 +481,14 @@ Public Class frmInstallmentSetting
             If Rd.Read Then
                 txtInstDesc.Text = Rd.GetString(0)
                 dtInstDate.Text = Format(Rd.GetDateTime(1), "dd-MMM-yyyy")
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 txtOperation.Text = "ALTER"
             Else
-                If ByteOperation = 2 Then
+                If ByteOperation = GC__MODIFY Then
                     txtInstDesc.Text = ""
                     dtInstDate.ResetText()
                 End If
-                ByteOperation = 1
+                ByteOperation = GC__ADDNEW
                 txtOperation.Text = "NEW"
             End If
             Cmd = Nothing
@@ -628,7 +628,7 @@ Public Class frmInstallmentSetting
         If KEYASCII = 27 Then
             Exit Sub
         End If
-        If Grid.Col = 6 And ByteOperation <> 5 Then
+        If Grid.Col = 6 And ByteOperation <> GC__DISPLAY Then
             GetDigit(TxtTemp.Text, KEYASCII, Mode.SignedFloat)
         End If
         e.KeyChar = Chr(KEYASCII)

@@ -61,9 +61,9 @@ Public Class frmInteranceTestMarks
         If KeyCode = Asc("S") And Shift = 2 Then
             'Ctrl+S Save
             SaveData()
-        ElseIf (KeyCode = Asc("D") And Shift = 2) And ByteOperation <> 1 Then
+        ElseIf (KeyCode = Asc("D") And Shift = 2) And ByteOperation <> GC__ADDNEW Then
             'Ctrl+D Delete
-            ByteOperation = 3
+            ByteOperation = GC__DELETE
             SaveData()
         End If
     End Sub
@@ -229,7 +229,7 @@ Public Class frmInteranceTestMarks
         SaveData()
     End Sub
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
-        ByteOperation = 3
+        ByteOperation = GC__DELETE
         SaveData()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -239,7 +239,7 @@ Public Class frmInteranceTestMarks
         Dim RowCnt As Integer
         Dim CC As Integer
 
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add marks.", MsgBoxStyle.Information)
             Exit Sub
 
@@ -273,7 +273,7 @@ Public Class frmInteranceTestMarks
             MyTrans = MyConnection.BeginTransaction
             Try
 
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     RowCnt = Grid.FixedRows
                     While RowCnt < Grid.Rows
 
@@ -303,7 +303,7 @@ Public Class frmInteranceTestMarks
                         End If
                         RowCnt = RowCnt + 1
                     End While
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
 
                     RowCnt = Grid.FixedRows
                     While RowCnt < Grid.Rows
@@ -336,10 +336,10 @@ Public Class frmInteranceTestMarks
             ' The form is closed and reopened whether the save committed or rolled back.
             Me.Close()
             ShowInteranceTestMarksEntry(1)
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' When a delete is not confirmed, the mode goes back to 2 so later saves are not
             ' treated as deletes.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Exit Sub
 
         End If

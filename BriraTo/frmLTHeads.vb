@@ -9,7 +9,7 @@ Public Class frmLTHeads
     Dim Perm As New PermissionOnCCC(1000)
     Private Sub frmLTHeads_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Add New Transaction Head"
         End If
         ' A new head defaults to active.
@@ -47,9 +47,9 @@ Public Class frmLTHeads
             '/Code to Save Data
             Call SaveData()
 
-        ElseIf KeyCode = Keys.D And KeyShiftCheck = 2 And ByteOperation <> 1 Then  'Ctrl+D For Delete Record, only if Mode is Not add
+        ElseIf KeyCode = Keys.D And KeyShiftCheck = 2 And ByteOperation <> GC__ADDNEW Then  'Ctrl+D For Delete Record, only if Mode is Not add
             'Code to Delete Data
-            ByteOperation = 3 ' Mode for DELETE Operation
+            ByteOperation = GC__DELETE ' Mode for DELETE Operation
             ' Delete goes through SaveData so it gets the same permission check, validation and
             ' confirmation as save.
             SaveData()
@@ -57,7 +57,7 @@ Public Class frmLTHeads
     End Sub
     Private Sub txtHeadID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHeadID.KeyDown
         ' Grid syncing is skipped in search mode and while the form is not yet visible.
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             CommonLibrary.MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -71,13 +71,13 @@ Public Class frmLTHeads
         ' matches when the text is not blank. Leaving the ID of an existing head switches to
         ' modify mode and loads that head.
         If Trim(txtHeadID.Text) <> "" AndAlso Trim(cmdCheck.ExecuteScalar) = Trim(txtHeadID.Text) Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Call PrintData(Trim(txtHeadID.Text))
         End If
         cn.Close()
     End Sub
     Private Sub txtHeadID_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHeadID.TextChanged
-        If ByteOperation <> 5 And Me.Visible = True Then 'Visible is Checked to Handle a flaw on form's loading.
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then 'Visible is Checked to Handle a flaw on form's loading.
             CommonLibrary.MSHGridFind(Grid, txtHeadID.Text, 5)
         End If
     End Sub
@@ -97,7 +97,7 @@ Public Class frmLTHeads
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAsc As Short = e.keyAscii
         If KeyAsc = 49 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             ' Column 5 holds the head ID.
             Call PrintData(Grid.TextMatrix(Grid.Row, 5))
             Exit Sub
@@ -162,15 +162,15 @@ Public Class frmLTHeads
     Private Sub SaveData()
         ' Each check applies only to its own mode, and all of them run before any connection is
         ' opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new Ledger Transaction Head.", vbInformation)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Ledger Transaction Head.", vbInformation)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Ledger Transaction Head.", vbInformation)
             Exit Sub
         End If
@@ -188,7 +188,7 @@ Public Class frmLTHeads
         CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@TH_ID", Trim(txtHeadID.Text)))
         ' The duplicate check stops only adds; in modify or delete mode the head is expected to
         ' exist.
-        If CmdCheck.ExecuteScalar = Trim(txtHeadID.Text) And ByteOperation = 1 Then
+        If CmdCheck.ExecuteScalar = Trim(txtHeadID.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Head ID Already Exists.")
             txtHeadID.Focus()
             CmdCheck = Nothing
@@ -209,7 +209,7 @@ Public Class frmLTHeads
             cn.Close()
             Exit Sub
         End If
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
         End If
         CommonLibrary.ShowQuit(ByteOperation)
         ' The write runs only when MYQUIT is 1 after ShowQuit.
@@ -218,7 +218,7 @@ Public Class frmLTHeads
             ' Each write runs in one transaction, so a failed statement is rolled back.
             TransHead = cn.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     CmdCheck = New OleDb.OleDbCommand("Insert Into P_TransactionHeads (TH_ID,TH_Desc,SeqNo,Active) Values(?,?,?,?)", cn)
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@TH_ID", Trim(txtHeadID.Text)))
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@TH_Desc", Trim(txtHeadDescription.Text)))
@@ -227,7 +227,7 @@ Public Class frmLTHeads
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@Active", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     CmdCheck.Transaction = TransHead
                     CmdCheck.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     CmdCheck = New OleDb.OleDbCommand("Update P_TransactionHeads Set TH_Desc=?, SeqNo=?, Active=? Where TH_ID=?", cn)
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@TH_Desc", Trim(txtHeadDescription.Text)))
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@SeqNo", txtSeqNo.Text))
@@ -237,7 +237,7 @@ Public Class frmLTHeads
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@TH_ID", Trim(txtHeadID.Text)))
                     CmdCheck.Transaction = TransHead
                     CmdCheck.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     CmdCheck = New OleDb.OleDbCommand("Delete From P_TransactionHeads Where TH_ID=?", cn)
                     CmdCheck.Parameters.Add(New OleDb.OleDbParameter("@TH_ID", Trim(txtHeadID.Text)))
                     CmdCheck.Transaction = TransHead
@@ -254,10 +254,10 @@ Public Class frmLTHeads
             ' The form closes whether the write committed or was rolled back.
             Me.Close()
             ShowTransactionHeadsForm(1)
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' A declined delete returns to modify mode, because delete can only be started on a
             ' head that is not being added.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
     End Sub
     Private Sub PrintData(ByVal strHeadID As String)
@@ -265,9 +265,9 @@ Public Class frmLTHeads
         cn.ConnectionString = ConString 'Assigning Connection to our Database
         cn.Open() 'Open Connectioin
         ' Add mode loads nothing into the fields.
-        If ByteOperation <> 1 Then '/ Print Data to Fields
+        If ByteOperation <> GC__ADDNEW Then '/ Print Data to Fields
             '/NOTE : In this case If Condition means While Editing or Deleting a record Data it will Print to Fields.
-            If ByteOperation = 2 Then '/ Given Condition is to Change Text of Form While Editing a record Data
+            If ByteOperation = GC__MODIFY Then '/ Given Condition is to Change Text of Form While Editing a record Data
                 lblHeading.Text = "Transaction Head Alteration"
             End If
             Dim PrintID As New System.Data.OleDb.OleDbCommand("Select TH_ID,TH_Desc,SeqNo,Active From P_TransactionHeads Where TH_ID=?", cn)

@@ -56,22 +56,22 @@ Public Class frmLedgerTransaction
         objDataReader = Nothing
 
         'Show Operation
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             txtOperation.Text = "MODIFY"
             ShowVoucher(lngVoucherNumber)
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
             ShowVoucher(lngVoucherNumber)
-            If byteOperation = 2 Then
-                byteOperation = 3
+            If byteOperation = GC__MODIFY Then
+                byteOperation = GC__DELETE
                 txtOperation.Text = "DELETE"
             End If
         Else
             txtOperation.Text = "DISPLAY"
             ShowVoucher(lngVoucherNumber)
-            byteOperation = 5
+            byteOperation = GC__DISPLAY
             txtOperation.Text = "DISPLAY"
             txtTransNo.Enabled = True
         End If
@@ -94,7 +94,7 @@ Public Class frmLedgerTransaction
 
         ' The number shown for a new entry is a preview only; SaveData assigns the real one under
         ' a table lock.
-        If byteOperation = 1 Then txtTransNo.Text = NewVSrNo()
+        If byteOperation = GC__ADDNEW Then txtTransNo.Text = NewVSrNo()
         txtTransNo.Focus()
 
 
@@ -167,13 +167,13 @@ Public Class frmLedgerTransaction
         MyShiftCode = e.KeyData \ &H10000
 
         'This procedure works to gives saving functionality while ctrl+s key is pressed
-        If MyKeyCode = Keys.S And MyShiftCode = 2 And byteOperation <> 5 Then
+        If MyKeyCode = Keys.S And MyShiftCode = 2 And byteOperation <> GC__DISPLAY Then
             e.SuppressKeyPress = True
             SaveData()
 
             'This procedure works to gives change to delete an existing voucher while ctrl+d key is pressed
-        ElseIf MyKeyCode = Keys.D And MyShiftCode = 2 And Not byteOperation = 1 And byteOperation <> 5 Then
-            byteOperation = 3
+        ElseIf MyKeyCode = Keys.D And MyShiftCode = 2 And Not byteOperation = GC__ADDNEW And byteOperation <> GC__DISPLAY Then
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
             SaveData()
@@ -419,7 +419,7 @@ Public Class frmLedgerTransaction
             ' A found row always puts the form in modify, and the lock check below may lower it to
             ' display. The number box is disabled so the key of the row being edited cannot
             ' change.
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             txtTransNo.Enabled = False
             txtTransNo.Text = objDataReader.GetInt64(0)
@@ -452,7 +452,7 @@ Public Class frmLedgerTransaction
             ' the admin lock date or was made by another user. This check goes by user ID, while
             ' the lock check in SaveData goes by user type "A".
             If Trim(G__CURRENT_UID) <> "ADMIN" AndAlso (objDataReader.GetDateTime(1) <= G__ADMIN_LOCK_DATE Or Not Trim(G__CURRENT_UID) = Trim(objDataReader.GetString(8))) Then
-                byteOperation = 5
+                byteOperation = GC__DISPLAY
                 txtOperation.Text = "DISPLAY"
                 ' In display mode the number box is enabled again, so the user can type another
                 ' number to load.
@@ -487,17 +487,17 @@ Public Class frmLedgerTransaction
     ''' then writes everything in one database transaction.
     ''' </summary>
     Private Sub SaveData()
-        If Not Perm.AddNew = "Y" And byteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new ledger transaction.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Not Perm.Modify = "Y" And byteOperation = 2 Then
+        If Not Perm.Modify = "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify ledger transaction.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Not Perm.Delete = "Y" And byteOperation = 3 Then
+        If Not Perm.Delete = "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete ledger transaction.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -505,7 +505,7 @@ Public Class frmLedgerTransaction
 
         ' Display mode (5) never writes. It exits without a message, and the permission checks
         ' above do not cover it.
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = GC__DISPLAY Then Exit Sub
 
         Dim objConnection As Object = New System.Data.OleDb.OleDbConnection
         Dim objCommand As Data.OleDb.OleDbCommand
@@ -587,20 +587,20 @@ Public Class frmLedgerTransaction
                 ' Only a new entry takes Max+1 here. The number shown on load by NewVSrNo was a
                 ' preview and may already be taken, so the saved number can differ from it.
                 ' Example: preview 42, another user saves 42 first, this entry is saved as 43.
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     lngNewSr = lngNewSr + 1
                     txtTransNo.Text = lngNewSr
                     objCommand = Nothing
                 End If
 
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     strUserCode = G__CURRENT_UID
                 End If
 
                 ' Modify is done as delete and re-insert under the same TransNo, so every column,
                 ' cheque row included, is rewritten from the screen. Changing a cheque entry to
                 ' cash leaves no P_ChequeDDInfo row.
-                If byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     objCommand = New Data.OleDb.OleDbCommand("Delete From P_LedgerTransaction Where TransNo=? And FinYearCode=" & G__CUR_FINYEARCODE & " ", objConnection)
                     objCommand.Parameters.Add(New Data.OleDb.OleDbParameter("@TransNo", Val(txtTransNo.Text)))
                     objCommand.Transaction = objTransaction
@@ -614,7 +614,7 @@ Public Class frmLedgerTransaction
                     objCommand = Nothing
                 End If
 
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                     'Insert Basic data in main table
                     objCommand = New Data.OleDb.OleDbCommand("Insert Into P_LedgerTransaction (FinYearCode,TransNo,TransDate,TransType,LedgerID,Head_ID,AmountBank,AmountCash,VoucherDescription,UserCode,Narration,IsAutoPosted) Values(?,?," & MakeDateConstForUpdt(dtVoucherDate.Value, G__DATABASE_ENV) & ",'" & IIf(rdbIn.Checked, "IN", "OUT") & "',?,?,?,?,?,?,?,?)", objConnection)
@@ -680,9 +680,9 @@ Public Class frmLedgerTransaction
             Me.Close()
             ShowLedgerTransactionForm(1)
 
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             ' A declined Ctrl+D delete drops back to modify, so a later save does not delete.
-            byteOperation = 2
+            byteOperation = GC__MODIFY
         End If
         ' Close the Connection
         objConnection.Close()

@@ -39,7 +39,7 @@ Public Class frmLedgers
         Cmd = Nothing
 
         ' The form starts in mode 1 (NEW).
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         cmdAdd.Enabled = True
         cmdModify.Enabled = False
@@ -111,7 +111,7 @@ Public Class frmLedgers
             Call PrintData(cmbLedgerID.Text)
         Else
             ' An unknown ID switches to NEW but leaves the grid and fields as they are.
-            byteOperation = 1
+            byteOperation = GC__ADDNEW
             txtOperation.Text = "NEW"
         End If
 
@@ -340,7 +340,7 @@ Public Class frmLedgers
     End Sub
 
     Private Sub cmdDeleteLedger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteLedger.Click
-        byteOperation = 3
+        byteOperation = GC__DELETE
         txtOperation.Text = "DELETE"
         SaveData()
     End Sub
@@ -435,16 +435,16 @@ Public Class frmLedgers
 
     Private Sub SaveData()
         ' Rights are checked against the current mode. Mode 5 leaves without saving.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to create Ledger.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And byteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Ledger.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Ledger.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf byteOperation = 5 Then
+        ElseIf byteOperation = GC__DISPLAY Then
             Exit Sub
         End If
 
@@ -491,7 +491,7 @@ Public Class frmLedgers
                 ' NEW, MODIFY and DELETE all remove the ledger and its heads first. Saving under
                 ' an existing ID therefore replaces it wholesale, and DELETE simply stops after
                 ' this block.
-                If byteOperation = 2 Or byteOperation = 1 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__ADDNEW Or byteOperation = GC__DELETE Then
                     Cmd = New OleDb.OleDbCommand("Delete From P_Ledgers Where LedgerID=? ", Cn)
                     Cmd.Parameters.Add(New OleDb.OleDbParameter("@LedgerID", Trim(cmbLedgerID.Text)))
                     Cmd.Transaction = trnTrans
@@ -506,7 +506,7 @@ Public Class frmLedgers
                     Cmd = Nothing
 
                 End If
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     ' The last grid row is always the empty entry row, hence Rows - 2. Rows with a
                     ' blank head ID are skipped too.
                     For i = 1 To Grid.Rows - 2
@@ -563,8 +563,8 @@ Public Class frmLedgers
             ' was rolled back.
             Me.Close()
             ModuleLinkLibrary.ShowLedgerCreationForm(1)
-        ElseIf byteOperation = 3 Then
-            byteOperation = 2
+        ElseIf byteOperation = GC__DELETE Then
+            byteOperation = GC__MODIFY
         End If
         Cn.Close()
     End Sub
@@ -586,7 +586,7 @@ Public Class frmLedgers
         Dtr = Cmd.ExecuteReader
         If Dtr.Read() Then
             ' MODIFY is set only when the ledger row exists.
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             txtLedgerName.Text = Trim(Dtr.GetString(1))
             txtSeqNo.Text = Trim(Dtr.GetInt16(2))

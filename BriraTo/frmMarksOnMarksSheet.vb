@@ -60,7 +60,7 @@ Public Class frmMarksOnMarksSheet
         ElseIf KeyCode = Keys.D And Shift = 2 Then
             ' SaveData puts this back to 2 after the delete, done or not confirmed, so a later Ctrl+S
             ' is not taken as a delete.
-            ByteOperation = 3
+            ByteOperation = GC__DELETE
             SaveData()
         End If
     End Sub
@@ -456,15 +456,15 @@ Public Class frmMarksOnMarksSheet
         Dim MyTrans As OleDb.OleDbTransaction
         Dim Ex As Exception
 
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new marks.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify marks.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete marks.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -483,7 +483,7 @@ Public Class frmMarksOnMarksSheet
         If MYQUIT = 1 Then
             MyTrans = cn.BeginTransaction
             Try
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     For Counter = Grid.FixedRows To Grid.Rows - 1
                         ' Each listed student's row is deleted and then reinserted in one
                         ' transaction. Saving again therefore replaces the marks instead of
@@ -531,7 +531,7 @@ Public Class frmMarksOnMarksSheet
                         End If
 
                     Next
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     ' There is no RegNo filter. This removes marks for every student of this paper
                     ' in the session, including students not shown in the grid.
                     CMD = New OleDb.OleDbCommand("Delete From P_MarksOnMarksSheet Where SessionCode=? And PartSeqNo=? And SemesterNo=? And SubjectCode=? And PaperNo=?", cn)
@@ -555,14 +555,14 @@ Public Class frmMarksOnMarksSheet
                 cn.Close()
             End Try
 
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
         cn.Close()
         ' After a delete, the grid is rebuilt from the database to show the cleared marks.
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             FillGrid()
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
     End Sub
 

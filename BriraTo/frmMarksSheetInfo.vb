@@ -15,7 +15,7 @@ Public Class frmMarksSheetInfo
     Dim bytePartSeqNo As Byte
     Private Sub frmMarksSheetInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         Grid.FormatString = "<Part|<Marks Sheet Date|<Roll Number|<Marks|<Passing Year"
         Grid.Rows = 2
@@ -59,9 +59,9 @@ Public Class frmMarksSheetInfo
         If (keyCode = Asc("S") And shift = 2 And ((Not Me.ActiveControl.Name = txtRegNumber.Name))) Then
             SaveData()
         ElseIf (keyCode = Asc("D") And shift = 2 And (Not G__OPERATION = GC__ADDNEW) And ((Not Me.ActiveControl.Name = txtRegNumber.Name))) Then
-            byteOperation = 3
+            byteOperation = GC__DELETE
             SaveData()
-        ElseIf (keyCode = Asc("F") And shift = 2 And byteOperation = 1 And ((Me.ActiveControl.Name = txtRegNumber.Name))) Then
+        ElseIf (keyCode = Asc("F") And shift = 2 And byteOperation = GC__ADDNEW And ((Me.ActiveControl.Name = txtRegNumber.Name))) Then
             ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
     End Sub
@@ -146,10 +146,10 @@ Public Class frmMarksSheetInfo
                 txtYear.Text = dr.GetInt16(3)
                 ' An existing row for this registration, part and semester switches the form to
                 ' modify mode. Without one it returns to new mode.
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
             Else
-                byteOperation = 1
+                byteOperation = GC__ADDNEW
                 txtOperation.Text = "NEW"
             End If
         End If
@@ -207,13 +207,13 @@ Public Class frmMarksSheetInfo
 
     Private Sub SaveData()
         ' Permission is checked against the current mode before any connection is opened.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new marks sheet info.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And byteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify  marks sheet info.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete  marks sheet info.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -267,7 +267,7 @@ Public Class frmMarksSheetInfo
                 ' New and modify both delete the row for this registration, part and semester and
                 ' then insert it again, inside one transaction, so saving twice replaces the row
                 ' instead of adding a second one.
-                If (byteOperation = 1 Or byteOperation = 2) Then
+                If (byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY) Then
                     '======delete existing data for modify 
                     Dim cmd As New OleDbCommand("Delete From P_MarksSheetInfo Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And Part_Seq_No=" & bytePartSeqNo & " And SemesterNo=?", cn)
                     cmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
@@ -288,7 +288,7 @@ Public Class frmMarksSheetInfo
                     cmd.Transaction = trx
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
                     '======delete existing data for delete
                     Dim cmd As New OleDbCommand("Delete From P_MarksSheetInfo Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And Part_Seq_No=" & bytePartSeqNo & " And SemesterNo=?", cn)
                     cmd.Parameters.Add(New OleDbParameter("@SemesterNo", cmbSemester.Text))
@@ -312,8 +312,8 @@ Public Class frmMarksSheetInfo
         Else
             ' Ctrl+D sets delete mode before the confirmation, so a declined delete goes back to
             ' modify.
-            If byteOperation = 3 Then
-                byteOperation = 2
+            If byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY
             End If
         End If
     End Sub
@@ -326,7 +326,7 @@ Public Class frmMarksSheetInfo
 
         ' Loading a student always starts in new mode until a part and semester match an existing
         ' row.
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
 
         Dim cmd As New OleDbCommand("Select StudentName,CourseCode From P_Student Where Registration_No=" & lngRegistrationNo & " ", cn)

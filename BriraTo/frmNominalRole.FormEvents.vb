@@ -79,8 +79,8 @@ Partial Public Class frmNominalRole
         ' Letter key codes equal the upper-case character codes, so Asc("S") (83) matches Keys.S.
         If (KA = Asc("S") And kb = 2) Then
             Call SaveData()
-        ElseIf (KA = Asc("D") And kb = 2 And ByteOperation <> 1) Then
-            ByteOperation = 3
+        ElseIf (KA = Asc("D") And kb = 2 And ByteOperation <> GC__ADDNEW) Then
+            ByteOperation = GC__DELETE
             Call SaveData()
         ElseIf (KA = Asc("F") And kb = 2 And Me.ActiveControl.Name = txtRegNumber.Name) Then
             Call ShowFindAndSetRegistrationNo(txtRegNumber)
@@ -100,7 +100,7 @@ Partial Public Class frmNominalRole
             OldUnsavedEnv()
             ' Mode 2 marks an existing roll. It is set after OldUnsavedEnv and before SetDGreed
             ' runs.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Call SetDGreed()
         End If
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class frmNominalRole
             cmdAddAllStudents.Enabled = True
 
             Call NewEnv()
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             ' Only a new roll takes the current session code. Choosing an existing roll leaves
             ' SessionCode unchanged.
             SessionCode = G__CUR_SESSIONCODE

@@ -130,26 +130,26 @@ Partial Public Class frmNominalRole
     End Sub
 
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new nominal role.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised modify nominal roll.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete nominal roll.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
         ' Operation 5 passes the permission checks but saves nothing.
-        If ByteOperation = 5 Then Exit Sub
+        If ByteOperation = GC__DISPLAY Then Exit Sub
 
         Dim CNDB As Object = New OleDb.OleDbConnection
         Dim CMDDB As OleDb.OleDbCommand
         Dim TDB As OleDb.OleDbTransaction
         Dim ID As String
         Dim rowNo As Integer
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             ID = GetNewBillReferenceID()
         Else
             ID = cmbReferenceID.Text
@@ -162,7 +162,7 @@ Partial Public Class frmNominalRole
             Try
                 ' Modify works as delete then insert under the same RefNo. Both steps share one
                 ' transaction, so a failed insert also restores the old rows.
-                If ByteOperation = 2 Or ByteOperation = 3 Then
+                If ByteOperation = GC__MODIFY Or ByteOperation = GC__DELETE Then
                     CMDDB = New OleDb.OleDbCommand("Delete From P_NominalRollTitle Where RefNo=?", CNDB)
                     CMDDB.Parameters.Add(New OleDb.OleDbParameter("@RefNo", Trim(ID)))
                     CMDDB.Transaction = TDB
@@ -176,7 +176,7 @@ Partial Public Class frmNominalRole
                     CMDDB = Nothing
                 End If
 
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     ' OleDb binds "?" parameters by position and ignores their names. The Add
                     ' order must match the column list.
                     CMDDB = New OleDb.OleDbCommand("Insert Into P_NominalRollTitle (RefNo,SessionCode,CourseCode,Part_Seq_No,SemesterNo,NoOfPapers,NoOfOptionalPapers,NominalRollType) Values(?,?,?,?,?,?,?,?)", CNDB)
@@ -218,7 +218,7 @@ Partial Public Class frmNominalRole
             ShowNominalRoll(1)
         Else
             ' If the confirmation is declined, a pending delete reverts to modify mode.
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
             CNDB.Close()
             Exit Sub
         End If

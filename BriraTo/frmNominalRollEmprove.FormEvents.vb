@@ -66,8 +66,8 @@ Partial Class frmNominalRollEmprove
         Dim Shift As Short = CShort((CInt(e.KeyData) \ &H10000))
         If (KeyCode = Keys.S And Shift = 2) Then
             SaveData()
-        ElseIf (KeyCode = Keys.D And Shift = 2 And ByteOperation <> 1) Then
-            ByteOperation = 3 : SaveData()
+        ElseIf (KeyCode = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW) Then
+            ByteOperation = GC__DELETE : SaveData()
         ElseIf (KeyCode = Keys.F And Shift = 2) And Me.ActiveControl.Name = txtRegNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
@@ -80,7 +80,7 @@ Partial Class frmNominalRollEmprove
             cmbReferenceID.Enabled = True
             ' Mode 2 reopens a saved roll, so course and part are locked and only the reference
             ' number and show button are usable.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             SetDGreed()
         End If
     End Sub
@@ -93,7 +93,7 @@ Partial Class frmNominalRollEmprove
             cmbReferenceID.Enabled = False
             ' Mode 1 builds a new roll for the current session, so course and part are editable
             ' and the saved roll picker is locked.
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             SessionCode = G__CUR_SESSIONCODE
             SetDGreed()
         End If

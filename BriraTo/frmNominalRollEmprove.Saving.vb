@@ -174,24 +174,24 @@ Partial Public Class frmNominalRollEmprove
     End Function
 
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new nominal role.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised modify nominal roll.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete nominal roll.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
 
         ' Operation 5 returns before any connection is opened.
-        If ByteOperation = 5 Then Exit Sub
+        If ByteOperation = GC__DISPLAY Then Exit Sub
 
         Dim con As New OleDbConnection()
         Dim cmd As OleDbCommand
@@ -200,7 +200,7 @@ Partial Public Class frmNominalRollEmprove
 
         ' A new reference is generated only when adding; a change or delete acts on the selected
         ' reference.
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             ReferenceID = GetNewBillReferenceID()
         Else
             ReferenceID = cmbReferenceID.Text
@@ -220,7 +220,7 @@ Partial Public Class frmNominalRollEmprove
                 ' A change deletes every row of the reference from all three tables and re-inserts
                 ' them with the same RefNo in one transaction, so a failed insert rolls the
                 ' deletes back as well.
-                If ByteOperation = 2 Or ByteOperation = 3 Then
+                If ByteOperation = GC__MODIFY Or ByteOperation = GC__DELETE Then
                     cmd = New OleDbCommand("Delete From P_NominalRollEmprovTitle Where RefNo=?", con)
                     cmd.Parameters.Add(New OleDbParameter("@RefNo", Trim(ReferenceID)))
                     cmd.Transaction = trn
@@ -240,7 +240,7 @@ Partial Public Class frmNominalRollEmprove
                     cmd = Nothing
                 End If
 
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     cmd = New OleDbCommand("Insert Into P_NominalRollEmprovTitle (RefNo,SessionCode,CourseCode,Part_Seq_No,SemesterNo,NoOfPapers) Values(?,?,?,?,?,?)", con)
                     cmd.Parameters.Add(New OleDbParameter("@RefNo", Trim(ReferenceID)))
                     cmd.Parameters.Add(New OleDbParameter("@SessionCode", SessionCode))
@@ -290,8 +290,8 @@ Partial Public Class frmNominalRollEmprove
             End Try
             ' The form closes after both a commit and a rollback.
             Me.Close()
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
         If MYQUIT <> 1 Then con.Close()
     End Sub

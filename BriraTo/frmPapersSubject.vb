@@ -32,7 +32,7 @@ Public Class frmPapersSubject
 
         ' Only add mode changes the heading here. The modify heading is set when a paper is
         ' loaded.
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Add New Papers In Subject"
         End If
 
@@ -73,8 +73,8 @@ Public Class frmPapersSubject
             SaveData()
         ElseIf KeyCode = Keys.D And Shift = 2 Then
             ' Delete is ignored in add mode, because no existing paper is loaded.
-            If ByteOperation <> 1 Then
-                ByteOperation = 3 'Delete
+            If ByteOperation <> GC__ADDNEW Then
+                ByteOperation = GC__DELETE 'Delete
                 SaveData()
             End If
         End If
@@ -237,11 +237,11 @@ Public Class frmPapersSubject
             DbRead = DbCmd.ExecuteReader
 
             If DbRead.Read = True Then
-                ByteOperation = 2 'Modify
+                ByteOperation = GC__MODIFY 'Modify
                 ' PrintData takes a Byte, so only paper numbers 0 to 255 can be loaded this way.
                 PrintData(CType(txtPaperNo.Text, Byte))
             Else
-                ByteOperation = 1 'Add
+                ByteOperation = GC__ADDNEW 'Add
                 lblHeading.Text = "Add New Papers In Subject"
             End If
         End If
@@ -256,7 +256,7 @@ Public Class frmPapersSubject
         ' Pressing "1" on a grid row loads that row's paper for modify. Column 3 holds the paper
         ' number.
         If KeyAscii = Keys.D1 And Grid.Row > 0 Then  '1 Modify
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             PrintData(CType(Grid.TextMatrix(Grid.Row, 3), Byte))
             txtPaperName.Focus()
         End If
@@ -379,19 +379,19 @@ Public Class frmPapersSubject
 
     Private Sub SaveData()
         ' Permission is checked against the current mode before any connection is opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new papers in subject.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify papers of subject.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete papers of subject.", MsgBoxStyle.Information)
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Exit Sub
         End If
 
@@ -445,7 +445,7 @@ Public Class frmPapersSubject
             DbTran = DbCon.BeginTransaction
 
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     ' OLE DB binds "?" by position and ignores parameter names. Parameters must be
                     ' added in the same order as the column list.
                     DbCmd = New OleDbCommand("Insert Into P_Papers_Subject (CourseCode,Part_Seq_No,SemesterNo,SubjectCode,PaperNo,PaperName,Max_Marks_Ext,Max_Marks_Int,Pass_Marks_Ext,Pass_Marks_Int) Values(?,?,?,?,?,?,?,?,?,?)", DbCon)
@@ -462,7 +462,7 @@ Public Class frmPapersSubject
                     DbCmd.Parameters.Add(New OleDbParameter("@Pass_Marks_Int", IIf(Trim(txtPassMarksInt.Text) = "", "0", txtPassMarksInt.Text)))
                     DbCmd.Transaction = DbTran
                     DbCmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' The new values come first and the key columns last, matching the order of
                     ' the placeholders.
                     DbCmd = New OleDbCommand("Update P_Papers_Subject Set PaperName=?, Max_Marks_Ext=?, Max_Marks_Int=?, Pass_Marks_Ext=?, Pass_Marks_Int=? Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
@@ -478,7 +478,7 @@ Public Class frmPapersSubject
                     DbCmd.Parameters.Add(New OleDbParameter("@PaperNo", txtPaperNo.Text))
                     DbCmd.Transaction = DbTran
                     DbCmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     DbCmd = New OleDbCommand("Delete From P_Papers_Subject Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectCode=? And PaperNo=?", DbCon)
                     DbCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     DbCmd.Parameters.Add(New OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -503,11 +503,11 @@ Public Class frmPapersSubject
             FillGrid()
             txtPaperNo.Text = ""
             txtPaperName.Text = ""
-            ByteOperation = 1 'Add
+            ByteOperation = GC__ADDNEW 'Add
             lblHeading.Text = "Add New Papers In Subject"
             txtPaperNo.Focus()
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2 'If user want to see screen
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY 'If user want to see screen
         End If
     End Sub
 
@@ -526,8 +526,8 @@ Public Class frmPapersSubject
         DbCon.open()
 
         ' In add mode nothing is read, and only focus is moved.
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then
                 lblHeading.Text = "Modify Paper of Subject"
             End If
             ' The marks columns here are ordered Ext, Int, Ext, Int, unlike the grid query. The

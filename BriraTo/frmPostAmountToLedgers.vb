@@ -54,7 +54,7 @@ Public Class frmPostAmountToLedgers
 #Region "FORM LOAD THINGS"
     Private Sub frmPostAmountToLedgers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         strPrintSetupSource = "Post Amount"
         ' The transfer list's header/footer setup (lnkExtSetting) can be opened before any print.
         strSource = "Transfer List"
@@ -181,12 +181,12 @@ Public Class frmPostAmountToLedgers
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         Call SaveData()
     End Sub
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        byteOperation = 3
+        byteOperation = GC__DELETE
         Call SaveData()
     End Sub
 
@@ -212,15 +212,15 @@ Public Class frmPostAmountToLedgers
     End Sub
 
     Private Sub SaveData()
-        If Not Perm.AddNew = "Y" And byteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new posting to ledger.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Modify = "Y" And byteOperation = 2 Then
+        If Not Perm.Modify = "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify posting to ledger.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Delete = "Y" And byteOperation = 3 Then
+        If Not Perm.Delete = "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete posting to ledger.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -261,13 +261,13 @@ Public Class frmPostAmountToLedgers
                     If DGrid(10, intRow).Value = True Then
 
                         intTotRec = intTotRec + 1
-                        If Not byteOperation = 3 Then
+                        If Not byteOperation = GC__DELETE Then
                             If Trim(DGrid(2, intRow).Value) = "Y" Then
                                 If Not Perm.Modify = "Y" Then Throw New Exception("You are not authorised to modify posting to ledger.")
-                                byteOperation = 2
+                                byteOperation = GC__MODIFY
                                 strAutoNo = Long.Parse(DGrid(1, intRow).Value)
                             Else
-                                byteOperation = 1
+                                byteOperation = GC__ADDNEW
                                 TmpCommand = New OleDbCommand("Select Max(TransNo) From P_LedgerTransaction WITH(TABLOCKX,HOLDLOCK) Where FinYearCode=" & G__CUR_FINYEARCODE & "", TmpConnection)
                                 TmpCommand.Transaction = Trans
                                 If TmpCommand.ExecuteScalar.ToString = "" Then
@@ -282,14 +282,14 @@ Public Class frmPostAmountToLedgers
                             strAutoNo = Long.Parse(DGrid(1, intRow).Value)
                         End If
 
-                        If byteOperation = 2 Or byteOperation = 3 Then
+                        If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                             TmpCommand = New OleDbCommand("Delete From P_LedgerTransaction Where TransNo=" & strAutoNo & " And FinYearCode=" & G__CUR_FINYEARCODE & " ", TmpConnection)
                             TmpCommand.Transaction = Trans
                             TmpCommand.ExecuteNonQuery()
                             TmpCommand = Nothing
                         End If
 
-                        If byteOperation = 1 Or byteOperation = 2 Then
+                        If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                             TmpCommand = New OleDbCommand("Insert Into P_LedgerTransaction (IsAutoPosted,FinYearCode,TransNo,TransDate,TransType,LedgerID,Head_ID,AmountBank,AmountCash,VoucherDescription,UserCode,Narration) Values('Y',?," & strAutoNo & "," & MakeDateConstForUpdt(dtVoucherDateTo.Value, G__DATABASE_ENV) & ",?,?,?,?,?,?,?,?)", TmpConnection)
                             TmpCommand.Parameters.Add(New OleDbParameter("@FinYearCode", G__CUR_FINYEARCODE))
@@ -311,7 +311,7 @@ Public Class frmPostAmountToLedgers
                 Trans.Commit()
                 TmpConnection.Close()
 
-                If byteOperation = 3 Then
+                If byteOperation = GC__DELETE Then
                     MsgBox("Posting Deleted Successfully For " & intTotRec & " Transactions.", MsgBoxStyle.Information)
                 Else
                     MsgBox("Posting Completed Successfully For " & intTotRec & " Transactions.", MsgBoxStyle.Information)
@@ -326,7 +326,7 @@ Public Class frmPostAmountToLedgers
             Me.Close()
         Else
             TmpConnection.Close()
-            byteOperation = 1
+            byteOperation = GC__ADDNEW
         End If
     End Sub
 

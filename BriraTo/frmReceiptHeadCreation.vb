@@ -10,7 +10,7 @@ Public Class frmReceiptHeadCreation
 
     Private Sub frmReceiptHeadCreation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
         End If
         FillGrid()
@@ -46,7 +46,7 @@ Public Class frmReceiptHeadCreation
         If KeyCode = Keys.S And Shift = 2 Then
             Call SaveData()
         ElseIf KeyCode = Keys.D And Shift = 2 And G__OPERATION <> GC__ADDNEW Then
-            byteOperation = 3
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
         End If
@@ -56,7 +56,7 @@ Public Class frmReceiptHeadCreation
     ''' Only typing in the code box moves the grid selection. The value 5 turns this off.
     ''' </summary>
     Private Sub txtFormTypeCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtReceiptHeadCode.KeyDown
-        If byteOperation <> 5 And Me.Visible Then Call MoveUpDown(Grid, e.KeyCode)
+        If byteOperation <> GC__DISPLAY And Me.Visible Then Call MoveUpDown(Grid, e.KeyCode)
     End Sub
 
     ''' <summary>
@@ -72,7 +72,7 @@ Public Class frmReceiptHeadCreation
         FormTypeCodeComm.Parameters.Add(New OleDbParameter("@RC_Code", Trim(txtReceiptHeadCode.Text)))
         If Trim(txtReceiptHeadCode.Text) <> "" Then
             If Trim(FormTypeCodeComm.ExecuteScalar) = Trim(txtReceiptHeadCode.Text) Then
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 Call PrintData(Trim(txtReceiptHeadCode.Text))
             End If
         End If
@@ -80,7 +80,7 @@ Public Class frmReceiptHeadCreation
     End Sub
 
     Private Sub txtFormTypeCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReceiptHeadCode.TextChanged
-        If byteOperation <> 5 And Me.Visible Then
+        If byteOperation <> GC__DISPLAY And Me.Visible Then
             MSHGridFind(Grid, txtReceiptHeadCode.Text, 5)
         End If
     End Sub
@@ -103,7 +103,7 @@ Public Class frmReceiptHeadCreation
         Dim KeyAscii As Short = e.keyAscii
         ' Pressing "1" on a grid row loads the code in column 5, the first visible column.
         If KeyAscii = Keys.D1 Then
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             Call PrintData(Grid.get_TextMatrix(Grid.Row, 5))
             Exit Sub
         End If
@@ -173,15 +173,15 @@ Public Class frmReceiptHeadCreation
 
     Private Sub SaveData()
         ' Permissions are checked for the current mode before any validation or database access.
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new receipt head.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify receipt head.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete receipt head.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -203,7 +203,7 @@ Public Class frmReceiptHeadCreation
         FormTypeCodeComm.Parameters.Add(New OleDbParameter("@RC_Code", Trim(txtReceiptHeadCode.Text)))
         ' The duplicate check applies only to new heads. In modify and delete modes the code is
         ' expected to exist already.
-        If FormTypeCodeComm.ExecuteScalar = Trim(txtReceiptHeadCode.Text) And byteOperation = 1 Then
+        If FormTypeCodeComm.ExecuteScalar = Trim(txtReceiptHeadCode.Text) And byteOperation = GC__ADDNEW Then
             MsgBox("Receipt Head Code Already Exists.")
             txtReceiptHeadCode.Focus()
             FormTypeCodeComm = Nothing
@@ -222,7 +222,7 @@ Public Class frmReceiptHeadCreation
         End If
 
         ' A head still referenced by receipt voucher details cannot be deleted.
-        If byteOperation = 3 AndAlso _
+        If byteOperation = GC__DELETE AndAlso _
         IsExistStrValue("P_ReceiptVoucherDetails", "RC_Code", Trim(txtReceiptHeadCode.Text)) Then
             MsgBox("Deletion Ristricted...! ", MsgBoxStyle.Critical)
             fn.Close()
@@ -233,7 +233,7 @@ Public Class frmReceiptHeadCreation
         If MYQUIT = YES Then
             SaveTrans = fn.BeginTransaction()
             Try
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     ' OLE DB parameters are positional. The order of the Add calls must match the
                     ' order of the ? marks, and the names are ignored.
                     SaveComm = New OleDbCommand("Insert Into P_ReceiptHead (RC_Code,RC_Desc,Amount,Active) Values(?,?,?,?)", fn)
@@ -243,7 +243,7 @@ Public Class frmReceiptHeadCreation
                     SaveComm.Parameters.Add(New OleDbParameter("@Active", IIf(cmbYesNo.Text = "Yes", "Y", "N")))
                     SaveComm.Transaction = SaveTrans
                     SaveComm.ExecuteNonQuery()
-                ElseIf byteOperation = 2 Then
+                ElseIf byteOperation = GC__MODIFY Then
                     SaveComm = New OleDbCommand("Update P_ReceiptHead Set  RC_Desc=?,Amount=?,Active=? Where RC_Code=?", fn)
                     SaveComm.Parameters.Add(New OleDbParameter("@RC_Desc", Trim(txtReceiptHeadDescription.Text)))
                     SaveComm.Parameters.Add(New OleDbParameter("@Amount", txtAmount.Text))
@@ -252,7 +252,7 @@ Public Class frmReceiptHeadCreation
                     SaveComm.Parameters.Add(New OleDbParameter("@RC_Code", Trim(txtReceiptHeadCode.Text)))
                     SaveComm.Transaction = SaveTrans
                     SaveComm.ExecuteNonQuery()
-                ElseIf byteOperation = 3 Then
+                ElseIf byteOperation = GC__DELETE Then
                     SaveComm = New OleDbCommand("Delete From P_ReceiptHead Where RC_Code=?", fn)
                     SaveComm.Parameters.Add(New OleDbParameter("@RC_Code", Trim(txtReceiptHeadCode.Text)))
                     SaveComm.Transaction = SaveTrans
@@ -270,8 +270,8 @@ Public Class frmReceiptHeadCreation
             ' refreshes the grid and clears the fields.
             Me.Close()
             ShowReceiptHeadCreation(1)
-        ElseIf byteOperation = 3 Then
-            byteOperation = 2
+        ElseIf byteOperation = GC__DELETE Then
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
         End If
     End Sub
@@ -285,8 +285,8 @@ Public Class frmReceiptHeadCreation
         fn.ConnectionString = ConString
         fn.Open()
 
-        If byteOperation <> 1 Then
-            If byteOperation = 2 Then
+        If byteOperation <> GC__ADDNEW Then
+            If byteOperation = GC__MODIFY Then
                 txtOperation.Text = "MODIFY"
             End If
             SupplierCodeComm = New OleDbCommand("Select RC_Code,RC_Desc,Amount,Active From P_ReceiptHead Where RC_Code=?", fn)

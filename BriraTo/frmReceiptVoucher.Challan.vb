@@ -10,7 +10,7 @@ Partial Public Class frmReceiptVoucher
         ' Escape is passed through without filtering.
         If KeyAscii = vbKeyEscape Then Exit Sub
         ' The amount column takes signed decimals, except in operation 5.
-        If Grid.Col = 6 And byteOperation <> 5 Then
+        If Grid.Col = 6 And byteOperation <> GC__DISPLAY Then
             GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)
         End If
         eventArgs.KeyChar = Chr(KeyAscii)
@@ -186,7 +186,7 @@ Partial Public Class frmReceiptVoucher
     End Sub
     Private Sub GenerateChallan()
         ' A challan can only be made while the form is in operation 1.
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
             MsgBox("Chalan can only be generated for new fee vouchers", MsgBoxStyle.Critical)
             Exit Sub
         End If

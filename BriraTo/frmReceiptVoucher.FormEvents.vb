@@ -70,15 +70,15 @@ Partial Public Class frmReceiptVoucher
         Grid.Col = 5
         TxtTemp.Text = ""
 
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             txtOperation.Text = "MODIFY"
             ' ShowVoucher sets byteOperation to 2 whenever the receipt is found, or to 5 under its
             ' lock rules. An opening in delete or display mode therefore ends up as MODIFY or
             ' DISPLAY.
             ShowVoucher(lngVoucherNumber)
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
             ShowVoucher(lngVoucherNumber)
         Else
@@ -93,7 +93,7 @@ Partial Public Class frmReceiptVoucher
         Loop
         cmd = Nothing
 
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             ' Max over no rows returns NULL, whose text is empty, so the first receipt of this
             ' type gets 1. Otherwise it is max plus one, e.g. 57 becomes 58. The number counts
             ' across all users and financial years.
@@ -171,18 +171,18 @@ Partial Public Class frmReceiptVoucher
         intMod = e.KeyData \ &H10000 'to devide the value of keycode by 65536
 
         ' Ctrl+S is ignored in display-only mode (5), which ShowVoucher sets.
-        If intKC = Keys.S And intMod = 2 And Not byteOperation = 5 Then
+        If intKC = Keys.S And intMod = 2 And Not byteOperation = GC__DISPLAY Then
             e.SuppressKeyPress = True
             SaveData()
-        ElseIf intKC = Keys.C And intMod = 2 And byteOperation = 2 Then
+        ElseIf intKC = Keys.C And intMod = 2 And byteOperation = GC__MODIFY Then
             CancelVoucher()
-        ElseIf intKC = Keys.D And intMod = 2 And Not byteOperation = 1 And Not byteOperation = 5 Then
-            byteOperation = 3
+        ElseIf intKC = Keys.D And intMod = 2 And Not byteOperation = GC__ADDNEW And Not byteOperation = GC__DISPLAY Then
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
             SaveData()
-            If Not Me.IsDisposed Then byteOperation = 2 : txtOperation.Text = "MODIFY"
-        ElseIf intKC = Keys.F And intMod = 2 And byteOperation = 1 And Me.ActiveControl.Name = txtRegNumber.Name Then
+            If Not Me.IsDisposed Then byteOperation = GC__MODIFY : txtOperation.Text = "MODIFY"
+        ElseIf intKC = Keys.F And intMod = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = txtRegNumber.Name Then
             ShowFindAndSetRegistrationNo(txtRegNumber)
         ElseIf intKC = Keys.PageUp Then
             Dim lngPreVno As Long
@@ -321,7 +321,7 @@ Partial Public Class frmReceiptVoucher
         CheckExistanceOfVoucher()
         ' This runs after CheckExistanceOfVoucher, which may load an existing receipt and switch
         ' to modify mode. In that case the loaded serial number is not replaced.
-        If byteOperation = 1 AndAlso Not Microsoft.VisualBasic.Trim(txtBookNo.Text) = "" Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
+        If byteOperation = GC__ADDNEW AndAlso Not Microsoft.VisualBasic.Trim(txtBookNo.Text) = "" Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
     End Sub
 
     Private Sub txtVSrNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVSrNo.LostFocus
@@ -441,7 +441,7 @@ Partial Public Class frmReceiptVoucher
         dr = cmd.ExecuteReader
 
         If dr.Read Then
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             ' Receipt, book and serial numbers identify the receipt, so they stay locked while it
             ' is modified.
@@ -479,7 +479,7 @@ Partial Public Class frmReceiptVoucher
             ' dated on or before the admin lock date or was entered by another user. ADMIN is
             ' never downgraded. The receipt number is enabled again so another one can be typed.
             If Microsoft.VisualBasic.Trim(G__CURRENT_UID) <> "ADMIN" AndAlso (dr.GetDateTime(2) <= G__ADMIN_LOCK_DATE Or Not Microsoft.VisualBasic.Trim(G__CURRENT_UID) = Microsoft.VisualBasic.Trim(dr.GetString(8))) Then
-                byteOperation = 5
+                byteOperation = GC__DISPLAY
                 txtOperation.Text = "DISPLAY"
                 txtReceiptNumber.Enabled = True
             End If
@@ -531,7 +531,7 @@ Partial Public Class frmReceiptVoucher
     ''' database here.
     ''' </summary>
     Private Sub CancelVoucher()
-        If byteOperation = 2 Then
+        If byteOperation = GC__MODIFY Then
             If lblCancelVoucher.Visible Then
                 lblCancelVoucher.Visible = False
             Else

@@ -12,20 +12,20 @@ Partial Public Class frmReceiptVoucher
     Private Sub SaveData()
         ' byteOperation is 1 for add, 2 for modify and 3 for delete. Each is refused unless the
         ' matching permission is "Y".
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new voucher.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And byteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And byteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
 
         ' Operation 5 never saves.
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = GC__DISPLAY Then Exit Sub
 
         Dim cmd As OleDbCommand
         Dim dReader As OleDbDataReader
@@ -118,7 +118,7 @@ Partial Public Class frmReceiptVoucher
         End If
 
 
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             ' Finding an earlier receipt for this student on the same date only warns. The save
             ' still goes ahead.
             If Not Trim(txtRegNumber.Text) = "" And Not Trim(txtRegNumber.Text) = "0" Then
@@ -160,7 +160,7 @@ Partial Public Class frmReceiptVoucher
                 Exit Sub
             End If
 
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 CreateTimeStamp = Now
             Else
                 ' The original creation time is read before the rows are deleted, so a modified
@@ -201,7 +201,7 @@ Partial Public Class frmReceiptVoucher
                 ' Only a new receipt takes the next number. Modify and delete keep the number
                 ' already in txtReceiptNumber, because the rows are found and re-inserted by that
                 ' number.
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     lngNewVNo = lngNewVNo + 1
                     txtReceiptNumber.Text = lngNewVNo
                     cmd = Nothing
@@ -226,7 +226,7 @@ Partial Public Class frmReceiptVoucher
                         RecNo = cmd.ExecuteScalar()
                     End If
 
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         RecNo = RecNo + 1
                         txtVSrNo.Text = RecNo
                         cmd = Nothing
@@ -235,7 +235,7 @@ Partial Public Class frmReceiptVoucher
                 cmd = Nothing
                 dReader = Nothing
 
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     strUserCode = G__CURRENT_UID
                 End If
 
@@ -243,7 +243,7 @@ Partial Public Class frmReceiptVoucher
                 ' Modify is a delete of the header, detail and cheque rows followed by a fresh
                 ' insert, all in one transaction. A failure anywhere rolls back to the previous
                 ' receipt. Delete stops after this step.
-                If byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     cmd = New OleDbCommand("Delete From P_ReceiptVoucher Where V_No=? And V_Type=" & byteV_TYPE & " ", cnTemp)
                     cmd.Parameters.Add(New OleDbParameter("@V_No", txtReceiptNumber.Text))
                     cmd.Transaction = TRAN
@@ -262,7 +262,7 @@ Partial Public Class frmReceiptVoucher
                 End If
 
 
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
 
                     cmd = New OleDbCommand("Insert Into P_ReceiptVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,Reg_No,StudentName,FatherName,CourseCode,Part_Seq_No,UserCode,CreateTimeStamp,Flag,Narration,AdditionalInfo,EnrollmentType)" & _
@@ -332,7 +332,7 @@ Partial Public Class frmReceiptVoucher
                 TRAN.Commit()
                 committed = True
                 cnTemp.Close()
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     PrintVoucher()
 
                 End If
@@ -354,7 +354,7 @@ Partial Public Class frmReceiptVoucher
 
         Else
             ' A declined delete puts the form back into modify mode.
-            If byteOperation = 3 Then byteOperation = 2
+            If byteOperation = GC__DELETE Then byteOperation = GC__MODIFY
             cnTemp.Close()
         End If
 

@@ -100,17 +100,17 @@ Public Class frmRefundVoucher
         TxtTemp.Text = ""
 
         'Set Operation Label
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             txtOperation.Text = "MODIFY"
-        ElseIf byteOperation = 3 Then
+        ElseIf byteOperation = GC__DELETE Then
             txtOperation.Text = "DELETE"
         Else
             txtOperation.Text = "DISPLAY"
         End If
         'Show Voucher Number
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             ' Preview only, since SaveData takes the real number under a table lock. An empty
             ' table returns DBNull, whose text is empty, so numbering starts at 1.
             Dim MyCmdForNewV As New OleDbCommand("Select Max(V_No) From P_RefundVoucher Where V_Type=" + CStr(byteV_TYPE) + " ", MY_TCONN)
@@ -126,7 +126,7 @@ Public Class frmRefundVoucher
             ' financial year.
             txtBookNo.Text = 1
             txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
-        ElseIf byteOperation = 2 Then
+        ElseIf byteOperation = GC__MODIFY Then
             ShowVoucher(lngVoucherNumber)
         End If
 
@@ -162,16 +162,16 @@ Public Class frmRefundVoucher
         iKeyCode = e.KeyCode
         Shift = e.KeyData \ &H10000
         ' Ignored in DISPLAY, and SaveData also refuses mode 5.
-        If iKeyCode = Keys.S And Shift = 2 And Not byteOperation = 5 Then        'Ctrl+S
+        If iKeyCode = Keys.S And Shift = 2 And Not byteOperation = GC__DISPLAY Then        'Ctrl+S
             SaveData()
-        ElseIf iKeyCode = Keys.D And Shift = 2 And Not byteOperation = 1 And Not byteOperation = 5 Then    'Ctrl+D   
-            byteOperation = 3
+        ElseIf iKeyCode = Keys.D And Shift = 2 And Not byteOperation = GC__ADDNEW And Not byteOperation = GC__DISPLAY Then    'Ctrl+D   
+            byteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
-            If Not Me.IsDisposed Then byteOperation = 2 : txtOperation.Text = "MODIFY"
-        ElseIf iKeyCode = Keys.C And Shift = 2 And byteOperation = 2 Then            'Ctrl+C
+            If Not Me.IsDisposed Then byteOperation = GC__MODIFY : txtOperation.Text = "MODIFY"
+        ElseIf iKeyCode = Keys.C And Shift = 2 And byteOperation = GC__MODIFY Then            'Ctrl+C
             CancelVoucher()
-        ElseIf iKeyCode = Keys.F And Shift = 2 And byteOperation = 1 And Me.ActiveControl.Name = Me.txtRegistrationNumber.Name Then            'Ctrl+F 
+        ElseIf iKeyCode = Keys.F And Shift = 2 And byteOperation = GC__ADDNEW And Me.ActiveControl.Name = Me.txtRegistrationNumber.Name Then            'Ctrl+F 
             ShowFindAndSetRegistrationNo(Me.txtRegistrationNumber)
         ElseIf iKeyCode = Keys.PageUp Then              'Page Up
             Dim PreVNo As Long
@@ -311,7 +311,7 @@ Public Class frmRefundVoucher
     ''' </summary>
     Private Sub txtBookNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBookNo.LostFocus
         CheckExistanceOfVoucher()
-        If byteOperation = 1 And Trim(txtBookNo.Text) <> "" Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
+        If byteOperation = GC__ADDNEW And Trim(txtBookNo.Text) <> "" Then txtVSrNo.Text = NewVSrNo(txtBookNo.Text)
     End Sub
 
     Private Sub txtVSrNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVSrNo.LostFocus
@@ -542,7 +542,7 @@ Public Class frmRefundVoucher
         If MyReader1.Read Then
             ' Any voucher found here switches the form to MODIFY and freezes the key fields,
             ' whatever mode it was opened in.
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             txtVoucherNumber.Enabled = False
             txtRegistrationNumber.Enabled = False
@@ -570,7 +570,7 @@ Public Class frmRefundVoucher
             ' voucher date is on or before the admin lock date, or when someone else created the
             ' voucher. SaveData's lock-date check tests the user type "A", not this id.
             If Not Trim(G__CURRENT_UID) = "ADMIN" And ((MyReader1.GetDateTime(2) <= G__ADMIN_LOCK_DATE) Or ((Not Trim(G__CURRENT_UID) = Trim(MyReader1.GetString(4))))) Then
-                byteOperation = 5
+                byteOperation = GC__DISPLAY
                 txtOperation.Text = "DISPLAY"
                 txtVoucherNumber.Enabled = True
             End If
@@ -725,7 +725,7 @@ Public Class frmRefundVoucher
     ''' Only MODIFY toggles the flag, and the change is stored as "C" or "O" at the next save.
     ''' </summary>
     Private Sub CancelVoucher()
-        If byteOperation = 2 Then
+        If byteOperation = GC__MODIFY Then
             If lblCancelVoucher.Visible = True Then
                 lblCancelVoucher.Visible = False
             Else
@@ -740,15 +740,15 @@ Public Class frmRefundVoucher
     ''' before the transaction below.
     ''' </summary>
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -757,7 +757,7 @@ Public Class frmRefundVoucher
         MY_TCONN.ConnectionString = ConString
         MY_TCONN.Open()
 
-        If byteOperation = 5 Then
+        If byteOperation = GC__DISPLAY Then
             MY_TCONN.Close()
             Exit Sub
         End If
@@ -845,7 +845,7 @@ Public Class frmRefundVoucher
             Dim MyCommand1 As OleDbCommand
 
             'Select for TimeStamp of the user entery
-            If byteOperation = 1 Then
+            If byteOperation = GC__ADDNEW Then
                 CreateTimeStamp = Now
             Else
                 MyCommand1 = New OleDbCommand("Select CreateTimeStamp From P_RefundVoucher Where V_No=? And V_Type=" + CStr(byteV_TYPE) + " ", MY_TCONN)
@@ -879,7 +879,7 @@ Public Class frmRefundVoucher
                 End If
                 ' Only NEW takes a fresh number. MODIFY and DELETE keep the V_No already in
                 ' txtVoucherNumber, and the Delete and Insert below rely on that value.
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     lngNewVNo = lngNewVNo + 1
                     txtVoucherNumber.Text = lngNewVNo
                     MyCommand = Nothing
@@ -904,7 +904,7 @@ Public Class frmRefundVoucher
                     Else
                         VSrNo = MyCommand.ExecuteScalar()
                     End If
-                    If byteOperation = 1 Then
+                    If byteOperation = GC__ADDNEW Then
                         VSrNo = VSrNo + 1
                         Me.txtVSrNo.Text = VSrNo
                         MyCommand = Nothing
@@ -916,12 +916,12 @@ Public Class frmRefundVoucher
 
                 ' New vouchers belong to the current user. MODIFY keeps the owner read in
                 ' ShowVoucher, so an ADMIN edit does not change UserCode.
-                If byteOperation = 1 Then strUserCode = G__CURRENT_UID
+                If byteOperation = GC__ADDNEW Then strUserCode = G__CURRENT_UID
 
                 ' MODIFY is a delete followed by an insert inside one transaction. Header and
                 ' details are rewritten in full, so V_No, UserCode and CreateTimeStamp must be
                 ' carried over by the code above.
-                If byteOperation = 3 Or byteOperation = 2 Then 'Delete Operation
+                If byteOperation = GC__DELETE Or byteOperation = GC__MODIFY Then 'Delete Operation
                     'Delete RefundVoucher
                     MyCommand = New OleDbCommand("Delete From P_RefundVoucher Where V_No=? And V_Type=" + CStr(byteV_TYPE) + " ", MY_TCONN)
                     MyCommand.Parameters.Add(New OleDbParameter("@V_No", CLng(txtVoucherNumber.Text)))
@@ -938,7 +938,7 @@ Public Class frmRefundVoucher
 
                 End If
 
-                If byteOperation = 1 Or byteOperation = 2 Then 'New Operation
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then 'New Operation
                     'Insert data into P_RefundVoucher
                     MyCommand = New OleDbCommand("Insert Into P_RefundVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,Registration_No,UserCode,LastDateOfUpdation,CreateTimeStamp,Flag,Narration) Values(" + CStr(G__CUR_FINYEARCODE) + ",?,?,?," + CStr(byteV_TYPE) + "," + MakeDateConstForUpdt(dtVoucherDate.Value, CommonLibrary.G__DATABASE_ENV) + ",?,?," + MakeDateTimeConstForUpdt(Now, CommonLibrary.G__DATABASE_ENV) + "," + MakeDateTimeConstForUpdt(CreateTimeStamp, CommonLibrary.G__DATABASE_ENV) + ",'" & IIf(lblCancelVoucher.Visible, "C", "O") & "',?)", MY_TCONN)
                     MyCommand.Parameters.Add(New OleDbParameter("@BookNo", CLng(txtBookNo.Text)))
@@ -984,7 +984,7 @@ Public Class frmRefundVoucher
                 ' Prints only for NEW, and only after commit and Close, so the printed voucher
                 ' matches what was stored. cmdPrint is hidden in NEW mode, so this print counts as
                 ' the original.
-                If byteOperation = 1 Then PrintVoucher()
+                If byteOperation = GC__ADDNEW Then PrintVoucher()
 
             Catch Ex As Exception
                 MsgBox(Ex.Message)
@@ -999,8 +999,8 @@ Public Class frmRefundVoucher
             ' blank NEW form opens in its place. Entries typed before a failed save are not kept.
             Me.Close()
             ShowRefundVoucher(1, 0)
-        ElseIf byteOperation = 3 Then
-            byteOperation = 2
+        ElseIf byteOperation = GC__DELETE Then
+            byteOperation = GC__MODIFY
         End If
 
         MY_TCONN.Close()
@@ -1074,7 +1074,7 @@ Public Class frmRefundVoucher
         If iKeyAscii = Keys.Escape Then
             Exit Sub
         End If
-        If Grid.Col = 10 And Not byteOperation = 5 Then
+        If Grid.Col = 10 And Not byteOperation = GC__DISPLAY Then
             GetDigit(Me.TxtTemp.Text, iKeyAscii, Mode.SignedFloat)
         End If
         e.KeyChar = Chr(iKeyAscii)

@@ -24,7 +24,7 @@ Public Class frmRequiredDocument
         While dr.Read = True
             cmbCourseCode.Items.Add(dr.GetString(0))
         End While
-        If ByteOperation = 1 Then lblHeading.Text = "Add Required Document In Course"
+        If ByteOperation = GC__ADDNEW Then lblHeading.Text = "Add Required Document In Course"
         Call FillGrid()
         dbcon.Close()
     End Sub
@@ -59,10 +59,10 @@ Public Class frmRequiredDocument
         End If
         If K = Asc("S") And z = 2 Then
             SaveData()
-        ElseIf K = Asc("D") And z = 2 And Not ByteOperation = 1 Then
-            ByteOperation = 3
+        ElseIf K = Asc("D") And z = 2 And Not ByteOperation = GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             Call SaveData()
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -100,11 +100,11 @@ Public Class frmRequiredDocument
         cmd.Parameters.Add(New OleDbParameter("@DocCodeSeq", Trim(txtSrNo.Text)))
         ' Only in add mode does an already used serial load that record and turn the form into
         ' modification.
-        If Trim(txtSrNo.Text) <> "" And ByteOperation = 1 Then
+        If Trim(txtSrNo.Text) <> "" And ByteOperation = GC__ADDNEW Then
             ' ExecuteScalar returns Nothing when no row matches, which trims to "" and fails the
             ' comparison, so add mode stays.
             If Trim(cmd.ExecuteScalar()) = Trim(txtSrNo.Text) Then
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 Call PrintData(cmbCourseCode.Text, Trim(txtSrNo.Text))
             End If
         End If
@@ -124,7 +124,7 @@ Public Class frmRequiredDocument
         k = e.keyAscii
         ' Key "1" on a grid row opens it for modification.
         If k = Keys.D1 And Grid.Row > 0 Then  '@ MODIFY
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             ' Columns 3 and 4 hold course code and serial, and PrintData reloads the row from the
             ' table.
             Call PrintData(Grid.TextMatrix(Grid.Row, 3), Grid.TextMatrix(Grid.Row, 4))
@@ -165,13 +165,13 @@ Public Class frmRequiredDocument
     End Sub
     Private Sub SaveData()
         ' Permission is checked before a connection is opened; each mode needs only its own flag.
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new course part.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Modify = "Y" And ByteOperation = 2 Then
+        ElseIf Not Perm.Modify = "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify course part.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Delete = "Y" And ByteOperation = 3 Then
+        ElseIf Not Perm.Delete = "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete course part.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -194,7 +194,7 @@ Public Class frmRequiredDocument
             dbcon.Close()
             Exit Sub
         End If
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             ' The check uses only the serial number; any submitted row for it blocks the delete.
             If IsAnyRecord("P_DocumentsSubmitted", "DocCodeSeq=" & Val(Trim(txtSrNo.Text)) & "") Then
                 MsgBox("Deletion Ristricted...! There are some students who have submited this document.", MsgBoxStyle.Critical)
@@ -210,7 +210,7 @@ Public Class frmRequiredDocument
             ' it back.
             Trans = dbcon.BeginTransaction      '@ STARTING THE TRANSACTION
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     '@ INSERTING THE ENTITY IN TABLE
                     Cmd1 = New OleDbCommand("Insert Into P_RequiredDocument (CourseCode,DocCodeSeq,DocDesc,ShowLock) Values(?,?,?,?)", dbcon)
                     Cmd1.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
@@ -219,7 +219,7 @@ Public Class frmRequiredDocument
                     Cmd1.Parameters.Add(New OleDbParameter("@ShowLock", IIf(Trim(cmbYesNo.Text) = "Yes", 1, 0)))
                     Cmd1.Transaction = Trans        '@ TRANSACTION VALUE FOR ABOVE COMMAND
                     Cmd1.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' OLE DB binds ? markers by position, so parameters must be added in this
                     ' order: DocDesc, ShowLock, CourseCode, DocCodeSeq.
                     Cmd1 = New OleDbCommand("Update P_RequiredDocument Set DocDesc=?, ShowLock=? Where CourseCode=? And DocCodeSeq=?", dbcon)
@@ -229,7 +229,7 @@ Public Class frmRequiredDocument
                     Cmd1.Parameters.Add(New OleDbParameter("@DocCodeSeq", Trim(txtSrNo.Text)))
                     Cmd1.Transaction = Trans        '@ TRANSACTION VALUE FOR ABOVE COMMAND
                     Cmd1.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     Cmd1 = New OleDbCommand("Delete From P_RequiredDocument Where CourseCode=? And DocCodeSeq=?", dbcon)
                     Cmd1.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     Cmd1.Parameters.Add(New OleDbParameter("@DocCodeSeq", Trim(txtSrNo.Text)))
@@ -247,7 +247,7 @@ Public Class frmRequiredDocument
             ' Runs after both commit and rollback, so the form always closes and is reopened with
             ' 1.
             Me.Close() : Call ShowRequiredDocumentForm(1)
-        ElseIf ByteOperation = 3 Then : ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then : ByteOperation = GC__MODIFY
         End If
     End Sub
     Private Sub PrintData(ByVal strCourseCode As String, ByVal strDocCodeSeq As String)
@@ -259,8 +259,8 @@ Public Class frmRequiredDocument
         dbcon.ConnectionString = ConString
         dbcon.Open()
         ' Add mode loads nothing and only moves focus.
-        If ByteOperation = 1 Then : GoTo ApplyFocusOnAnyControl
-        ElseIf ByteOperation = 2 Then : lblHeading.Text = "Ducument Alteration Of Selected Course"
+        If ByteOperation = GC__ADDNEW Then : GoTo ApplyFocusOnAnyControl
+        ElseIf ByteOperation = GC__MODIFY Then : lblHeading.Text = "Ducument Alteration Of Selected Course"
         End If
 
         '@ SETTING ALL THE TEXTBOX AND COMBOBOX VALUE ON SELECTED RECORD FOR ALTERATION 

@@ -61,8 +61,8 @@ Public Class frmRollNoFeeding
 
         If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 Then 'ctrl+S
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> 1 Then 'ctrl+D
-            ByteOperation = 3
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then 'ctrl+D
+            ByteOperation = GC__DELETE
             SaveData()
         End If
     End Sub
@@ -314,17 +314,17 @@ Public Class frmRollNoFeeding
     End Sub
     Private Sub SaveData()
         ' Each operation code is checked against its own permission flag, and only "Y" allows it.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new marks sheet info.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify marks sheet info.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete marks sheet info.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -369,7 +369,7 @@ Public Class frmRollNoFeeding
         If MYQUIT = YES Then
             Trans = Cn.BeginTransaction
             Try
-                If (ByteOperation = 1 Or ByteOperation = 2 Or ByteOperation = 3) Then
+                If (ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Or ByteOperation = GC__DELETE) Then
                     ' Each row's record for this part and semester is deleted and, unless deleting,
                     ' re-inserted inside one transaction. Any failure rolls back every row, and i in the
                     ' handler names the row that failed.
@@ -385,7 +385,7 @@ Public Class frmRollNoFeeding
 
                         ' A row whose roll number, date and marks are all blank ends up with no
                         ' record at all, even if a passing year was typed.
-                        If ByteOperation <> 3 And (Trim(Grid.TextMatrix(i, 5)) <> "" Or Trim(Grid.TextMatrix(i, 6)) <> "" Or (Trim(Grid.TextMatrix(i, 7))) <> "") Then
+                        If ByteOperation <> GC__DELETE And (Trim(Grid.TextMatrix(i, 5)) <> "" Or Trim(Grid.TextMatrix(i, 6)) <> "" Or (Trim(Grid.TextMatrix(i, 7))) <> "") Then
                             'now insert the new record.
                             Cmd = New OleDbCommand("Insert Into P_MarksSheetInfo (Registration_No,Part_Seq_No,SemesterNo,RollNumber,MarksSheetDate,ObtMarks,PassingYear) Values(?,?,?,?,?,?,?)", Cn)
                             Cmd.Parameters.Add(New OleDbParameter("@Registration_No", Grid.TextMatrix(i, 2)))
@@ -432,8 +432,8 @@ Public Class frmRollNoFeeding
 
         End If
         ' After a delete, done or not confirmed, the form goes back to modify mode.
-        If ByteOperation = 3 Then
-            ByteOperation = 2
+        If ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
         Cn.Close()
     End Sub

@@ -60,7 +60,7 @@ Public Class frmRollNumberFeeding
         ' saves but Ctrl+Shift+S (3) does not.
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
         If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 Then
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             Call SaveData()
         End If
     End Sub
@@ -244,7 +244,7 @@ Public Class frmRollNumberFeeding
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ByteOperation = 1
+        ByteOperation = GC__ADDNEW
         Call SaveData()
     End Sub
 
@@ -255,7 +255,7 @@ Public Class frmRollNumberFeeding
     Private Sub SaveData()
         ' The permission check applies only when ByteOperation is 1, the only value set before
         ' SaveData in this form.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to feed roll number of students.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -279,7 +279,7 @@ Public Class frmRollNumberFeeding
             ' not just the failing one.
             trans = ConnectionString.BeginTransaction()
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     For i = Grid.FixedRows To Grid.Rows - 1
                         ' Each listed student's row for this part is deleted first and re-inserted
                         ' only if the roll number cell is non-blank, so clearing a cell removes

@@ -45,7 +45,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         ' This keeps only the modifier bits. Control alone gives 2, so KeyCode 83 with Shift 2 is
         ' Ctrl+S, which saves like the Save button.
         Dim Shift As Short = CShort(e.KeyData \ &H10000)
-        If KeyCode = Keys.S And Shift = 2 Then ByteOperation = 1 : SaveData()
+        If KeyCode = Keys.S And Shift = 2 Then ByteOperation = GC__ADDNEW : SaveData()
     End Sub
 
     Private Sub cmbSessionCode_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSessionCode.SelectedValueChanged
@@ -120,7 +120,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ByteOperation = 1 : SaveData()
+        ByteOperation = GC__ADDNEW : SaveData()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -129,7 +129,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
 
     Private Sub SaveData()
         ' The permission check applies only when ByteOperation is 1, which both save paths set.
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then MsgBox("You are not authorised to feed roll number of students.", MsgBoxStyle.Information) : Exit Sub
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then MsgBox("You are not authorised to feed roll number of students.", MsgBoxStyle.Information) : Exit Sub
         Dim Cnn = New OleDb.OleDbConnection, Count As Integer, Cmd As OleDb.OleDbCommand, TRAN As OleDb.OleDbTransaction
         Cnn.ConnectionString = ConString : Cnn.Open()
         If Grid.Rows <= Grid.FixedRows + 1 And Trim(Grid.TextMatrix(Grid.FixedRows, 2)) = "" Then
@@ -140,7 +140,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         If MYQUIT = YES Then
             TRAN = Cnn.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     For Count = Grid.FixedRows To Grid.Rows - 1
                         ' Each student's existing roll number for this part is deleted first. A
                         ' row left blank therefore clears that student's stored roll number.

@@ -60,10 +60,10 @@ Public Class frmSeetLimits
 
         If KeyCode = vbKeyS And Shift = 2 Then
             SaveData()
-        ElseIf KeyCode = vbKeyD And Shift = 2 And Not (ByteOperation = 1) Then ' for deleting record if record is not added in a batch
-            ByteOperation = 3
+        ElseIf KeyCode = vbKeyD And Shift = 2 And Not (ByteOperation = GC__ADDNEW) Then ' for deleting record if record is not added in a batch
+            ByteOperation = GC__DELETE
             SaveData()
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -97,7 +97,7 @@ Public Class frmSeetLimits
         ' Pressing "1" on a grid row loads its category (column 5) and seats (column 6) for
         ' editing. These column numbers must match FillGrid.
         If KeyAscii = vbKey1 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             cmbCategory.Text = Trim(Grid.TextMatrix(Grid.Row, 5))
             txtNoOfSeets.Text = Grid.TextMatrix(Grid.Row, 6)
             Return
@@ -190,7 +190,7 @@ Public Class frmSeetLimits
                 ' Modes 1 and 2 replace any row for this course and category by deleting it first
                 ' and then inserting, all in one transaction. This keeps one limit per pair. Any
                 ' other mode, including the default 0, writes nothing but still commits.
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     mycmd = New OleDbCommand("Delete From P_SeetLimits Where CourseCode=? And Category=?", Mycon)
                     mycmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     mycmd.Parameters.Add(New OleDbParameter("@Category", Trim(cmbCategory.Text)))
@@ -203,7 +203,7 @@ Public Class frmSeetLimits
                     mycmd.Parameters.Add(New OleDbParameter("@NoOfSeets", txtNoOfSeets.Text))
                     mycmd.Transaction = trn
                     mycmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     mycmd = New OleDbCommand("Delete From P_SeetLimits Where CourseCode=? And Category=?", Mycon)
                     mycmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     mycmd.Parameters.Add(New OleDbParameter("@Category", Trim(cmbCategory.Text)))
@@ -222,7 +222,7 @@ Public Class frmSeetLimits
         Else
             ' A declined delete falls back to edit mode, so a later Save updates the row instead
             ' of deleting it.
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 

@@ -7,7 +7,7 @@ Public Class frmSession
 
         Me.MdiParent = MDIParent1
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Create New Session"
         End If
         FillGrid()
@@ -38,15 +38,15 @@ Public Class frmSession
         If KeyCode = Keys.Down Then Grid.Col = 0 : Grid.Focus()
         If KeyCode = Keys.S And Shift = 2 Then
             Call SaveData()
-        ElseIf KeyCode = Keys.D And Shift = 2 And ByteOperation <> 1 Then
-            ByteOperation = 3
+        ElseIf KeyCode = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             Call SaveData()
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
     Private Sub txtSessionCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSessionCode.KeyDown
         ' Mode 5 and a hidden form both skip moving the grid to match the typed code.
-        If ByteOperation <> 5 And Me.Visible Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible Then
             CommonLibrary.MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -68,7 +68,7 @@ Public Class frmSession
             ' A matching existing code switches the form to modify mode and locks the new-session
             ' options.
             If Cmd.ExecuteScalar = Val(txtSessionCode.Text) Then
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 grpNewSession.Enabled = False
                 Call PrintData(Trim(txtSessionCode.Text))
             End If
@@ -76,7 +76,7 @@ Public Class frmSession
         Cnn.Close()
     End Sub
     Private Sub txtSessionCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSessionCode.TextChanged
-        If ByteOperation <> 5 And Me.Visible Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible Then
             CommonLibrary.MSHGridFind(Grid, txtSessionCode.Text, 5)
         End If
     End Sub
@@ -94,7 +94,7 @@ Public Class frmSession
         Dim KeyAscii As Short = e.keyAscii
 
         If KeyAscii = Keys.D1 And Grid.Row > 0 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             grpNewSession.Enabled = False
             ' Column 5 holds the session code; columns 0 to 4 are zero width.
             Call PrintData(Grid.TextMatrix(Grid.Row, 5))
@@ -146,13 +146,13 @@ Public Class frmSession
     Private Sub SaveData()
         ' Each operation needs its own permission flag set to "Y". Any other mode passes
         ' unchecked.
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new session.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Modify = "Y" And ByteOperation = 2 Then
+        ElseIf Not Perm.Modify = "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify session.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Not Perm.Delete = "Y" And ByteOperation = 3 Then
+        ElseIf Not Perm.Delete = "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete session.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -166,7 +166,7 @@ Public Class frmSession
         Cmd.Parameters.AddWithValue("@SessionCode", Trim(txtSessionCode.Text))
         ' An existing code only blocks a save in add mode. In modify or delete mode it is the
         ' record being edited.
-        If Cmd.ExecuteScalar = Val(txtSessionCode.Text) And ByteOperation = 1 Then
+        If Cmd.ExecuteScalar = Val(txtSessionCode.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Session Code Already Exists.")
             txtSessionCode.Focus()
             Cmd = Nothing : Cnn.Close() : Exit Sub
@@ -175,7 +175,7 @@ Public Class frmSession
         If Trim(txtSessionDescription.Text) = "" Then MsgBox("Session Description Should Not be Blank", MsgBoxStyle.Critical) : txtSessionDescription.Focus() : Cnn.Close() : Exit Sub
         ' Deletion stops if any student, part enrolment or fee voucher still refers to this
         ' session.
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             If IsExistIntValue("P_Student", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some enrollment of students in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
             If IsExistIntValue("P_StudentInPart", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some enrollment of students in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
             If IsExistIntValue("P_FeeVoucher", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some transactions in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
@@ -185,7 +185,7 @@ Public Class frmSession
         If MYQUIT = YES Then
             TR = Cnn.BeginTransaction
             Try
-                If ByteOperation = 1 Then          'Add New
+                If ByteOperation = GC__ADDNEW Then          'Add New
                     ' Read the highest existing code before the insert so it names the session to
                     ' copy from. Read afterwards, it could return the new code itself. This is the
                     ' highest code, not necessarily one lower than the new code.
@@ -238,13 +238,13 @@ Public Class frmSession
                             frmMenu.lblSession.Text = "Academic Session : " & Trim(G__CUR_SESSIONDESC) & " (" & G__CUR_SESSIONCODE & ")"
                         End If
                     End If
-                ElseIf ByteOperation = 2 Then        'Modify
+                ElseIf ByteOperation = GC__MODIFY Then        'Modify
                     ' The code box is disabled in modify mode, so the key stays the same and only
                     ' the description changes.
                     Cmd = New OleDbCommand("Update P_Session Set SessionCode=" & Byte.Parse(txtSessionCode.Text) & ", SessionDesc=? Where SessionCode=" & Byte.Parse(txtSessionCode.Text) & " ", Cnn)
                     Cmd.Parameters.AddWithValue("@SessionDesc", txtSessionDescription.Text)
                     Cmd.Transaction = TR : Cmd.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then        'Delete
+                ElseIf ByteOperation = GC__DELETE Then        'Delete
                     ' The session's fee structure rows are removed in the same transaction, so a
                     ' failure rolls back all five deletes together.
                     Cmd = New OleDbCommand("Delete From P_Session Where SessionCode=" & Byte.Parse(txtSessionCode.Text) & " ", Cnn)
@@ -268,7 +268,7 @@ Public Class frmSession
             ShowSessionForm(1)
         Else
             ' A cancelled delete falls back to modify so the loaded record stays editable.
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
             Cnn.Close()
         End If
     End Sub
@@ -277,8 +277,8 @@ Public Class frmSession
         Dim Cnn As New OleDbConnection
         Cnn.ConnectionString = ConString : Cnn.Open()
         ' In add mode nothing is loaded.
-        If Not ByteOperation = 1 Then
-            If ByteOperation = 2 Then lblHeading.Text = "Session Alteration"
+        If Not ByteOperation = GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then lblHeading.Text = "Session Alteration"
             Dim Cmd As New OleDbCommand("Select SessionCode, SessionDesc From P_Session Where SessionCode=" & strSessionCode & " ", Cnn)
             Dim Rdr As OleDbDataReader = Cmd.ExecuteReader
             If Rdr.Read Then

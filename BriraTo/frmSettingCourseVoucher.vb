@@ -65,7 +65,7 @@ Public Class frmSettingCourseVoucher
         If MyNum = Asc("S") And ShiftCtrl = 2 Then
             SaveData()
         ElseIf MyNum = Asc("D") And ShiftCtrl = 2 Then
-            ByteOperation = 3
+            ByteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             SaveData()
         End If
@@ -129,13 +129,13 @@ Public Class frmSettingCourseVoucher
     Private Sub SaveData()
         ' Permission is checked only for operation codes 1 (add), 2 (modify) and 3 (delete). Any
         ' other value skips these checks.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to set voucher for the course.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify voucher for the course.", MsgBoxStyle.Information)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete voucher setting for the course.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -174,7 +174,7 @@ Public Class frmSettingCourseVoucher
                 ' Add and modify both delete the pair first and then insert, so each CourseCode
                 ' and EnrollmentType pair keeps at most one row, and an add on an existing pair
                 ' replaces its voucher.
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     OleCmd = New OleDbCommand("Delete From P_Course_Voucher Where CourseCode=? And EnrollmentType=?", OleCon)
 
                     OleCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
@@ -191,7 +191,7 @@ Public Class frmSettingCourseVoucher
                     OleCmd.Transaction = Oletrans
                     OleCmd.ExecuteNonQuery()
                     OleCmd = Nothing
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     OleCmd = New OleDbCommand("Delete From P_Course_Voucher Where CourseCode=? And EnrollmentType=?", OleCon)
 
                     OleCmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
@@ -218,7 +218,7 @@ Public Class frmSettingCourseVoucher
             ShowCourseVoucherSetting(1)
         Else
             ' Ctrl+D forced operation 3, so a declined delete puts the form back to operation 1.
-            If ByteOperation = 3 Then ByteOperation = 1
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__ADDNEW
         End If
     End Sub
 

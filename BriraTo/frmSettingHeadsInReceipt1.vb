@@ -22,7 +22,7 @@ Public Class frmSettingHeadsInReceipt1
         Me.MdiParent = MDIParent1
 
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             txtSessionCode.Text = G__CUR_SESSIONCODE
             txtSessionDescription.Text = G__CUR_SESSIONDESC
             txtOperation.Text = "NEW"
@@ -102,12 +102,12 @@ Public Class frmSettingHeadsInReceipt1
 
         If ckey = Keys.S And II = 2 Then
             Call SaveData()
-        ElseIf ckey = Keys.D And II = 2 And Not ByteOperation = 1 Then
-            ByteOperation = 3
+        ElseIf ckey = Keys.D And II = 2 And Not ByteOperation = GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             txtOperation.Text = "DELETE"
             Call SaveData()
             If Not Me.IsDisposed Then
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
             End If
         End If
@@ -120,7 +120,7 @@ Public Class frmSettingHeadsInReceipt1
 
     Private Sub cmbFHCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbFHCode.KeyDown
         ' Me.Visible keeps this off while Load fills the lists, before the grid is shown.
-        If Not ByteOperation = 5 And Me.Visible Then
+        If Not ByteOperation = GC__DISPLAY And Me.Visible Then
             MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -141,7 +141,7 @@ Public Class frmSettingHeadsInReceipt1
             ' unknown code falls through to the description lookup.
             If Trim(Cmd.ExecuteScalar) = Trim(cmbFHCode.Text) Then
                 ' An entry that already exists switches the form to MODIFY and loads its values.
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
                 Call PrintData(Trim(cmbFHCode.Text()))
             Else
@@ -153,7 +153,7 @@ Public Class frmSettingHeadsInReceipt1
 
     End Sub
     Private Sub cmbFHCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbFHCode.TextChanged
-        If Not ByteOperation = 5 And Me.Visible Then
+        If Not ByteOperation = GC__DISPLAY And Me.Visible Then
             ' Column 6 holds the fee head code in the grid.
             MSHGridFind(Grid, cmbFHCode.Text, 6)
         End If
@@ -209,7 +209,7 @@ Public Class frmSettingHeadsInReceipt1
 
         intASCIIChar = e.keyAscii
         If intASCIIChar = System.Windows.Forms.Keys.Enter Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             ' Enter on a grid row opens that row's fee head for change.
             PrintData(Grid.TextMatrix(Grid.Row, 6))
@@ -287,15 +287,15 @@ Public Class frmSettingHeadsInReceipt1
 
     Private Sub SaveData()
         ' Permissions are checked before any field validation or database access.
-        If Not Perm.AddNew = "Y" And ByteOperation = 1 Then
+        If Not Perm.AddNew = "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new fee head in voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Modify = "Y" And ByteOperation = 2 Then
+        If Not Perm.Modify = "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify fee head in voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Not Perm.Delete = "Y" And ByteOperation = 3 Then
+        If Not Perm.Delete = "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete fee head in voucher.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -315,7 +315,7 @@ Public Class frmSettingHeadsInReceipt1
         Cmd = New OleDbCommand("Select FH_Code From P_FH_InVoucher Where FH_Code=? And V_Type=" & byteV_Type & " And SessionCode =" & txtSessionCode.Text & " ", Conn)
         Cmd.Parameters.Add(New OleDbParameter("@FH_Code", Trim(cmbFHCode.Text)))
         ' An existing entry blocks only a new insert; modify and delete expect it to exist.
-        If Trim(Cmd.ExecuteScalar) = Trim(cmbFHCode.Text) And ByteOperation = 1 Then
+        If Trim(Cmd.ExecuteScalar) = Trim(cmbFHCode.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Fee Head Code Already Exists.")
             cmbFHCode.Focus()
             Cmd = Nothing
@@ -330,7 +330,7 @@ Public Class frmSettingHeadsInReceipt1
             Conn.Close()
             Exit Sub
         End If
-        If (ByteOperation = 3) Then 'Deletion....
+        If (ByteOperation = GC__DELETE) Then 'Deletion....
             ' A head that already appears on a voucher of this type in the session cannot be
             ' removed from it.
             Cmd = New OleDbCommand("Select FH_Code From P_FeeVoucher,P_FeeVoucherDetails Where SessionCode=" & Trim(txtSessionCode.Text) & " And P_FeeVoucher.V_Type=" & byteV_Type & " And FH_Code=? And P_FeeVoucher.V_Type=P_FeeVoucherDetails.V_Type And P_FeeVoucher.V_No=P_FeeVoucherDetails.V_No ", Conn)
@@ -359,7 +359,7 @@ Public Class frmSettingHeadsInReceipt1
 
             Tran = Conn.BeginTransaction
             Try
-                If (ByteOperation = 1) Then
+                If (ByteOperation = GC__ADDNEW) Then
                     ' OleDb binds ? placeholders by position, not by name, so the Add calls must
                     ' stay in the column order of this statement.
                     Cmd = New OleDbCommand("Insert Into P_FH_InVoucher (SessionCode,V_Type,FH_Code,Sequence_No,GroupTitle,GroupSeqNo) Values(?,?,?,?,?,?)", Conn)
@@ -384,7 +384,7 @@ Public Class frmSettingHeadsInReceipt1
                     Cmd.ExecuteNonQuery()
                     Cmd = Nothing
 
-                ElseIf (ByteOperation = 2) Then
+                ElseIf (ByteOperation = GC__MODIFY) Then
 
                     ' FH_Code is the row key here and is not changed.
                     Cmd = New OleDbCommand("Update P_FH_InVoucher Set Sequence_No=?, GroupTitle=?  Where SessionCode=" & txtSessionCode.Text & " And V_Type=" & byteV_Type & " And FH_Code=?", Conn)
@@ -401,7 +401,7 @@ Public Class frmSettingHeadsInReceipt1
                     Cmd.ExecuteNonQuery()
                     Cmd = Nothing
 
-                ElseIf (ByteOperation = 3) Then
+                ElseIf (ByteOperation = GC__DELETE) Then
                     Cmd = New OleDbCommand("Delete From P_FH_InVoucher Where SessionCode=" & txtSessionCode.Text & " And V_Type=" & byteV_Type & " And FH_Code=?", Conn)
                     Cmd.Parameters.Add(New OleDbParameter("@FH_Code", Trim(cmbFHCode.Text)))
                     Cmd.Transaction = Tran
@@ -421,7 +421,7 @@ Public Class frmSettingHeadsInReceipt1
 
             ' After an add the form stays open for the next head, keeping the voucher and group
             ' fields; after a modify or delete it reopens in NEW mode.
-            If ByteOperation = 1 Then
+            If ByteOperation = GC__ADDNEW Then
                 FillGrid()
                 cmbFHCode.Text = Nothing
                 txtSeqNo.Text = ""
@@ -431,9 +431,9 @@ Public Class frmSettingHeadsInReceipt1
                 ShowSettingHeadsInReceiptForm(1)
             End If
 
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             ' Declining the delete returns the form to MODIFY for the same entry.
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
         End If
         Conn.Close()
 
@@ -444,7 +444,7 @@ Public Class frmSettingHeadsInReceipt1
         Con = New OleDbConnection
         Con.ConnectionString = ConString
         Con.Open()
-        If Not ByteOperation = 1 Then
+        If Not ByteOperation = GC__ADDNEW Then
             Cmd = New OleDbCommand("Select SessionCode,FH_Code,Sequence_No,GroupTitle,GroupSeqNo From P_FH_InVoucher Where SessionCode=" & txtSessionCode.Text & " And V_Type=" & byteV_Type & " And FH_Code=?", Con)
             Cmd.Parameters.Add(New OleDbParameter("@FH_Code", Trim(strFHCode)))
             Dr = Cmd.ExecuteReader()

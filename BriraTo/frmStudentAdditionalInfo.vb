@@ -111,13 +111,13 @@ Public Class frmStudentAdditionalInfo
         ' it starts as NEW.
         If CmdObj.ExecuteScalar = lngRegistrationNumber Then
 
-            byteOperation = 2
+            byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"
             PrintData(lngRegistrationNumber)
 
         Else
 
-            byteOperation = 1
+            byteOperation = GC__ADDNEW
             txtOperation.Text = "NEW"
 
         End If
@@ -159,8 +159,8 @@ Public Class frmStudentAdditionalInfo
         End If
         ' Delete is offered only for a record that already exists. It goes through the same
         ' confirmation and transaction as a save.
-        If (KeyCode = Asc("D") And Shift = 2 And byteOperation <> 1) Then '     CONTROL+D
-            byteOperation = 3
+        If (KeyCode = Asc("D") And Shift = 2 And byteOperation <> GC__ADDNEW) Then '     CONTROL+D
+            byteOperation = GC__DELETE
             SaveData()
             Return
         End If
@@ -351,7 +351,7 @@ Public Class frmStudentAdditionalInfo
                 CmdObj = New OleDbCommand("Delete From P_AcademicBackground Where Registration_No=" & lngRegistrationNumber & " ", ConnObj)
                 CmdObj.Transaction = tranobj
                 CmdObj.ExecuteNonQuery()
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     CmdObj = New OleDbCommand("Insert Into P_DSSInfoOfStudent (Registration_No,P_Occupation,P_Designation,P_Address,P_Location" & _
                         ",P_City,P_State,PIN,P_ContactNo1,P_ContactNo2,MediaToLearn,PreviousSchool,AnnualIncome) Values(?,?,?,?,?,?,?,?,?,?,?,?,?)", ConnObj)
                     CmdObj.Parameters.Add(New OleDbParameter("@Registration_No", lngRegistrationNumber))
@@ -403,8 +403,8 @@ Public Class frmStudentAdditionalInfo
         Else
             ' This runs when the user declines. A pending delete falls back to MODIFY, so a later
             ' Ctrl+S saves instead of deleting.
-            If byteOperation = 3 Then
-                byteOperation = 2
+            If byteOperation = GC__DELETE Then
+                byteOperation = GC__MODIFY
             End If
         End If
     End Sub
@@ -421,7 +421,7 @@ Public Class frmStudentAdditionalInfo
         Dim ConnObj As Object = New OleDbConnection
         ConnObj.ConnectionString = ConString
         ConnObj.Open()
-        If byteOperation <> 1 Then
+        If byteOperation <> GC__ADDNEW Then
             CmdObj = New OleDbCommand("Select Registration_No,P_Occupation,P_Designation,P_Address,P_Location,P_City,P_State,PIN," & _
                  "P_ContactNo1,P_ContactNo2,MediaToLearn,PreviousSchool,AnnualIncome From P_DSSInfoOfStudent Where Registration_no=" & lngRegistrationNo & " ", ConnObj)
             ReadObj = CmdObj.ExecuteReader()

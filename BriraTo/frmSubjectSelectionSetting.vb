@@ -33,7 +33,7 @@ Public Class frmSubjectSelectionSetting
             cmbCourseCode.Items.Add(RecSrCourse.GetString(0))
         End While
 
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Subject Selection Setting"
         End If
 
@@ -60,11 +60,11 @@ Public Class frmSubjectSelectionSetting
 
         If keycode = Keys.S And shiftkey = 2 Then
             Call SaveData()
-        ElseIf keycode = Keys.D And shiftkey = 2 And ByteOperation <> 1 Then
-            ByteOperation = 3
+        ElseIf keycode = Keys.D And shiftkey = 2 And ByteOperation <> GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             Call SaveData()
             ' If SaveData stopped before deleting, the record is still loaded, so return to modify mode.
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -258,17 +258,17 @@ Public Class frmSubjectSelectionSetting
     ''' blank-field check below closes the connection before it exits.
     ''' </summary>
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new subject selection setting.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify subject selection setting.", MsgBoxStyle.Information)
             Exit Sub
         End If
 
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete subject selection setting.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -343,7 +343,7 @@ Public Class frmSubjectSelectionSetting
             Dim trans As OleDb.OleDbTransaction = Con.BeginTransaction
 
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     Com = New OleDb.OleDbCommand("Insert Into P_SubjectSelectionSetting (CourseCode,Part_Seq_No,SemesterNo,SubjectNo,SameC,OtherC,VocationalS,CoCurrS) Values(?,?,?,?,?,?,?,?)", Con)
                     Com.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     Com.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -358,7 +358,7 @@ Public Class frmSubjectSelectionSetting
                     Com.Transaction = trans
                     Com.ExecuteNonQuery()
 
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' OleDb binds ? placeholders by position, not by parameter name. The
                     ' parameters must be added in the same order as the placeholders: the four Set
                     ' values first, then the four key columns.
@@ -374,7 +374,7 @@ Public Class frmSubjectSelectionSetting
                     Com.Transaction = trans
                     Com.ExecuteNonQuery()
 
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     Com = New OleDb.OleDbCommand("Delete From P_SubjectSelectionSetting Where CourseCode=? And Part_Seq_No=? And SemesterNo=? And SubjectNo=?", Con)
                     Com.Parameters.Add(New OleDb.OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
                     Com.Parameters.Add(New OleDb.OleDbParameter("@Part_Seq_No", PartSeqNo))
@@ -396,12 +396,12 @@ Public Class frmSubjectSelectionSetting
             ' This runs whether the write succeeded or was rolled back. Both cases return the form
             ' to add mode.
             Call FillGrid()
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
             lblHeading.Text = "Subject Selection Setting"
         Else
-            If ByteOperation = 3 Then
+            If ByteOperation = GC__DELETE Then
                 ' A cancelled delete returns to modify mode, because the record is still loaded.
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
             End If
         End If
 
@@ -438,10 +438,10 @@ Public Class frmSubjectSelectionSetting
                 ComOtherC.Text = Trim(RecSr.GetString(1))
                 ComVocationalS.Text = Trim(RecSr.GetString(2))
                 ComCoCurrS.Text = Trim(RecSr.GetString(3))
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 lblHeading.Text = "Modify Subject Selection Setting"
             Else
-                ByteOperation = 1
+                ByteOperation = GC__ADDNEW
                 lblHeading.Text = "Subject Selection Setting"
             End If
         End If

@@ -14,7 +14,7 @@ Public Class frmTestExamDateSetting
 
         ' SaveData picks which right to check from this value: 1 for add, 2 for modify, 3 for
         ' delete.
-        ByteOperation = 1
+        ByteOperation = GC__ADDNEW
 
         ' Setting each box to True and then False makes CheckedChanged fire both ways, which
         ' disables the date pickers and the minutes box at start. Setting False alone would fire
@@ -90,15 +90,15 @@ Public Class frmTestExamDateSetting
         Me.Close()
     End Sub
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new exam. date setting.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify exam. date setting.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete exam. date setting.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -184,7 +184,7 @@ Public Class frmTestExamDateSetting
         cmd.Parameters.Add(New OleDbParameter("@CourseCode", Trim(cmbCourseCode.Text)))
         Dim READER As OleDbDataReader = cmd.ExecuteReader
         If READER.Read Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             ' Only "Y" counts as checked. Any other stored value unchecks the box.
             If Trim(READER.GetString(0)) = "Y" Then
                 chkIsCouseling.Checked = True
@@ -208,7 +208,7 @@ Public Class frmTestExamDateSetting
             ' minutes box keep the previous course's values.
             chkIsCouseling.Checked = False
             chkIsTestExam.Checked = False
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
         End If
         mycon.Close()
     End Sub

@@ -62,11 +62,11 @@ Public Class frmTransferCertificate
         MyConnG.ConnectionString = ConString
         MyConnG.open()
         Me.MdiParent = MDIParent1
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         txtOperation.Text = "NEW"
         GroupBox3.Enabled = False
         'Mode=New
-        If byteOperation = 1 Then
+        If byteOperation = GC__ADDNEW Then
             ' This previews the next number. Max returns NULL on an empty table, whose text is "",
             ' giving 1; a maximum of 57 shows 58. The final number is assigned under a lock at
             ' save.
@@ -119,24 +119,24 @@ Public Class frmTransferCertificate
         ' shortcuts below.
         Dim Shift As Short = e.KeyData \ &H10000
         Dim lngVNo As Long
-        If (KeyCode = vbKeyS) And (Shift = 2) And (byteOperation <> 5) Then '5=View Operation
+        If (KeyCode = vbKeyS) And (Shift = 2) And (byteOperation <> GC__DISPLAY) Then '5=View Operation
             e.SuppressKeyPress = True
             SaveData()
             Exit Sub
         End If
         ' Ctrl+D works only outside new mode. The mode is switched to delete before SaveData so
         ' the delete permission and confirmation apply.
-        If (KeyCode = vbKeyD) And (Shift = 2) And (byteOperation <> 1) Then 'Ctrl+D(Delete)
-            byteOperation = 3 '3=Delete
+        If (KeyCode = vbKeyD) And (Shift = 2) And (byteOperation <> GC__ADDNEW) Then 'Ctrl+D(Delete)
+            byteOperation = GC__DELETE '3=Delete
             txtOperation.Text = "DELETE"
             e.SuppressKeyPress = True
             SaveData()
-            If byteOperation = 3 Then byteOperation = 2
-            If byteOperation = 2 Then txtOperation.Text = "MODIFY"
+            If byteOperation = GC__DELETE Then byteOperation = GC__MODIFY
+            If byteOperation = GC__MODIFY Then txtOperation.Text = "MODIFY"
             Exit Sub
         End If
         ' Alt+F search is offered only in new mode.
-        If (KeyCode = vbKeyF) And (Shift = 4) And (byteOperation = 1) Then 'Alt+F (Find)
+        If (KeyCode = vbKeyF) And (Shift = 4) And (byteOperation = GC__ADDNEW) Then 'Alt+F (Find)
             ShowFindAndSetRegistrationNo(txtRegNumber)
             Exit Sub
         End If
@@ -281,21 +281,21 @@ Public Class frmTransferCertificate
     Private Sub SaveData()
         Dim cmd1 As OleDb.OleDbCommand
         ' Each operation is checked against its own permission flag, which must be exactly "Y".
-        If Perm.AddNew <> "Y" And byteOperation = 1 Then
+        If Perm.AddNew <> "Y" And byteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to make new Transfer Certificate.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And byteOperation = 2 Then
+        If Perm.Modify <> "Y" And byteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify Transfer Certificate.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And byteOperation = 3 Then
+        If Perm.Delete <> "Y" And byteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete Transfer Certificate.", MsgBoxStyle.Information)
             Exit Sub
         End If
         ' 5 is the view mode. The permission checks above run first, and no write happens in view
         ' mode.
-        If byteOperation = 5 Then Exit Sub
+        If byteOperation = GC__DISPLAY Then Exit Sub
         Dim MyConnU = New OleDb.OleDbConnection
         MyConnU.ConnectionString = ConString
         MyConnU.Open()
@@ -416,17 +416,17 @@ Public Class frmTransferCertificate
                     lngNewVNo = cmd1.ExecuteScalar
                 End If
                 'New Voucher No 
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     lngNewVNo = lngNewVNo + 1
                     txtTCNo.Text = lngNewVNo
                     cmd1 = Nothing
                 End If
-                If byteOperation = 1 Then
+                If byteOperation = GC__ADDNEW Then
                     ' Only new certificates take the current user; modify keeps the code loaded
                     ' with the record.
                     strUserCode = G__CURRENT_UID
                 End If
-                If byteOperation = 2 Or byteOperation = 3 Then
+                If byteOperation = GC__MODIFY Or byteOperation = GC__DELETE Then
                     ' Modify and delete both remove every certificate row for this registration
                     ' number, and modify then inserts a fresh row. So the form keeps at most one
                     ' certificate per student, and a modified certificate keeps the number shown
@@ -437,7 +437,7 @@ Public Class frmTransferCertificate
                     cmd1.ExecuteNonQuery()
                     cmd1 = Nothing
                 End If
-                If byteOperation = 1 Or byteOperation = 2 Then
+                If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
                     ' The placeholders are positional, so the Parameters.Add calls below must stay
                     ' in the same order as the question marks: 16 parameters for 16 marks. Issue
                     ' date and TC part are written into the SQL text instead. Byte.Parse throws
@@ -478,7 +478,7 @@ Public Class frmTransferCertificate
                 MyConnU.Close()
                 ' After any committed write, including a delete, the form keeps the current values
                 ' in modify mode and enables printing.
-                byteOperation = 2
+                byteOperation = GC__MODIFY
                 txtOperation.Text = "MODIFY"
                 GroupBox3.Enabled = True
 
@@ -488,8 +488,8 @@ Public Class frmTransferCertificate
                 MyTran.Rollback()
                 MyConnU.Close()
             End Try
-        ElseIf byteOperation = 3 Then 'SET FOR MODIFY OR SHOW IF USER MARKED QUIT FOR DELETE OPERATION
-            byteOperation = 2
+        ElseIf byteOperation = GC__DELETE Then 'SET FOR MODIFY OR SHOW IF USER MARKED QUIT FOR DELETE OPERATION
+            byteOperation = GC__MODIFY
             Exit Sub
         End If
     End Sub
@@ -667,7 +667,7 @@ Public Class frmTransferCertificate
         ' A stored certificate overrides the defaults above and switches the form to modify.
         ' Otherwise the form stays in new mode with the current session, date and user.
         If dtRd1.Read = True Then
-            byteOperation = 2 '2=modify
+            byteOperation = GC__MODIFY '2=modify
             txtOperation.Text = "MODIFY"
             GroupBox3.Enabled = True
             txtRegNumber.Text = dtRd1.GetInt64(0)
@@ -751,7 +751,7 @@ Public Class frmTransferCertificate
             txtUser.Text = Trim(strUserName) + " (" + Trim(strUserCode) + ")"
             cmbTCForPart.Text = dtRd1.GetByte(17)
         Else
-            byteOperation = 1 'new
+            byteOperation = GC__ADDNEW 'new
             txtOperation.Text = "NEW"
             GroupBox3.Enabled = False
             cmbSessionCode.Text = G__CUR_SESSIONCODE

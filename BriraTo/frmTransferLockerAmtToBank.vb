@@ -13,7 +13,7 @@ Public Class frmTransferLockerAmtToBank
         mconn.Open()
         Me.MdiParent = MDIParent1
         byteV_TYPE = 202
-        ByteOperation = 1
+        ByteOperation = GC__ADDNEW
         Me.lstTransferType.Text = "Locker To Bank"
         cmd = New OleDbCommand("Select LedgerID From P_Ledgers", mconn)
         dataReader = cmd.ExecuteReader
@@ -66,8 +66,8 @@ Public Class frmTransferLockerAmtToBank
         Dim iShift As Short = e.KeyData \ &H10000
         If iKeyCode = vbKeyS And iShift = 2 Then 'save
             SaveData()
-        ElseIf iKeyCode = vbKeyD And iShift = 2 And ByteOperation <> 1 Then
-            ByteOperation = 3
+        ElseIf iKeyCode = vbKeyD And iShift = 2 And ByteOperation <> GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             SaveData()
         End If
     End Sub
@@ -168,15 +168,15 @@ Public Class frmTransferLockerAmtToBank
     End Sub
 
     Private Sub SaveData()
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to tarnsfer amount from/to locker vs bank.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to tarnsfer amount from/to locker vs bank.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete tarnsfer amount from/to locker vs bank.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -232,13 +232,13 @@ Public Class frmTransferLockerAmtToBank
                 Else
                     newTransNo = cmd.ExecuteScalar()
                 End If
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     newTransNo = newTransNo + 1                                   'For New Record
 
                     Me.txtTransNo.Text = newTransNo
                     cmd = Nothing
                 End If
-                If ByteOperation = 2 Or ByteOperation = 3 Then
+                If ByteOperation = GC__MODIFY Or ByteOperation = GC__DELETE Then
                     cmd = New OleDbCommand("Delete From P_TransferLockerToLedger Where TransNo=" & Val(txtTransNo.Text) & " And FinYearCode=" & G__CUR_FINYEARCODE & " ", mconn)
                     cmd.Parameters.Add(New OleDbParameter("@TransDate", dtDate.Text))
                     cmd.Parameters.Add(New OleDbParameter("@LedgerID", Trim(Me.cmbLedgerID.Text)))
@@ -250,7 +250,7 @@ Public Class frmTransferLockerAmtToBank
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
                 End If
-                If ByteOperation = 1 Or ByteOperation = 2 Then
+                If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then
                     cmd = New OleDbCommand("Insert Into P_TransferLockerToLedger (FinYearCode,TransNo,TransDate,LedgerID,TransAmt,TransType,Narration) Values(?,?,?,?,?,?,?)", mconn)
                     cmd.Parameters.Add(New OleDbParameter("@FinYearCode", G__CUR_FINYEARCODE))
                     cmd.Parameters.Add(New OleDbParameter("@TransNo", Trim(Me.txtTransNo.Text)))
@@ -288,10 +288,10 @@ Public Class frmTransferLockerAmtToBank
             End Try
             FillGrid()
             PrintBal()
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
         Else
             mconn.Close()
-            ByteOperation = 1
+            ByteOperation = GC__ADDNEW
         End If
     End Sub
 
@@ -306,7 +306,7 @@ Public Class frmTransferLockerAmtToBank
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAscii As Short = e.keyAscii
         If KeyAscii = vbKey1 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             Me.cmbNarration.Text = Trim(Grid.TextMatrix(Grid.Row, 3))
             Me.txtTransNo.Text = Trim(Grid.TextMatrix(Grid.Row, 4))
             Me.cmbLedgerID.Text = Trim(Grid.TextMatrix(Grid.Row, 5))

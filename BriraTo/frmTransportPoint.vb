@@ -25,7 +25,7 @@ Public Class frmTransportPoint
 
         Me.MdiParent = MDIParent1
 
-        If ByteOperation = 1 Then lblHeading.Text = "Add New Transport Point"
+        If ByteOperation = GC__ADDNEW Then lblHeading.Text = "Add New Transport Point"
 
         ' Only receipt voucher types with codes 101 to 112 are offered.
         cmTransport = New OleDbCommand("Select VoucherTypeName From tblVoucherType Where VoucherTypeCode>100 And VoucherTypeCode<=112 And VoucherCategory='REC'", cnTransport)
@@ -81,10 +81,10 @@ Public Class frmTransportPoint
             Case System.Windows.Forms.Keys.D  'Delete
                 If Shift = 2 Then
                     ' Delete is not available while adding.
-                    If ByteOperation <> 1 Then
-                        ByteOperation = 3
+                    If ByteOperation <> GC__ADDNEW Then
+                        ByteOperation = GC__DELETE
                         SaveData()
-                        If ByteOperation = 3 Then ByteOperation = 2
+                        If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
                     End If
                 End If
         End Select
@@ -116,7 +116,7 @@ Public Class frmTransportPoint
     End Sub
 
     Private Sub txtTransportPoint_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTransportPoint.KeyDown
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -135,7 +135,7 @@ Public Class frmTransportPoint
             ' ExecuteScalar gives Nothing when there is no row, and CStr turns that into "", so
             ' only an existing active point switches the form to modify mode.
             If Trim(CStr(cmTransport.ExecuteScalar)) = Trim(txtTransportPoint.Text) Then
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 PrintData(Trim(txtTransportPoint.Text))
             End If
         End If
@@ -144,7 +144,7 @@ Public Class frmTransportPoint
     End Sub
 
     Private Sub txtTransportPoint_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTransportPoint.TextChanged
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             MSHGridFind(Grid, Me.txtTransportPoint.Text, 5)
         End If
     End Sub
@@ -165,7 +165,7 @@ Public Class frmTransportPoint
         Dim KeyAscii As Short = e.keyAscii
 
         If KeyAscii = System.Windows.Forms.Keys.D1 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             PrintData(Grid.get_TextMatrix(Grid.Row, 5))
             Exit Sub
         End If
@@ -221,13 +221,13 @@ Public Class frmTransportPoint
 
     Private Sub SaveData()
         ' Permissions are checked before any connection is opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to add new transport point.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
             Exit Sub
-        ElseIf Perm.Modify <> "Y" And ByteOperation = 2 Then
+        ElseIf Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify transport charges.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
             Exit Sub
-        ElseIf Perm.Delete <> "Y" And ByteOperation = 3 Then
+        ElseIf Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete transport point.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -252,7 +252,7 @@ Public Class frmTransportPoint
 
         ' This duplicate check has no Activated filter, so a deactivated point with the same name
         ' also blocks an add. It applies only in add mode.
-        If cmTransport.ExecuteScalar = Trim(txtTransportPoint.Text) And ByteOperation = 1 Then
+        If cmTransport.ExecuteScalar = Trim(txtTransportPoint.Text) And ByteOperation = GC__ADDNEW Then
             MsgBox("Transport Point Already Exists.")
             txtTransportPoint.Focus()
             cmTransport = Nothing
@@ -270,7 +270,7 @@ Public Class frmTransportPoint
             Exit Sub
         End If
 
-        If (ByteOperation = 3) Then
+        If (ByteOperation = GC__DELETE) Then
             ' A point that still appears in P_TransportAllowance cannot be deleted.
             If IsExistStrValue("P_TransportAllowance", "TransportPoint", Trim(txtTransportPoint.Text)) Then
                 MsgBox("Deletion Ristricted...! This Transport Point has been alloted to some one.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
@@ -284,19 +284,19 @@ Public Class frmTransportPoint
         If MYQUIT = YES Then
             Trans = cnTransport.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     cmTransport = New OleDbCommand("Insert Into P_TransportPoints (TransportPoint,Charges,Activated) Values(?,?,1)", cnTransport)
                     cmTransport.Parameters.Add(New OleDbParameter("@TransportPoint", Trim(txtTransportPoint.Text)))
                     cmTransport.Parameters.Add(New OleDbParameter("@Charges", txtAmount.Text))
                     cmTransport.Transaction = Trans
                     cmTransport.ExecuteNonQuery()
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     cmTransport = New OleDbCommand("Update P_TransportPoints Set Charges=? Where TransportPoint=?", cnTransport)
                     cmTransport.Parameters.Add(New OleDbParameter("@Charges", txtAmount.Text))
                     cmTransport.Parameters.Add(New OleDbParameter("@TransportPoint", Trim(txtTransportPoint.Text)))
                     cmTransport.Transaction = Trans
                     cmTransport.ExecuteNonQuery()
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     cmTransport = New OleDbCommand("Delete From P_TransportPoints Where TransportPoint=?", cnTransport)
                     cmTransport.Parameters.Add(New OleDbParameter("@TransportPoint", Trim(txtTransportPoint.Text)))
                     cmTransport.Transaction = Trans
@@ -316,7 +316,7 @@ Public Class frmTransportPoint
         Else
             ' If the confirmation is declined, a pending delete goes back to modify mode so that a
             ' later Enter or Ctrl+S does not delete.
-            If ByteOperation = 3 Then ByteOperation = 2
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -327,8 +327,8 @@ Public Class frmTransportPoint
         cnTransport.ConnectionString = ConString
         cnTransport.Open()
 
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then lblHeading.Text = "Modify Transport Point"
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then lblHeading.Text = "Modify Transport Point"
 
             cmTransport = New OleDbCommand("Select TransportPoint, Charges From P_TransportPoints Where TransportPoint=?", cnTransport)
             cmTransport.Parameters.Add(New OleDbParameter("@TransportPoint", Trim(strTransportPoint)))

@@ -16,7 +16,7 @@ Public Class frmUpgradation
         Me.MdiParent = MDIParent1
         ' The session boxes are filled only for a new operation. PrintData and SaveData read the
         ' session code from this box for every query.
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             txtOperation.Text = "NEW"
             txtSessionCode.Text = G__CUR_SESSIONCODE
             txtSessionDescription.Text = G__CUR_SESSIONDESC
@@ -52,11 +52,11 @@ Public Class frmUpgradation
         ' only when that box loses focus.
         If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And Not Me.ActiveControl.Name = txtRegNumber.Name Then
             SaveData()
-        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And (ByteOperation <> 1) And Not Me.ActiveControl.Name = txtRegNumber.Name Then
-            ByteOperation = 3
+        ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And (ByteOperation <> GC__ADDNEW) And Not Me.ActiveControl.Name = txtRegNumber.Name Then
+            ByteOperation = GC__DELETE
             SaveData()
-            If ByteOperation = 3 Then ByteOperation = 2
-        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And ByteOperation = 1 Then
+            If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY
+        ElseIf KeyCode = System.Windows.Forms.Keys.F And Shift = 2 And ByteOperation = GC__ADDNEW Then
             Call ShowFindAndSetRegistrationNo(txtRegNumber)
         End If
     End Sub
@@ -128,15 +128,15 @@ Public Class frmUpgradation
 
         ' Each operation needs its own permission flag set to "Y", and these checks run before any
         ' connection is opened.
-        If Perm.AddNew <> "Y" And ByteOperation = 1 Then
+        If Perm.AddNew <> "Y" And ByteOperation = GC__ADDNEW Then
             MsgBox("You are not authorised to upgrade the student.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Modify <> "Y" And ByteOperation = 2 Then
+        If Perm.Modify <> "Y" And ByteOperation = GC__MODIFY Then
             MsgBox("You are not authorised to modify the upgraded record.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If Perm.Delete <> "Y" And ByteOperation = 3 Then
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
             MsgBox("You are not authorised to delete upgraded record.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -173,7 +173,7 @@ Public Class frmUpgradation
 
         ' Deletion removes the bank chalan rows for the same session and part in the same
         ' transaction, so both tables change together or not at all.
-        If ByteOperation = 3 Then
+        If ByteOperation = GC__DELETE Then
             cmd = New System.Data.OleDb.OleDbCommand("Select SessionCode From P_Student Where Registration_No=" & Long.Parse(Trim(txtRegNumber.Text)) & " ", oconStudent)
             ' The student's own admission session matches the session on screen only for the row
             ' created at admission. That row may be removed only from the Admission Form.
@@ -206,7 +206,7 @@ Public Class frmUpgradation
 
             Dim transPSI As System.Data.OleDb.OleDbTransaction = oconStudent.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     ' The insert and the status change to 'Continue' share one transaction. A
                     ' failure in either leaves both tables unchanged.
                     cmd = New System.Data.OleDb.OleDbCommand("Insert Into P_StudentInPart (Registration_No,Part_Seq_No,SessionCode,PartSection,DOU,IsExStudent) Values(" & Long.Parse(txtRegNumber.Text) & "," & bytPartSeqNo & "," & Byte.Parse(txtSessionCode.Text) & ",?," & MakeDateConstForUpdt(G__CUR_DATE, G__DATABASE_ENV) & ",? )", oconStudent)
@@ -220,7 +220,7 @@ Public Class frmUpgradation
                     cmd.Transaction = transPSI
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     ' Modify is keyed by registration and session, so it can move the row to a
                     ' different part.
                     cmd = New System.Data.OleDb.OleDbCommand("Update P_StudentInPart Set Part_Seq_No=" & bytPartSeqNo & ", PartSection=?,IsExStudent=? Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And SessionCode=" & txtSessionCode.Text & " ", oconStudent)
@@ -230,7 +230,7 @@ Public Class frmUpgradation
                     cmd.ExecuteNonQuery()
                     cmd = Nothing
 
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     cmd = New System.Data.OleDb.OleDbCommand("Delete From P_StudentInPart Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And SessionCode=" & txtSessionCode.Text & " ", oconStudent)
                     cmd.Transaction = transPSI
                     cmd.ExecuteNonQuery()
@@ -257,10 +257,10 @@ Public Class frmUpgradation
             Call ShowUpgradationForm(1)
 
         Else
-            If ByteOperation = 3 Then
+            If ByteOperation = GC__DELETE Then
                 ' A cancelled delete returns to modify mode, so a later Ctrl+S or Save does not
                 ' delete the record.
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
             End If
         End If
     End Sub
@@ -302,7 +302,7 @@ Public Class frmUpgradation
             Dim freePartSeqNo As Byte
             If r3.Read Then
                 txtOperation.Text = "MODIFY"
-                ByteOperation = 2
+                ByteOperation = GC__MODIFY
                 txtPart.Text = GetPart(Trim(r1.GetString(8)), r3.GetByte(0))
                 txtSection.Text = Trim(r3.GetString(1))
                 If Trim(r3.GetString(2)) = "Y" Then
@@ -318,7 +318,7 @@ Public Class frmUpgradation
                 cmbUpgradeType.Enabled = False
             Else
                 txtOperation.Text = "NEW"
-                ByteOperation = 1
+                ByteOperation = GC__ADDNEW
                 cmbUpgradeType.Enabled = True
 
 

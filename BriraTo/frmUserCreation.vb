@@ -7,7 +7,7 @@ Public Class frmUserCreation
 
     Private Sub frmUserCreation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
-        If ByteOperation = 1 Then
+        If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "User Creation"
         End If
 
@@ -43,20 +43,20 @@ Public Class frmUserCreation
 
         If KeyCode = Keys.S And Shift = 2 Then
             SaveData()
-        ElseIf KeyCode = Keys.D And Shift = 2 And ByteOperation <> 1 Then
-            ByteOperation = 3
+        ElseIf KeyCode = Keys.D And Shift = 2 And ByteOperation <> GC__ADDNEW Then
+            ByteOperation = GC__DELETE
             SaveData()
         End If
     End Sub
 
     Private Sub txtUserID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUserID.TextChanged
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             MSHGridFind(Grid, txtUserID.Text, 5)
         End If
     End Sub
 
     Private Sub txtUserID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUserID.KeyDown
-        If ByteOperation <> 5 And Me.Visible = True Then
+        If ByteOperation <> GC__DISPLAY And Me.Visible = True Then
             MoveUpDown(Grid, e.KeyCode)
         End If
     End Sub
@@ -72,7 +72,7 @@ Public Class frmUserCreation
         MyDS.Parameters.AddWithValue("?", Trim(txtUserID.Text))
 
         If Trim(MyDS.ExecuteScalar) = Trim(txtUserID.Text) And Trim(txtUserID.Text) <> "" Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             PrintData(Trim(txtUserID.Text))
         End If
 
@@ -95,7 +95,7 @@ Public Class frmUserCreation
         Dim KeyAscii As Short = e.keyAscii
 
         If KeyAscii = Keys.D1 Then
-            ByteOperation = 2
+            ByteOperation = GC__MODIFY
             PrintData(Grid.get_TextMatrix(Grid.Row, 5))
         End If
     End Sub
@@ -173,7 +173,7 @@ Public Class frmUserCreation
         Else
             MyDS = New OleDb.OleDbCommand("Select U_ID From P_User Where U_ID=?", Cn)
             MyDS.Parameters.AddWithValue("?", Trim(txtUserID.Text))
-            If Trim(MyDS.ExecuteScalar) = Trim(txtUserID.Text) And ByteOperation = 1 Then
+            If Trim(MyDS.ExecuteScalar) = Trim(txtUserID.Text) And ByteOperation = GC__ADDNEW Then
                 MsgBox("User ID Already Exists.", MsgBoxStyle.Critical)
                 txtUserID.Focus()
                 MyDS = Nothing
@@ -199,7 +199,7 @@ Public Class frmUserCreation
             txtNewPassword.Focus()
             Cn.close()
             Exit Sub
-        ElseIf ByteOperation = 3 Then
+        ElseIf ByteOperation = GC__DELETE Then
             If Trim(txtUserID.Text) = G__CURRENT_UID Then
                 MsgBox("Deletion Ristricted...! You Are Current User.", MsgBoxStyle.Critical)
                 Cn.close()
@@ -242,7 +242,7 @@ Public Class frmUserCreation
             G__CONNECTIONtmp.Open()
             Dim Trans2 As OleDb.OleDbTransaction = G__CONNECTIONtmp.BeginTransaction
             Try
-                If ByteOperation = 1 Then
+                If ByteOperation = GC__ADDNEW Then
                     MyDS = New OleDb.OleDbCommand("Insert Into P_User (U_ID,U_Name,U_Type,Password,Active) " & _
                             "Values(?,?,?,?,?)", Cn)
                     MyDS.Parameters.AddWithValue("?", Trim(txtUserID.Text))
@@ -276,7 +276,7 @@ Public Class frmUserCreation
                     MyDR = Nothing
                     LoadDS = Nothing
 
-                ElseIf ByteOperation = 2 Then
+                ElseIf ByteOperation = GC__MODIFY Then
                     MyDS = New OleDb.OleDbCommand("Update P_User Set U_ID=?, U_Name=?, U_Type=?,Password=?, Active=? Where U_ID=?", Cn)
                     MyDS.Parameters.AddWithValue("?", Trim(txtUserID.Text))
                     MyDS.Parameters.AddWithValue("?", txtUserName.Text)
@@ -287,7 +287,7 @@ Public Class frmUserCreation
                     MyDS.Transaction = Trans1
                     MyDS.ExecuteNonQuery()
 
-                ElseIf ByteOperation = 3 Then
+                ElseIf ByteOperation = GC__DELETE Then
                     MyDS = New OleDb.OleDbCommand("Delete From P_User Where U_ID=?", Cn)
                     MyDS.Parameters.AddWithValue("?", Trim(txtUserID.Text))
                     MyDS.Transaction = Trans1
@@ -317,8 +317,8 @@ Public Class frmUserCreation
             End Try
             Me.Close()
             ShowUserCreationForm(1)
-        ElseIf ByteOperation = 3 Then
-            ByteOperation = 2
+        ElseIf ByteOperation = GC__DELETE Then
+            ByteOperation = GC__MODIFY
         End If
     End Sub
 
@@ -330,8 +330,8 @@ Public Class frmUserCreation
         Cn.ConnectionString = ConString
         Cn.open()
 
-        If ByteOperation <> 1 Then
-            If ByteOperation = 2 Then
+        If ByteOperation <> GC__ADDNEW Then
+            If ByteOperation = GC__MODIFY Then
                 lblHeading.Text = "User Alteration"
             End If
             MyDs = New OleDb.OleDbCommand("Select U_ID,U_Name,U_Type,Password,Active From P_User Where U_ID=?", Cn)

@@ -211,7 +211,7 @@ Public Class frmViewLayoutSetting
                 objcmd.Transaction = objTran
                 objcmd.ExecuteNonQuery()
                 ' A value of 3 is set only by cmdDelete_Click. Any other value also inserts.
-                If (byteOperation <> 3) Then
+                If (byteOperation <> GC__DELETE) Then
                     ' OleDb ignores parameter names and fills the ? marks by position. The
                     ' Parameters.Add calls below must follow this column list exactly. The column
                     ' name TopPositon has to match the table as spelled.
@@ -289,11 +289,11 @@ Public Class frmViewLayoutSetting
     ''' Any value other than 3 makes SaveData insert after deleting. 1 marks a save.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        byteOperation = 1
+        byteOperation = GC__ADDNEW
         SaveData()
     End Sub
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        byteOperation = 3
+        byteOperation = GC__DELETE
         SaveData()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

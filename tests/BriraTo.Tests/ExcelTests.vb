@@ -149,7 +149,7 @@ Public Class ExcelTests
         Dim frm As New frmAdmission
         frm.Show()
         Application.DoEvents()
-        frm.byteOperation = 1
+        frm.byteOperation = GC__ADDNEW
         Dim typeKey As Action(Of Form) = Sub(box)
                                              box.Controls.OfType(Of TextBox)().First().Text = "K-78"
                                              box.AcceptButton.PerformClick()

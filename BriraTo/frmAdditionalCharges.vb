@@ -364,8 +364,8 @@ Public Class frmAdditionalCharges
 
         CommonLibrary.ShowQuit(byteOperation)
 
-        ' Only MYQUIT = 1 goes on. A declined delete drops back to modify mode at the end.
-        If CommonLibrary.MYQUIT = 1 Then
+        ' Only MYQUIT = YES goes on. A declined delete drops back to modify mode at the end.
+        If CommonLibrary.MYQUIT = YES Then
 
             byteV_Type = GetVoucherTypeCodeToName(cmbVoucher.Text)
             byteInstallment_No = GetInstallmentNoToDesc(byteSessionCode, byteV_Type, strCourseCode, bytePartSeqNo, cmbInstallment.Text)

@@ -163,7 +163,7 @@ Partial Public Class frmAdmission
         ' ShowQuit sets MYQUIT; nothing below is written unless it is 1.
         Call ShowQuit(byteOperation)
 
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ReDim bytRegNobytes(20)
 
             ' The part sequence number is looked up before the transaction starts and is used in

@@ -461,8 +461,8 @@ Public Class frmAdmissionList
         If Grid.Rows <= Grid.FixedRows + 1 And Trim(Grid.TextMatrix(Grid.FixedRows, 5)) = "" Then MsgBox("There are no any candidates in selected course.", MsgBoxStyle.Critical) : cmbCourseCode.Focus() : con.Close() : Exit Sub
 
         ShowQuit(ByteOperation)
-        ' Writes happen only when MYQUIT is 1 after ShowQuit.
-        If MYQUIT = 1 Then
+        ' Writes happen only when MYQUIT is YES after ShowQuit.
+        If MYQUIT = YES Then
 
             ' All rows are updated in one transaction; any failure rolls back every row.
             tran = con.BeginTransaction

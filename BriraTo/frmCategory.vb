@@ -214,7 +214,7 @@ Public Class frmCategory
         End If
 
         CommonLibrary.ShowQuit(ByteOperation)
-        If CommonLibrary.MYQUIT = 1 Then
+        If CommonLibrary.MYQUIT = YES Then
             trn = DbCon.BeginTransaction()
             Try
                 If ByteOperation = GC__ADDNEW Then

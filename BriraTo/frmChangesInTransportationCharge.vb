@@ -221,8 +221,8 @@ Public Class frmChangesInTransportationCharge
         ' The prompt shown depends on byteOperation.
         Call ShowQuit(byteOperation)
 
-        ' The updates run only when MYQUIT is 1 after ShowQuit. Otherwise the form stays open.
-        If MYQUIT = 1 Then
+        ' The updates run only when MYQUIT is YES after ShowQuit. Otherwise the form stays open.
+        If MYQUIT = YES Then
             ' All changes share one transaction. Pickup points and additional charges are updated
             ' together or not at all.
             Trans = ObjCn.BeginTransaction

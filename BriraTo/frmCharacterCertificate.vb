@@ -409,8 +409,8 @@ Public Class frmCharacterCertificate
 
         ShowQuit(byteOperation)
 
-        ' Only a MYQUIT of 1 from ShowQuit lets the change go ahead.
-        If MYQUIT = 1 Then
+        ' Only a MYQUIT of YES from ShowQuit lets the change go ahead.
+        If MYQUIT = YES Then
             Dim GTrans As OleDbTransaction = ConG.BeginTransaction
             Try
                 If byteOperation = GC__ADDNEW Then

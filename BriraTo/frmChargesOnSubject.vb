@@ -290,9 +290,9 @@ Public Class frmChargesOnSubject
 
         ShowQuit(ByteOperation)
 
-        ' Nothing is written unless ShowQuit leaves MYQUIT at 1. A cancelled delete drops back to
+        ' Nothing is written unless ShowQuit leaves MYQUIT at YES. A cancelled delete drops back to
         ' modify mode.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             Dim Transaction As OleDb.OleDbTransaction
             Transaction = ConInc.BeginTransaction()

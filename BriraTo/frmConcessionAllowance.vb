@@ -219,9 +219,9 @@ Public Class frmConcessionAllowance
 
         If Trim(cmbInstallment.Text) = "" Then MsgBox("Installment Should Not be Blank", MsgBoxStyle.Critical) : txtInPercent.Focus() : cn.Close() : Exit Sub
 
-        ' Only MYQuit = 1 goes on to write.
+        ' Only MYQuit = YES goes on to write.
         Call ShowQuit(byteOperation)
-        If MYQuit = 1 Then
+        If MYQuit = YES Then
             Dim adoCommand As OleDbCommand, adoCommandI As OleDbCommand, dblConcession As Double, adoInstallmentReader As OleDbDataReader
             byteV_Type = GetVoucherTypeCodeToName(cmbVoucher.Text)
             byteInstallment_No = GetInstallmentNoToDesc(byteSessionCode, byteV_Type, strCourseCode, bytePartSeqNo, cmbInstallment.Text)

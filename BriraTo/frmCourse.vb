@@ -163,7 +163,7 @@ Public Class frmCourse
             If IsExistStrValue("P_FeeVoucher", "CourseCode", Trim(txtCourseCode.Text)) Then MsgBox("Deletion Ristricted...! There are some transactions in this course.", MsgBoxStyle.Critical) : cn.Close() : Exit Sub
         End If
         ShowQuit(ByteOperation)
-        If (MYQUIT = 1) Then
+        If (MYQUIT = YES) Then
             Dim trans As OleDbTransaction = cn.BeginTransaction
             Try
                 If ByteOperation = GC__ADDNEW Then '--------------------- To insert new Item

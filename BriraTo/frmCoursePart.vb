@@ -317,9 +317,9 @@ Public Class frmCoursePart
                 Exit Sub
             End If
         End If
-        ' Only MYQUIT = 1 goes on to write; any other answer leaves the data unchanged.
+        ' Only MYQUIT = YES goes on to write; any other answer leaves the data unchanged.
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' Each write runs in one transaction. On error, it is rolled back after the messages
             ' are shown.
             Dim myTrans As OleDbTransaction = IntactCon.BeginTransaction

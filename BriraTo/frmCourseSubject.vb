@@ -349,7 +349,7 @@ Public Class frmCourseSubject
 
         ' ShowQuit sets MYQUIT. Only 1 goes on to write. Any other answer writes nothing.
         Call ShowQuit(Me.ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             AdoTrans = AdoCon.BeginTransaction
 
             Try

@@ -228,7 +228,7 @@ Public Class frmEnrollmentNoFeeding
         Dim myTrans As OleDb.OleDbTransaction
         ' MYQUIT is read only after ShowQuit has run. In delete mode no rows are updated, and the
         ' empty transaction is still committed.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             myTrans = Cn.BeginTransaction
             Try
                 If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then

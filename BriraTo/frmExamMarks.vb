@@ -367,8 +367,8 @@ Public Class frmExamMarks
         End If
 
         Call ShowQuit(ByteOperation)
-        ' Only MYQUIT = 1 goes ahead. Any other answer counts as a cancel.
-        If MYQUIT = 1 Then
+        ' Only MYQUIT = YES goes ahead. Any other answer counts as a cancel.
+        If MYQUIT = YES Then
             ' The delete and all inserts share one transaction. A bad cell rolls back the whole
             ' save, and the old marks stay.
             TrnMarksEntry = CnnMarksEntry.BeginTransaction()

@@ -355,7 +355,7 @@ Public Class frmExams
         ' ShowQuit sets MYQUIT. Only 1 goes ahead. Any other answer leaves the data untouched, and
         ' a cancelled delete reverts to modify mode.
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             Tr = Cn.BeginTransaction
             Try

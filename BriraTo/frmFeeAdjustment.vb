@@ -229,9 +229,9 @@ Public Class frmFeeAdjustment
         End If
 
         VTypeCode = GetVoucherTypeCodeToName(cmbVoucher.Text)
-        ' The database is only changed when ShowQuit leaves MYQUIT at 1.
+        ' The database is only changed when ShowQuit leaves MYQUIT at YES.
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             myTrans = cn.BeginTransaction
             Try

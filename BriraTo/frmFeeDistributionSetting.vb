@@ -470,7 +470,7 @@ Public Class frmFeeDistributionSetting
         End If
         ShowQuit(byteOperation)
         ' When the user cancels a delete, the mode drops to 2, so a later Save acts as a modify.
-        If MYQUIT <> 1 Then
+        If MYQUIT <> YES Then
             If byteOperation = GC__DELETE Then
                 byteOperation = GC__MODIFY
             End If

@@ -161,8 +161,8 @@ Public Class frmFeeHeadCreation
             End If
         End If
         ShowQuit(ByteOperation)
-        ' Nothing is written unless ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        ' Nothing is written unless ShowQuit leaves MYQUIT at YES.
+        If MYQUIT = YES Then
             ' Insert, update or delete run in one transaction. Any exception rolls it back, and
             ' nothing is saved.
             Dim trnSave As OleDbTransaction = objCon.BeginTransaction

@@ -207,7 +207,7 @@ Partial Public Class frmFeeReceipt
 
         'Show Option To Quite The Form Filing Data
         CommonLibrary.ShowQuit(byteOperation)
-        If CommonLibrary.MYQUIT = 1 Then
+        If CommonLibrary.MYQUIT = YES Then
             strSessionDesc = DatabaseLibrary.GetSessionDesciption(byteSessionCode)
             If byteOperation = GC__ADDNEW Then
                 ' A row whose column 3 is zero, whose column 11 is not blank and whose column 2 is

@@ -140,8 +140,8 @@ Partial Public Class frmFeeReceipt
         End If
 
         ShowQuit(byteOperation)
-        ' Everything below runs only when ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        ' Everything below runs only when ShowQuit leaves MYQUIT at YES.
+        If MYQUIT = YES Then
             ' A receipt dated on or before the admin lock date is refused unless the user type is
             ' "A".
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then

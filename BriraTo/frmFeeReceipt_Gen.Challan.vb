@@ -187,9 +187,9 @@ Partial Public Class frmFeeReceipt_Gen
         dr = Nothing
 
         CommonLibrary.ShowQuit(byteOperation)
-        ' Only a MYQUIT of 1 from ShowQuit continues. Any other answer leaves the form open with
+        ' Only a MYQUIT of YES from ShowQuit continues. Any other answer leaves the form open with
         ' nothing saved.
-        If CommonLibrary.MYQUIT = 1 Then
+        If CommonLibrary.MYQUIT = YES Then
             Dim i As Integer
             Dim sngChalanAmount As Double
             Dim strSessionDesc As String

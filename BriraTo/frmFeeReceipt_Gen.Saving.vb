@@ -120,9 +120,9 @@ Partial Public Class frmFeeReceipt_Gen
             cmd = Nothing : dr = Nothing
         End If
 
-        ' Only MYQUIT = 1 goes on to save. A declined delete puts the form back into modify mode.
+        ' Only MYQUIT = YES goes on to save. A declined delete puts the form back into modify mode.
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             ' Only user type "A" may save a voucher dated on or before the admin lock date.
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then

@@ -792,7 +792,7 @@ Public Class frmFormSale
 
         '----- Showing Confirmation Message -----
         Call ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             '----- Checking for Admin Lock -----
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE And Trim(G__CURRENT_UTYPE) <> "A" Then

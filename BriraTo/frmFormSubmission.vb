@@ -613,9 +613,9 @@ Public Class frmFormSubmission
                 End If
             End If
         End If
-        ' The save continues only when MYQUIT is 1 after ShowQuit.
+        ' The save continues only when MYQUIT is YES after ShowQuit.
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' This check runs after confirmation, so a submission date on or before the admin lock
             ' date is rejected even once the operator has agreed.
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE Then

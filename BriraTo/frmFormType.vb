@@ -200,7 +200,7 @@ Public Class frmFormType
 
         Call ShowQuit(byteOperation)
         ' The write happens only when ShowQuit sets MYQUIT to 1.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim iTrans As System.Data.OleDb.OleDbTransaction = i.BeginTransaction()
             Try
                 If byteOperation = GC__ADDNEW Then

@@ -281,8 +281,8 @@ Public Class frmHostelAllotment
         End If
         Dim salTrans As OleDbTransaction
         Call ShowQuit(ByteOperation)
-        ' Changes are written only when MYQUIT is 1.
-        If MYQUIT = 1 Then
+        ' Changes are written only when MYQUIT is YES.
+        If MYQUIT = YES Then
             ' Both updates share one transaction, so the bed row and the student row are committed
             ' or rolled back together.
             salTrans = alConn.BeginTransaction

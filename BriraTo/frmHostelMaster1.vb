@@ -259,8 +259,8 @@ Public Class frmHostelMaster1
         Dim trn As OleDb.OleDbTransaction
         Dim cmd As OleDbCommand
         ShowQuit(ByteOperation)
-        ' The save runs only when ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        ' The save runs only when ShowQuit leaves MYQUIT at YES.
+        If MYQUIT = YES Then
             trn = mycn.BeginTransaction
             Try
                 If ByteOperation = GC__ADDNEW Then '=================================================== ADDNEW

@@ -291,10 +291,10 @@ Public Class frmInstallmentSetting
             Rd = Nothing
         End If
 
-        ' The save or delete goes ahead only when ShowQuit leaves MYQUIT = 1.
+        ' The save or delete goes ahead only when ShowQuit leaves MYQUIT = YES.
         ShowQuit(ByteOperation)
-        If MYQUIT <> 1 Then Cn.Close()
-        If MYQUIT = 1 Then
+        If MYQUIT <> YES Then Cn.Close()
+        If MYQUIT = YES Then
             Dim Trans As OleDb.OleDbTransaction
             Trans = Cn.BeginTransaction
             Try

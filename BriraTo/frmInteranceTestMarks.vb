@@ -266,8 +266,8 @@ Public Class frmInteranceTestMarks
             Exit Sub
         End If
         ShowQuit(ByteOperation)
-        If MYQUIT <> 1 Then MyConnection.Close()
-        If MYQUIT = 1 Then
+        If MYQUIT <> YES Then MyConnection.Close()
+        If MYQUIT = YES Then
             ' All rows go through one transaction, so a failure on any row rolls back every mark
             ' written in this save.
             MyTrans = MyConnection.BeginTransaction

@@ -212,8 +212,8 @@ Public Class frmLTHeads
         If ByteOperation = GC__DELETE Then
         End If
         CommonLibrary.ShowQuit(ByteOperation)
-        ' The write runs only when MYQUIT is 1 after ShowQuit.
-        If MYQUIT = 1 Then
+        ' The write runs only when MYQUIT is YES after ShowQuit.
+        If MYQUIT = YES Then
             Dim TransHead As OleDb.OleDbTransaction
             ' Each write runs in one transaction, so a failed statement is rolled back.
             TransHead = cn.BeginTransaction

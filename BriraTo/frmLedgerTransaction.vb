@@ -561,7 +561,7 @@ Public Class frmLedgerTransaction
 
         ' ShowQuit sets MYQUIT; only 1 goes on to write.
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             'check for dates with admin lock date
             If dtVoucherDate.Value <= G__ADMIN_LOCK_DATE And Not Trim(G__CURRENT_UTYPE) = "A" Then
                 MsgBox("You Can't Make Transaction Before The Admin Lock Date. Meet administrator to unlock it.", MsgBoxStyle.Critical)

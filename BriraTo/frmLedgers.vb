@@ -481,9 +481,9 @@ Public Class frmLedgers
             txtOpeningBalBank.Text = 0
         End If
 
-        ' The save proceeds only when ShowQuit leaves MYQUIT at 1.
+        ' The save proceeds only when ShowQuit leaves MYQUIT at YES.
         Call ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' All deletes and inserts share one transaction, so any exception rolls the whole save
             ' back.
             trnTrans = Cn.BeginTransaction

@@ -479,8 +479,8 @@ Public Class frmMarksOnMarksSheet
 
         ShowQuit(ByteOperation)
 
-        ' Only MYQUIT = 1 after ShowQuit goes on to write anything.
-        If MYQUIT = 1 Then
+        ' Only MYQUIT = YES after ShowQuit goes on to write anything.
+        If MYQUIT = YES Then
             MyTrans = cn.BeginTransaction
             Try
                 If ByteOperation = GC__ADDNEW Or ByteOperation = GC__MODIFY Then

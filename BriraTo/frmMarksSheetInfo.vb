@@ -259,8 +259,8 @@ Public Class frmMarksSheetInfo
         bytePartSeqNo = GetPartSeqNo(strCourseCode, txtPart.Text)
         '---Same code for add,modify and delete
         ShowQuit(byteOperation)
-        ' Nothing is written unless ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        ' Nothing is written unless ShowQuit leaves MYQUIT at YES.
+        If MYQUIT = YES Then
             Dim trx As OleDbTransaction
             trx = cn.BeginTransaction
             Try

@@ -157,7 +157,7 @@ Partial Public Class frmNominalRole
         CNDB.ConnectionString = ConString
         CNDB.Open()
         ShowQuit(ByteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             TDB = CNDB.BeginTransaction
             Try
                 ' Modify works as delete then insert under the same RefNo. Both steps share one

@@ -212,8 +212,8 @@ Partial Public Class frmNominalRollEmprove
 
         ShowQuit(ByteOperation)
 
-        ' Only MYQUIT = 1 writes anything; any other value leaves the database untouched.
-        If MYQUIT = 1 Then
+        ' Only MYQUIT = YES writes anything; any other value leaves the database untouched.
+        If MYQUIT = YES Then
             Dim trn As OleDbTransaction
             trn = con.BeginTransaction
             Try
@@ -293,7 +293,7 @@ Partial Public Class frmNominalRollEmprove
         ElseIf ByteOperation = GC__DELETE Then
             ByteOperation = GC__MODIFY
         End If
-        If MYQUIT <> 1 Then con.Close()
+        If MYQUIT <> YES Then con.Close()
     End Sub
 
     Private Function GetNewBillReferenceID() As String

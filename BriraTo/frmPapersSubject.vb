@@ -438,7 +438,7 @@ Public Class frmPapersSubject
             Exit Sub
         End If
 
-        ' The database is changed only when MYQUIT is 1 after ShowQuit.
+        ' The database is changed only when MYQUIT is YES after ShowQuit.
         ShowQuit(ByteOperation)
 
         If MYQUIT = YES Then

@@ -736,7 +736,7 @@ Public Class frmRefundVoucher
 
     ''' <summary>
     ''' Checks run in this order: permissions, display mode, field checks in screen order, per-row
-    ''' limits, then confirmation through ShowQuit (MYQUIT = 1 means go ahead). Nothing is written
+    ''' limits, then confirmation through ShowQuit (MYQUIT = YES means go ahead). Nothing is written
     ''' before the transaction below.
     ''' </summary>
     Private Sub SaveData()

@@ -203,7 +203,7 @@ Public Class frmRequiredDocument
             End If
         End If
         Call ShowQuit(ByteOperation)
-        ' Nothing is written unless ShowQuit leaves MYQUIT at 1.
+        ' Nothing is written unless ShowQuit leaves MYQUIT at YES.
         If MYQUIT = YES Then
             Dim Trans As OleDb.OleDbTransaction
             ' Insert, update and delete each run inside this one transaction, and a failure rolls

@@ -365,7 +365,7 @@ Public Class frmRollNoFeeding
         'Check the Permission of user for Add(1)/Modify(2)/Delete(3) and Ask Information from the User to Confirm the Operation
         ShowQuit(ByteOperation)
 
-        ' Only MYQUIT = 1 after ShowQuit goes on to write.
+        ' Only MYQUIT = YES after ShowQuit goes on to write.
         If MYQUIT = YES Then
             Trans = Cn.BeginTransaction
             Try

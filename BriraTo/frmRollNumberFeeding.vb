@@ -272,7 +272,7 @@ Public Class frmRollNumberFeeding
             ConnectionString.Close()
             Exit Sub
         End If
-        ' Nothing is written unless MYQUIT is 1 after ShowQuit.
+        ' Nothing is written unless MYQUIT is YES after ShowQuit.
         Call ShowQuit(ByteOperation)
         If MYQUIT = YES Then
             ' All deletes and inserts share one transaction, so any failure rolls back every row,

@@ -135,7 +135,7 @@ Public Class frmRollNumberFeedingOnNominalRoll
         If Grid.Rows <= Grid.FixedRows + 1 And Trim(Grid.TextMatrix(Grid.FixedRows, 2)) = "" Then
             MsgBox("There are no any students in selected course.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
         End If
-        ' Nothing is written unless ShowQuit leaves MYQUIT at 1.
+        ' Nothing is written unless ShowQuit leaves MYQUIT at YES.
         ShowQuit(ByteOperation)
         If MYQUIT = YES Then
             TRAN = Cnn.BeginTransaction

@@ -182,7 +182,7 @@ Public Class frmSeetLimits
             Exit Sub
         End If
 
-        ' Rows are written only when MYQUIT is 1 after ShowQuit.
+        ' Rows are written only when MYQUIT is YES after ShowQuit.
         ShowQuit(ByteOperation)
         If MYQUIT = YES Then
             Dim trn As OleDbTransaction = Mycon.BeginTransaction

@@ -181,7 +181,7 @@ Public Class frmSession
             If IsExistIntValue("P_FeeVoucher", "SessionCode", Trim(txtSessionCode.Text)) Then MsgBox("Deletion Ristricted...! There are some transactions in this session.", MsgBoxStyle.Critical) : Cnn.Close() : Exit Sub
         End If
         ShowQuit(ByteOperation)
-        ' Only MYQUIT = 1 goes ahead. Anything else leaves the data untouched.
+        ' Only MYQUIT = YES goes ahead. Anything else leaves the data untouched.
         If MYQUIT = YES Then
             TR = Cnn.BeginTransaction
             Try

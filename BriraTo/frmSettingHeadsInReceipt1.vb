@@ -354,7 +354,7 @@ Public Class frmSettingHeadsInReceipt1
         ShowQuit(ByteOperation)
 
 
-        ' The write runs only when MYQUIT is 1 after ShowQuit.
+        ' The write runs only when MYQUIT is YES after ShowQuit.
         If MYQUIT = YES Then
 
             Tran = Conn.BeginTransaction

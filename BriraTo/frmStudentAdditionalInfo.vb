@@ -335,7 +335,7 @@ Public Class frmStudentAdditionalInfo
             ConnObj.Close()
             Exit Sub
         End If
-        ' Only MYQUIT = 1 goes on to write. Any other value leaves the database untouched.
+        ' Only MYQUIT = YES goes on to write. Any other value leaves the database untouched.
         ShowQuit(byteOperation)
         If MYQUIT = YES Then
             ' The deletes and inserts share one transaction. If any statement fails, both tables

@@ -338,7 +338,7 @@ Public Class frmSubjectSelectionSetting
 
         Call ShowQuit(ByteOperation)
 
-        ' The write goes ahead only when MYQUIT is 1.
+        ' The write goes ahead only when MYQUIT is YES.
         If MYQUIT = YES Then
             Dim trans As OleDb.OleDbTransaction = Con.BeginTransaction
 

@@ -136,7 +136,7 @@ Public Class frmTestExamDateSetting
         End If
         Call ShowQuit(ByteOperation)
         Dim cmd As OleDbCommand
-        ' Saving goes ahead only when ShowQuit leaves MYQUIT at 1.
+        ' Saving goes ahead only when ShowQuit leaves MYQUIT at YES.
         If MYQUIT = YES Then
             Dim myTrans As OleDbTransaction = mycon.BeginTransaction
 

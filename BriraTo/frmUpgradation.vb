@@ -199,7 +199,7 @@ Public Class frmUpgradation
             strIsExStudent = "N"
         End If
 
-        ' MYQUIT is 1 only when the user confirms the operation.
+        ' MYQUIT is YES only when the user confirms the operation.
         Call ShowQuit(ByteOperation)
         If MYQUIT = YES Then
             bytPartSeqNo = GetPartSeqNo(txtCourse.Text, txtPart.Text)

@@ -198,7 +198,7 @@ Public Class frmViewLayoutSetting
         objcon.ConnectionString = ConString
         objcon.Open()
         ShowQuit(2)
-        ' Nothing is written unless MYQUIT is 1 after ShowQuit(2).
+        ' Nothing is written unless MYQUIT is YES after ShowQuit(2).
         If MYQUIT = YES Then
             objTran = objcon.BeginTransaction
             Try

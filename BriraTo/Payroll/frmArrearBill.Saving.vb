@@ -66,9 +66,9 @@ Partial Public Class frmArrearBill
             myConn.Close()
             Exit Sub
         End If
-        ' Only MYQUIT = 1 goes on to write. Any other answer falls to the Else branch at the end.
+        ' Only MYQUIT = YES goes on to write. Any other answer falls to the Else branch at the end.
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             ' Users of type "A" skip the lock date check.
             If Not Trim(G__CURRENT_UTYPE) = "A" Then
                 If dtPostOn.Value.Year <= G__ADMIN_LOCK_DATE.Year Then

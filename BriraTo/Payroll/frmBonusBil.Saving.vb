@@ -66,7 +66,7 @@ Partial Public Class frmBonusBil
 
         ' Only 1 continues to the save. Otherwise the Else branch turns an unconfirmed delete back
         ' into modify mode.
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
 
             ' Administrators ("A") skip the lock. Everyone else is refused when the post-on month
             ' is at or before the lock month. For example, with a lock in month 3 of a year, month

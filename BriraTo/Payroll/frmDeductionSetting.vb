@@ -404,7 +404,7 @@ Public Class frmDeductionSetting
         End If
 
         ShowQuit(byteOperation)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim trn As OleDb.OleDbTransaction = cn.BeginTransaction
             Try
                 If byteOperation = Operation.Modify Or byteOperation = Operation.Add Or byteOperation = Operation.Delete Then

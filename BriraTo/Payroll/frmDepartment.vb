@@ -200,8 +200,8 @@ Public Class frmDepartment
             End If
         End If
         CommonLibrary.ShowQuit(ByteOperation)
-        ' Only MYQUIT = 1 goes on to write. Any other answer changes nothing.
-        If CommonLibrary.MYQUIT = 1 Then
+        ' Only MYQUIT = YES goes on to write. Any other answer changes nothing.
+        If CommonLibrary.MYQUIT = YES Then
             trn = Con.BeginTransaction
             Try
                 If ByteOperation = GC__ADDNEW Then   '  For Save mode

@@ -90,7 +90,7 @@ Public Class frmIncrementInBasicPay
             End If
         Next
         Call ShowQuit(GC__ADDNEW)
-        If MYQUIT = 1 Then
+        If MYQUIT = YES Then
             Dim Transaction As OleDbTransaction
             Transaction = Con.BeginTransaction
             Try

@@ -233,8 +233,8 @@ Public Class frmNPSPreDetails
             End If
         End If
         Call ShowQuit(ByteOperation)
-        ' Nothing is written unless the confirmation from ShowQuit leaves MYQUIT at 1.
-        If MYQUIT = 1 Then
+        ' Nothing is written unless the confirmation from ShowQuit leaves MYQUIT at YES.
+        If MYQUIT = YES Then
             Dim TRAN As OleDbTransaction = Con.BeginTransaction
             G__CONNECTIONtmp.Open()
             Dim TRANtmp As OleDbTransaction = G__CONNECTIONtmp.BeginTransaction

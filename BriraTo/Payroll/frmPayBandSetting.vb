@@ -96,8 +96,8 @@ Public Class frmPayBandSetting
             Exit Sub
         End If
         ShowQuit(GC__ADDNEW)
-        ' Nothing is written unless MYQUIT is 1 after ShowQuit.
-        If MYQUIT = 1 Then
+        ' Nothing is written unless MYQUIT is YES after ShowQuit.
+        If MYQUIT = YES Then
             Dim Trn As OleDbTransaction = Cnn.BeginTransaction
             Try
                 If chkPayBand.Checked = True Then

@@ -133,7 +133,7 @@ Public Class StartTests
 
     <Test>
     Public Sub ShowQuitAnsweredNoHoldsBack()
-        MYQUIT = 1
+        MYQUIT = YES
         Using m As New ModalAnswerer(DialogResult.No)
             ShowQuit(1)
             Assert.That(m.Seen(0), Does.Contain("Save this record?"))

@@ -59,9 +59,9 @@ Public Class frmExams
 
     Private Sub frmExams_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
-        If keyascii = 27 Then
+        If keyascii = Keys.Escape Then
             ExitPoint()
-        ElseIf keyascii = 13 And Me.ActiveControl.Name <> cmbPart.Name Then
+        ElseIf keyascii = Keys.Enter And Me.ActiveControl.Name <> cmbPart.Name Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(keyascii)

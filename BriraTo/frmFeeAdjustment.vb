@@ -57,9 +57,9 @@ Public Class frmFeeAdjustment
 
     Private Sub frmFeeAdjustment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> TxtTemp.Name Then
             Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -435,7 +435,7 @@ Public Class frmFeeAdjustment
 
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii <> 27 Then
+        If KeyAscii <> Keys.Escape Then
             ' Only the amount column is limited to signed decimal input, and not when G__OPERATION
             ' is GC__DISPLAY.
             If Grid.Col = 6 And G__OPERATION <> GC__DISPLAY Then

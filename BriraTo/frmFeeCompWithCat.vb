@@ -108,9 +108,9 @@ Public Class frmFeeCompWithCat
         Dim intKya As Short
         intKya = Asc(e.KeyChar)
         Select Case intKya
-            Case 27
+            Case Keys.Escape
                 ExitPoint()
-            Case 13
+            Case Keys.Enter
 
 
                 ' Enter moves to the next control. KeyPreview lets the form see keys before the

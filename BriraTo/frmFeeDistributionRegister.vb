@@ -64,9 +64,9 @@ Public Class frmFeeDistributionRegister
         ' Esc closes the form and Enter is sent on as Tab to move through the fields. This relies
         ' on KeyPreview so the form sees keys before its controls.
         Dim KeyCode As Short = Asc(e.KeyChar)
-        If KeyCode = 27 Then
+        If KeyCode = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyCode = 13 Then
+        ElseIf KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyCode)

@@ -78,7 +78,7 @@ Public Class frmFeeHeadCreation
 
     Private Sub cmbFeeHeadType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbFeeHeadType.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 13 Then SaveData()
+        If KeyAscii = Keys.Enter Then SaveData()
     End Sub
 
     Private Sub Grid_KeyPressEvent(ByVal sender As System.Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent

@@ -118,9 +118,9 @@ Partial Public Class frmFeeReceipt
     Private Sub frmFeeReceipt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' 27 is Escape and 13 is Enter. Enter moves to the next control, except in TxtTemp.
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Not ActiveControl.Name = TxtTemp.Name Then
+        ElseIf KeyAscii = Keys.Enter And Not ActiveControl.Name = TxtTemp.Name Then
             SendKeys.Send("{TAB}")
 
         End If

@@ -418,7 +418,7 @@ Partial Public Class frmFeeReceipt
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         ' Escape passes through untouched.
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then Exit Sub
+        If KeyAscii = Keys.Escape Then Exit Sub
         ' Keys typed into the amount column are filtered in every operation except 5.
         If Grid.Col = 11 And byteOperation <> GC__DISPLAY Then
             GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)

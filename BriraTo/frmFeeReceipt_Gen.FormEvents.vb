@@ -133,9 +133,9 @@ Partial Public Class frmFeeReceipt_Gen
 
     Private Sub frmFeeReceipt_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> TxtTemp.Name Then
             SendKeys.Send("{TAB}")
         End If
         eventArgs.KeyChar = Chr(KeyAscii)

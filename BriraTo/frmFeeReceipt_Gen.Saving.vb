@@ -358,7 +358,7 @@ Partial Public Class frmFeeReceipt_Gen
 
     Private Sub TxtTemp_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then Exit Sub ' Esc
+        If KeyAscii = Keys.Escape Then Exit Sub ' Esc
         ' GetDigit may set KeyAscii to 0 to reject a key, and a 0 marks the key as handled so it
         ' is not entered.
         If Grid.Col = 11 And byteOperation <> GC__DISPLAY Then Call GetDigit(TxtTemp.Text, KeyAscii, Mode.SignedFloat)

@@ -180,10 +180,10 @@ Public Class frmFormSale
     Private Sub frmFormSale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         ' Esc closes the form.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
 
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> txtContactNos.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> txtContactNos.Name Then
             ' KeyPreview is on, so Enter moves focus like Tab everywhere except the contact field,
             ' where its own handler saves instead.
             System.Windows.Forms.SendKeys.Send("{TAB}")
@@ -394,7 +394,7 @@ Public Class frmFormSale
     ''' </summary>
     Private Sub txtContactNos_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtContactNos.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Enter Then
             Call SaveData()
         End If
     End Sub

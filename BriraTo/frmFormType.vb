@@ -11,9 +11,9 @@ Public Class frmFormType
     Private Sub frmFormType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' KeyPreview is on, so Esc closes the form from any field and Enter moves on like Tab.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

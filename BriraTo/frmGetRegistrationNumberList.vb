@@ -43,9 +43,9 @@ Public Class frmGetRegistrationNumberList
     ''' </summary>
     Private Sub frmReceiptVoucher_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Select Case Asc(e.KeyChar)
-            Case 27
+            Case Keys.Escape
                 ExitPoint()
-            Case 13
+            Case Keys.Enter
                 ' Column 2 holds the registration number. Escape leaves lngRegNo unchanged, which
                 ' is 0 on a new form.
                 If GridFind.Row > 0 Then

@@ -32,10 +32,10 @@ Public Class frmHostelAllotment
 
     Private Sub frmHostelAllotment_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then ExitPoint()
+        If KeyAscii = Keys.Escape Then ExitPoint()
         ' KeyPreview lets the form see keys first. Enter moves to the next control, and Esc closes
         ' the form.
-        If KeyAscii = 13 Then SendKeys.Send("{TAB}")
+        If KeyAscii = Keys.Enter Then SendKeys.Send("{TAB}")
         e.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then
             e.Handled = True

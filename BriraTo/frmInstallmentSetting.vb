@@ -88,9 +88,9 @@ Public Class frmInstallmentSetting
     Private Sub frmChargableAmountSetting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> TxtTemp.Name Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)
@@ -625,7 +625,7 @@ Public Class frmInstallmentSetting
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KEYASCII As Short = Asc(e.KeyChar)
 
-        If KEYASCII = 27 Then
+        If KEYASCII = Keys.Escape Then
             Exit Sub
         End If
         If Grid.Col = 6 And ByteOperation <> GC__DISPLAY Then

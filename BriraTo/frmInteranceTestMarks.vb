@@ -42,9 +42,9 @@ Public Class frmInteranceTestMarks
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' KeyPreview is on, so this runs before the editor's own handlers, and Esc closes the form
         ' even while a cell is being edited.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAscii = 13 And Me.ActiveControl.Name <> TxtTemp.Name Then
+        ElseIf KeyAscii = Keys.Enter And Me.ActiveControl.Name <> TxtTemp.Name Then
             SendKeys.Send("{TAB}")
 
         End If
@@ -392,7 +392,7 @@ Public Class frmInteranceTestMarks
 
     Private Sub TxtTemp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTemp.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Exit Sub
 
         End If

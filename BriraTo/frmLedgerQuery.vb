@@ -58,9 +58,9 @@ Public Class frmLedgerQuery
 
         ' KeyPreview is on, so Esc closes the form and Enter moves to the next control from any
         ' field.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAscii)

@@ -56,10 +56,10 @@ Public Class frmLedgers
         KeyAscii = CShort(Asc(e.KeyChar))
         ' KeyPreview is on, so the form sees keys before its controls. Esc leaves the form and
         ' Enter moves to the next control.
-        If KeyAscii = 27 Then
+        If KeyAscii = Keys.Escape Then
             Call ExitPoint()
 
-        ElseIf KeyAscii = 13 Then
+        ElseIf KeyAscii = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
 

@@ -36,9 +36,9 @@ Public Class frmMarksSheetInfo
 
     Private Sub frmMarksSheetInfo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyAscii As Short = CShort(Asc(e.KeyChar))
-        If keyAscii = 27 Then
+        If keyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf keyAscii = 13 Then
+        ElseIf keyAscii = Keys.Enter Then
             ' KeyPreview lets the form see keys first, so Enter moves to the next control like
             ' Tab.
             Windows.Forms.SendKeys.Send("{TAB}")
@@ -195,7 +195,7 @@ Public Class frmMarksSheetInfo
         Dim keyAscii As Short = e.keyAscii
         ' Pressing "1" on a data row copies it into the fields; row 0 is the header. The semester
         ' is not in the grid, so the semester box keeps its value.
-        If (keyAscii = 49 And Grid.Row > 0) Then
+        If (keyAscii = Keys.D1 And Grid.Row > 0) Then
             txtPart.Text = Trim(Grid.TextMatrix(Grid.Row, 0))
             dtDate.Text = Trim(Grid.TextMatrix(Grid.Row, 1))
             txtRollNo.Text = Trim(Grid.TextMatrix(Grid.Row, 2))

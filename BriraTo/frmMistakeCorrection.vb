@@ -14,9 +14,9 @@ Public Class frmMistakeCorrection
 
     Private Sub frmCourseChange_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyAscii As Short = CShort(Asc(e.KeyChar))
-        If keyAscii = 27 Then
+        If keyAscii = Keys.Escape Then
             ExitPoint()
-        ElseIf keyAscii = 13 Then
+        ElseIf keyAscii = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(keyAscii)

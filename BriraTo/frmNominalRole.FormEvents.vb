@@ -59,9 +59,9 @@ Partial Public Class frmNominalRole
         Select Case KA
             ' Escape leaves the form. Enter is turned into Tab so it moves focus to the next
             ' field.
-            Case 27
+            Case Keys.Escape
                 Call ExitPoint()
-            Case 13
+            Case Keys.Enter
                 System.Windows.Forms.SendKeys.Send("{TAB}")
         End Select
         e.KeyChar = Chr(KA)

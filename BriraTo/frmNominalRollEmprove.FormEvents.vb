@@ -45,10 +45,10 @@ Partial Class frmNominalRollEmprove
     Private Sub frmNominalRole_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
-            Case 27 ' ESC key pressed 
+            Case Keys.Escape ' ESC key pressed 
                 ExitPoint()
             ' Enter moves to the next control the same way Tab does.
-            Case 13
+            Case Keys.Enter
                 SendKeys.Send("{TAB}")
         End Select
         e.KeyChar = Chr(KeyAscii)

@@ -10,7 +10,7 @@ Public Class frmAdditionalCharges
     Dim byteIsConInPer As Byte
     Public byteOperation As Byte
 
-    Private Sub frmConcessionAllowance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAdditionalCharges_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim con As Object = New OleDbConnection
         Dim Com As OleDbCommand
@@ -79,7 +79,7 @@ Public Class frmAdditionalCharges
     ''' KeyPreview is on, so the form sees every key first. Esc closes the form. Enter acts as Tab
     ''' everywhere except the fee head box, where its own handler saves instead.
     ''' </summary>
-    Private Sub frmConcessionAllowance_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmAdditionalCharges_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim byteKeyPressed As Short
 
         byteKeyPressed = Asc(e.KeyChar)
@@ -96,7 +96,7 @@ Public Class frmAdditionalCharges
     End Sub
 
 
-    Private Sub frmConcessionAllowance_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmAdditionalCharges_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim lngKeyPressed, ShiftKeystatus As Short
 
         lngKeyPressed = e.KeyCode

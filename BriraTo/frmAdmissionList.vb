@@ -22,7 +22,7 @@ Public Class frmAdmissionList
     Dim iub As Integer
     Dim ilb As Integer
 
-    Private Sub frmExamMarks_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAdmissionList_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim cmd As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
         Dim con As New OleDb.OleDbConnection
@@ -52,7 +52,7 @@ Public Class frmAdmissionList
 
         ExamSeqId = 1
     End Sub
-    Private Sub frmExamMarks_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmAdmissionList_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii = vbKeyEscape Then ExitPoint()
         ' Esc closes the form and Enter moves to the next control; KeyPreview lets the form see

@@ -42,7 +42,7 @@ Public Class frmAdmitCardPrinting
 
     Private NominalType As String
 
-    Private Sub frmCardPrinting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAdmitCardPrinting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dbConnection As Object = New OleDb.OleDbConnection
 
         dbConnection.ConnectionString = DatabaseLibrary.ConString
@@ -79,7 +79,7 @@ Public Class frmAdmitCardPrinting
     ''' KeyPreview is on, so these keys are seen before any control. Esc closes the form and Enter
     ''' moves focus to the next control.
     ''' </summary>
-    Private Sub frmCardPrinting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmAdmitCardPrinting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = vbKeyEscape Then
             ExitPoint()

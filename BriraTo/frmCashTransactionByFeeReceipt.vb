@@ -82,7 +82,7 @@ Public Class frmCashTransactionByFeeReceipt
     ''' KeyPreview is on, so the form sees keys first: Esc closes it and Enter moves to the next
     ''' control.
     ''' </summary>
-    Private Sub frmCashTransactionReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmCashTransactionByFeeReceipt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyascvalue As Short
         keyascvalue = Asc(e.KeyChar)
         If keyascvalue = vbKeyEscape Then

@@ -19,7 +19,7 @@ Public Class frmCashTransactionByRefundVoucher
 
 #End Region
 
-    Private Sub frmCashTransactionReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCashTransactionByRefundVoucher_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim conn = New OleDb.OleDbConnection
         conn.ConnectionString = ConString
         conn.Open()
@@ -43,7 +43,7 @@ Public Class frmCashTransactionByRefundVoucher
         conn.Close()
     End Sub
 
-    Private Sub frmCashTransactionReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmCashTransactionByRefundVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' KeyPreview lets the form see keys before its controls. Escape closes the form and Enter
         ' moves focus to the next control like Tab.

@@ -3,7 +3,7 @@ Public Class frmCategory
     Public ByteOperation As Byte
     Dim Perm As New DatabaseLibrary.PermissionOnCCC(100)
 
-    Private Sub frmCourse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCategory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
         If ByteOperation = GC__ADDNEW Then
             lblHeading.Text = "Add New Student's Category"

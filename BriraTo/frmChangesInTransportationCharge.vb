@@ -27,7 +27,7 @@ Public Class frmChangesInTransportationCharge
         txtSetAmt.Enabled = False
     End Sub
 
-    Private Sub frmTransportAllowance_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmChangesInTransportationCharge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim nKeyAscii As Short
 
         nKeyAscii = Asc(e.KeyChar)

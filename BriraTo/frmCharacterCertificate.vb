@@ -92,7 +92,7 @@ Public Class frmCharacterCertificate
         End If
     End Sub
 
-    Private Sub frmStudentLedger_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmCharacterCertificate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim BytCode As Short = e.KeyCode
         ' KeyData carries the modifier keys in its upper bits, so dividing by &H10000 leaves 1 for
         ' Shift, 2 for Control and 4 for Alt. A value of 2 therefore means Control held alone;

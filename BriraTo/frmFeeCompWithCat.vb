@@ -38,7 +38,7 @@ Public Class frmFeeCompWithCat
     Private cmd1 As OleDbCommand
     Private dtRd1 As OleDbDataReader
 
-    Private Sub frmDetailFeeRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFeeCompWithCat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Cn As New OleDbConnection With {.ConnectionString = ConString}
         Dim cmd As OleDbCommand
         Dim dtRd As OleDbDataReader
@@ -104,7 +104,7 @@ Public Class frmFeeCompWithCat
         Cn.Close()
     End Sub
 
-    Private Sub frmDetailFeeRegister_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmFeeCompWithCat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim intKya As Short
         intKya = Asc(e.KeyChar)
         Select Case intKya

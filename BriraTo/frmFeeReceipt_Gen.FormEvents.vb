@@ -15,7 +15,7 @@ Partial Public Class frmFeeReceipt_Gen
     '-----------------------------------------------
     '-----------------------------------------------
 
-    Private Sub frmFeeReceipt_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFeeReceipt_Gen_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Dim conFee As New OleDbConnection
         Dim cmdTmp As OleDbCommand
@@ -131,7 +131,7 @@ Partial Public Class frmFeeReceipt_Gen
 
     End Sub
 
-    Private Sub frmFeeReceipt_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmFeeReceipt_Gen_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii = Keys.Escape Then
             ExitPoint()
@@ -144,7 +144,7 @@ Partial Public Class frmFeeReceipt_Gen
         End If
     End Sub
 
-    Private Sub frmFeeReceipt_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmFeeReceipt_Gen_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = eventArgs.KeyCode
         ' KeyData keeps the modifier flags above the low 16 bits, so this gives Shift=1, Ctrl=2,
         ' Alt=4. For Ctrl+S, &H20053 \ &H10000 = 2. The "Shift = 2" tests below match Ctrl alone;

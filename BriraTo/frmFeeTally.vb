@@ -4,7 +4,7 @@ Public Class frmFeeTally
     Dim SessionCode As Byte
     Dim strCond As String
 
-    Private Sub frmFeeStructure_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFeeTally_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cn As Object = New OleDbConnection
         cn.ConnectionString = ConString
         cn.Open()
@@ -44,7 +44,7 @@ Public Class frmFeeTally
         ClearGrid()
 
     End Sub
-    Private Sub frmFeeStructure_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmFeeTally_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAsc As Short
         KeyAsc = Asc(e.KeyChar)
         ' Esc closes the form and Enter moves focus like Tab. This works from any control because

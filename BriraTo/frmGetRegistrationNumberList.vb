@@ -1,7 +1,7 @@
 Public Class frmGetRegistrationNumberList
     Public lngRegNo As Long
 
-    Private Sub frmReceiptVoucher_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGetRegistrationNumberList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objCommand As OleDb.OleDbCommand
         Dim objReader As OleDb.OleDbDataReader
         Dim con As New OleDb.OleDbConnection
@@ -41,7 +41,7 @@ Public Class frmGetRegistrationNumberList
     ''' <summary>
     ''' KeyPreview is on, so this also sees keys typed into txtName.
     ''' </summary>
-    Private Sub frmReceiptVoucher_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmGetRegistrationNumberList_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Select Case Asc(e.KeyChar)
             Case Keys.Escape
                 ExitPoint()

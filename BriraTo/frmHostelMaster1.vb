@@ -15,7 +15,7 @@ Public Class frmHostelMaster1
     ''' </summary>
     Private lngRegNo As Long
 
-    Private Sub frmHostelMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHostelMaster1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cmd As OleDbCommand
         Dim dbread As OleDbDataReader
 
@@ -56,7 +56,7 @@ Public Class frmHostelMaster1
         FillGrid()
     End Sub
 
-    Private Sub frmHostelMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmHostelMaster1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim iKeyAscii As Short
 
         iKeyAscii = Asc(e.KeyChar)
@@ -73,7 +73,7 @@ Public Class frmHostelMaster1
 
     End Sub
 
-    Private Sub frmHostelMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmHostelMaster1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = e.KeyCode
         ' Modifier keys sit above the low 16 bits of KeyData, so Ctrl alone gives 2. Ctrl+Shift
         ' gives 3 and does not match.

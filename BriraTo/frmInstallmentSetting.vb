@@ -6,7 +6,7 @@ Public Class frmInstallmentSetting
     Public ByteOperation As Byte
     Dim Perm As New PermissionOnCCC(440)
 
-    Private Sub frmChargableAmountSetting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmInstallmentSetting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIParent1
 
         Dim Cmd As OleDb.OleDbCommand
@@ -85,7 +85,7 @@ Public Class frmInstallmentSetting
         Cn.Close()
     End Sub
 
-    Private Sub frmChargableAmountSetting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmInstallmentSetting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 
         Dim KeyAscii As Short = Asc(e.KeyChar)
         If KeyAscii = Keys.Escape Then
@@ -99,7 +99,7 @@ Public Class frmInstallmentSetting
         End If
     End Sub
 
-    Private Sub frmChargableAmountSetting_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmInstallmentSetting_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim KeyCode As Short = e.KeyCode
         ' The modifier keys sit in the upper word of KeyData, so this yields 2 for Ctrl alone.
         ' Ctrl+S is &H20053, and &H20053 \ &H10000 = 2. Ctrl+Shift gives 3 and does not match.

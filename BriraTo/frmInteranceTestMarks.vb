@@ -9,7 +9,7 @@ Public Class frmInteranceTestMarks
     Private ExamSeqId As Int64
     Private PartSeqNo As Byte
     Private byteSessionCode As Byte
-    Private Sub frmExamMarks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmInteranceTestMarks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim MyConnection As New OleDbConnection
         MyConnection.ConnectionString = ConString
         MyConnection.Open()
@@ -38,7 +38,7 @@ Public Class frmInteranceTestMarks
         FillGrid()
         ExamSeqId = 1
     End Sub
-    Private Sub frmExamMarks_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmInteranceTestMarks_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' KeyPreview is on, so this runs before the editor's own handlers, and Esc closes the form
         ' even while a cell is being edited.
@@ -53,7 +53,7 @@ Public Class frmInteranceTestMarks
             e.Handled = True
         End If
     End Sub
-    Private Sub frmExamMarks_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmInteranceTestMarks_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim KeyCode As Short = e.KeyCode
         ' Dividing KeyData by &H10000 leaves the modifier bits: Shift gives 1, Ctrl 2 and Alt 4.
         ' For example, Ctrl+S is &H20053, which gives 2.

@@ -1,6 +1,6 @@
 Imports System.Data
 Public Class frmJumpToSession
-    Private Sub frmSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmJumpToSession_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim clsCon = New OleDb.OleDbConnection()
         clsCon.ConnectionString = DatabaseLibrary.ConString
         clsCon.open()
@@ -22,7 +22,7 @@ Public Class frmJumpToSession
         clsCon.Close()
     End Sub
 
-    Private Sub frmSetup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmJumpToSession_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = Keys.Escape Then

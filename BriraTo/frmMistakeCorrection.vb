@@ -5,14 +5,14 @@ Public Class frmMistakeCorrection
     Dim bytePartSeqNo As Byte
     Dim strCourseCode As String
 
-    Private Sub frmCourseChange_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMistakeCorrection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
         byteSessionCode = G__CUR_SESSIONCODE
         lblSession.Text = Trim(G__CUR_SESSIONDESC)
         txtOldRegNumber.Focus()
     End Sub
 
-    Private Sub frmCourseChange_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmMistakeCorrection_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim keyAscii As Short = CShort(Asc(e.KeyChar))
         If keyAscii = Keys.Escape Then
             ExitPoint()

@@ -2,7 +2,7 @@ Public Class frmModuleSetupDialog
     Public strSource As String
     Public strSubSource As String
     
-    Private Sub frmAditionalSetupDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmModuleSetupDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
         cmbModuleName.Items.Add("Admit Card")
         cmbModuleName.Items.Add("Verification Sheet")

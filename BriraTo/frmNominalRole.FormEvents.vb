@@ -70,7 +70,7 @@ Partial Public Class frmNominalRole
         End If
     End Sub
 
-    Private Sub frmNominalRoll_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNominalRole_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KA As Short = e.KeyCode
         ' KeyData keeps the modifier flags above the low 16 bits, so dividing by &H10000 leaves 1
         ' for Shift, 2 for Ctrl and 4 for Alt. Ctrl+S gives &H20053 \ &H10000 = 2, while

@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 Partial Class frmNominalRollEmprove
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmNominalRole_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNominalRollEmprove_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim Cmd As OleDbCommand
         Dim rd As OleDbDataReader
@@ -42,7 +42,7 @@ Partial Class frmNominalRollEmprove
 
         cn.Close()
     End Sub
-    Private Sub frmNominalRole_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmNominalRollEmprove_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         Select Case KeyAscii
             Case Keys.Escape ' ESC key pressed 

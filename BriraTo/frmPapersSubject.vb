@@ -12,7 +12,7 @@ Public Class frmPapersSubject
     ''' </summary>
     Dim Perm As New PermissionOnCCC(410)
 
-    Private Sub frmCourseSubject_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPapersSubject_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Dim DbCon As Object = New OleDbConnection
         Dim DbCmd As OleDbCommand
@@ -41,7 +41,7 @@ Public Class frmPapersSubject
         DbCon.Close()
     End Sub
 
-    Private Sub frmCourseSubject_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmPapersSubject_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
         ' KeyPreview is on, so the form sees Escape (27) and Enter before the focused control.
         ' Enter is turned into Tab to move to the next field.
@@ -56,7 +56,7 @@ Public Class frmPapersSubject
         End If
     End Sub
 
-    Private Sub frmCourseSubject_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPapersSubject_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = CShort(e.KeyCode)
         ' KeyData carries the modifier bits above the key code. For example, Ctrl+S is &H20053,
         ' and &H20053 \ &H10000 = 2. So 2 means Ctrl alone, with no Shift or Alt.

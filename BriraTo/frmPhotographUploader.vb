@@ -6,7 +6,7 @@ Public Class frmPhotographUploader
     Dim ExamSeqId As Long
     Dim PartSeqNo As Byte
 
-    Private Sub frmEnrollmentNoFeeding_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPhotographUploader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cn As Object = New OleDbConnection
         Dim cmd As OleDbCommand
         Dim dr As OleDbDataReader
@@ -31,7 +31,7 @@ Public Class frmPhotographUploader
         Call FillGrid()
     End Sub
 
-    Private Sub frmEnrollmentNoFeeding_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmPhotographUploader_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' Escape closes the form and Enter moves on like Tab. KeyPreview lets the form see keys
         ' before the focused control does.

@@ -6,7 +6,7 @@ Public Class frmQueriesOnCertification
 
     Dim strCond As String
 
-    Private Sub frmQueriesOnReceiptVoucher_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmQueriesOnCertification_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim ConF As Object = New OleDb.OleDbConnection
         ConF.ConnectionString = DatabaseLibrary.ConString
@@ -15,7 +15,7 @@ Public Class frmQueriesOnCertification
         ConF.Close()
     End Sub
 
-    Private Sub frmQueriesOnReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmQueriesOnCertification_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
         ' KeyPreview is set on the form, so these keys are seen here before the focused control

@@ -12,7 +12,7 @@ Public Class frmQueriesOnHostel
     Dim strCond As String
     Dim Perm As New DatabaseLibrary.PermissionOnCCC(860)
 
-    Private Sub frmQueriesOnReceiptVoucher_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmQueriesOnHostel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ConnectionObj As Object = New OleDbConnection
         Dim CommandDetail As OleDbCommand
         Dim rsDetail As OleDbDataReader
@@ -46,7 +46,7 @@ Public Class frmQueriesOnHostel
     ''' KeyPreview is on, so this runs before the focused control sees the key. Esc closes the form
     ''' and Enter moves focus to the next control.
     ''' </summary>
-    Private Sub frmQueriesOnReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmQueriesOnHostel_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         If KeyAscii = Keys.Escape Then
             ExitPoint()

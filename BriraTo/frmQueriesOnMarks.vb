@@ -11,7 +11,7 @@ Public Class frmQueriesOnMarks
     Dim strCourseCode As String
     Dim BytePartSeqNo As Byte
 
-    Private Sub frmQueriesOnReceiptVoucher_Load(ByVal sender As System.Object, _
+    Private Sub frmQueriesOnMarks_Load(ByVal sender As System.Object, _
          ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Conn As Object = New OleDb.OleDbConnection
         Conn.ConnectionString = ConString
@@ -39,7 +39,7 @@ Public Class frmQueriesOnMarks
         Grid.Visible = False
     End Sub
 
-    Private Sub frmQueriesOnReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmQueriesOnMarks_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KPA As Short
         KPA = CShort(Asc(e.KeyChar))
         ' KeyPreview is on, so these keys reach the form first. Escape closes it, and Return is

@@ -1,7 +1,7 @@
 Public Class frmReportSetupDialog
     Public strSource As String
     Public strSubSource As String
-    Private Sub frmPrintSetupDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportSetupDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A sub-source borrows the parent source's settings until it has its own rows in
         ' P_PrintSetupEnvironment.
         If Trim(strSubSource) <> "" Then

@@ -11,7 +11,7 @@ Public Class frmRollNumberFeeding
     Dim NoOfOP As Byte
     Dim NominalType As String
 
-    Private Sub frmRollNumberFeedingOnNominalRoll_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRollNumberFeeding_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim Cmd As OleDbCommand
         Dim RecordSet As OleDbDataReader
         Dim ConnectionString As Object = New OleDbConnection
@@ -41,7 +41,7 @@ Public Class frmRollNumberFeeding
     ''' KeyPreview is on, so this also sees keys typed into TxtTemp. Esc closes the form and Enter
     ''' is turned into Tab, except in TxtTemp.
     ''' </summary>
-    Private Sub frmRollNumberFeedingOnNominalRoll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmRollNumberFeeding_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         If KeyAscii = Keys.Escape Then
             Call ExitPoint()
@@ -54,7 +54,7 @@ Public Class frmRollNumberFeeding
         End If
     End Sub
 
-    Private Sub frmRollNumberFeedingOnNominalRoll_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRollNumberFeeding_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim KeyCode As Short = CShort(e.KeyCode)
         ' Dividing KeyData by &H10000 leaves the modifier bits. 2 means Ctrl alone, so Ctrl+S
         ' saves but Ctrl+Shift+S (3) does not.

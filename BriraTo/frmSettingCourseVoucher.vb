@@ -53,7 +53,7 @@ Public Class frmSettingCourseVoucher
             e.Handled = True
         End If
     End Sub
-    Private Sub frmSettingHeadsInFundReceipt_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmSettingCourseVoucher_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim MyNum As Short = e.KeyCode
         ' This keeps only the modifier bits: Shift gives 1, Ctrl gives 2 and Alt gives 4. Ctrl+S
         ' matches but Ctrl+Shift+S gives 3 and does not.

@@ -14,7 +14,7 @@ Public Class frmSettingHeadsInReceipt1
     ''' Every query on this form filters on this voucher type code, taken from cmbVoucher.
     ''' </summary>
     Dim byteV_Type As Byte
-    Private Sub frmSettingHeadsInFundReceipt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSettingHeadsInReceipt1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Con As Object, Cmd As OleDbCommand, Dr As OleDbDataReader
         Con = New OleDbConnection
         Con.ConnectionString = ConString
@@ -73,7 +73,7 @@ Public Class frmSettingHeadsInReceipt1
         Con.Close()
     End Sub
 
-    Private Sub frmSettingHeadsInFundReceipt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmSettingHeadsInReceipt1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim intasciichar As Short
         intasciichar = Asc(e.KeyChar)
         If intasciichar = Keys.Escape Then
@@ -87,7 +87,7 @@ Public Class frmSettingHeadsInReceipt1
         End If
     End Sub
 
-    Private Sub frmSettingHeadsInFundReceipt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmSettingHeadsInReceipt1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim ckey As Short
         ckey = CShort(e.KeyCode)
         Dim II As Short

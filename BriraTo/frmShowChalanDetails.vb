@@ -4,7 +4,7 @@ Public Class frmShowChalanDetails
     ''' <summary>
     ''' Opens the form inside MDIParent1.
     ''' </summary>
-    Private Sub frmCourse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmShowChalanDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
     End Sub
 

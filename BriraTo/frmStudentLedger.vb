@@ -34,7 +34,7 @@ Public Class frmStudentLedger
     ''' Fills the session list, then selects the current session. The description is assigned after
     ''' Text so the current session's description is what shows.
     ''' </summary>
-    Private Sub frmCashTransactionReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmStudentLedger_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Conn As Object = New OleDbConnection
         Dim cmd As OleDbCommand
         Dim dtRd As OleDbDataReader
@@ -56,7 +56,7 @@ Public Class frmStudentLedger
     ''' KeyPreview is on, so this sees keys before the focused control. Escape closes the form and
     ''' Enter moves focus like Tab.
     ''' </summary>
-    Private Sub frmCashTransactionReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmStudentLedger_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim kAsciiValue As Short = Asc(e.KeyChar)
         If kAsciiValue = Keys.Escape Then
             ExitPoint()

@@ -8,7 +8,7 @@ Public Class frmSubjectOpted
     Private strCond As String
     Dim PartNumList As String
 
-    Private Sub frmFeeStructure_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSubjectOpted_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Cn As Object
         Dim cmd As OleDbCommand
         Dim dr As OleDbDataReader
@@ -55,7 +55,7 @@ Public Class frmSubjectOpted
     ''' KeyPreview is on, so this sees keys before the focused control. Enter moves focus as Tab
     ''' would, and Esc closes the form.
     ''' </summary>
-    Private Sub frmFeeStructure_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmSubjectOpted_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim nKeyAscii As Short = Asc(e.KeyChar)
 
         Select Case nKeyAscii

@@ -16,7 +16,7 @@ Public Class frmSubjectSelectionSetting
     ''' Fills the course list with active courses only, then shows the grid. No course is chosen
     ''' yet, so the grid shows only its header.
     ''' </summary>
-    Private Sub frmCourseSubject_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSubjectSelectionSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Con As Object
         Dim Com As OleDb.OleDbCommand
         Dim RecSrCourse As OleDb.OleDbDataReader
@@ -44,7 +44,7 @@ Public Class frmSubjectSelectionSetting
     ''' <summary>
     ''' KeyPreview is on, so this handler sees keys pressed in any control on the form.
     ''' </summary>
-    Private Sub frmCourseSubject_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmSubjectSelectionSetting_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim keycode As Short
         Dim shiftkey As Short
 

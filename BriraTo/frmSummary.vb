@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Public Class frmSummary
     Dim SessionCode As Byte
     Dim strCond As String
-    Private Sub frmFeeStructure_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSummary_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim ConnectionLocal As New OleDbConnection
         ConnectionLocal.ConnectionString = ConString
         ConnectionLocal.Open()
@@ -45,7 +45,7 @@ Public Class frmSummary
         ConnectionLocal.Close()
     End Sub
 
-    Private Sub frmFeeStructure_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmSummary_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyPressed As Short
         KeyPressed = Asc(e.KeyChar)
         ' With KeyPreview on, the form sees keys before the focused control. Esc closes the form,

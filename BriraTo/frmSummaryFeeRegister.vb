@@ -47,7 +47,7 @@ Public Class frmSummaryFeeRegister
     Private cmd1 As OleDbCommand
     Private dtRd1 As OleDbDataReader
 
-    Private Sub frmDetailFeeRegister_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSummaryFeeRegister_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cmd As OleDbCommand
         Dim dtRd As OleDbDataReader
 
@@ -105,7 +105,7 @@ Public Class frmSummaryFeeRegister
     ''' <summary>
     ''' KeyPreview is on, so Esc closes the form and Enter moves focus like Tab from any control.
     ''' </summary>
-    Private Sub frmDetailFeeRegister_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmSummaryFeeRegister_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         If KeyAscii = Keys.Escape Then
             ExitPoint()

@@ -5,7 +5,7 @@ Public Class frmTransferLockerAmtToBank
     Dim byteV_TYPE As Byte
     Dim Perm As New DatabaseLibrary.PermissionOnCCC(1025)
 
-    Private Sub frmCourse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTransferLockerAmtToBank_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dataReader As OleDbDataReader
         Dim cmd As OleDbCommand
         Dim mconn As New OleDbConnection

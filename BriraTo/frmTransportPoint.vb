@@ -66,7 +66,7 @@ Public Class frmTransportPoint
         If KeyAscii = 0 Then e.Handled = True
     End Sub
 
-    Private Sub frmCourse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmTransportPoint_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim KeyCode As Short = CShort(e.KeyCode)
         ' The modifier bits of KeyData are shifted down, so Shift = 1, Ctrl = 2 and Alt = 4. Shift
         ' = 2 therefore means Ctrl alone: Ctrl+S saves and Ctrl+D deletes, while Ctrl+Shift+S

@@ -5,7 +5,7 @@ Public Class frmTransportationQuery
 
     Dim strCond As String
 
-    Private Sub frmStudentList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTransportationQuery_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cn As New OleDbConnection
         Dim cmd As OleDbCommand
         Dim dr As OleDbDataReader
@@ -58,7 +58,7 @@ Public Class frmTransportationQuery
         cn.Close()
     End Sub
 
-    Private Sub frmStudentList_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmTransportationQuery_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim NewKey As Short
 
         NewKey = Asc(e.KeyChar)          'Convert The KeyCode Value Into A KeyChar

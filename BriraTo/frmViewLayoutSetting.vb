@@ -10,7 +10,7 @@ Public Class frmViewLayoutSetting
     '   Module    : Setting
     '-----------------------------------------------------------------------------
     Public byteOperation As Byte
-    Private Sub frmCourse_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmViewLayoutSetting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = MDIParent1
 
         cmbViewName.Items.Add("Identity Card")

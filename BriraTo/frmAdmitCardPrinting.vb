@@ -11,7 +11,7 @@ Public Class frmAdmitCardPrinting
     Dim YCo_ordinate As Single
     Dim LeftMarg As Single
     Dim RightMarg As Single
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim CenterAline As New StringFormat
     Dim Wdth As Integer
     Dim Hight As Integer
@@ -669,7 +669,7 @@ Public Class frmAdmitCardPrinting
             Exit Sub
         End If
 
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CenterAline.Alignment = StringAlignment.Center
         sf.FormatFlags = StringFormatFlags.LineLimit
         sf.Trimming = StringTrimming.Word

@@ -11,7 +11,7 @@ Public Class frmCashTransactionByFeeReceipt
     Dim IsPageFooter As Boolean
     Dim LinePerPage As Single
     Dim YCo_ordinate, LeftMarg, RightMarg, HeightOfNextLine As Single
-    Dim LeftAline, CentreAline As New StringFormat
+    Dim RightAline, CentreAline As New StringFormat
     Dim RepSection As Byte
     Dim TotReceived, TotPayment As Double
     Dim tmpAmt As Double
@@ -297,7 +297,7 @@ Public Class frmCashTransactionByFeeReceipt
             Else
                 TotReceived = TotReceived + tmpAmt
             End If
-            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
             ' If the next line would cross the bottom margin, the page ends here and another page
             ' is requested. dtRd1 stays on the next unread row, and IsPageHeader makes the next
@@ -327,15 +327,15 @@ Public Class frmCashTransactionByFeeReceipt
             MyTempFont = Nothing : MyTempFont = New Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Total Number of Vouchers        : " & TotCVchr + TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Grand Total Amount        :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Number of Cancelled Vouchers : " & TotCVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Cancelled Rece. Amt.       :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Number of Gunuine Vouchers   : " & TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Total Gunuine Rece. Amt.:", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             ' RepSection 2 stops the totals block from being drawn again until a new report header
@@ -363,8 +363,8 @@ Public Class frmCashTransactionByFeeReceipt
     Private Sub PrintReport()
         IsReportHeader = True : IsPageHeader = True
         IsReportFooter = False : IsPageFooter = False
-        ' LeftAline is set to Far, so amounts drawn with it are right-aligned in their box.
-        LeftAline.Alignment = StringAlignment.Far : CentreAline.Alignment = StringAlignment.Center
+        ' RightAline is set to Far, so amounts drawn with it are right-aligned in their box.
+        RightAline.Alignment = StringAlignment.Far : CentreAline.Alignment = StringAlignment.Center
         PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_CTR_LM", "**")
         PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_CTR_TM", "**")
         ' A fixed 1-inch bottom margin; it sets where the page break in PrintPage happens.

@@ -14,7 +14,7 @@ Public Class frmCashTransactionByReceiptVoucher
     Dim IsReportHeader, IsPageHeader, IsReportFooter, IsPageFooter As Boolean
     Dim LinePerPage As Single
     Dim YCo_ordinate, LeftMarg, RightMarg, HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim RepSection As Byte
     Dim TotReceived, TotPayment, tmpAmt As Double
     Dim MyConnG = New OleDbConnection
@@ -281,9 +281,9 @@ Public Class frmCashTransactionByReceiptVoucher
             Else
                 TotReceived += tmpAmt
             End If
-            ' LeftAline is right-aligned, so amounts end at LeftMarg + 750 and their decimals line
+            ' RightAline is right-aligned, so amounts end at LeftMarg + 750 and their decimals line
             ' up.
-            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
             'Next Page
@@ -311,15 +311,15 @@ Public Class frmCashTransactionByReceiptVoucher
         e.Graphics.DrawString("Total Number of Vouchers        : " & TotCVchr + TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
         e.Graphics.DrawString("Grand Total Amount        :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
         ' The box runs from 580 to 750, matching the right edge of the amount column.
-        e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
         YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("Number of Cancelled Vouchers : " & TotCVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
         e.Graphics.DrawString("Cancelled Rece. Amt.       :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-        e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
         YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("Number of Gunuine Vouchers   : " & TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
         e.Graphics.DrawString("Total Gunuine Rece. Amt.:", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-        e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
         YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
         'Print Footer
         IsReportHeader = True
@@ -347,7 +347,7 @@ Public Class frmCashTransactionByReceiptVoucher
         IsReportFooter = False
         IsPageFooter = False
         ' Right-aligns every text drawn into a box with this format.
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
 
         ' PrintDocument margins and sizes are in hundredths of an inch, which matches the "100
         ' Points=1 Inch" note on the form.

@@ -12,7 +12,7 @@ Public Class frmCollectionReport
     Dim LeftMarg As Single
     Dim RightMarg As Single
     Dim HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim CentreAline As New StringFormat
     Dim MyConnG As Object = New OleDb.OleDbConnection
     Dim strFH As String
@@ -201,7 +201,7 @@ Public Class frmCollectionReport
                     e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                     e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
-                    e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                     e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -222,7 +222,7 @@ Public Class frmCollectionReport
             End If
             STot = STot + tmpAmt
             GTot = GTot + tmpAmt
-            e.Graphics.DrawString(IIf(tmpAmt = 0, "NIL", FormatNum(tmpAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(tmpAmt = 0, "NIL", FormatNum(tmpAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             ' If one more line would pass the bottom margin, ask for another page and leave. The
             ' page header is redrawn on the next call.
@@ -240,7 +240,7 @@ Public Class frmCollectionReport
             e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
-            e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -262,7 +262,7 @@ Public Class frmCollectionReport
         e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("Grand Total :-", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
-        e.Graphics.DrawString(IIf(GTot = 0, "NIL", FormatNum(GTot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(IIf(GTot = 0, "NIL", FormatNum(GTot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -284,7 +284,7 @@ Public Class frmCollectionReport
         IsReportFooter = False
         IsPageFooter = False
         ' Far alignment right-aligns the amounts inside their 100-wide boxes at LeftMarg + 500.
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CentreAline.Alignment = StringAlignment.Center
 
         ' PrintDocument margins and paper sizes are in hundredths of an inch, matching the "100

@@ -13,7 +13,7 @@ Public Class frmCollectionReportByReceiptVoucher
     Dim YCo_ordinate As Single
     Dim LeftMarg As Single
     Dim HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim CentreAline As New StringFormat
     Dim MyConnG As Object = New OleDb.OleDbConnection
     Dim RCCodes As New List(Of String)
@@ -184,7 +184,7 @@ Public Class frmCollectionReportByReceiptVoucher
             tmpAmt = GetCollectionOfRC(dtRd1.GetString(0), dtRd1.GetDateTime(1), dtRd1.GetDateTime(1), cmbUser.Text)
             STot = STot + tmpAmt
             GTot = GTot + tmpAmt
-            e.Graphics.DrawString(IIf(tmpAmt = 0, "NIL", FormatNum(tmpAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(tmpAmt = 0, "NIL", FormatNum(tmpAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
                 IsPageHeader = True
@@ -225,7 +225,7 @@ Public Class frmCollectionReportByReceiptVoucher
         e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
         e.Graphics.DrawString(strCaption, MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
-        e.Graphics.DrawString(IIf(dblAmount = 0, "NIL", FormatNum(dblAmount, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(IIf(dblAmount = 0, "NIL", FormatNum(dblAmount, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 500, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 300, YCo_ordinate)
         YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -234,7 +234,7 @@ Public Class frmCollectionReportByReceiptVoucher
     Private Sub PrintReport()
         IsReportHeader = True
         IsPageHeader = True
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CentreAline.Alignment = StringAlignment.Center
 
         ' Hundredths of an inch, as the page setting's "100 Points=1 Inch" says.

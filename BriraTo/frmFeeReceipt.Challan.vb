@@ -44,7 +44,7 @@ Partial Public Class frmFeeReceipt
             IsPageHeader = True
             IsReportFooter = False
             IsPageFooter = False
-            LeftAline.Alignment = StringAlignment.Far
+            RightAline.Alignment = StringAlignment.Far
 
             If prnMod = 1 Then
                 PD.DefaultPageSettings.Margins.Left = CInt(DatabaseLibrary.GetEnvironment("PR_TV_PG_LM", "**"))

@@ -223,9 +223,9 @@ Partial Public Class frmFeeReceipt
                 e.Graphics.DrawString(Trim(PrnSrNo) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 ' Column 11 is the amount, drawn in a 100 wide box starting 200 to the right of
                 ' the particulars.
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 e.Graphics.DrawString(Trim(PrnSrNo) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, (LeftMarg + XAdd1), YCo_ordinate)
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF((LeftMarg + 200) + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF((LeftMarg + 200) + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
                 ' Column 8 holds "**" on every row except the last of a group, which carries the
@@ -235,9 +235,9 @@ Partial Public Class frmFeeReceipt
                     MyFont = Nothing
                     MyFont = New Font("Verdana", 14, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Pixel)
                     e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
-                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, (LeftMarg + XAdd1), YCo_ordinate)
-                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF((LeftMarg + 200) + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF((LeftMarg + 200) + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                     ' Guard so the next group's heading is not read past the last row.
                     If intRow + 1 < Grid.Rows Then
@@ -279,12 +279,12 @@ Partial Public Class frmFeeReceipt
                 MyFont = New Font("Rupee Foradian", 14, FontStyle.Regular, GraphicsUnit.Pixel)
                 ' Concession and grand total share one line. The boxes at +0 (105 wide) and +160
                 ' (140 wide) line up under the heading drawn above.
-                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
                 MyFont = Nothing
                 MyFont = New Font("Rupee Foradian", 14, FontStyle.Bold, GraphicsUnit.Pixel)
-                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 ' The advance uses the bold Rupee font height, since that is the font set last.
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -353,10 +353,10 @@ Partial Public Class frmFeeReceipt
             e.Graphics.DrawString("Father's Name   : " & txtFatherName.Text, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             MyFont = Nothing
             MyFont = New Font("Rupee Foradian", 14, FontStyle.Regular, GraphicsUnit.Pixel)
-            e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
             MyFont = Nothing
             MyFont = New Font("Rupee Foradian", 14, FontStyle.Bold, GraphicsUnit.Pixel)
-            e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
             MyFont = Nothing
             MyFont = New Font("Verdana", 14, FontStyle.Regular, GraphicsUnit.Pixel)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)

@@ -52,7 +52,7 @@ Partial Public Class frmFeeReceipt
 
             e.Graphics.DrawString("Registration Number : " & Trim(Me.txtRegistrationNumber.Text) & " [" & Trim(Me.lblRegularPrivate.Text) & "]", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Instalment : " & Me.cmbInstallment.Text & " To " & Me.cmbToInstallment.Text, MyFont, Brushes.Black, _
-                                  New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                  New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
@@ -137,7 +137,7 @@ Partial Public Class frmFeeReceipt
             ' Amounts go in a box 100 wide, starting 200 right of the item text in the left column
             ' and 215 right of it in the right column.
             e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, _
-                                   New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                   New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
             ' Column 8 holds "**" on rows inside a group. Any other value is that group's
@@ -150,7 +150,7 @@ Partial Public Class frmFeeReceipt
                 e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
 
                 e.Graphics.DrawString(Trim(CommonLibrary.MFNum((Grid.TextMatrix(intRow, 8)))), MyFont, Brushes.Black, _
-                                    New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                    New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
@@ -197,16 +197,16 @@ Partial Public Class frmFeeReceipt
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, Brushes.Black, _
-                                  New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                  New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
             e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, _
-                                  New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                  New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
             e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, Brushes.Black, _
-                                  New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                  New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
             e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, _
-                                  New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                  New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
             If MyFont IsNot Nothing Then MyFont.Dispose()
             MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
@@ -214,7 +214,7 @@ Partial Public Class frmFeeReceipt
             ' The paid amount is bold and has a wider box (140) than the other four amounts, which
             ' use 105.
             e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, _
-                                  New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                  New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 

@@ -99,7 +99,7 @@ Partial Public Class frmFeeReceipt
 				
 				' Instalment shares the registration line, and Y advances only after both are
 				' drawn.
-				e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), RightAline)
 				
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 				
@@ -185,7 +185,7 @@ Partial Public Class frmFeeReceipt
 				e.Graphics.DrawString(Trim(CStr(PrnSrNo)) & ". " & Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, System.Drawing.Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
 				' Amounts go in a 100-wide box at XAdd2, which is 200 in the left column and
 				' 565 in the right, so right-column amounts end 665 past the margin.
-				e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 11)), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 11)), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 				
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 				' Column 8 holds "**" on a row inside a group and the group's subtotal on the
@@ -195,7 +195,7 @@ Partial Public Class frmFeeReceipt
 					MyFont = Nothing
 					MyFont = New System.Drawing.Font("Verdana", 15, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Pixel)
 					e.Graphics.DrawString("---Sub Total----------------", MyFont, System.Drawing.Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-					e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.get_TextMatrix(intRow, 8)))), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+					e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.get_TextMatrix(intRow, 8)))), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 					
 					YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 					
@@ -251,16 +251,16 @@ Partial Public Class frmFeeReceipt
 				' font. If that font is not installed, another face is substituted and a plain
 				' backtick prints.
 				MyFont = New System.Drawing.Font("Rupee Foradian", 15, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
-				e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-				e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-				e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-				e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+				e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+				e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+				e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 				
 				MyFont = Nothing
 				MyFont = New System.Drawing.Font("Rupee Foradian", 15, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
 				' The grand total is the last column, drawn in bold with a 140-wide box
 				' instead of 105.
-				e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 				'==== Increment Line No
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 				
@@ -349,7 +349,7 @@ Partial Public Class frmFeeReceipt
 				
 				e.Graphics.DrawString("Registration Number : " & txtRegistrationNumber.Text & " [" & Trim(lblRegularPrivate.Text) & "]", MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
 				
-				e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), RightAline)
 				'==== Increment Line No
 				LineNo = LineNo + 1
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -429,14 +429,14 @@ Partial Public Class frmFeeReceipt
 				End If
 				
 				e.Graphics.DrawString(Trim(CStr(PrnSrNo)) & ". " & Trim(Grid.get_TextMatrix(intRow, 10)), MyFont, System.Drawing.Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-				e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 11)), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString(Trim(Grid.get_TextMatrix(intRow, 11)), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 				
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 				If Trim(Grid.get_TextMatrix(intRow, 8)) <> "**" Then
 					MyFont = Nothing
 					MyFont = New System.Drawing.Font("Verdana", 15, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Pixel)
 					e.Graphics.DrawString("---Sub Total----------------", MyFont, System.Drawing.Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-					e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.get_TextMatrix(intRow, 8)))), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+					e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.get_TextMatrix(intRow, 8)))), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 					
 					YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 					
@@ -482,14 +482,14 @@ Partial Public Class frmFeeReceipt
 				
 				MyFont = Nothing
 				MyFont = New System.Drawing.Font("Rupee Foradian", 15, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
-				e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-				e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-				e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-				e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+				e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+				e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+				e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 				
 				MyFont = Nothing
 				MyFont = New System.Drawing.Font("Rupee Foradian", 15, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel)
-				e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+				e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 				'==== Increment Line No
 				LineNo = LineNo + 1
 				YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)

@@ -123,7 +123,7 @@ Partial Public Class frmFeeReceipt
     ''' <summary>
     ''' One StringFormat is built once and reused for every printed line rather than per draw call.
     ''' </summary>
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim Section As Byte
     Dim YDetailsStart As Single, YDetailsEnd As Single
     Dim XAdd1 As Single, XAdd2 As Single
@@ -154,7 +154,7 @@ Partial Public Class frmFeeReceipt
     Dim subject As String
 
     ''' <summary>
-    ''' Field initializers such as Perm and LeftAline run before this body, so they already exist
+    ''' Field initializers such as Perm and RightAline run before this body, so they already exist
     ''' when InitializeComponent builds the controls.
     ''' </summary>
     Public Sub New()

@@ -39,7 +39,7 @@ Partial Public Class frmFeeReceipt_Gen
             IsPageHeader = True
             IsReportFooter = False
             IsPageFooter = False
-            LeftAline.Alignment = StringAlignment.Far
+            RightAline.Alignment = StringAlignment.Far
             If prnMod = 1 Then
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_TV_PG_LM", "**")
                 PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_TV_PG_TM", "**")

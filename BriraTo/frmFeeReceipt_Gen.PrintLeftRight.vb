@@ -174,19 +174,19 @@ Partial Public Class frmFeeReceipt_Gen
             ' row except the last row of a group, where it holds that group's subtotal.
             Do While intRow < Grid.Rows
                 e.Graphics.DrawString(Trim(CStr(PrnSrNo)) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 e.Graphics.DrawString(Trim(CStr(PrnSrNo)) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200 + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200 + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 If Trim(Grid.TextMatrix(intRow, 8)) <> "**" Then
                     MyFont = Nothing
                     MyFont = New Font("Verdana", 14, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Pixel)
                     e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                     ' CDbl throws if column 8 is neither "**" nor numeric.
-                    e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.TextMatrix(intRow, 8)))), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.TextMatrix(intRow, 8)))), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                     e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-                    e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.TextMatrix(intRow, 8)))), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200 + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(Trim(MFNum(CDbl(Grid.TextMatrix(intRow, 8)))), MyFont, Brushes.Black, New RectangleF(LeftMarg + 200 + XAdd1, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                     YCo_ordinate += MyFont.GetHeight(e.Graphics)
                     ' No heading follows the subtotal of the last row.
@@ -221,13 +221,13 @@ Partial Public Class frmFeeReceipt_Gen
                 ' The concession box starts at the left margin and is 105 wide. The grand total
                 ' box starts 160 across and is 140 wide, so the two fit under the heading's two
                 ' halves.
-                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 MyFont = Nothing
                 MyFont = New Font("Rupee Foradian", 14, FontStyle.Bold, GraphicsUnit.Pixel)
-                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
                 MyFont = Nothing
@@ -298,11 +298,11 @@ Partial Public Class frmFeeReceipt_Gen
             MyFont = New Font("Rupee Foradian", 14, FontStyle.Regular, GraphicsUnit.Pixel)
             ' Concession and total are drawn on the same row as the father's name, because Y is
             ' not advanced until after that row.
-            e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd1, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
             MyFont = Nothing
             MyFont = New Font("Rupee Foradian", 14, FontStyle.Bold, GraphicsUnit.Pixel)
-            e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 160 + XAdd1, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 
             MyFont = Nothing
             MyFont = New Font("Verdana", 14, FontStyle.Regular, GraphicsUnit.Pixel)

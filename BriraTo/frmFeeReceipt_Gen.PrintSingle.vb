@@ -43,7 +43,7 @@ Partial Public Class frmFeeReceipt_Gen
             e.Graphics.DrawString("Registration Number : " & txtRegistrationNumber.Text & " [" & Trim(lblRegularPrivate.Text) & "]", MyFont, Brushes.Black, _
                                                       LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, MyFont, Brushes.Black, _
-                                                      New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                                      New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, _
             LeftMarg, YCo_ordinate)
@@ -121,7 +121,7 @@ Partial Public Class frmFeeReceipt_Gen
             e.Graphics.DrawString(Trim(PrnSrNo) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, _
                             LeftMarg + XAdd1, YCo_ordinate)
             e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, _
-                          New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                          New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
             ' Column 8 holds "**" for rows that do not close a group. Any other value is the
@@ -132,7 +132,7 @@ Partial Public Class frmFeeReceipt_Gen
                 e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, _
                                 LeftMarg + XAdd1, YCo_ordinate)
                 e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, _
-                          New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                          New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                 ' The next group's heading is read from the next row, so it is skipped after the
@@ -187,20 +187,20 @@ Partial Public Class frmFeeReceipt_Gen
             MyFont = New System.Drawing.Font("Rupee Foradian", 15, FontStyle.Regular, GraphicsUnit.Pixel)
 
             e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, Brushes.Black, _
-                                      New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                      New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
             e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, _
-            New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+            New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
             e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, Brushes.Black, _
-                                     New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                     New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
 
             e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, _
-                                      New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                      New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
             MyFont.Dispose()
             ' Only the payable amount is bold, and its box is 140 wide instead of 105 to fit the
             ' larger figure.
             MyFont = New System.Drawing.Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, _
-                                      New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+                                      New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
             MyFont.Dispose()

@@ -88,7 +88,7 @@ Partial Public Class frmFeeReceipt_Gen
                                                 MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 
                 e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, _
-                            MyFont, Brushes.Black, New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), LeftAline)
+                            MyFont, Brushes.Black, New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                 e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
@@ -158,7 +158,7 @@ Partial Public Class frmFeeReceipt_Gen
                 End If
 
                 e.Graphics.DrawString(Trim(PrnSrNo) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
                 ' Column 8 holds "**" on rows inside a group; any other value marks the last row
@@ -168,7 +168,7 @@ Partial Public Class frmFeeReceipt_Gen
                     MyFont = Nothing : MyFont = New Font("Verdana", 15, FontStyle.Underline Or FontStyle.Bold, GraphicsUnit.Pixel)
                     'equivalent or px
                     e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
                     If intRow + 1 < Grid.Rows Then
@@ -206,12 +206,12 @@ Partial Public Class frmFeeReceipt_Gen
 
                 ' The x offsets 0, 110, 235, 420 and 520 place each amount under its caption in
                 ' the pipe-separated line above. The grand total box is wider, at 140, and bold.
-                e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
                 MyFont = Nothing : MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                 MyFont = Nothing : MyFont = New Font("Verdana", 15, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -282,7 +282,7 @@ Partial Public Class frmFeeReceipt_Gen
                                                 MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
 
                 e.Graphics.DrawString("Instalment : " & cmbInstallment.Text & " To " & cmbToInstallment.Text, _
-                            MyFont, Brushes.Black, New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), LeftAline)
+                            MyFont, Brushes.Black, New RectangleF(LeftMarg + 240, YCo_ordinate, 430, MyFont.GetHeight(e.Graphics)), RightAline)
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                 e.Graphics.DrawString("=====================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
@@ -351,14 +351,14 @@ Partial Public Class frmFeeReceipt_Gen
                 End If
 
                 e.Graphics.DrawString(Trim(PrnSrNo) & ". " & Trim(Grid.TextMatrix(intRow, 10)), MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(Trim(Grid.TextMatrix(intRow, 11)), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
                 If Trim(Grid.TextMatrix(intRow, 8)) <> "**" Then
                     MyFont = Nothing : MyFont = New Font("Verdana", 15, FontStyle.Underline Or FontStyle.Bold, GraphicsUnit.Pixel)
                     'equivalent or px
                     e.Graphics.DrawString("---Sub Total----------------", MyFont, Brushes.Black, LeftMarg + XAdd1, YCo_ordinate)
-                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(Trim(MFNum(Grid.TextMatrix(intRow, 8))), MyFont, Brushes.Black, New RectangleF(LeftMarg + XAdd2, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
                     If intRow + 1 < Grid.Rows Then
@@ -391,12 +391,12 @@ Partial Public Class frmFeeReceipt_Gen
 
                 MyFont = Nothing : MyFont = New Font("Rupee Foradian", 15, FontStyle.Regular, GraphicsUnit.Pixel) 'equivalent or px
 
-                e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtTotalAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtConsession.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 110, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositedAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 235, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString("` " & Trim(txtBallanceAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 420, YCo_ordinate, 105, MyFont.GetHeight(e.Graphics)), RightAline)
                 MyFont = Nothing : MyFont = New Font("Rupee Foradian", 15, FontStyle.Bold, GraphicsUnit.Pixel)
-                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString("` " & Trim(txtDepositingAmt.Text), MyFont, Brushes.Black, New RectangleF(LeftMarg + 520, YCo_ordinate, 140, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 LineNo = LineNo + 1
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)

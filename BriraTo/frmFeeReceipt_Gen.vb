@@ -38,7 +38,7 @@ Partial Public Class frmFeeReceipt_Gen
     ''' All four names are Single, not just the last.
     ''' </summary>
     Private YCo_ordinate, LeftMarg, RightMarg, HeightOfNextLine As Single 'For setting the column of flexgrid on printing'
-    Private LeftAline As New StringFormat  'Sets left alignment value for a column of grid 
+    Private RightAline As New StringFormat  'Sets right alignment value for a column of grid 
     Private Section As Byte 'Section Counter 0-Zero for reportheader,1-for PageHeader,2-for Detail,3-for Report Footer and 4-for Page Footer
     ''' <summary>
     ''' All five names are Single.

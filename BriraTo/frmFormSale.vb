@@ -40,7 +40,7 @@ Public Class frmFormSale
     Dim LineNo As Single, LinePerPage As Single
     Dim YCo_ordinate As Single, LeftMarg As Single
     Dim RightMarg As Single
-    Dim HeightOfNextLine As Single, LeftAline As New StringFormat
+    Dim HeightOfNextLine As Single, RightAline As New StringFormat
     ''' <summary>
     ''' Drives the two-copy layout of print mode 2; 1 means both copies are still to be drawn.
     ''' </summary>
@@ -1432,7 +1432,7 @@ Public Class frmFormSale
         ' Only button values 3 and 4 produce output: 3 opens the preview and 4 prints straight
         ' away. Any other value prints nothing.
         If btn = GC__DIRECTONPRINTER Or btn = GC__PREVIEW Then
-            LeftAline.Alignment = StringAlignment.Far
+            RightAline.Alignment = StringAlignment.Far
             If prnMod = 1 Then
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_SV_PG_LM", "**")
                 PD.DefaultPageSettings.Margins.Top = GetEnvironment("PR_SV_PG_TM", "**")

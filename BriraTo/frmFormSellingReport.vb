@@ -10,7 +10,7 @@ Public Class frmFormSellingReport
     Dim MyFont As Font, MyTempFont As Font
     Dim IsReportHeader, IsPageHeader, IsReportFooter, IsPageFooter As Boolean
     Dim LinePerPage, YCo_ordinate, LeftMarg, RightMarg, HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat, CenterAline As New StringFormat
+    Dim RightAline As New StringFormat, CenterAline As New StringFormat
     ''' <summary>
     ''' STot and STot1 hold the amount and count of the current group. STot2 and TotReceived run for
     ''' the whole report.
@@ -267,8 +267,8 @@ Public Class frmFormSellingReport
                         e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
                         YCo_ordinate += MyFont.GetHeight(e.Graphics)
                         e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
-                        e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                        e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                        e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                        e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                         YCo_ordinate += MyFont.GetHeight(e.Graphics)
                         e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
                         YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -285,10 +285,10 @@ Public Class frmFormSellingReport
                 ' Rows flagged "C" are cancelled receipts. They go only into the cancelled count
                 ' and amount, never into the subtotals or TotReceived.
                 If Trim(dtRd1.GetString(13)) = "C" Then
-                    e.Graphics.DrawString("(Can.)" & Trim(dtRd1.GetInt64(14)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 155, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString("(Can.)" & Trim(dtRd1.GetInt64(14)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 155, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     TotCVchr = TotCVchr + 1
                 Else
-                    e.Graphics.DrawString(dtRd1.GetInt64(14), MyFont, Brushes.Black, New RectangleF(LeftMarg + 155, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(dtRd1.GetInt64(14), MyFont, Brushes.Black, New RectangleF(LeftMarg + 155, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                     TotFVchr = TotFVchr + 1
                 End If
                 e.Graphics.DrawString(Format(dtRd1.GetDateTime(2), "dd-MMM-yyyy"), MyFont, Brushes.Black, LeftMarg + 260, YCo_ordinate)
@@ -302,7 +302,7 @@ Public Class frmFormSellingReport
                     STot1 = STot1 + 1
                     STot2 = STot2 + 1
                 End If
-                e.Graphics.DrawString(FormatNum(dtRd1.GetDouble(9), 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(dtRd1.GetDouble(9), 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 ' Ends the page when the next line would cross the bottom margin. The current row
                 ' is already drawn and counted, so the next call draws the column headings and
@@ -319,8 +319,8 @@ Public Class frmFormSellingReport
                 e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
-                e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 e.Graphics.DrawString("==============================", MyFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -348,8 +348,8 @@ Public Class frmFormSellingReport
                             e.Graphics.DrawString(PreData1, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                             e.Graphics.DrawString(GetPart(PreData1, PreData2), MyFont, Brushes.Black, LeftMarg + 130, YCo_ordinate)
                             e.Graphics.DrawString(GetFormDescToCode(PreData3), MyFont, Brushes.Black, LeftMarg + 270, YCo_ordinate)
-                            e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                            e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                            e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                            e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                             YCo_ordinate += MyFont.GetHeight(e.Graphics)
                             STot = 0
                             STot1 = 0
@@ -382,8 +382,8 @@ Public Class frmFormSellingReport
                 e.Graphics.DrawString(PreData1, MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
                 e.Graphics.DrawString(GetPart(PreData1, PreData2), MyFont, Brushes.Black, LeftMarg + 130, YCo_ordinate)
                 e.Graphics.DrawString(GetFormDescToCode(PreData3), MyFont, Brushes.Black, LeftMarg + 270, YCo_ordinate)
-                e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(IIf(STot1 = 0, "NIL", STot1), MyFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                e.Graphics.DrawString(IIf(STot = 0, "NIL", FormatNum(STot, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 STot = 0
                 PreData1 = ""
@@ -417,7 +417,7 @@ Public Class frmFormSellingReport
                     STot1 = STot1 + 1
                     STot2 = STot2 + 1
                 End If
-                e.Graphics.DrawString(FormatNum(dtRd1.GetDouble(9), 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(dtRd1.GetDouble(9), 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
                 If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
                     IsPageHeader = True
@@ -436,8 +436,8 @@ Public Class frmFormSellingReport
             e.Graphics.DrawString("Total :", MyTempFont, Brushes.Black, LeftMarg + 390, YCo_ordinate)
             ' STot2 is never reset between groups, so here it holds the count of every "O" row in
             ' the report.
-            e.Graphics.DrawString(IIf(STot2 = 0, "NIL", STot2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(STot2 = 0, "NIL", STot2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 450, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
         Else
             MyTempFont = Nothing
@@ -446,15 +446,15 @@ Public Class frmFormSellingReport
             ' one cancelled print Grand 300.00, Cancelled 100.00 and Genuine 200.00.
             e.Graphics.DrawString("Total Number of Vouchers        : " & TotCVchr + TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Grand Total Amount        :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived + TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Number of Cancelled Vouchers : " & TotCVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Cancelled Rece. Amt.       :", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotCVchrAmt, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Number of Gunuine Vouchers   : " & TotFVchr, MyTempFont, Brushes.Black, LeftMarg, YCo_ordinate)
             e.Graphics.DrawString("Total Gunuine Rece. Amt.:", MyTempFont, Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, Brushes.Black, New RectangleF(LeftMarg + 580, YCo_ordinate, 170, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate += MyTempFont.GetHeight(e.Graphics)
         End If
         e.Graphics.DrawString("=============================================================", MyFont, Brushes.Black, LeftMarg, YCo_ordinate)
@@ -476,9 +476,8 @@ Public Class frmFormSellingReport
         IsPageHeader = True
         IsReportFooter = False
         IsPageFooter = False
-        ' Far alignment right-aligns the amount and count columns inside their rectangles, despite
-        ' the name LeftAline.
-        LeftAline.Alignment = StringAlignment.Far
+        ' Far alignment right-aligns the amount and count columns inside their rectangles.
+        RightAline.Alignment = StringAlignment.Far
         CenterAline.Alignment = StringAlignment.Center
         ' PrintDocument margins and paper sizes are in hundredths of an inch. The width 850 is 8.5
         ' inches and the bottom margin of 100 is 1 inch.

@@ -39,7 +39,7 @@ Public Class frmFormSubmission
     Dim LeftMarg As Single
     Dim RightMarg As Single
     Dim HeightOfNextLine As Single
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     ''' <summary>
     ''' For layout 2: 1 draws the top copy, 2 draws the lower copy.
     ''' </summary>
@@ -1122,8 +1122,8 @@ Public Class frmFormSubmission
             IsPageHeader = True
             IsReportFooter = False
             IsPageFooter = False
-            'leftAline
-            LeftAline.Alignment = StringAlignment.Far
+            'RightAline
+            RightAline.Alignment = StringAlignment.Far
 
             If prnMod = 1 Then
                 PD.DefaultPageSettings.Margins.Left = GetEnvironment("PR_FS_PG_LM", "**")

@@ -31,7 +31,7 @@ Public Class frmStudentFeeDetails
     Dim RightMarg As Single
     Dim HeightOfNextLine As Single
 
-    Dim LeftAline As New StringFormat
+    Dim RightAline As New StringFormat
     Dim CentreAline As New StringFormat
     ''' <summary>
     ''' This connection stays open across PrintPage calls because dtRd1 and dtRd2 are read over
@@ -346,13 +346,13 @@ CompanyMainLoop:
                     e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
                     YCo_ordinate += MyFont.GetHeight(e.Graphics)
                     e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
-                    e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                    e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                    e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                    e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                    e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                     ST_BalAmt = ST_FixAmt - ST_ConcessionAmt - ST_DipositAmt
 
-                    e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
 
                     YCo_ordinate += MyFont.GetHeight(e.Graphics)
@@ -415,7 +415,7 @@ CompanyMainLoop:
 
                 ST_FixAmt = ST_FixAmt + FixAmt
                 GT_FixAmt = GT_FixAmt + FixAmt
-                e.Graphics.DrawString(FormatNum(FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 ConcessionAmt = GetConcessionAmount(RegNo, PartSeqNo, dtRd1.GetByte(2), dtRd1.GetByte(0), dtRd1.GetByte(1), dtRd1.GetString(3), 0)
             Else
@@ -425,7 +425,7 @@ CompanyMainLoop:
             ST_ConcessionAmt = ST_ConcessionAmt + ConcessionAmt
             GT_ConcessionAmt = GT_ConcessionAmt + ConcessionAmt
 
-            e.Graphics.DrawString(FormatNum(ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             If Trim(FHType) = "C" Then
                 ' Deposite(negative Amount) ...
@@ -435,12 +435,12 @@ CompanyMainLoop:
             ST_DipositAmt = ST_DipositAmt + DipositAmt
             GT_DipositAmt = GT_DipositAmt + DipositAmt
 
-            e.Graphics.DrawString(FormatNum(DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             ' For example, fixed 1000, concession 200 and deposit 500 give a balance of 300.
             BalAmt = FixAmt - ConcessionAmt - DipositAmt
 
-            e.Graphics.DrawString(IIf(BalAmt = 0, "NIL", FormatNum(BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(BalAmt = 0, "NIL", FormatNum(BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
@@ -462,13 +462,13 @@ CompanyMainLoop:
             e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-            e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-            e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+            e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+            e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             ST_BalAmt = ST_FixAmt - ST_ConcessionAmt - ST_DipositAmt
 
-            e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
@@ -515,13 +515,13 @@ RPTSecondPartLoop:
                         e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
                         YCo_ordinate += MyFont.GetHeight(e.Graphics)
                         e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
-                        e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                        e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-                        e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                        e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                        e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+                        e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                         ST_BalAmt = ST_FixAmt - ST_ConcessionAmt - ST_DipositAmt
 
-                        e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                        e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                         YCo_ordinate += MyFont.GetHeight(e.Graphics)
                         e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
@@ -570,7 +570,7 @@ RPTSecondPartLoop:
                     ST_FixAmt = ST_FixAmt + tmpFixAmt
                     GT_FixAmt = GT_FixAmt + tmpFixAmt
 
-                    e.Graphics.DrawString(FormatNum(tmpFixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                    e.Graphics.DrawString(FormatNum(tmpFixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                     ' Calculate the Concession amount of  This installment...
                     ConcessionAmt = GetConcessionAmount(RegNo, PartSeqNo, dtRd2.GetByte(1), dtRd2.GetByte(0), dtRd2.GetByte(0), dtRd2.GetString(2), 0)
@@ -584,11 +584,11 @@ RPTSecondPartLoop:
                 ST_ConcessionAmt = ST_ConcessionAmt + ConcessionAmt
                 GT_ConcessionAmt = GT_ConcessionAmt + ConcessionAmt
 
-                e.Graphics.DrawString(FormatNum(ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 'Calulate the Balance Amount ....
                 BalAmt = tmpFixAmt - ConcessionAmt
-                e.Graphics.DrawString(FormatNum(BalAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(BalAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
@@ -613,13 +613,13 @@ RPTSecondPartLoop:
             e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("Total:-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-            e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-            e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(ST_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+            e.Graphics.DrawString(FormatNum(ST_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+            e.Graphics.DrawString(FormatNum(ST_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             ST_BalAmt = ST_FixAmt - ST_ConcessionAmt - ST_DipositAmt
 
-            e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(IIf(ST_BalAmt = 0, "NIL", FormatNum(ST_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
             YCo_ordinate += MyFont.GetHeight(e.Graphics)
             e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
@@ -654,15 +654,15 @@ RPTSecondPartLoop:
 
         e.Graphics.DrawString("Grand Total :-", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
 
-        e.Graphics.DrawString(FormatNum(GT_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-        e.Graphics.DrawString(FormatNum(GT_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
-        e.Graphics.DrawString(FormatNum(GT_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(FormatNum(GT_FixAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 460, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+        e.Graphics.DrawString(FormatNum(GT_ConcessionAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 530, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
+        e.Graphics.DrawString(FormatNum(GT_DipositAmt, 2), MyFont, Brushes.Black, New RectangleF(LeftMarg + 630, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
         ' The grand balance uses the same formula as a row. For example, fixed 5000, concession
         ' 1000 and deposit 3000 give 1000.
         GT_BalAmt = GT_FixAmt - GT_ConcessionAmt - GT_DipositAmt
 
-        e.Graphics.DrawString(IIf(GT_BalAmt = 0, "NIL", FormatNum(GT_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+        e.Graphics.DrawString(IIf(GT_BalAmt = 0, "NIL", FormatNum(GT_BalAmt, 2)), MyFont, Brushes.Black, New RectangleF(LeftMarg + 700, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
 
         YCo_ordinate += MyFont.GetHeight(e.Graphics)
         e.Graphics.DrawString("=======================================================", MyFont, Brushes.Black, LeftMarg + 340, YCo_ordinate)
@@ -692,9 +692,9 @@ RPTSecondPartLoop:
         IsReportFooter = False
         IsPageFooter = False
 
-        ' LeftAline is set to Far, so the amount columns are right-aligned in their 100-wide
+        ' RightAline is set to Far, so the amount columns are right-aligned in their 100-wide
         ' boxes.
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CentreAline.Alignment = StringAlignment.Center
 
         ' Set the Print setting For PD --- Console

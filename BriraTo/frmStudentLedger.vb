@@ -13,7 +13,7 @@ Public Class frmStudentLedger
     Private MyTempFont As Font
     Private IsReportHeader, IsPageHeader, IsReportFooter, IsPageFooter As Boolean
     Private LinePerPage, YCo_ordinate, LeftMarg, RightMarg, HeightOfNextLine As Single
-    Private LeftAline As New StringFormat
+    Private RightAline As New StringFormat
     Private CentreAline As New StringFormat
     Private RepSection As Byte
     Private TotReceived As Double
@@ -275,9 +275,9 @@ Public Class frmStudentLedger
                     TotReceived = TotReceived + tmpAmt
                     TotSub = TotSub + tmpAmt
                 End If
-                ' LeftAline is set to Far in PrintReport, so amounts align right in the box ending
+                ' RightAline is set to Far in PrintReport, so amounts align right in the box ending
                 ' at LeftMarg + 750. The total boxes at +630 with width 120 end at the same edge.
-                e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
                 ' Breaks the page when one more line would pass the bottom margin. IsPageHeader
@@ -296,7 +296,7 @@ Public Class frmStudentLedger
             MyTempFont = Nothing
             MyTempFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Amount By Fee Receipt:", MyTempFont, System.Drawing.Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotSub, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotSub, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
 
             TotSub = 0
@@ -338,7 +338,7 @@ Public Class frmStudentLedger
                     TotReceived = TotReceived + tmpAmt
                     TotSub = TotSub + tmpAmt
                 End If
-                e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate += MyFont.GetHeight(e.Graphics)
 
                 If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
@@ -355,7 +355,7 @@ Public Class frmStudentLedger
             MyTempFont = Nothing
             MyTempFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Amount By Receipt Voucher:", MyTempFont, System.Drawing.Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotSub, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotSub, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
 
             e.Graphics.DrawString("=============================================================", MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
@@ -364,7 +364,7 @@ Public Class frmStudentLedger
             MyTempFont = Nothing
             MyTempFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Total Deposited Amount :", MyTempFont, System.Drawing.Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotReceived, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
 
             TotSub = 0
@@ -402,7 +402,7 @@ Public Class frmStudentLedger
                     ' Refunds go only into the section subtotal, never into TotReceived.
                     TotSub = TotSub + tmpAmt
                 End If
-                e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), LeftAline)
+                e.Graphics.DrawString(FormatNum(tmpAmt, 2), MyFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 650, YCo_ordinate, 100, MyFont.GetHeight(e.Graphics)), RightAline)
                 YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
                 If YCo_ordinate + HeightOfNextLine > e.MarginBounds.Bottom Then
                     IsPageHeader = True
@@ -418,7 +418,7 @@ Public Class frmStudentLedger
             MyTempFont = Nothing
             MyTempFont = New System.Drawing.Font("Verdana", 15, FontStyle.Bold, GraphicsUnit.Pixel)
             e.Graphics.DrawString("Total Payed Amount:", MyTempFont, System.Drawing.Brushes.Black, LeftMarg + 400, YCo_ordinate)
-            e.Graphics.DrawString(FormatNum(TotSub, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), LeftAline)
+            e.Graphics.DrawString(FormatNum(TotSub, 2), MyTempFont, System.Drawing.Brushes.Black, New System.Drawing.RectangleF(LeftMarg + 630, YCo_ordinate, 120, MyFont.GetHeight(e.Graphics)), RightAline)
             YCo_ordinate = YCo_ordinate + MyTempFont.GetHeight(e.Graphics)
             ' Section 4 matches no block, so a later call that reaches here goes straight to the
             ' footer.
@@ -456,7 +456,7 @@ Public Class frmStudentLedger
         IsPageHeader = True
         IsReportFooter = False
         IsPageFooter = False
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CentreAline.Alignment = StringAlignment.Center
         ' CInt throws if a saved setting is empty or not numeric.
         PD.DefaultPageSettings.Margins.Left = CInt(GetEnvironment("PR_CTR_LM", "**"))

@@ -8,7 +8,7 @@ Public Class frmVerificationSheetPrinting
     Dim Page As Long
     Dim YCo_ordinate As Single
     Dim LeftMarg, RightMarg As Single
-    Dim LeftAline, CenterAline As New StringFormat
+    Dim RightAline, CenterAline As New StringFormat
     Dim HeightOfTitle, Hight, Gap As Integer
     Dim NoOfCols, NoOfRows As Integer
     ''' <summary>
@@ -603,7 +603,7 @@ Public Class frmVerificationSheetPrinting
         End If
 
 
-        LeftAline.Alignment = StringAlignment.Far
+        RightAline.Alignment = StringAlignment.Far
         CenterAline.Alignment = StringAlignment.Center
 
         sf.FormatFlags = StringFormatFlags.LineLimit

@@ -195,9 +195,9 @@ Public Class frmInteranceTestMarks
             ' TestMarks uses two stored codes: -8888 means no mark entered and shows as blank, and
             ' -9999 means absent and shows as "A". SaveData writes the same codes back, so both
             ' places must change together.
-            If Myread.GetInt16(5) = -8888 Then
+            If Myread.GetInt16(5) = G__MARKS_NUL Then
                 Grid.set_TextMatrix(ChkRnk, 9, "")
-            ElseIf Myread.GetInt16(5) = -9999 Then
+            ElseIf Myread.GetInt16(5) = G__MARKS_ABS Then
                 Grid.set_TextMatrix(ChkRnk, 9, "A")
             Else
                 Grid.set_TextMatrix(ChkRnk, 9, Myread.GetInt16(5))
@@ -286,10 +286,10 @@ Public Class frmInteranceTestMarks
                             ' added in the order TestMarks, FormNoPrefix, Form_No.
                             Mycommand = New OleDbCommand("Update P_FormSale Set TestMarks=? Where FormNoPrefix=? And Form_No=? And SessionCode=" & byteSessionCode & "", MyConnection)
                             If Trim(Grid.get_TextMatrix(RowCnt, 9)) = "" Then
-                                Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", CShort(-8888)))
+                                Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", G__MARKS_NUL))
 
                             ElseIf UCase(Trim(Grid.get_TextMatrix(RowCnt, 9))) = "A" Then
-                                Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", CShort(-9999)))
+                                Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", G__MARKS_ABS))
 
                             Else
                                 Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", CShort(Val(Grid.get_TextMatrix(RowCnt, 9)))))
@@ -314,7 +314,7 @@ Public Class frmInteranceTestMarks
                             Mycommand = New OleDbCommand("Update P_FormSale Set TestMarks=? Where FormNoPrefix=? And Form_No=? And SessionCode=" & byteSessionCode & "", MyConnection)
                             ' Delete only sets the mark back to the not-entered code for every
                             ' listed row; it removes no records.
-                            Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", CShort(-8888)))
+                            Mycommand.Parameters.Add(New OleDbParameter("@TestMarks", G__MARKS_NUL))
                             Mycommand.Parameters.Add(New OleDbParameter("@FormNoPrefix", Trim(Grid.get_TextMatrix(RowCnt, 0))))
                             Mycommand.Parameters.Add(New OleDbParameter("@Form_No", Grid.get_TextMatrix(RowCnt, 1)))
                             Mycommand.Transaction = MyTrans

@@ -418,17 +418,17 @@ Public Class frmMarksOnMarksSheet
             ExtObt = getMarksExtOfStudent(SessionCode, Grid.TextMatrix(I, 4), PartSeqNo, cmbSemester.Text, cmbSubjectCode.Text, cmbPaperNo.Text)
             ' -8888 is stored for "no mark" and shown blank. -9999 is stored for absent and shown
             ' as "A". SaveData writes the same two values, so both places must change together.
-            If ExtObt = -8888 Then
+            If ExtObt = G__MARKS_NUL Then
                 Grid.TextMatrix(I, 9) = ""
-            ElseIf ExtObt = -9999 Then
+            ElseIf ExtObt = G__MARKS_ABS Then
                 Grid.TextMatrix(I, 9) = "A"
             Else
                 Grid.TextMatrix(I, 9) = ExtObt
             End If
             IntObt = getMarksIntOfStudent(SessionCode, Grid.TextMatrix(I, 4), PartSeqNo, cmbSemester.Text, cmbSubjectCode.Text, cmbPaperNo.Text)
-            If IntObt = -8888 Then
+            If IntObt = G__MARKS_NUL Then
                 Grid.TextMatrix(I, 10) = ""
-            ElseIf IntObt = -9999 Then
+            ElseIf IntObt = G__MARKS_ABS Then
                 Grid.TextMatrix(I, 10) = "A"
             Else
                 Grid.TextMatrix(I, 10) = IntObt
@@ -510,9 +510,9 @@ Public Class frmMarksOnMarksSheet
                             CMD.Parameters.Add(New OleDb.OleDbParameter("@PaperNo", cmbPaperNo.Text))
 
                             If Trim(Grid.TextMatrix(Counter, 9)) = "" Then
-                                CMD.Parameters.Add(New OleDb.OleDbParameter("@ExtObtMarks", CShort(-8888)))
+                                CMD.Parameters.Add(New OleDb.OleDbParameter("@ExtObtMarks", G__MARKS_NUL))
                             ElseIf UCase(Trim(Grid.TextMatrix(Counter, 9))) = "A" Then
-                                CMD.Parameters.Add(New OleDb.OleDbParameter("@ExtObtMarks", CShort(-9999)))
+                                CMD.Parameters.Add(New OleDb.OleDbParameter("@ExtObtMarks", G__MARKS_ABS))
                             Else
                                 ' The cell text is passed through unchanged. Only the keystroke
                                 ' filter in TxtTemp_KeyPress shapes it.
@@ -520,9 +520,9 @@ Public Class frmMarksOnMarksSheet
                             End If
 
                             If Trim(Grid.TextMatrix(Counter, 10)) = "" Then
-                                CMD.Parameters.Add(New OleDb.OleDbParameter("@IntObtMarks", CShort(-8888)))
+                                CMD.Parameters.Add(New OleDb.OleDbParameter("@IntObtMarks", G__MARKS_NUL))
                             ElseIf UCase(Trim(Grid.TextMatrix(Counter, 10))) = "A" Then
-                                CMD.Parameters.Add(New OleDb.OleDbParameter("@IntObtMarks", CShort(-9999)))
+                                CMD.Parameters.Add(New OleDb.OleDbParameter("@IntObtMarks", G__MARKS_ABS))
                             Else
                                 CMD.Parameters.Add(New OleDb.OleDbParameter("@IntObtMarks", Grid.TextMatrix(Counter, 10)))
                             End If

@@ -5,7 +5,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class frmBackupSQLServer
     Private Sub frmBackupSQLServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If G__DATABASE_ENV = 2 Then
+        If G__DATABASE_ENV = GC__MSSQLSERVER Then
             txtDatabaseName.Text = G__DATABASENAME
         End If
         txtBackupFile.Text = Trim(txtDatabaseName.Text) & "_" & Format(Now, "ddMMMyyyy") & ".BAK"

@@ -263,7 +263,7 @@ Public Class frmSummaryFeeRegister
 
                 prnObj.StartPrintFrom(LeftMarg + 5, YCo_ordinate)
 
-                prnObj.PrintField(e, Grid.TextMatrix(iRR, 3), Val(Trim(Grid.TextMatrix(2, 1)) / PrnPixelRatioX), 5, 1, MyTempFont, Brushes.Black)
+                prnObj.PrintField(e, Grid.TextMatrix(iRR, 3), Val(Trim(Grid.TextMatrix(2, 1)) / PrnPixelRatioX), 5, prnObj.LeftAline, MyTempFont, Brushes.Black)
 
                 prnObj.NewLine(20)
 
@@ -346,7 +346,7 @@ Public Class frmSummaryFeeRegister
 
                             prnObj.StartPrintFrom(LeftMarg + 5, YCo_ordinate)
 
-                            prnObj.PrintField(e, Grid.TextMatrix(iRR + 1, 3), Val(Trim(Grid.TextMatrix(2, 1)) / PrnPixelRatioX), 5, 1, MyTempFont, Brushes.Black)
+                            prnObj.PrintField(e, Grid.TextMatrix(iRR + 1, 3), Val(Trim(Grid.TextMatrix(2, 1)) / PrnPixelRatioX), 5, prnObj.LeftAline, MyTempFont, Brushes.Black)
 
                             prnObj.NewLine(20)
 

@@ -197,8 +197,8 @@ Public Class frmViewLayoutSetting
         Dim objTran As OleDb.OleDbTransaction
         objcon.ConnectionString = ConString
         objcon.Open()
-        ShowQuit(2)
-        ' Nothing is written unless MYQUIT is YES after ShowQuit(2).
+        ShowQuit(GC__MODIFY)
+        ' Nothing is written unless MYQUIT is YES after ShowQuit(GC__MODIFY).
         If MYQUIT = YES Then
             objTran = objcon.BeginTransaction
             Try

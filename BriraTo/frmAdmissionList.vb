@@ -595,7 +595,7 @@ Public Class frmAdmissionList
             ' The border spans A5 to the last data row and column; LineStyle 1 is xlContinuous.
             RowIndex = RowIndex - 1 : ColWidth = ColWidth - 1
             ' Box for printing
-            appXL.Cells.Range("A5:" & Trim(Chr(ColWidth)) & Trim(RowIndex.ToString)).Borders.LineStyle = 1
+            appXL.Cells.Range("A5:" & Trim(Chr(ColWidth)) & Trim(RowIndex.ToString)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             ' Excel is left open and visible for the user to save or print.
             .Visible = True
 

@@ -311,7 +311,7 @@ Public Class frmDefaulterList
 
         ' The border stops above the grand total row. With no due rows, only the header row at row
         ' 4 is bordered.
-        xlapp.Cells.Range("A4:H" & Trim(i - 1)).Borders.LineStyle = 1
+        xlapp.Cells.Range("A4:H" & Trim(i - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
         Cmd = Nothing
         Dr = Nothing
@@ -481,7 +481,7 @@ Public Class frmDefaulterList
         xlapp.Cells.Range("F" & Trim(i) & ":G" & Trim(i)).Font.Bold = True
         xlapp.Cells.Range("F" & Trim(i) & ":G" & Trim(i)).Font.Color = RGB(255, 0, 0)
 
-        xlapp.Cells.Range("A4:G" & Trim(i - 1)).Borders.LineStyle = 1
+        xlapp.Cells.Range("A4:G" & Trim(i - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
         Cmd = Nothing
         Dr = Nothing
@@ -611,7 +611,7 @@ Public Class frmDefaulterList
         xlapp.Cells.Range("B" & Trim(i) & ":C" & Trim(i)).Font.Bold = True
         xlapp.Cells.Range("B" & Trim(i) & ":C" & Trim(i)).Font.Color = RGB(255, 0, 0)
 
-        xlapp.Cells.Range("A4:C" & Trim(i - 1)).Borders.LineStyle = 1
+        xlapp.Cells.Range("A4:C" & Trim(i - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
         Cmd1 = Nothing
         Dr1 = Nothing

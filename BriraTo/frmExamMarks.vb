@@ -581,7 +581,7 @@ Public Class frmExamMarks
         ' table.
         AA = AA - 1
         XX = XX - 1
-        XLapp.Cells.Range("A5:" & Trim(Chr(CInt(XX))) & Trim(CStr(AA))).Borders.LineStyle = 1
+        XLapp.Cells.Range("A5:" & Trim(Chr(CInt(XX))) & Trim(CStr(AA))).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
         XLapp.Visible = True
     End Sub

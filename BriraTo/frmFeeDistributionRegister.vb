@@ -375,7 +375,7 @@ Public Class frmFeeDistributionRegister
         End While
         ' Borders run from the heading row to the last data row. ExcelRow has already moved one
         ' past that row, hence the - 1.
-        i.Cells.Range("A3:" & ExcelCol(ExcelColNo - 1).Trim & (ExcelRow - 1).ToString.Trim).Borders.LineStyle = 1
+        i.Cells.Range("A3:" & ExcelCol(ExcelColNo - 1).Trim & (ExcelRow - 1).ToString.Trim).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         i.Visible = True
     End Sub
 

@@ -186,7 +186,7 @@ EndPoint:
         Next
         ' J ends one past the last data row. With 3 grid rows, data fills rows 5 to 7, J is 8, and
         ' borders cover A4:K7.
-        M_EXCEL.Cells.Range("A4:K" & Trim(J - 1)).Borders.LineStyle = 1
+        M_EXCEL.Cells.Range("A4:K" & Trim(J - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         M_EXCEL.Cells.Range("A4:K" & Trim(J - 1)).Font.Size = 10
 
         ' The totals go at J+1 to J+3, leaving one blank row. With J = 8 they fill C9 to C11.

@@ -371,7 +371,7 @@ Public Class frmFormSaleQuery
             Loop
             ' With no records TRow stays 4, so the borders and font size cover only the header row
             ' and the total reads 0.
-            .Cells.Range("A3:W" + Trim(CStr(TRow - 1))).Borders.LineStyle = 1
+            .Cells.Range("A3:W" + Trim(CStr(TRow - 1))).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             .Cells.Range("A3:W" + Trim(CStr(TRow - 1))).Font.Size = 10
 
             .Cells.Range("A" + Trim(CStr(TRow))).Value = "Total Candidates : " + Trim(CStr(TRow - 4))

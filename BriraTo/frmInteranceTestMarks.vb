@@ -508,7 +508,7 @@ Public Class frmInteranceTestMarks
         FC = FC - 1
 
 
-        xlsApplication.Cells.Range("A5:" & Trim(Chr(FC)) & Trim(Rw)).Borders.LineStyle = 1
+        xlsApplication.Cells.Range("A5:" & Trim(Chr(FC)) & Trim(Rw)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         ' The workbook is left open and unsaved for the user.
         xlsApplication.Visible = True
 

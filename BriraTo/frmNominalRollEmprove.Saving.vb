@@ -85,7 +85,7 @@ Partial Public Class frmNominalRollEmprove
         xlApp.Cells.Range("A6:" & Trim(Chr(icolno)) & "6").Font.Size = 12
         xlApp.Cells.Range("A6:" & Trim(Chr(icolno)) & "6").Font.Bold = True
 
-        xlApp.Cells.Range("A6:" & Trim(Chr(icolno)) & Trim(irowno - 1)).Borders.LineStyle = 1
+        xlApp.Cells.Range("A6:" & Trim(Chr(icolno)) & Trim(irowno - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
 
         ' This leaves a two-row gap after the roll, with each table's title one row above its
@@ -112,7 +112,7 @@ Partial Public Class frmNominalRollEmprove
 
         xlApp.Cells.Range("B" & Trim(irowno2 - 1) & ":" & Trim(Chr(icolno)) & Trim(irowno2)).Font.Size = 12
         xlApp.Cells.Range("B" & Trim(irowno2 - 1) & ":" & Trim(Chr(icolno)) & Trim(irowno2)).Font.Bold = True
-        xlApp.Cells.Range("B" & Trim(irowno2) & ":" & Trim(Chr(icolno)) & Trim(irowno - 1)).Borders.LineStyle = 1
+        xlApp.Cells.Range("B" & Trim(irowno2) & ":" & Trim(Chr(icolno)) & Trim(irowno - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
 
         ' Rows restart at irowno2 so that the subject table sits beside the category table.
@@ -133,7 +133,7 @@ Partial Public Class frmNominalRollEmprove
 
         xlApp.Cells.Range("G" & Trim(irowno2 - 1) & ":" & Trim(Chr(icolno)) & Trim(irowno2)).Font.Size = 12
         xlApp.Cells.Range("G" & Trim(irowno2 - 1) & ":" & Trim(Chr(icolno)) & Trim(irowno2)).Font.Bold = True
-        xlApp.Cells.Range("G" & Trim(irowno2) & ":" & Trim(Chr(icolno)) & Trim(irowno - 1)).Borders.LineStyle = 1
+        xlApp.Cells.Range("G" & Trim(irowno2) & ":" & Trim(Chr(icolno)) & Trim(irowno - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         HideWaitWindow()
         ' The workbook is shown to the user and is neither saved nor closed here.
         xlApp.Visible = True

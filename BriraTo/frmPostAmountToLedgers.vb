@@ -1173,7 +1173,7 @@ Public Class frmPostAmountToLedgers
             End If
             iRR = iRR + 1
         End While
-        oApp.Cells.Range("A" & Trim(lngNowRow) & ":" & "C" & Trim(startRowIndex)).Borders.LineStyle = 1
+        oApp.Cells.Range("A" & Trim(lngNowRow) & ":" & "C" & Trim(startRowIndex)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
 
         oApp.Cells.Range("A" & Trim(startRowIndex)).Value = "Total :"
         oApp.Cells.Range("A" & Trim(startRowIndex)).Font.Bold = True

@@ -211,7 +211,7 @@ Public Class frmQueriesOnHostel
             RowCnt = RowCnt + 1
         Loop
         ' RowCnt has already moved past the last data row, so RowCnt - 1 is the last filled row.
-        oXL.Cells.Range("A3:O" & Trim(RowCnt - 1)).Borders.LineStyle = 1
+        oXL.Cells.Range("A3:O" & Trim(RowCnt - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         oXL.Cells.Range("A4:O" & Trim(RowCnt - 1)).Font.Size = 10
 
         ' The summary appears only in "All" mode, because date mode drops available beds. Example:
@@ -230,7 +230,7 @@ Public Class frmQueriesOnHostel
             oXL.Cells.Range("A" & Trim(RowCnt + 1) & ":" & "B" & Trim(RowCnt + 1)).Merge()
             oXL.Cells.Range("A" & Trim(RowCnt + 1) & ":" & "B" & Trim(RowCnt + 1)).HorizontalAlignment = 3
             oXL.Cells.Range("A" & Trim(RowCnt + 1) & ":" & "B" & Trim(RowCnt + 1)).Font.Bold = True
-            oXL.Cells.Range("A" & Trim(RowCnt + 1) & ":" & "B" & Trim(RowCnt + 5)).Borders.LineStyle = 1
+            oXL.Cells.Range("A" & Trim(RowCnt + 1) & ":" & "B" & Trim(RowCnt + 5)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             oXL.Cells.Range("A" & Trim(RowCnt + 1) & ":" & "B" & Trim(RowCnt + 5)).Font.Size = 10
         End If
 

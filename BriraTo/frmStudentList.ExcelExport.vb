@@ -610,10 +610,10 @@ Partial Public Class frmStudentList
         With ExApp
             ' Borders and font size cover the header and data rows. Detail mode widens the same
             ' range to column AS.
-            .Cells.Range("A3:AD" & Trim(row - 1)).Borders.LineStyle = 1
+            .Cells.Range("A3:AD" & Trim(row - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             .Cells.Range("A3:AD" & Trim(row - 1)).Font.Size = 10
             If chkShowInDetail.CheckState = CheckState.Checked Then
-                .Cells.Range("A3:AS" & Trim(row - 1)).Borders.LineStyle = 1
+                .Cells.Range("A3:AS" & Trim(row - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
                 .Cells.Range("A3:AS" & Trim(row - 1)).Font.Size = 10
             End If
             ' The loop leaves row one past the last student, so row - 4 is the count. For example,

@@ -282,7 +282,7 @@ Public Class frmSubjectOpted
             ' n-1 is the last written row. For example, one student with two semesters fills rows
             ' 6 to 8, leaves n at 9, and borders A1:E8. With no students, the border covers only
             ' the title rows A1:E5.
-            .Cells.Range("A1:E" & Trim(n - 1)).Borders.LineStyle = 1
+            .Cells.Range("A1:E" & Trim(n - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         End With
 
         cmd = Nothing
@@ -412,7 +412,7 @@ Public Class frmSubjectOpted
         End While
 
         With ExcelApp
-            .Cells.Range("A1:F" & Trim(n - 1)).Borders.LineStyle = 1
+            .Cells.Range("A1:F" & Trim(n - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         End With
 
         cmd = Nothing

@@ -303,7 +303,7 @@ Public Class frmSummary
         ExcelObj.Cells.Range("C" & Trim(Count) & ":F" & Trim(Count)).Font.Bold = True
         ' This border range includes the grand total row, which is written at Count without
         ' advancing it.
-        ExcelObj.Cells.Range("A1:F" & Trim(Count)).Borders.LineStyle = 1
+        ExcelObj.Cells.Range("A1:F" & Trim(Count)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         CommandLocal = Nothing
         DataReaderLocal = Nothing
         ' Excel is shown only after the sheet is filled, and it is left open for the user.
@@ -454,7 +454,7 @@ Public Class frmSummary
         End While
         ' Count already points past the last sub total row, and this report has no grand total
         ' row, so the border stops at Count - 1.
-        ExcelObj.Cells.Range("A1:F" & Trim(Count - 1)).Borders.LineStyle = 1
+        ExcelObj.Cells.Range("A1:F" & Trim(Count - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
         CommandLocal = Nothing
         DataReaderLocal = Nothing
         ExcelObj.Visible = True

@@ -419,10 +419,10 @@ Public Class frmTransportationQuery
         If Trim(TabControl1.SelectedTab.Name) = "TabPage4" Then
             ' With no matching rows, i stays 4, so only the header row gets borders and the total
             ' reads 0.
-            excelApp.Cells.Range("A3:R" + Trim(CStr(i - 1))).Borders.LineStyle = 1
+            excelApp.Cells.Range("A3:R" + Trim(CStr(i - 1))).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             excelApp.Cells.Range("A3:R" + Trim(CStr(i - 1))).Font.Size = 10
         Else
-            excelApp.Cells.Range("A3:Q" + Trim(CStr(i - 1))).Borders.LineStyle = 1
+            excelApp.Cells.Range("A3:Q" + Trim(CStr(i - 1))).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             excelApp.Cells.Range("A3:Q" + Trim(CStr(i - 1))).Font.Size = 10
         End If
 

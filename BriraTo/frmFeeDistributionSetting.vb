@@ -62,9 +62,9 @@ Public Class frmFeeDistributionSetting
     Private Sub frmFeeDistributionSetting_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAsc As Short
         KeyAsc = Asc(e.KeyChar)
-        If KeyAsc = 27 Then
+        If KeyAsc = Keys.Escape Then
             ExitPoint()
-        ElseIf KeyAsc = 13 Then
+        ElseIf KeyAsc = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(KeyAsc)

@@ -49,11 +49,11 @@ Public Class frmFeeTally
         KeyAsc = Asc(e.KeyChar)
         ' Esc closes the form and Enter moves focus like Tab. This works from any control because
         ' KeyPreview is set.
-        If KeyAsc = 27 Then
+        If KeyAsc = Keys.Escape Then
             ExitPoint()
 
 
-        ElseIf KeyAsc = 13 Then
+        ElseIf KeyAsc = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
 

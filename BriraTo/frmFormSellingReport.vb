@@ -61,9 +61,9 @@ Public Class frmFormSellingReport
 
     Private Sub frmFormSellingReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim iKey As Short = Asc(e.KeyChar)
-        If Asc(e.KeyChar) = 27 Then            'Esc Key
+        If Asc(e.KeyChar) = Keys.Escape Then            'Esc Key
             ExitPoint()
-        ElseIf iKey = 13 Then
+        ElseIf iKey = Keys.Enter Then
             ' Enter moves to the next control. This works only because KeyPreview routes keys to
             ' the form first.
             SendKeys.Send("{TAB}")

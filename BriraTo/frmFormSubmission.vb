@@ -177,9 +177,9 @@ Public Class frmFormSubmission
     Private Sub frmFormSubmission_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim intTempKeyCode As Short
         intTempKeyCode = Asc(e.KeyChar)
-        If intTempKeyCode = 27 Then     'ESCAPE
+        If intTempKeyCode = Keys.Escape Then     'ESCAPE
             ExitPoint()
-        ElseIf intTempKeyCode = 13 And ActiveControl.Name <> cmbPreSchool_G.Name Then   'RETURN
+        ElseIf intTempKeyCode = Keys.Enter And ActiveControl.Name <> cmbPreSchool_G.Name Then   'RETURN
             SendKeys.Send("{TAB}")
         End If
         ' A key code changed to 0 is swallowed by marking the event handled.
@@ -220,7 +220,7 @@ Public Class frmFormSubmission
     Private Sub cmbPreSchool_G_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbPreSchool_G.KeyPress
         Dim intTempKeyCode As Short
         intTempKeyCode = Asc(e.KeyChar)
-        If intTempKeyCode = 13 Then
+        If intTempKeyCode = Keys.Enter Then
             SaveData()
         End If
     End Sub

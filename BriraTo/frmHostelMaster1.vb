@@ -60,9 +60,9 @@ Public Class frmHostelMaster1
         Dim iKeyAscii As Short
 
         iKeyAscii = Asc(e.KeyChar)
-        If iKeyAscii = 27 Then '=====================  'Esc Key
+        If iKeyAscii = Keys.Escape Then '=====================  'Esc Key
             ExitPoint()
-        ElseIf iKeyAscii = 13 Then
+        ElseIf iKeyAscii = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
 

@@ -18,9 +18,9 @@ Public Class frmLTHeads
     End Sub
     Private Sub frmLTHeads_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         Dim KeyAsc As Short = Asc(e.KeyChar)
-        If KeyAsc = 27 Then '/NOTE : In this Case KeyAsc=27 = ESCAPE KEY PRESSED
+        If KeyAsc = Keys.Escape Then '/NOTE : In this Case KeyAsc=27 = ESCAPE KEY PRESSED
             ExitPoint()
-        ElseIf KeyAsc = 13 And Me.ActiveControl.Name <> txtSeqNo.Name Then
+        ElseIf KeyAsc = Keys.Enter And Me.ActiveControl.Name <> txtSeqNo.Name Then
             SendKeys.Send("{TAB}") 'Go to Next Control if User Pressed Enter KEY i.e in this case KeyAsc=13
         End If
         e.KeyChar = Chr(KeyAsc)
@@ -83,7 +83,7 @@ Public Class frmLTHeads
     End Sub
     Private Sub txtSeqNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSeqNo.KeyPress
         Dim KeyAsc As Short = Asc(e.KeyChar)
-        If KeyAsc = 13 Then
+        If KeyAsc = Keys.Enter Then
             Call SaveData()
         Else
             CommonLibrary.GetDigit(txtSeqNo.Text, KeyAsc, CommonLibrary.Mode.Unsignedint)
@@ -96,7 +96,7 @@ Public Class frmLTHeads
     End Sub
     Private Sub Grid_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles Grid.KeyPressEvent
         Dim KeyAsc As Short = e.keyAscii
-        If KeyAsc = 49 Then
+        If KeyAsc = Keys.D1 Then
             ByteOperation = GC__MODIFY
             ' Column 5 holds the head ID.
             Call PrintData(Grid.TextMatrix(Grid.Row, 5))

@@ -143,9 +143,9 @@ Public Class frmLedgerTransaction
         'This is done using the sendkey function that sends a tab character.
         Dim MyAsc As Short
         MyAsc = Asc(e.KeyChar)
-        If MyAsc = 27 Then
+        If MyAsc = Keys.Escape Then
             ExitPoint()
-        ElseIf MyAsc = 13 And Not Me.ActiveControl.Name = cmbNarration.Name Then
+        ElseIf MyAsc = Keys.Enter And Not Me.ActiveControl.Name = cmbNarration.Name Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         e.KeyChar = Chr(MyAsc)
@@ -393,7 +393,7 @@ Public Class frmLedgerTransaction
 
         ' Enter in the narration box is the save key, which is why the form-level handler skips
         ' this control.
-        If MyAsc = 13 Then
+        If MyAsc = Keys.Enter Then
             SaveData()
         End If
     End Sub

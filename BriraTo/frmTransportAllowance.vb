@@ -242,7 +242,7 @@ Public Class frmTransportAllowance
                 trn = cn.BeginTransaction()
                 Try
                     '============================= Add Data ================================
-                    If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
+                    If byteOperation = ADDNEW Or byteOperation = MODIFY Then
                         If Trim(cmbInstallment.Text) = "All" Then
                             While rst.Read
                                 byteInstallment_No = rst.GetByte(0)
@@ -289,7 +289,7 @@ Public Class frmTransportAllowance
                         cmd.ExecuteNonQuery()
                         cmd = Nothing
                         '============================= Delete Data =============================
-                    ElseIf byteOperation = GC__DELETE Then
+                    ElseIf byteOperation = DELETEREC Then
                         If Trim(cmbInstallment.Text) = "All" Then
                             cmd = New OleDbCommand("Delete From P_AdditionalCharges Where Registration_No=" & Long.Parse(txtRegNumber.Text) & " And Part_Seq_No=" & bytPartSeqNo & _
                                                    " And V_Type=" & byteV_Type & " And FH_Code=?", cn)

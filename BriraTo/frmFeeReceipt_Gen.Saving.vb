@@ -138,7 +138,7 @@ Partial Public Class frmFeeReceipt_Gen
                         Grid.TextMatrix(i, 4) = Val(Grid.TextMatrix(i, 4)) + dblAmtDeposited
                     End If
                 Next
-            End If 'Of If byteOperation = 1 Then
+            End If 'Of If byteOperation = GC__ADDNEW Then
 
             ' The creation stamp must be read before the delete further down. A modification
             ' deletes and reinserts the voucher, and this keeps the original stamp.
@@ -149,7 +149,7 @@ Partial Public Class frmFeeReceipt_Gen
                 dr = cmd.ExecuteReader
                 If dr.Read Then CreateTimeStamp = dr.GetDateTime(0)
                 dr.Close() : cmd = Nothing : dr = Nothing
-            End If 'Of If byteOperation = 1 Then
+            End If 'Of If byteOperation = GC__ADDNEW Then
 
             Trans = con.BeginTransaction()
 
@@ -274,7 +274,7 @@ Partial Public Class frmFeeReceipt_Gen
                         cmd = Nothing
                     End If                        'Of If rdbCash.Checked = False Then
 
-                End If                        'Of If byteOperation = 1 Or byteOperation = 2 Then
+                End If                        'Of If byteOperation = GC__ADDNEW Or byteOperation = GC__MODIFY Then
 
                 ' The commit comes before printing, so printing only ever shows a saved voucher.
                 ' Only new vouchers print automatically.

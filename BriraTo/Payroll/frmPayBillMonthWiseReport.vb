@@ -43,7 +43,7 @@ Public Class frmPayBillMonthWiseReport
     Dim frmObjEmpList As frmEmployeeList
     Dim frmObjPHHeads As frmColumnSetting
 
-    Private Sub frmPayBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPayBillMonthWiseReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Grid.Visible = False
         txtTitleLine1.Text = "Pay Bill Month Wise"
         txtTitleLine2.Text = "From " & Format(dtFrom.Value, "MMM-yyyy") & " To " & Format(dtTo.Value, "MMM-yyyy")
@@ -56,7 +56,7 @@ Public Class frmPayBillMonthWiseReport
     End Sub
 
 #Region "Key Press Events"
-    Private Sub frmPayBill_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmPayBillMonthWiseReport_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = Keys.Escape Then

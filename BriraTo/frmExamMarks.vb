@@ -413,7 +413,7 @@ Public Class frmExamMarks
             End Try
             ' This runs after both commit and rollback.
             Me.Close()
-            ShowMarksEntry(1)
+            ShowMarksEntry(GC__ADDNEW)
         Else
             If ByteOperation = GC__DELETE Then
                 ' A cancelled delete falls back to modify, so a later Ctrl+S does not delete.

@@ -442,10 +442,10 @@ Public Class frmExams
                 Tr.Rollback()
                 Cn.Close()
             End Try
-            ' Runs after both a commit and a rollback. The form is closed and ShowExamsForm(1) is
-            ' called either way.
+            ' Runs after both a commit and a rollback. The form is closed and
+            ' ShowExamsForm(GC__ADDNEW) is called either way.
             Me.Close()
-            ShowExamsForm(1)
+            ShowExamsForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ByteOperation = GC__MODIFY
         End If

@@ -541,7 +541,7 @@ Public Class frmFeeDistributionSetting
         End Try
         ' The form closes and reopens whether the transaction committed or rolled back.
         Me.Close()
-        ShowFeeDistributionSetting(1)
+        ShowFeeDistributionSetting(GC__ADDNEW)
     End Sub
 
     ''' <summary>

@@ -196,7 +196,7 @@ Public Class frmFeeHeadCreation
             End Try
             ' Runs after both commit and rollback. The form reopens in create mode with a fresh
             ' grid.
-            Me.Close() : ShowFeeHeadCreationForm(1)
+            Me.Close() : ShowFeeHeadCreationForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ' A delete that is not confirmed returns to alteration, so the loaded head stays
             ' editable.

@@ -284,9 +284,9 @@ Partial Public Class frmFeeReceipt
             ' admission form or a fresh fee receipt, depending on G_LINK_FEEVOUCHER.
             Close()
             If ModuleLinkLibrary.G_LINK_FEEVOUCHER = True Then
-                ModuleLinkLibrary.ShowAdmissionForm(1, 0)
+                ModuleLinkLibrary.ShowAdmissionForm(GC__ADDNEW, 0)
             Else
-                ModuleLinkLibrary.ShowFeeReceipt(1, 0, 0)
+                ModuleLinkLibrary.ShowFeeReceipt(GC__ADDNEW, 0, 0)
             End If
         Else
             cn.Close()

@@ -160,7 +160,7 @@ Partial Public Class frmFeeReceipt
                 ShowVoucher(tmp)
             Else
                 Me.Close()
-                ShowFeeReceipt(1, 0, 0)
+                ShowFeeReceipt(GC__ADDNEW, 0, 0)
             End If
 
         ElseIf KeyCode = System.Windows.Forms.Keys.PageDown Then
@@ -171,7 +171,7 @@ Partial Public Class frmFeeReceipt
                 ShowVoucher(tmp)
             Else
                 Me.Close()
-                ShowFeeReceipt(1, 0, 0)
+                ShowFeeReceipt(GC__ADDNEW, 0, 0)
             End If
 
         End If

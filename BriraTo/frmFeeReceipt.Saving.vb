@@ -346,9 +346,9 @@ Partial Public Class frmFeeReceipt
             ' committed.
             Me.Close()
             If G_LINK_FEEVOUCHER = True Then
-                ShowAdmissionForm(1, 0)
+                ShowAdmissionForm(GC__ADDNEW, 0)
             Else
-                ShowFeeReceipt(1, 0, 0)
+                ShowFeeReceipt(GC__ADDNEW, 0, 0)
             End If
         Else
             ' Declining a delete puts the form back into modify mode.

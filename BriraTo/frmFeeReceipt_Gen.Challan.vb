@@ -264,9 +264,9 @@ Partial Public Class frmFeeReceipt_Gen
             ' operation 1.
             Me.Close()
             If G_LINK_FEEVOUCHER = True Then
-                ShowAdmissionForm(1, 0)
+                ShowAdmissionForm(GC__ADDNEW, 0)
             Else
-                ShowFeeReceipt_Gen(1, 0, 0)
+                ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0)
             End If
         Else
             oOleDbConnection.Close()

@@ -175,7 +175,7 @@ Partial Public Class frmFeeReceipt_Gen
                 ShowVoucher(TempLongVar)
             Else
                 Me.Close()
-                ShowFeeReceipt_Gen(1, 0, 0)
+                ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0)
 
             End If
 
@@ -187,7 +187,7 @@ Partial Public Class frmFeeReceipt_Gen
                 ShowVoucher(TempLongVar)
             Else
                 Me.Close()
-                ShowFeeReceipt_Gen(1, 0, 0)
+                ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0)
             End If
 
         End If

@@ -296,9 +296,9 @@ Partial Public Class frmFeeReceipt_Gen
             ' or as a fee receipt.
             Call Me.Close()
             If G_LINK_FEEVOUCHER = True Then
-                Call ShowAdmissionForm(1, 0)
+                Call ShowAdmissionForm(GC__ADDNEW, 0)
             Else
-                Call ShowFeeReceipt_Gen(1, 0, 0)
+                Call ShowFeeReceipt_Gen(GC__ADDNEW, 0, 0)
             End If
         Else
             If byteOperation = GC__DELETE Then byteOperation = GC__MODIFY

@@ -219,7 +219,7 @@ Public Class frmFormSale
         ElseIf KeyCode = Keys.PageUp Then
             ' SuppressKeyPress keeps PageUp and PageDown from reaching the focused control. When
             ' there is no further receipt, the form closes and a fresh one opens through
-            ' ShowFormSaleReceipt(1, 0), the same call made after every save.
+            ' ShowFormSaleReceipt(GC__ADDNEW, 0), the same call made after every save.
             e.SuppressKeyPress = True
             Dim PreVoucher As Int64
             PreVoucher = PreVoucherNumber()
@@ -227,7 +227,7 @@ Public Class frmFormSale
                 Call ShowVoucher(PreVoucher)
             Else
                 Me.Close()
-                ShowFormSaleReceipt(1, 0)
+                ShowFormSaleReceipt(GC__ADDNEW, 0)
             End If
 
         ElseIf KeyCode = Keys.PageDown Then
@@ -238,7 +238,7 @@ Public Class frmFormSale
                 Call ShowVoucher(NextVoucher)
             Else
                 Me.Close()
-                ShowFormSaleReceipt(1, 0)
+                ShowFormSaleReceipt(GC__ADDNEW, 0)
             End If
         End If
     End Sub
@@ -1014,7 +1014,7 @@ Public Class frmFormSale
 
             ' The form closes after the attempt, whether it succeeded or failed, and a fresh entry
             ' form opens.
-            ShowFormSaleReceipt(1, 0)
+            ShowFormSaleReceipt(GC__ADDNEW, 0)
 
         Else
             '----- Reset Operation Point If Cancel -----

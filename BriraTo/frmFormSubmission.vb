@@ -692,10 +692,10 @@ Public Class frmFormSubmission
                 MsgBox(ex.Message) : MsgBox("Database Updation Error. Transaction Not Saved.", vbCritical)
                 MyTransaction.Rollback() : MyConnection.Close()
             End Try
-            ' The screen is closed and ShowFormSubmission(1) is called both after success and
-            ' after a rolled-back failure.
+            ' The screen is closed and ShowFormSubmission(GC__ADDNEW) is called both after success
+            ' and after a rolled-back failure.
             Me.Close()
-            ShowFormSubmission(1)
+            ShowFormSubmission(GC__ADDNEW)
         Else
             MyConnection.Close()
         End If

@@ -237,10 +237,10 @@ Public Class frmFormType
                 iTrans.Rollback()
                 i.Close()
             End Try
-            ' The form is closed and reopened through ShowFormTypeSetting(1) after a commit and
-            ' after a rollback alike, so anything typed is dropped.
+            ' The form is closed and reopened through ShowFormTypeSetting(GC__ADDNEW) after a commit
+            ' and after a rollback alike, so anything typed is dropped.
             Me.Close()
-            Call ShowFormTypeSetting(1)
+            Call ShowFormTypeSetting(GC__ADDNEW)
         Else
             ' Declining a delete returns the form to modify mode, because delete is only reached
             ' from a loaded record.

@@ -333,7 +333,7 @@ Public Class frmHostelAllotment
             End Try
             ' The form closes whether the transaction committed or rolled back.
             Me.Close()
-            ShowHosteAllotment(1)
+            ShowHosteAllotment(GC__ADDNEW)
         Else
             ' When the change is not confirmed, a pending delete reverts to modify.
             If ByteOperation = GC__DELETE Then

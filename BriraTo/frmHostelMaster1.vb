@@ -306,7 +306,7 @@ Public Class frmHostelMaster1
             End Try
             ' The form closes and a fresh screen opens even after a rollback.
             Me.Close()
-            ShowHostelMaster(1)
+            ShowHostelMaster(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ' A cancelled delete falls back to modify mode, so the next save does not delete.
             ByteOperation = GC__MODIFY

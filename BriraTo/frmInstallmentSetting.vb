@@ -410,7 +410,7 @@ Public Class frmInstallmentSetting
                 txtInstNo.Focus()
             ElseIf ByteOperation = GC__DELETE Then
                 Me.Close()
-                ModuleLinkLibrary.ShowInstallmentSettingForm(1)
+                ModuleLinkLibrary.ShowInstallmentSettingForm(GC__ADDNEW)
             End If
 
         ElseIf ByteOperation = GC__DELETE Then

@@ -335,7 +335,7 @@ Public Class frmInteranceTestMarks
             End Try
             ' The form is closed and reopened whether the save committed or rolled back.
             Me.Close()
-            ShowInteranceTestMarksEntry(1)
+            ShowInteranceTestMarksEntry(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ' When a delete is not confirmed, the mode goes back to 2 so later saves are not
             ' treated as deletes.

@@ -253,7 +253,7 @@ Public Class frmLTHeads
             End Try
             ' The form closes whether the write committed or was rolled back.
             Me.Close()
-            ShowTransactionHeadsForm(1)
+            ShowTransactionHeadsForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ' A declined delete returns to modify mode, because delete can only be started on a
             ' head that is not being added.

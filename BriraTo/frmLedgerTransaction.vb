@@ -186,7 +186,7 @@ Public Class frmLedgerTransaction
                 ShowVoucher(lngNewVNo)
             Else
                 Me.Close()
-                ShowLedgerTransactionForm(1)
+                ShowLedgerTransactionForm(GC__ADDNEW)
             End If
 
             'This procedure works to gives change to goto next voucher while pgdn key is pressed
@@ -197,7 +197,7 @@ Public Class frmLedgerTransaction
                 ShowVoucher(lngNewVNo)
             Else
                 Me.Close()
-                ShowLedgerTransactionForm(1)
+                ShowLedgerTransactionForm(GC__ADDNEW)
             End If
         End If
 
@@ -678,7 +678,7 @@ Public Class frmLedgerTransaction
             ' The form is closed and reopened in new mode whether the save committed or rolled
             ' back, so after a failure the entered data is not kept on screen.
             Me.Close()
-            ShowLedgerTransactionForm(1)
+            ShowLedgerTransactionForm(GC__ADDNEW)
 
         ElseIf byteOperation = GC__DELETE Then
             ' A declined Ctrl+D delete drops back to modify, so a later save does not delete.

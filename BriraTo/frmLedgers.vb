@@ -562,7 +562,7 @@ Public Class frmLedgers
             ' The form closes and the ledger form is shown again whether the commit succeeded or
             ' was rolled back.
             Me.Close()
-            ModuleLinkLibrary.ShowLedgerCreationForm(1)
+            ModuleLinkLibrary.ShowLedgerCreationForm(GC__ADDNEW)
         ElseIf byteOperation = GC__DELETE Then
             byteOperation = GC__MODIFY
         End If

@@ -215,7 +215,7 @@ Partial Public Class frmNominalRole
             End Try
             ' This runs after a commit and after a rollback alike.
             Me.Close()
-            ShowNominalRoll(1)
+            ShowNominalRoll(GC__ADDNEW)
         Else
             ' If the confirmation is declined, a pending delete reverts to modify mode.
             If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY

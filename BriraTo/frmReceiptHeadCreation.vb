@@ -269,7 +269,7 @@ Public Class frmReceiptHeadCreation
             ' After a commit or a rollback, the form closes and reopens in new mode, which
             ' refreshes the grid and clears the fields.
             Me.Close()
-            ShowReceiptHeadCreation(1)
+            ShowReceiptHeadCreation(GC__ADDNEW)
         ElseIf byteOperation = GC__DELETE Then
             byteOperation = GC__MODIFY
             txtOperation.Text = "MODIFY"

@@ -278,7 +278,7 @@ Partial Public Class frmReceiptVoucher
 
                 ' This runs after both success and failure and starts a fresh new voucher.
                 Me.Close()
-                ShowReceiptVoucher(1, 0)
+                ShowReceiptVoucher(GC__ADDNEW, 0)
             Else
                 .Close()
             End If

@@ -194,7 +194,7 @@ Partial Public Class frmReceiptVoucher
                 ShowVoucher(lngPreVno)
             Else
                 Me.Close()
-                ShowReceiptVoucher(1, 0)
+                ShowReceiptVoucher(GC__ADDNEW, 0)
             End If
         ElseIf intKC = Keys.PageDown Then
             Dim lngNxtVno As Long
@@ -204,7 +204,7 @@ Partial Public Class frmReceiptVoucher
                 ShowVoucher(lngNxtVno)
             Else
                 Me.Close()
-                ShowReceiptVoucher(1, 0)
+                ShowReceiptVoucher(GC__ADDNEW, 0)
             End If
         End If
     End Sub

@@ -349,7 +349,7 @@ Partial Public Class frmReceiptVoucher
             ' Both success and failure reach this point. The form closes and a new blank receipt
             ' form opens.
             Me.Close()
-            ShowReceiptVoucher(1, 0)
+            ShowReceiptVoucher(GC__ADDNEW, 0)
 
 
         Else

@@ -181,7 +181,7 @@ Public Class frmRefundVoucher
                 ShowVoucher(PreVNo)
             Else
                 Me.Close()
-                ShowRefundVoucher(1, 0)
+                ShowRefundVoucher(GC__ADDNEW, 0)
 
             End If
         ElseIf iKeyCode = Keys.PageDown Then            'Page Down
@@ -194,7 +194,7 @@ Public Class frmRefundVoucher
             Else
                 Me.Close()
 
-                ShowRefundVoucher(1, 0)
+                ShowRefundVoucher(GC__ADDNEW, 0)
             End If
         End If
     End Sub
@@ -998,7 +998,7 @@ Public Class frmRefundVoucher
             ' This sits outside the Try, so after either commit or rollback the form closes and a
             ' blank NEW form opens in its place. Entries typed before a failed save are not kept.
             Me.Close()
-            ShowRefundVoucher(1, 0)
+            ShowRefundVoucher(GC__ADDNEW, 0)
         ElseIf byteOperation = GC__DELETE Then
             byteOperation = GC__MODIFY
         End If

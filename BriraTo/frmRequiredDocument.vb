@@ -246,7 +246,7 @@ Public Class frmRequiredDocument
             End Try
             ' Runs after both commit and rollback, so the form always closes and is reopened with
             ' 1.
-            Me.Close() : Call ShowRequiredDocumentForm(1)
+            Me.Close() : Call ShowRequiredDocumentForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then : ByteOperation = GC__MODIFY
         End If
     End Sub

@@ -265,7 +265,7 @@ Public Class frmSession
             End Try
             ' This runs whether the transaction committed or rolled back.
             Me.Close()
-            ShowSessionForm(1)
+            ShowSessionForm(GC__ADDNEW)
         Else
             ' A cancelled delete falls back to modify so the loaded record stays editable.
             If ByteOperation = GC__DELETE Then ByteOperation = GC__MODIFY

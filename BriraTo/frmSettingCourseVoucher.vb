@@ -215,7 +215,7 @@ Public Class frmSettingCourseVoucher
             ' This runs after a commit and after a rollback alike, so the form closes in both
             ' cases.
             Me.Close()
-            ShowCourseVoucherSetting(1)
+            ShowCourseVoucherSetting(GC__ADDNEW)
         Else
             ' Ctrl+D forced operation 3, so a declined delete puts the form back to operation 1.
             If ByteOperation = GC__DELETE Then ByteOperation = GC__ADDNEW

@@ -428,7 +428,7 @@ Public Class frmSettingHeadsInReceipt1
                 cmbFHCode.Focus()
             Else
                 Me.Close()
-                ShowSettingHeadsInReceiptForm(1)
+                ShowSettingHeadsInReceiptForm(GC__ADDNEW)
             End If
 
         ElseIf ByteOperation = GC__DELETE Then

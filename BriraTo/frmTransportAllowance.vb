@@ -322,7 +322,7 @@ Public Class frmTransportAllowance
                 End Try
                 ' This runs whether the transaction committed or rolled back.
                 Me.Close()
-                ShowTransportAllowance(1, 0)
+                ShowTransportAllowance(GC__ADDNEW, 0)
             ElseIf byteOperation = DELETEREC Then
                 byteOperation = MODIFY
             End If

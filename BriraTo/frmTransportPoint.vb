@@ -312,7 +312,7 @@ Public Class frmTransportPoint
             End Try
             ' Runs after both commit and rollback, then reopens the screen.
             Me.Close()
-            Call ShowTransportPoint(1)
+            Call ShowTransportPoint(GC__ADDNEW)
         Else
             ' If the confirmation is declined, a pending delete goes back to modify mode so that a
             ' later Enter or Ctrl+S does not delete.

@@ -254,7 +254,7 @@ Public Class frmUpgradation
             ' The form closes and a fresh form opens in new mode whether the transaction committed
             ' or was rolled back.
             Me.Close()
-            Call ShowUpgradationForm(1)
+            Call ShowUpgradationForm(GC__ADDNEW)
 
         Else
             If ByteOperation = GC__DELETE Then

@@ -316,7 +316,7 @@ Public Class frmUserCreation
                 G__CONNECTIONtmp.Close()
             End Try
             Me.Close()
-            ShowUserCreationForm(1)
+            ShowUserCreationForm(GC__ADDNEW)
         ElseIf ByteOperation = GC__DELETE Then
             ByteOperation = GC__MODIFY
         End If

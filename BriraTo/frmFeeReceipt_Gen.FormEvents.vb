@@ -153,7 +153,7 @@ Partial Public Class frmFeeReceipt_Gen
         Dim TempLongVar As Long
 
         ' Ctrl+S does nothing in Exam mode (5) or while the receipt number box has focus.
-        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And byteOperation <> GC__DISPLAY And Me.ActiveControl.Name <> txtReceiptNumber.Name Then     '5=Exam Fee
+        If KeyCode = System.Windows.Forms.Keys.S And Shift = 2 And byteOperation <> GC__DISPLAY And Me.ActiveControl.Name <> txtReceiptNumber.Name Then
             SaveData()
         ElseIf KeyCode = System.Windows.Forms.Keys.D And Shift = 2 And byteOperation <> GC__ADDNEW Then     'delete all data ctrl+d
             ' byteOperation and the label are switched to delete before SaveData is called. Ctrl+D

@@ -445,6 +445,11 @@ Public Class frmAdmissionList
             MsgBox("You are not authorised to save merit list.", MsgBoxStyle.Information)
             Exit Sub
         End If
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
+            MsgBox("You are not authorised to delete merit list.", MsgBoxStyle.Information)
+            ByteOperation = GC__MODIFY
+            Exit Sub
+        End If
 
         Dim cmd As OleDb.OleDbCommand
         Dim con As New OleDb.OleDbConnection

@@ -244,6 +244,11 @@ Public Class frmInteranceTestMarks
             Exit Sub
 
         End If
+        If Perm.Delete <> "Y" And ByteOperation = GC__DELETE Then
+            MsgBox("You are not authorised to delete marks.", MsgBoxStyle.Information)
+            ByteOperation = GC__MODIFY
+            Exit Sub
+        End If
         Dim MyConnection As New OleDbConnection
         MyConnection.ConnectionString = ConString
         MyConnection.Open()

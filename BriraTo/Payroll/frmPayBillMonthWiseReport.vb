@@ -597,6 +597,12 @@ Public Class frmPayBillMonthWiseReport
     End Sub
 
     Private Sub cmdPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintReport.Click
+        If dtTo.Value < dtFrom.Value Then
+            MsgBox("Invalid Date Range.", MsgBoxStyle.Critical)
+            dtTo.Focus()
+            Exit Sub
+        End If
+
         FromMonth = Month(dtFrom.Value)
         FromYear = Year(dtFrom.Value)
         ToMonth = Month(dtTo.Value)
@@ -616,6 +622,12 @@ Public Class frmPayBillMonthWiseReport
     End Sub
 
     Private Sub cmdPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPreview.Click
+        If dtTo.Value < dtFrom.Value Then
+            MsgBox("Invalid Date Range.", MsgBoxStyle.Critical)
+            dtTo.Focus()
+            Exit Sub
+        End If
+
         FromMonth = Month(dtFrom.Value)
         FromYear = Year(dtFrom.Value)
         ToMonth = Month(dtTo.Value)

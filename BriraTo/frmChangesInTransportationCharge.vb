@@ -209,6 +209,20 @@ Public Class frmChangesInTransportationCharge
             End If
         End If
 
+        If rdbDecrease.Checked Then
+            If Trim(txtDecrease.Text) = "" Then
+                MsgBox("Amount In Percentage Should Not be Blank", MsgBoxStyle.Critical)
+                txtDecrease.Focus()
+                ObjCn.Close()
+                Exit Sub
+            ElseIf Not (txtDecrease.Text > 0 And txtDecrease.Text <= 100) Then
+                MsgBox("Amount In Percentage Should Be Between 0 to 100.", MsgBoxStyle.Critical)
+                txtDecrease.Focus()
+                ObjCn.Close()
+                Exit Sub
+            End If
+        End If
+
         If rdbAddAmt.Checked Then
             If Trim(txtAddAmt.Text) = "" Then
                 MsgBox("Concession Amount Should Not be Blank", MsgBoxStyle.Critical)

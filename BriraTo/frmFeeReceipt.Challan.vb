@@ -199,6 +199,8 @@ Partial Public Class frmFeeReceipt
             rs.Close()
             cmd = Nothing
             rs = Nothing
+            cn.Close()
+            Exit Sub
         End If
         If Not rs Is Nothing Then rs.Close()
         cmd = Nothing

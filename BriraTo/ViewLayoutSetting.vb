@@ -111,7 +111,7 @@ Module ViewLayoutSetting
                 Width = -1
                 Height = -1
                 Alignment.Alignment = StringAlignment.Near
-                FColor = Color.FromArgb(0, 0, 0, 0)
+                FColor = Color.FromArgb(255, 0, 0, 0)
                 ' The fallback size is 12 pixels, not points, unlike the fonts built from a
                 ' settings row.
                 fntFont = New Drawing.Font("Verdana", 12, FontStyle.Regular, GraphicsUnit.Pixel)

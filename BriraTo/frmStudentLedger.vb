@@ -290,6 +290,15 @@ Public Class frmStudentLedger
                     Exit Sub
                 End If
             End While
+            ' The section's total, the next section's heading and its first line (7 lines) go to the
+            ' next page when they would pass the bottom margin; that call reads no more rows and
+            ' prints the total there.
+            If YCo_ordinate + 7 * HeightOfNextLine > e.MarginBounds.Bottom Then
+                e.HasMorePages = True
+                YCo_ordinate = e.MarginBounds.Top
+                Page += 1
+                Exit Sub
+            End If
             e.Graphics.DrawString("=============================================================", MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
@@ -349,6 +358,13 @@ Public Class frmStudentLedger
                     Exit Sub
                 End If
             End While
+            ' The two totals, the next section's heading and its first line (9 lines), as above.
+            If YCo_ordinate + 9 * HeightOfNextLine > e.MarginBounds.Bottom Then
+                e.HasMorePages = True
+                YCo_ordinate = e.MarginBounds.Top
+                Page += 1
+                Exit Sub
+            End If
             e.Graphics.DrawString("=============================================================", MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 
@@ -412,6 +428,13 @@ Public Class frmStudentLedger
                     Exit Sub
                 End If
             End While
+            ' This section's total and the footer (5 lines), as above.
+            If YCo_ordinate + 5 * HeightOfNextLine > e.MarginBounds.Bottom Then
+                e.HasMorePages = True
+                YCo_ordinate = e.MarginBounds.Top
+                Page += 1
+                Exit Sub
+            End If
             e.Graphics.DrawString("=============================================================", MyFont, System.Drawing.Brushes.Black, LeftMarg, YCo_ordinate)
             YCo_ordinate = YCo_ordinate + MyFont.GetHeight(e.Graphics)
 

@@ -148,6 +148,21 @@ Public Class PayrollTests
     End Sub
 
     <Test>
+    Public Sub MonthWisePaySummaryPrintsNoToMonthBeforeTheFromMonth()
+        ModuleLinkLibrary.ShowPayBillMonthWiseReport()
+        Dim f = Shown(Of frmPayBillMonthWiseReport)()
+        f.dtFrom.Value = #2/1/2026# : f.dtTo.Value = #1/1/2026#
+        Raise(f.dtTo, "LostFocus")
+        OnlyOurEmployees(DirectCast(f.GetType().GetField("frmObjEmpList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), frmEmployeeList))
+        For Each button In {f.cmdPrintPreview, f.cmdPrintReport}
+            Using m As New ModalAnswerer(MsgBoxResult.Ok)
+                Click(button)
+                Assert.That(m.Seen, Has.Count.EqualTo(1).And.Some.EndsWith("Invalid Date Range."), button.Name)
+            End Using
+        Next
+    End Sub
+
+    <Test>
     Public Sub PayBandIsSetForTheBasicPayRange()
         ModuleLinkLibrary.ShowPayBandSettingForm()
         Dim band = Shown(Of frmPayBandSetting)()

@@ -2,10 +2,13 @@ Imports BriraTo
 Imports Npgsql
 
 ''' <summary>Fee and admission screens: the fee structure's totals, the scholar register's dates and
-''' pages, the charges on subject, the transport allowance, the form submission and the entrance
-''' test marks.</summary>
+''' pages, the charges on subject, the transport allowance and the changes in transportation charge,
+''' the form submission, the entrance test marks and the admission merit list.</summary>
 <TestFixture>
 Public Class FeeAndAdmissionScreensTests
+    ''' <summary>A user whose rights on a screen are given by a P_ServiceAuthentication row.</summary>
+    Private Const User As String = "FXUSR"
+
     Private Shared Sub Exec(ByVal sql As String, ParamArray values() As Object)
         Using cn As NpgsqlConnection = Db(), cmd As New NpgsqlCommand(sql, cn)
             For i As Integer = 0 To values.Length - 1
@@ -68,7 +71,8 @@ Public Class FeeAndAdmissionScreensTests
     Public Sub CleanUp()
         Dim open As New List(Of Form)
         For Each f As Form In Application.OpenForms
-            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister OrElse TypeOf f Is frmFormSubmission OrElse TypeOf f Is frmInteranceTestMarks Then open.Add(f)
+            If TypeOf f Is frmFeeStructure OrElse TypeOf f Is frmChargesOnSubject OrElse TypeOf f Is frmTransportAllowance OrElse TypeOf f Is frmScholarRegister OrElse TypeOf f Is frmFormSubmission OrElse TypeOf f Is frmInteranceTestMarks OrElse
+               TypeOf f Is frmAdmissionList OrElse TypeOf f Is frmChangesInTransportationCharge Then open.Add(f)
         Next
         For Each f In open
             f.Close()
@@ -77,6 +81,8 @@ Public Class FeeAndAdmissionScreensTests
         ' On Mono, closing a screen that made itself an MDI child in its Load hides the main window;
         ' it is shown again as the start leaves it, for the tests that follow.
         If Not Global.BriraTo.My.MyProject.Forms.MDIParent1.Visible Then DatabaseSetUp.ShowMainWindow()
+        G__CURRENT_UID = "ADMIN"
+        Exec("Delete From P_ServiceAuthentication Where U_ID=@p0", User)
         For Each table In {"P_Course_Part", "P_Installment", "P_AmountInFH", "P_AmountOnSubject", "P_Course_Subject", "P_Course"}
             Exec("Delete From " & table & " Where CourseCode Like 'FX%'")
         Next
@@ -282,13 +288,19 @@ Public Class FeeAndAdmissionScreensTests
         Assert.That(Rows("Select FormSubmitted From P_FormSale Where FormTypeCode='FXF' And Form_No=990001"), [Is].EqualTo({"Y"}))
     End Sub
 
+    ''' <summary>Course FXCS set for a test exam, and two submitted forms of it, 990001 and 990002,
+    ''' with these test marks (-8888 is no mark) and this merit list number.</summary>
+    Private Shared Sub AddTestCandidates(ByVal marks1 As Short, ByVal marks2 As Short, ByVal listNo As Long)
+        Exec("Insert Into P_TestCounselingSetting (CourseCode,IsCounseling,CounselingDate,IsTestExam,TestExamDate,NoOfMinutes) Values ('FXCS','N',@p0,'Y',@p0,60)", G__CUR_DATE)
+        For Each c In {New Object() {990001L, marks1}, New Object() {990002L, marks2}}
+            Exec("Insert Into P_FormSale (V_Type,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,CandidateName,FatherName,FormSubmitted,RollNo,Gender,Category,TestMarks,NameInListNo,Flag) " &
+                 "Values (111,26,'FXF','FX',@p0,'FXCS',1,@p1,'FX Father','Y',@p0,'Female','FXCat',@p2,@p3,'O')", c(0), "FX Candidate " & CStr(c(0)), c(1), listNo)
+        Next
+    End Sub
+
     <Test>
     Public Sub EntranceTestMarksWithATrailingDecimalMarkAreSavedWithTheOthers()
-        Exec("Insert Into P_TestCounselingSetting (CourseCode,IsCounseling,CounselingDate,IsTestExam,TestExamDate,NoOfMinutes) Values ('FXCS','N',@p0,'Y',@p0,60)", G__CUR_DATE)
-        For Each n In {990001L, 990002L}
-            Exec("Insert Into P_FormSale (V_Type,SessionCode,FormTypeCode,FormNoPrefix,Form_No,CourseCode,Part_Seq_No,CandidateName,FatherName,FormSubmitted,RollNo,Gender,Category,TestMarks,Flag) " &
-                 "Values (111,26,'FXF','FX',@p0,'FXCS',1,@p1,'FX Father','Y',@p0,'Female','FXCat',-8888,'O')", n, "FX Candidate " & n)
-        Next
+        AddTestCandidates(-8888, -8888, 0)
         ModuleLinkLibrary.ShowInteranceTestMarksEntry(1)
         Dim f = OpenedForm(Of frmInteranceTestMarks)()
         f.cmbCourseCode.Text = "FXCS"
@@ -303,5 +315,69 @@ Public Class FeeAndAdmissionScreensTests
             Assert.That(m.Seen, Has.Count.EqualTo(1), "the save is confirmed and no error follows")
         End Using
         Assert.That(Rows("Select Form_No,TestMarks From P_FormSale Where FormTypeCode='FXF' Order By Form_No"), [Is].EqualTo({"990001|45", "990002|38"}))
+    End Sub
+
+    <Test>
+    Public Sub EntranceTestMarksDeleteRefusedToAUserWithoutTheRightKeepsTheMarks_AndASaveAfterItSaves()
+        AddTestCandidates(45, 38, 0)
+        Exec("Insert Into P_ServiceAuthentication (ServiceNo,U_ID,Allowed,AddNew,Mod,Del,Disp,Prn,PrnDupt) Values (651,@p0,'1','Y','Y','N','Y','Y','Y')", User)
+        G__CURRENT_UID = User
+        ModuleLinkLibrary.ShowInteranceTestMarksEntry(1)
+        Dim f = OpenedForm(Of frmInteranceTestMarks)()
+        f.cmbCourseCode.Text = "FXCS"
+        Assert.That({f.Grid.TextMatrix(5, 9), f.Grid.TextMatrix(6, 9)}, [Is].EqualTo({"45", "38"}))
+
+        ' Yes would also confirm a delete, if one were asked.
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdDel)
+            Assert.That(m.Seen(0), Does.Contain("You are not authorised to delete marks."))
+        End Using
+        Assert.That(Rows("Select Form_No,TestMarks From P_FormSale Where FormTypeCode='FXF' Order By Form_No"), [Is].EqualTo({"990001|45", "990002|38"}))
+
+        f.Grid.TextMatrix(6, 9) = "40"
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdSave)
+            Assert.That(m.Seen(0), Does.Contain("Save the changes"))
+        End Using
+        Assert.That(Rows("Select Form_No,TestMarks From P_FormSale Where FormTypeCode='FXF' Order By Form_No"), [Is].EqualTo({"990001|45", "990002|40"}))
+    End Sub
+
+    <Test>
+    Public Sub AdmissionMeritListDeleteRefusedToAUserWithoutTheRightKeepsTheList()
+        AddTestCandidates(45, 38, 1)
+        Exec("Insert Into P_ServiceAuthentication (ServiceNo,U_ID,Allowed,AddNew,Mod,Del,Disp,Prn,PrnDupt) Values (653,@p0,'1','Y','Y','N','Y','Y','Y')", User)
+        G__CURRENT_UID = User
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.MNAdmissionMeritList.PerformClick()
+        Dim f = OpenedForm(Of frmAdmissionList)()
+        f.cmbCourseCode.Text = "FXCS"
+        f.lstListNo.Text = "1"
+        Click(f.cmdShowList)
+        Assert.That({f.Grid.TextMatrix(5, 5), f.Grid.TextMatrix(6, 5)}, [Is].EqualTo({"FX990001", "FX990002"}))
+
+        ' Yes would also confirm a delete, if one were asked.
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdDel)
+            Assert.That(m.Seen(0), Does.Contain("You are not authorised to delete merit list."))
+        End Using
+        Assert.That(Rows("Select Form_No,NameInListNo From P_FormSale Where FormTypeCode='FXF' Order By Form_No"), [Is].EqualTo({"990001|1", "990002|1"}))
+    End Sub
+
+    <Test>
+    Public Sub TransportChargesDecreaseOfMoreThanAHundredPercentIsRefused()
+        Exec("Insert Into P_TransportPoints (TransportPoint,Charges,Activated) Values ('FX Stop',450,1)")
+        Dim charges = Function() Rows("Select TransportPoint,Charges From P_TransportPoints Order By TransportPoint")
+        Dim before = charges()
+        Assert.That(before, Has.Member("FX Stop|450"))
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.ChangesInTransportationChargeToolStripMenuItem.PerformClick()
+        Dim f = OpenedForm(Of frmChangesInTransportationCharge)()
+        f.rdbDecrease.Checked = True
+        f.txtDecrease.Text = "150"
+
+        ' Yes would also confirm the change, if one were asked.
+        Using m As New ModalAnswerer(DialogResult.Yes)
+            Click(f.cmdChange)
+            Assert.That(m.Seen(0), Does.Contain("Amount In Percentage Should Be Between 0 to 100."))
+        End Using
+        Assert.That(charges(), [Is].EqualTo(before))
     End Sub
 End Class

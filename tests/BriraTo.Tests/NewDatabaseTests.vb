@@ -197,6 +197,34 @@ Public Class NewDatabaseTests
         Assert.That({Convert.ToString(cells.Range("T" & r).Value), Convert.ToString(cells.Range("V" & r).Value)}, [Is].EqualTo({"01-Jan 2000", "UNPAID"}))
     End Sub
 
+    ''' <summary>Generate Challan again for the same student and installments: the fee receipt says the
+    ''' challan is already made and saves no second one.</summary>
+    <Test>
+    Public Sub FeeReceiptMakesNoSecondChallanForTheSameInstallments()
+        Masters()
+        Student()
+        Fees()
+        Global.BriraTo.My.MyProject.Forms.MDIParent1.FeeReceiptFnToolStripMenuItem.PerformClick()
+        Dim f = Opened(Of frmFeeReceipt)()
+        f.txtRegistrationNumber.Text = CStr(RegNo)
+        Raise(f.txtRegistrationNumber, "LostFocus")
+        f.ChkGenChalan.Checked = True
+        Using New ModalAnswerer(DialogResult.Yes, Preview(), DialogResult.Cancel)
+            Click(f.cmdSave)
+        End Using
+
+        ' The fee receipt that opens after the challan.
+        Dim again = Opened(Of frmFeeReceipt)()
+        again.txtRegistrationNumber.Text = CStr(RegNo)
+        Raise(again.txtRegistrationNumber, "LostFocus")
+        again.ChkGenChalan.Checked = True
+        Using m As New ModalAnswerer(MsgBoxResult.Ok, DialogResult.Yes, Preview(), DialogResult.Cancel)
+            Click(again.cmdSave)
+            Assert.That(m.Seen, Has.Some.Contains("Chalan Already Generated"))
+        End Using
+        Assert.That(TestDb.Value("Select Count(*) From P_BankChalan Where Registration_No=@p0 And Installment_no=1 And Installment_noTo=1", RegNo), [Is].EqualTo(1))
+    End Sub
+
     <Test>
     Public Sub SetupKeepsVoucherPrintingOnLedger()
         Dim setup = Global.BriraTo.My.MyProject.Forms.MDIParent1.mnSetup

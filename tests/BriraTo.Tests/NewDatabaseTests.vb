@@ -324,4 +324,44 @@ Public Class NewDatabaseTests
         End Using
         Assert.That(pages, [Is].EqualTo(0), "no ledger printed")
     End Sub
+
+    ''' <summary>Twelve fee receipts printed on page lengths from the shortest the ledger's page setting keeps:
+    ''' each page, with the totals, the other sections and the footer on it, ends above its bottom margin.</summary>
+    <Test>
+    Public Sub StudentsLedgerEndsEachPageAboveTheBottomMargin()
+        Masters()
+        Student()
+        Fees()
+        For i = 0 To 11
+            TestDb.Exec("Insert Into P_FeeVoucher (FinYearCode,BookNo,VSrNo,V_No,V_Type,V_Date,SessionCode,CourseCode,Part_Seq_No,Registration_No,Installment_No,Installment_NoTo,UserCode,LastDateOfUpdation,CreateTimeStamp,Flag,Narration) " &
+                        "Values (@p0,1,@p1,@p1,101,@p2,@p3,@p4,1,@p5,1,1,'ADMIN',@p2,@p2,'O','')", G__CUR_FINYEARCODE, FeeVoucherNo + i, G__CUR_DATE.Date, CShort(G__CUR_SESSIONCODE), Course, RegNo)
+            TestDb.Exec("Insert Into P_FeeVoucherDetails (V_No,V_Type,Seq_No,FH_Code,Amt_Deposited) Values (@p0,101,91,@p1,500)", FeeVoucherNo + i, Head)
+        Next
+        Dim pages As Integer = 0
+        Dim past As New List(Of String)
+        Using m As New ModalAnswerer(New Action(Of Form)(Sub(l)
+                                         Dim ledger = DirectCast(l, frmStudentLedger)
+                                         ledger.txtRegNumber.Text = CStr(RegNo)
+                                         Raise(ledger.txtRegNumber, "LostFocus")
+                                         Click(ledger.cmdShow)
+                                         ' Added after the form's own handler, so it sees where the form left each page: below its
+                                         ' last line, or at the next page's top when it broke the page.
+                                         Dim length As Integer
+                                         AddHandler ledger.PD.PrintPage, Sub(s, e)
+                                                                             pages += 1
+                                                                             Dim y = CSng(Field(ledger, "YCo_ordinate"))
+                                                                             If y > e.MarginBounds.Bottom Then past.Add("length " & length & ": " & y & " > " & e.MarginBounds.Bottom)
+                                                                         End Sub
+                                         ledger.PD.PrintController = New System.Drawing.Printing.PreviewPrintController
+                                         For length = 550 To 900 Step 10
+                                             ledger.PD.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("FullPage", 850, length)
+                                             ledger.PD.Print()
+                                         Next
+                                     End Sub), DialogResult.Cancel, DialogResult.Cancel)
+            Global.BriraTo.My.MyProject.Forms.MDIParent1.StudentsLedgerToolStripMenuItem.PerformClick()
+            Assert.That(m.Seen.Count, [Is].EqualTo(3), "the ledger, its preview, the ledger closed: " & String.Join(" / ", m.Seen))
+        End Using
+        Assert.That(pages, [Is].GreaterThanOrEqualTo(36), "a page or more for each length")
+        Assert.That(past, [Is].Empty)
+    End Sub
 End Class

@@ -318,7 +318,7 @@ Public Class FeeAndAdmissionScreensTests
     End Sub
 
     <Test>
-    Public Sub EntranceTestMarksDeleteRefusedToAUserWithoutTheRightKeepsTheMarks_AndASaveAfterItSaves()
+    Public Sub EntranceTestMarksDeleteRefusedToAUserWithoutTheRightKeepsTheMarksAndALaterSaveSaves()
         AddTestCandidates(45, 38, 0)
         Exec("Insert Into P_ServiceAuthentication (ServiceNo,U_ID,Allowed,AddNew,Mod,Del,Disp,Prn,PrnDupt) Values (651,@p0,'1','Y','Y','N','Y','Y','Y')", User)
         G__CURRENT_UID = User
